@@ -1,0 +1,55 @@
+Partial Class FrmSTRSData
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmSearch As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents tsbSearch As ToolStripButton
+    Friend WithEvents qgRetTrans As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents qlRTStatus As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel4 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcboGender As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents qchkInactive As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qlRetSys As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents tsmClearRow As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents tsbClearRow As ToolStripButton
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents qcboMonth As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents btnSSN As Button
+    Friend WithEvents tsepStopSearching As ToolStripSeparator
+    Friend WithEvents tsmStopSearching As ToolStripMenuItem
+    Friend WithEvents tsbStopSearching As ToolStripButton
+    Friend WithEvents tsmRestoreDefaultColumnWidths As ToolStripMenuItem
+    Friend WithEvents tsbRestoreDefaultColumnWidths As ToolStripButton
+    Friend WithEvents qcboMonthID As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents qlMonthID As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents tsmOutputGrid As ToolStripMenuItem
+    Friend WithEvents tsbOutputGrid As ToolStripButton
+    Friend WithEvents mnuQlipboard As ToolStripMenuItem
+    Friend WithEvents mnuImportData As ToolStripMenuItem
+    Friend WithEvents tsbImportData As ToolStripButton
+    Friend WithEvents mnuValidateSTRSAmounts As ToolStripMenuItem
+    Friend WithEvents tsGrid As ToolStrip
+    Friend WithEvents tsbCopyRow As ToolStripButton
+    Friend WithEvents colRowNumber As DataGridViewTextBoxColumn
+    Friend WithEvents colSeqNo As DataGridViewTextBoxColumn
+    Friend WithEvents colStatus As DataGridViewTextBoxColumn
+    Friend WithEvents colMembCode As DataGridViewTextBoxColumn
+    Friend WithEvents colRetAcctCode As DataGridViewTextBoxColumn
+    Friend WithEvents colUnits As DataGridViewTextBoxColumn
+    Friend WithEvents colRetBaseSalary As DataGridViewTextBoxColumn
+    Friend WithEvents colRetPayCode As DataGridViewTextBoxColumn
+    Friend WithEvents colRetGross As DataGridViewTextBoxColumn
+    Friend WithEvents colRetContCode As DataGridViewTextBoxColumn
+    Friend WithEvents colRetRate As DataGridViewTextBoxColumn
+    Friend WithEvents colRetRateNew As DataGridViewTextBoxColumn
+    Friend WithEvents colRetContAmt As DataGridViewTextBoxColumn
+    Friend WithEvents colBoContRate As DataGridViewTextBoxColumn
+    Friend WithEvents colBoContRateNew As DataGridViewTextBoxColumn
+    Friend WithEvents colBoContAmt As DataGridViewTextBoxColumn
+    Friend WithEvents colServBeganDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2Column
+    Friend WithEvents colServEndedDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2Column
+    Friend WithEvents colExtValidFlag As DataGridViewCheckBoxColumn
+End Class

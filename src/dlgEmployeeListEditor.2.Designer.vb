@@ -1,0 +1,54 @@
+Partial Class dlgEmployeeListEditor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents tsbClearScreen As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents tsbSave As ToolStripButton
+    Friend WithEvents tsbSaveClose As ToolStripButton
+    Friend WithEvents tsbDeletePreset As ToolStripButton
+    Friend WithEvents tsbDeleteAllPresets As ToolStripButton
+    Friend WithEvents tsbClose As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsbGridOutput As ToolStripButton
+    Friend WithEvents tsbPrintForm As ToolStripButton
+    Friend WithEvents mnuMain As MenuStrip
+    Friend WithEvents tsmFile As ToolStripMenuItem
+    Friend WithEvents tsmClose As ToolStripMenuItem
+    Friend WithEvents tsmNavigation As ToolStripMenuItem
+    Friend WithEvents tsmClearScreen As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents tsmSave As ToolStripMenuItem
+    Friend WithEvents tsmSaveClose As ToolStripMenuItem
+    Friend WithEvents tsmDeletePreset As ToolStripMenuItem
+    Friend WithEvents tsmDeleteAllPresets As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents tsmGridOutput As ToolStripMenuItem
+    Friend WithEvents tsmPrint As ToolStripMenuItem
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents treeEmp As TreeView
+    Friend WithEvents grdResults As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents ToolStrip2 As ToolStrip
+    Friend WithEvents ToolStrip3 As ToolStrip
+    Friend WithEvents chkAddToGrid As CheckBox
+    Friend WithEvents tsbDeleteListOrNode As ToolStripButton
+    Friend WithEvents tsbEditLists As ToolStripButton
+    Friend WithEvents tsbNewEmployeeList As ToolStripSplitButton
+    Friend WithEvents tsmiAddListIn As ToolStripMenuItem
+    Friend WithEvents tsbOrganizeLists As ToolStripSplitButton
+    Friend WithEvents tsmiCopySelectedLists As ToolStripMenuItem
+    Friend WithEvents tsmiMoveSelectedLists As ToolStripMenuItem
+    Friend WithEvents tsmiAddListInNew As ToolStripMenuItem
+    Friend WithEvents tsbExportEmployees As ToolStripSplitButton
+    Friend WithEvents tsmiCopyEmployeesTo As ToolStripMenuItem
+    Friend WithEvents tsmiMoveEmployeesTo As ToolStripMenuItem
+    Friend WithEvents tsbImportEmployees As ToolStripSplitButton
+    Friend WithEvents tsmiImportAllFromSearchGrid As ToolStripMenuItem
+    Friend WithEvents tsmiImportSelectedFromSearchGrid As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tsmiExportToSearchGrid As ToolStripMenuItem
+    Friend WithEvents tsbSelectEmployees As ToolStripSplitButton
+    Friend WithEvents tsmiSelectAllEmployees As ToolStripMenuItem
+    Friend WithEvents tsmiSelectNoEmployees As ToolStripMenuItem
+End Class

@@ -1,0 +1,59 @@
+Partial Class dlgEmployeeListEditor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmiInvertEmployeeSelection As ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+    Friend WithEvents tsbEditEmployees As ToolStripButton
+    Friend WithEvents cmsEmployeeLists As ContextMenuStrip
+    Friend WithEvents csmiNewEmployeeList As ToolStripMenuItem
+    Friend WithEvents csmiDeleteListOrNode As ToolStripMenuItem
+    Friend WithEvents csmiOrganizeLists As ToolStripMenuItem
+    Friend WithEvents csmiAddListIn As ToolStripMenuItem
+    Friend WithEvents csmiAddListInNew As ToolStripMenuItem
+    Friend WithEvents csmiCopySelectedLists As ToolStripMenuItem
+    Friend WithEvents csmiMoveSelectedLists As ToolStripMenuItem
+    Friend WithEvents csmiRenameListOrCollection As ToolStripMenuItem
+    Friend WithEvents csmEditLists As ToolStripMenuItem
+    Friend WithEvents tsmiImportFromList As ToolStripMenuItem
+    Friend WithEvents cmsEmployees As ContextMenuStrip
+    Friend WithEvents tsmExportEmployees As ToolStripMenuItem
+    Friend WithEvents tsmRemoveEmployee As ToolStripMenuItem
+    Friend WithEvents tsmEditEmployees As ToolStripMenuItem
+    Friend WithEvents csmiCopyEmployeesTo As ToolStripMenuItem
+    Friend WithEvents csmiMoveEmployeesTo As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents csmiExportToSearchGrid As ToolStripMenuItem
+    Friend WithEvents tsbRemoveEmployee As ToolStripDropDownButton
+    Friend WithEvents tsmRemoveSelected As ToolStripMenuItem
+    Friend WithEvents tsmRemoveInGrid As ToolStripMenuItem
+    Friend WithEvents tsmRemoveInList As ToolStripMenuItem
+    Friend WithEvents tsbSearchEmployees As ToolStripMenuItem
+    Friend WithEvents tsmImportEmployees As ToolStripMenuItem
+    Friend WithEvents Column2 As DataGridViewCheckBoxColumn
+    Friend WithEvents Column1 As DataGridViewTextBoxColumn
+    Friend WithEvents colEmpName As DataGridViewTextBoxColumn
+    Friend WithEvents colHistoryName As DataGridViewTextBoxColumn
+    Friend WithEvents colPreferredName As DataGridViewTextBoxColumn
+    Friend WithEvents colID As DataGridViewTextBoxColumn
+    Friend WithEvents colG As DataGridViewTextBoxColumn
+    Friend WithEvents colTY As DataGridViewTextBoxColumn
+    Friend WithEvents colSite As DataGridViewTextBoxColumn
+    Friend WithEvents colBU As DataGridViewTextBoxColumn
+    Friend WithEvents colRC As DataGridViewTextBoxColumn
+    Friend WithEvents colLG As DataGridViewTextBoxColumn
+    Friend WithEvents colTerminated As DataGridViewTextBoxColumn
+    Friend WithEvents colWorkPhone As DataGridViewTextBoxColumn
+
+End Class

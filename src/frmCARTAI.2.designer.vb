@@ -1,0 +1,57 @@
+Partial Class frmCARTAI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tlStrpAc As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSaveAndReturn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSaveAndStay As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbClearScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrintScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmClearScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPrintScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmSaveAndReturn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveAndStay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmRefresh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmAutoHighlightRequiredFields As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tmrCloseProgress As System.Windows.Forms.Timer
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSSN As System.Windows.Forms.Button
+    Friend WithEvents qlRetSys As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcboGender As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents qtxtEmpType As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtxtRetireName As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtxtDistrict As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblSSNCaption As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tsmFirst As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPrevious As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNext As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLast As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmWindow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowThis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowOthers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCloseEmp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCloseEmpThis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCloseEmpOthers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMinimize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMinimizeThis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMinimizeOthers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmJumpTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RearrangeAllScreensToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbFirst As System.Windows.Forms.ToolStripButton
+End Class

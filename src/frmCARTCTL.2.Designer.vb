@@ -1,0 +1,61 @@
+Partial Class frmCARTCTL
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents tmrStatus As System.Windows.Forms.Timer
+    Friend WithEvents tmrRotate As System.Windows.Forms.Timer
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrintForm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSaveClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents qtxtEmpType As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtxtRetireName As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtxtDistrict As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lblSSNCaption As System.Windows.Forms.Label
+    Friend WithEvents btnSSN As System.Windows.Forms.Button
+    Friend WithEvents tsmGetRecords As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbGetRecords As System.Windows.Forms.ToolStripButton
+    Friend WithEvents qtbOtherComms As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents qtbKeyComment2 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbKeyComment3 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbKeyComment4 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbKeyComment5 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbKeyComment1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents qtbJobCodeName As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbJobCodeNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents qtbPositionName As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbPositionNo As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblRetSys As System.Windows.Forms.Label
+    Friend WithEvents lblMembDate As System.Windows.Forms.Label
+    Friend WithEvents qdpMembDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblRetireDate As System.Windows.Forms.Label
+    Friend WithEvents qdpRetireDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents qmbControlHoursPERS As TELTANORSystem.GUI.Controls.TELTANORMoneyTextBoxControl
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents qmbControlHoursSTRS As TELTANORSystem.GUI.Controls.TELTANORMoneyTextBoxControl
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents qdpPaybackEndDate As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,9 @@
+Imports TELTANORNetDatabases.QSSDALs
+
+Partial Class frmCARTSUB
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+#End Region
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmPERSData
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tlStrpAc As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents tsbFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tmrCloseProgress As System.Windows.Forms.Timer
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbPrintForm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSaveClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmFirst As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPrevious As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmNext As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLast As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmWindow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmShowThis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCloseEmp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCloseEmpThis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmCloseEmpOthers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMinimize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMinimizeThis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMinimizeOthers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmJumpTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmShowOthers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RearrangeAllScreensToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsSepStopSearching As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmSaveClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents qtxtEmpType As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtxtRetireName As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtxtDistrict As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents lblSSNCaption As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents qtxtYear As TELTANORSystem.GUI.Controls.TELTANORTextBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmPERSData_Developer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents qtxtYear As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel2 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel3 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel1 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents qgRetTrans As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents qlRTStatus As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel4 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcboGender As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents qchkInactive As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qlRetSys As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents tsmClearRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbClearRow As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRegressPeriod As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents qcboMonth As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents btnSSN As System.Windows.Forms.Button
+    Friend WithEvents TeltanorGridNET1 As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents btnGetAllPeriods As System.Windows.Forms.Button
+    Friend WithEvents qcolStatusYearMonth As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolmonth As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolYear As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolStatus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolOpened As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolClosed As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolReopened As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents qcolRS As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents tsmStopSearching As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsepStopSearching As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbStopSearching As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmRestoreDefaultColumnWidths As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbRestoreDefaultColumnWidths As System.Windows.Forms.ToolStripButton
+    Friend WithEvents colRowNumber As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSeqNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colStatus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colPersCoverageCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colUnits As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRetBaseSalary As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRetPayCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRetGross As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRetRate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRetContCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colRetContAmt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSurvBen As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colBoContCode As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

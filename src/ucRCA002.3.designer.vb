@@ -1,0 +1,53 @@
+Partial Class ucRCA002
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents qtbEffYY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbEffMM As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TeltanorLabel9 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qchkRetireeFlag4 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qchkRetireeFlag3 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qchkRetireeFlag2 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents qchkRetireeFlag1 As TELTANORSystem.GUI.Controls.TELTANORCheckBox
+    Friend WithEvents TeltanorLabel35 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel32 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel29 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel26 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel34 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel31 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel28 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel25 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel33 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel30 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel27 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel24 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcbAvailableNames As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents TeltanorLabel37 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tscmEditRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tscmDeleteRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tscmDeleteAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tscmAddRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tscmUpdateRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TeltanorLabel36 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents qtbHoldYY As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents qtbHoldMM As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents TeltanorLabel39 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel40 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel41 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents TeltanorLabel42 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcbHold As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents TeltanorLabel38 As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents colEffMM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colEffYY As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colLastName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colFirstName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colMid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colHold As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colHoldMM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colHoldYY As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
