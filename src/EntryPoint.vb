@@ -1,0 +1,76 @@
+Imports System.IO
+Imports TELTANORSystem.TELTANORNetBase
+Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
+
+''' <summary>
+''' The start of the program: reads the settings, makes the two server links and their callbacks,
+''' loads the start-up data the forms read and runs the main window.
+''' </summary>
+Public Module EntryPoint
+
+#Region "Server links"
+    Public _HRServer As StandIn.HRServer
+    Public _MySocketProxy As TELTANORSocketProxy
+    Public _SCB As MySocketCallBack
+    Public _SocketProxyJobMenu As TELTANORSocketProxy
+    Public _SCBJobMenu As MySocketCallBack
+#End Region
+
+#Region "Session"
+    Public _mainForm As frmMain
+    ''' <summary>User security records by name (GUIEMPID, GETEMX, CHGDIS ...), from the server.</summary>
+    Public _SecuritySettings As New Dictionary(Of String, String)
+    ''' <summary>Security flag of each tree node by MasterFileID: "W" change, "R" view, "N" hidden.</summary>
+    Public _LinkSecurity As New Dictionary(Of String, String)
+    ''' <summary>The stand-in server's data folder; a setting, which a test may change before Start.</summary>
+    Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
+    Private _IsSearching As Boolean
+#End Region
+
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        Start()
+        Application.Run(_mainForm)
+    End Sub
+
+    ''' <summary>Makes the server links, loads the start-up data and the main window.</summary>
+    Public Sub Start()
+        Dim seed As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServerSeed")
+        _HRServer = New StandIn.HRServer(Path.GetFullPath(_ServerDataFolder), seed, TELTANORClass.Setting("ServerDataType", "QDBI"))
+        _SCB = New MySocketCallBack
+        _MySocketProxy = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCB, _HRServer, New ServerTaskInfo("HRE", "HRPPMN", "GENERAL"))
+        _SCBJobMenu = New MySocketCallBack
+        _SocketProxyJobMenu = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCBJobMenu, _HRServer, New ServerTaskInfo("HRE", "HRJOBS", "GENERAL"))
+        Directory.CreateDirectory(Path.Combine(TELTANORGlobal.TELTANORPathDataQCCUser, "Data"))
+
+        LoadLinkSecurity()
+        _mainForm = New frmMain
+    End Sub
+
+#Region "Start-up data"
+    ''' <summary>Reads the user's tree-node security (HRMENU 01.01: user10 -> rows user10 mfid10 flag1).</summary>
+    Private Sub LoadLinkSecurity()
+        _LinkSecurity.Clear()
+        _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
+        _SCB.ResetRecords()
+        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessLinkSecurity
+        _IsSearching = True
+        Dim task As New ServerTaskInfo("HRE", "HRMENU", "GENERAL")
+        _MySocketProxy.SendCommand(task, New ServerCommandInfo(task, "01", "01", "00", "N", TELTANORClass.UserName.PadRight(10)))
+        Do While _IsSearching
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    Private Sub ProcessLinkSecurity(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
+        RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessLinkSecurity
+        If MH.strStatus = "03" Then
+            For Each rec As String In _SCB.Records
+                _LinkSecurity(Mid(rec, 11, 10).Trim) = Mid(rec, 21, 1)
+            Next
+        End If
+        _IsSearching = False
+    End Sub
+#End Region
+
+End Module

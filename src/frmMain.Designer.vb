@@ -1,0 +1,163 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.mnuMain = New System.Windows.Forms.MenuStrip()
+        Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuNonEmployeeWindows = New System.Windows.Forms.ToolStripMenuItem()
+        Me.stsMain = New System.Windows.Forms.StatusStrip()
+        Me.tsslStatus = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.splMain = New System.Windows.Forms.SplitContainer()
+        Me.treeMain = New System.Windows.Forms.TreeView()
+        Me.pnlSearch = New System.Windows.Forms.Panel()
+        Me.lblDistrict = New System.Windows.Forms.Label()
+        Me.cboDistricts = New System.Windows.Forms.ComboBox()
+        Me.grdResults = New System.Windows.Forms.DataGridView()
+        Me.mnuMain.SuspendLayout()
+        Me.stsMain.SuspendLayout()
+        CType(Me.splMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.splMain.Panel1.SuspendLayout()
+        Me.splMain.Panel2.SuspendLayout()
+        Me.splMain.SuspendLayout()
+        Me.pnlSearch.SuspendLayout()
+        CType(Me.grdResults, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'mnuMain
+        '
+        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuNonEmployeeWindows})
+        Me.mnuMain.Location = New System.Drawing.Point(0, 0)
+        Me.mnuMain.Name = "mnuMain"
+        Me.mnuMain.Size = New System.Drawing.Size(984, 24)
+        '
+        'mnuFile
+        '
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuExit})
+        Me.mnuFile.Name = "mnuFile"
+        Me.mnuFile.Text = "&File"
+        '
+        'mnuExit
+        '
+        Me.mnuExit.Name = "mnuExit"
+        Me.mnuExit.Text = "E&xit"
+        '
+        'mnuNonEmployeeWindows
+        '
+        Me.mnuNonEmployeeWindows.Name = "mnuNonEmployeeWindows"
+        Me.mnuNonEmployeeWindows.Text = "&Window"
+        '
+        'stsMain
+        '
+        Me.stsMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsslStatus})
+        Me.stsMain.Location = New System.Drawing.Point(0, 640)
+        Me.stsMain.Name = "stsMain"
+        Me.stsMain.Size = New System.Drawing.Size(984, 22)
+        '
+        'tsslStatus
+        '
+        Me.tsslStatus.Name = "tsslStatus"
+        Me.tsslStatus.Spring = True
+        Me.tsslStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'splMain
+        '
+        Me.splMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.splMain.Location = New System.Drawing.Point(0, 24)
+        Me.splMain.Name = "splMain"
+        Me.splMain.Panel1.Controls.Add(Me.treeMain)
+        Me.splMain.Panel2.Controls.Add(Me.grdResults)
+        Me.splMain.Panel2.Controls.Add(Me.pnlSearch)
+        Me.splMain.Size = New System.Drawing.Size(984, 616)
+        Me.splMain.SplitterDistance = 300
+        '
+        'treeMain
+        '
+        Me.treeMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.treeMain.HideSelection = False
+        Me.treeMain.Name = "treeMain"
+        '
+        'pnlSearch
+        '
+        Me.pnlSearch.Controls.Add(Me.lblDistrict)
+        Me.pnlSearch.Controls.Add(Me.cboDistricts)
+        Me.pnlSearch.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlSearch.Name = "pnlSearch"
+        Me.pnlSearch.Size = New System.Drawing.Size(680, 64)
+        '
+        'lblDistrict
+        '
+        Me.lblDistrict.AutoSize = True
+        Me.lblDistrict.Location = New System.Drawing.Point(6, 10)
+        Me.lblDistrict.Name = "lblDistrict"
+        Me.lblDistrict.Text = "District"
+        '
+        'cboDistricts
+        '
+        Me.cboDistricts.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDistricts.Location = New System.Drawing.Point(60, 6)
+        Me.cboDistricts.Name = "cboDistricts"
+        Me.cboDistricts.Size = New System.Drawing.Size(260, 21)
+        '
+        'grdResults
+        '
+        Me.grdResults.AllowUserToAddRows = False
+        Me.grdResults.AllowUserToDeleteRows = False
+        Me.grdResults.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grdResults.Name = "grdResults"
+        Me.grdResults.ReadOnly = True
+        Me.grdResults.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'frmMain
+        '
+        Me.ClientSize = New System.Drawing.Size(984, 662)
+        Me.Controls.Add(Me.splMain)
+        Me.Controls.Add(Me.stsMain)
+        Me.Controls.Add(Me.mnuMain)
+        Me.MainMenuStrip = Me.mnuMain
+        Me.Name = "frmMain"
+        Me.Text = "SolteZa"
+        Me.mnuMain.ResumeLayout(False)
+        Me.mnuMain.PerformLayout()
+        Me.stsMain.ResumeLayout(False)
+        Me.stsMain.PerformLayout()
+        Me.splMain.Panel1.ResumeLayout(False)
+        Me.splMain.Panel2.ResumeLayout(False)
+        CType(Me.splMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.splMain.ResumeLayout(False)
+        Me.pnlSearch.ResumeLayout(False)
+        Me.pnlSearch.PerformLayout()
+        CType(Me.grdResults, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNonEmployeeWindows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stsMain As System.Windows.Forms.StatusStrip
+    Friend WithEvents tsslStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents splMain As System.Windows.Forms.SplitContainer
+    Friend WithEvents treeMain As System.Windows.Forms.TreeView
+    Friend WithEvents pnlSearch As System.Windows.Forms.Panel
+    Friend WithEvents lblDistrict As System.Windows.Forms.Label
+    Friend WithEvents cboDistricts As System.Windows.Forms.ComboBox
+    Friend WithEvents grdResults As System.Windows.Forms.DataGridView
+End Class

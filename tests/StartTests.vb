@@ -1,0 +1,50 @@
+Imports System.Threading
+Imports SolteZa
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub MainOpensTheMainWindowAndEndsWhenItCloses()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
+        EntryPoint._ServerDataFolder = Path.Combine(root, "ServerData")
+        TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser = Path.Combine(root, "QCCUser")
+        Dim caption As String = "", district As String = "", nodes As Integer = 0
+        Dim ended As New ManualResetEventSlim(False)
+        Dim ui As New Thread(Sub()
+                                 Dim t As New Windows.Forms.Timer With {.Interval = 200}
+                                 AddHandler t.Tick, Sub()
+                                                        t.Stop()
+                                                        caption = EntryPoint._mainForm.Text
+                                                        district = EntryPoint._mainForm.cboDistricts.Text
+                                                        nodes = EntryPoint._mainForm.treeMain.Nodes.Count
+                                                        EntryPoint._mainForm.Close()
+                                                    End Sub
+                                 t.Start()
+                                 EntryPoint.Main()
+                                 ended.Set()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        Assert.True(ended.Wait(60000), "Main did not end when its window closed")
+        Assert.Contains("Year: 26", caption)
+        Assert.Contains("User: HRUSER", caption)
+        Assert.Equal("1 - SAMPLE UNIFIED SCHOOL DISTRICT", district)
+        Assert.True(nodes > 5)
+    End Sub
+
+    <Fact>
+    Public Sub TreeNodesFollowTheUsersSecurity()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim all As LinkNode() = EntryPoint._mainForm.LinkNodes
+                             Dim shown = EntryPoint._mainForm.treeMain.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)().Concat({n})).ToList()
+                             Dim hidden As LinkNode = all.First(Function(n) n.MasterFileID = "QUICKPK")
+                             Assert.Equal("N", hidden.SecurityFlag)
+                             Assert.DoesNotContain(hidden, shown)
+                             Assert.Equal("R", all.First(Function(n) n.MasterFileID = "MFSCMAP").SecurityFlag)
+                             Assert.Equal("W", all.First(Function(n) n.MasterFileID = "CARTCTL").SecurityFlag)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+End Class
