@@ -248,6 +248,7 @@ Partial Public Class Employee
     Protected Friend Enum EMP_SEARCH_TYPE
         Simple = 0
         Advanced = 1
+        SEARCH_BY_EMPLOYEEID = 2
     End Enum
 
 End Class

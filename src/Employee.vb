@@ -148,7 +148,7 @@ Partial Public Class Employee
         If Not _SuppressProgressForEmpSearch Then
             _mainForm.DisplayStatus("Registering Callback Delegate..")
         End If
-        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessEmployeeSearch
+        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessEmployeeSearchEx
 
         AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         _IsSearching = True

@@ -27,6 +27,46 @@ Public Module EntryPoint
     Private _IsSearching As Boolean
 #End Region
 
+#Region "Job history"
+    Public __LastJobNumber As String = ""
+    Public __LastJobTime As Date
+    Public __LastLinkNodeText As String = ""
+    Public __LastStreamFile As String = ""
+    Public booServerResponse As Boolean
+    Public _JobHistory As New List(Of JobHistoryEntry)
+
+    Public Class JobHistoryEntry
+        Public Property JobNumber As String
+        Public Property Screen As String
+        Public Property StreamFile As String
+        Public Property SubmitTime As Date
+    End Class
+
+    ''' <summary>The job-script viewer (the default instance of frmJobScript).</summary>
+    Public ReadOnly Property JobScriptForm() As frmJobScript
+        Get
+            Return My.Forms.frmJobScript
+        End Get
+    End Property
+
+    Public Sub AddToJobHistory(ByVal jobNumber As String, ByVal linkText As String, ByVal streamFile As String, ByVal submitTime As Date)
+        _JobHistory.Add(New JobHistoryEntry With {.JobNumber = jobNumber, .Screen = linkText, .StreamFile = streamFile, .SubmitTime = submitTime})
+    End Sub
+
+    ''' <summary>After a submit: the job the server's reply numbered goes into the job history once.</summary>
+    Public Sub CheckJobComplete()
+        If booServerResponse AndAlso __LastJobNumber <> "" AndAlso Not _JobHistory.Any(Function(j) j.JobNumber = __LastJobNumber) Then
+            AddToJobHistory(__LastJobNumber, __LastLinkNodeText, __LastStreamFile, __LastJobTime)
+        End If
+        booServerResponse = False
+    End Sub
+
+    ''' <summary>The Recent Jobs menu item is enabled once a job was submitted.</summary>
+    Public Sub SetJobHistoryMenuState(ByVal menu As ToolStripMenuItem)
+        menu.Enabled = _JobHistory.Count > 0
+    End Sub
+#End Region
+
     Public Sub Main()
         Application.EnableVisualStyles()
         Start()

@@ -22,6 +22,13 @@ Partial Class frmMain
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuNonEmployeeWindows = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuLogs = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStatusLogging = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuViewStatusLog = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDeleteStatusLog = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuCallLogging = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuViewCallLog = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDeleteCallLog = New System.Windows.Forms.ToolStripMenuItem()
         Me.stsMain = New System.Windows.Forms.StatusStrip()
         Me.tsslStatus = New System.Windows.Forms.ToolStripStatusLabel()
         Me.splMain = New System.Windows.Forms.SplitContainer()
@@ -42,7 +49,7 @@ Partial Class frmMain
         '
         'mnuMain
         '
-        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuNonEmployeeWindows})
+        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuLogs, Me.mnuNonEmployeeWindows})
         Me.mnuMain.Location = New System.Drawing.Point(0, 0)
         Me.mnuMain.Name = "mnuMain"
         Me.mnuMain.Size = New System.Drawing.Size(984, 24)
@@ -57,6 +64,44 @@ Partial Class frmMain
         '
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "E&xit"
+        '
+        'mnuLogs
+        '
+        Me.mnuLogs.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStatusLogging, Me.mnuViewStatusLog, Me.mnuDeleteStatusLog, Me.mnuCallLogging, Me.mnuViewCallLog, Me.mnuDeleteCallLog})
+        Me.mnuLogs.Name = "mnuLogs"
+        Me.mnuLogs.Text = "&Logs"
+        '
+        'mnuStatusLogging
+        '
+        Me.mnuStatusLogging.CheckOnClick = True
+        Me.mnuStatusLogging.Name = "mnuStatusLogging"
+        Me.mnuStatusLogging.Text = "Log &Status Messages"
+        '
+        'mnuViewStatusLog
+        '
+        Me.mnuViewStatusLog.Name = "mnuViewStatusLog"
+        Me.mnuViewStatusLog.Text = "&View Status Log"
+        '
+        'mnuDeleteStatusLog
+        '
+        Me.mnuDeleteStatusLog.Name = "mnuDeleteStatusLog"
+        Me.mnuDeleteStatusLog.Text = "&Delete Status Log"
+        '
+        'mnuCallLogging
+        '
+        Me.mnuCallLogging.CheckOnClick = True
+        Me.mnuCallLogging.Name = "mnuCallLogging"
+        Me.mnuCallLogging.Text = "Log Server &Calls"
+        '
+        'mnuViewCallLog
+        '
+        Me.mnuViewCallLog.Name = "mnuViewCallLog"
+        Me.mnuViewCallLog.Text = "View Server Call &Log"
+        '
+        'mnuDeleteCallLog
+        '
+        Me.mnuDeleteCallLog.Name = "mnuDeleteCallLog"
+        Me.mnuDeleteCallLog.Text = "Delete Server Call L&og"
         '
         'mnuNonEmployeeWindows
         '
@@ -152,6 +197,13 @@ Partial Class frmMain
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuNonEmployeeWindows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStatusLogging As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewStatusLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteStatusLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCallLogging As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewCallLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteCallLog As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents stsMain As System.Windows.Forms.StatusStrip
     Friend WithEvents tsslStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents splMain As System.Windows.Forms.SplitContainer

@@ -64,7 +64,7 @@ Public Class frmMain
         Dim frm As Form = CType(Activator.CreateInstance(t), Form)
         SetMember(frm, "MyLinkNode", ln)
         If ln.OpenKind = "rca" Then
-            Dim f As FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
+            Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
             If f IsNot Nothing Then f.SetValue(Nothing, frm)
             CallByName(frm, "LoadSelection", CallType.Method, ln.MasterFileID)
         End If
@@ -87,6 +87,47 @@ Public Class frmMain
     Public Function GetStatusMessage() As String
         Return tsslStatus.Text
     End Function
+#End Region
+
+#Region "Logs"
+    ''' <summary>Each log's View and Delete items are enabled while its file exists.</summary>
+    Public Sub UpdateStatusLogMenu()
+        mnuStatusLogging.Checked = STATUSLogging
+        mnuCallLogging.Checked = CallLogging
+        mnuViewStatusLog.Enabled = File.Exists(STATUSLogPath())
+        mnuDeleteStatusLog.Enabled = mnuViewStatusLog.Enabled
+        mnuViewCallLog.Enabled = File.Exists(CallLogPath())
+        mnuDeleteCallLog.Enabled = mnuViewCallLog.Enabled
+    End Sub
+
+    Private Sub mnuLogs_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles mnuLogs.DropDownOpening
+        UpdateStatusLogMenu()
+    End Sub
+
+    Private Sub mnuStatusLogging_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuStatusLogging.Click
+        STATUSLogging = mnuStatusLogging.Checked
+    End Sub
+
+    Private Sub mnuCallLogging_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCallLogging.Click
+        CallLogging = mnuCallLogging.Checked
+    End Sub
+
+    Private Sub mnuViewStatusLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuViewStatusLog.Click
+        ViewSTATUSLogInNotepad()
+    End Sub
+
+    Private Sub mnuDeleteStatusLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDeleteStatusLog.Click
+        DeleteSTATUSLog()
+    End Sub
+
+    Private Sub mnuViewCallLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuViewCallLog.Click
+        ViewCallLogInNotepad()
+    End Sub
+
+    Private Sub mnuDeleteCallLog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDeleteCallLog.Click
+        DeleteCallLog()
+        UpdateStatusLogMenu()
+    End Sub
 #End Region
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

@@ -48,14 +48,6 @@ Partial Module modGlobal
     Friend _Experience As M_EXP_TYPE() = Nothing
     Friend _ExperienceDist As String = ""
 
-    Structure SalarySchedule
-        Dim Schedule As String
-        ''' <summary>
-        ''' Step is bracketed because it is a Visual Basic keyword.
-        ''' </summary>
-        Dim [Step] As String
-        Dim Amount As Decimal
-    End Structure
 
     Friend _SalSchedule As SalarySchedule() = Nothing
     Friend _SalScheduleDist As String = ""

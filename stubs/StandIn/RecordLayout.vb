@@ -32,14 +32,14 @@ Namespace StandIn
 
         ''' <summary>Fills the (boxed) record from s; a short s leaves its missing fields blank.</summary>
         Public Function Parse(Of T)(ByVal s As String) As T
-            Dim o As Object = Activator.CreateInstance(GetType(T))
+            Dim o As ValueType = CType(Activator.CreateInstance(GetType(T)), ValueType)
             Dim text As String = If(s, "").PadRight(Size)
             Dim pos As Integer = 0
             For Each f As Field In _Fields
                 f.Info.SetValue(o, FromText(text.Substring(pos, f.Width), f))
                 pos += f.Width
             Next
-            Return CType(o, T)
+            Return CType(CObj(o), T)
         End Function
 
         Public Function Format(ByVal record As Object) As String

@@ -39,6 +39,12 @@ Namespace TELTANORSystem.TELTANORNetBase
             Dim h As IntPtr = _Marshal.Handle
         End Sub
 
+        Public ReadOnly Property CallBack() As API_DLL.MySocketCallBack
+            Get
+                Return _CallBack
+            End Get
+        End Property
+
         ''' <summary>"MPE" or "QDBI": the stand-in server's setting.</summary>
         Public ReadOnly Property ServerDataType() As String
             Get

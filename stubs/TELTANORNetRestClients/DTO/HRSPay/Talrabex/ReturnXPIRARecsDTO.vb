@@ -1,0 +1,9 @@
+' Stand-in for the REST client's XPIR A record as stored: the sent fields and the audit stamp.
+Namespace TELTANORNetRestClients.DTO.HRSPay.Talrabex
+
+    Public Class ReturnXPIRARecsDTO
+        Inherits SendXPIRARecsDTO
+        Public Property AuditId As String
+        Public Property AuditDateTime As Date?
+    End Class
+End Namespace

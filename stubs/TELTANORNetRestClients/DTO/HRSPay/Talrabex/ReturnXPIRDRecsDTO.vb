@@ -1,0 +1,9 @@
+' Stand-in for the REST client's XPIR D record as stored: the sent fields and the audit stamp.
+Namespace TELTANORNetRestClients.DTO.HRSPay.Talrabex
+
+    Public Class ReturnXPIRDRecsDTO
+        Inherits SendXPIRDRecsDTO
+        Public Property AuditId As String
+        Public Property AuditDateTime As Date?
+    End Class
+End Namespace

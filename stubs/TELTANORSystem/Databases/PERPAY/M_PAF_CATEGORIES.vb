@@ -1,0 +1,25 @@
+' Stand-in for the framework's M_PAF_CATEGORIES record (PERPAY): a personnel-action category.
+Namespace TELTANORSystem.Databases.PERPAY
+
+    Public Structure M_PAF_CATEGORIES
+        Public Code As String
+        Public Name As String
+
+        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(M_PAF_CATEGORIES), "Code 4, Name 30")
+
+        Public Sub New(ByVal init As Object)
+        End Sub
+
+        Public Function FromString(ByVal s As String, Optional ByVal serverDataType As String = "") As M_PAF_CATEGORIES
+            Return _Layout.Parse(Of M_PAF_CATEGORIES)(s)
+        End Function
+
+        Public Function AsString(Optional ByVal serverDataType As String = "") As String
+            Return _Layout.Format(Me)
+        End Function
+
+        Public Shared Function GetSize(Optional ByVal serverDataType As String = "") As Integer
+            Return _Layout.Size
+        End Function
+    End Structure
+End Namespace

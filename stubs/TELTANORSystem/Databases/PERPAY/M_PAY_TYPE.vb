@@ -1,0 +1,27 @@
+' Stand-in for the framework's M_PAY_TYPE record (PERPAY): a pay type.
+Namespace TELTANORSystem.Databases.PERPAY
+
+    Public Structure M_PAY_TYPE
+        Implements TELTANORSystem.TELTANORNetBase.IMasterfileRetriever
+
+        Public Code As String
+        Public Name As String
+
+        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(M_PAY_TYPE), "Code 4, Name 30")
+
+        Public Sub New(ByVal init As Object)
+        End Sub
+
+        Public Function FromString(ByVal s As String, Optional ByVal serverDataType As String = "") As M_PAY_TYPE
+            Return _Layout.Parse(Of M_PAY_TYPE)(s)
+        End Function
+
+        Public Function AsString(Optional ByVal serverDataType As String = "") As String
+            Return _Layout.Format(Me)
+        End Function
+
+        Public Shared Function GetSize(Optional ByVal serverDataType As String = "") As Integer
+            Return _Layout.Size
+        End Function
+    End Structure
+End Namespace

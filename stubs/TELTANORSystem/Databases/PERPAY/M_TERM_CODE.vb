@@ -1,0 +1,25 @@
+' Stand-in for the framework's M_TERM_CODE record (PERPAY): a termination reason.
+Namespace TELTANORSystem.Databases.PERPAY
+
+    Public Structure M_TERM_CODE
+        Public Code As String
+        Public Name As String
+
+        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(M_TERM_CODE), "Code 2, Name 30")
+
+        Public Sub New(ByVal init As Object)
+        End Sub
+
+        Public Function FromString(ByVal s As String, Optional ByVal serverDataType As String = "") As M_TERM_CODE
+            Return _Layout.Parse(Of M_TERM_CODE)(s)
+        End Function
+
+        Public Function AsString(Optional ByVal serverDataType As String = "") As String
+            Return _Layout.Format(Me)
+        End Function
+
+        Public Shared Function GetSize(Optional ByVal serverDataType As String = "") As Integer
+            Return _Layout.Size
+        End Function
+    End Structure
+End Namespace
