@@ -6,7 +6,7 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 ''' The start of the program: reads the settings, makes the two server links and their callbacks,
 ''' loads the start-up data the forms read and runs the main window.
 ''' </summary>
-Public Module EntryPoint
+Partial Public Module EntryPoint
 
 #Region "Server links"
     Public _HRServer As StandIn.HRServer
@@ -25,6 +25,7 @@ Public Module EntryPoint
     ''' <summary>The stand-in server's data folder; a setting, which a test may change before Start.</summary>
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
+    Private _MasterRecords As String()
 #End Region
 
 #Region "Job history"
@@ -84,10 +85,55 @@ Public Module EntryPoint
         Directory.CreateDirectory(Path.Combine(TELTANORGlobal.TELTANORPathDataQCCUser, "Data"))
 
         LoadLinkSecurity()
+        LoadStartupData()
         _mainForm = New frmMain
     End Sub
 
 #Region "Start-up data"
+    ''' <summary>
+    ''' The data the forms read from the start: the user's security records, the software date and
+    ''' the master-file dictionaries, each from the server.
+    ''' </summary>
+    Private Sub LoadStartupData()
+        UserSecurityManager.LoadSecuritySettings(_MySocketProxy, TELTANORClass.UserName)
+        TELTANORClass.UserSecurity = _SecuritySettings
+        _SoftwareDate = GlobalServerCalls.GetSoftwareDate(_MySocketProxy, TELTANORClass.UserYear)
+        LoadMasterDictionary(_DistrictsDictionary, "DISTRICT", 2, Function(s) New DISTRICT(Nothing).FromString(s))
+        LoadMasterDictionary(_RetirementSystemDictionary, "M_RET_SYSTEM", 2, Function(s) New M_RET_SYSTEM(Nothing).FromString(s))
+        LoadMasterDictionary(_PayCodesDictionary, "M_PAY_CODE", 2, Function(s) New M_PAY_CODE(Nothing).FromString(s))
+        LoadMasterDictionary(_PayTypeDictionary, "M_PAY_TYPE", 4, Function(s) New M_PAY_TYPE(Nothing).FromString(s))
+        LoadMasterDictionary(_BonusCodeDictionary, "M_PC_BONUS_CODE", 10, Function(s) New M_PC_BONUS_CODE(Nothing).FromString(s))
+    End Sub
+
+    ''' <summary>
+    ''' Fills a master-file dictionary with every record of a server table (HRMFMNT 12.40: table
+    ''' name 20), keyed by the record's first keyLength characters, trimmed.
+    ''' </summary>
+    Private Sub LoadMasterDictionary(ByRef dictionary As Dictionary(Of String, IMasterfileRetriever), ByVal table As String, ByVal keyLength As Integer, ByVal parse As Func(Of String, IMasterfileRetriever))
+        If dictionary Is Nothing Then dictionary = New Dictionary(Of String, IMasterfileRetriever)
+        dictionary.Clear()
+        _MasterRecords = Nothing
+        _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
+        _SCB.ResetRecords()
+        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessMasterRecords
+        _IsSearching = True
+        Dim task As New ServerTaskInfo("HRE", "HRMFMNT", "GENERAL")
+        SendCommand("EntryPoint", _MySocketProxy, task, New ServerCommandInfo(task, "12", "40", "00", "N", table.PadRight(20)))
+        Do While _IsSearching
+            Application.DoEvents()
+        Loop
+        If _MasterRecords Is Nothing Then Return
+        For Each rec As String In _MasterRecords
+            If rec IsNot Nothing Then dictionary(Trim(Left(rec, keyLength))) = parse(rec)
+        Next
+    End Sub
+
+    Private Sub ProcessMasterRecords(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
+        RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessMasterRecords
+        If MH.strStatus = "03" Then _MasterRecords = _SCB.Records
+        _IsSearching = False
+    End Sub
+
     ''' <summary>Reads the user's tree-node security (HRMENU 01.01: user10 -> rows user10 mfid10 flag1).</summary>
     Private Sub LoadLinkSecurity()
         _LinkSecurity.Clear()

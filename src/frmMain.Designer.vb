@@ -35,7 +35,7 @@ Partial Class frmMain
         Me.treeMain = New System.Windows.Forms.TreeView()
         Me.pnlSearch = New System.Windows.Forms.Panel()
         Me.lblDistrict = New System.Windows.Forms.Label()
-        Me.cboDistricts = New System.Windows.Forms.ComboBox()
+        Me.cboDistricts = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
         Me.grdResults = New System.Windows.Forms.DataGridView()
         Me.mnuMain.SuspendLayout()
         Me.stsMain.SuspendLayout()
@@ -210,6 +210,6 @@ Partial Class frmMain
     Friend WithEvents treeMain As System.Windows.Forms.TreeView
     Friend WithEvents pnlSearch As System.Windows.Forms.Panel
     Friend WithEvents lblDistrict As System.Windows.Forms.Label
-    Friend WithEvents cboDistricts As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDistricts As TELTANORSystem.GUI.Controls.TELTANORComboBox
     Friend WithEvents grdResults As System.Windows.Forms.DataGridView
 End Class

@@ -79,6 +79,11 @@ Public Class frmMain
     End Sub
 #End Region
 
+#Region "Employees"
+    ''' <summary>The employee the data screens open for.</summary>
+    Public Property SelectedEmployee As Employee.EMP_DATA
+#End Region
+
 #Region "Status"
     Public Sub DisplayStatus(ByVal message As String)
         tsslStatus.Text = message
@@ -132,8 +137,7 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Me.Text = TELTANORGlobal.ApplicationFriendlyName & " - Year: " & TELTANORClass.UserYear & " Dist: " & TELTANORClass.UserDiNo & " User: " & TELTANORClass.UserName
-        cboDistricts.Items.Add(TELTANORClass.UserDiNo & " - " & TELTANORClass.UserDiName)
-        cboDistricts.SelectedIndex = 0
+        LoadDistrictDropdown(cboDistricts)
         LoadTree()
         DisplayStatus("Ready")
     End Sub

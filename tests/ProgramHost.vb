@@ -48,7 +48,44 @@ Public Module ProgramHost
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The texts of the message boxes AnswerDialogs closed, in order.</summary>
+    Public DialogTexts As New List(Of String)
+    Private _Answers As New Queue(Of DialogResult)
+    Private _DialogTimer As Windows.Forms.Timer
+
+    ''' <summary>
+    ''' Answers the next message boxes (MessageBox, MsgBox) the program shows with these results, in
+    ''' order (OK once they run out), keeping each box's text in DialogTexts. Call it on the UI thread.
+    ''' </summary>
+    Public Sub AnswerDialogs(ByVal ParamArray answers() As DialogResult)
+        For Each a As DialogResult In answers
+            _Answers.Enqueue(a)
+        Next
+        If _DialogTimer Is Nothing Then
+            _DialogTimer = New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler _DialogTimer.Tick, AddressOf AnswerOpenDialogs
+            _DialogTimer.Start()
+        End If
+    End Sub
+
+    Private Sub AnswerOpenDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
+            Dim text As String = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f))).FirstOrDefault(Function(v) v IsNot Nothing AndAlso v <> f.Text)
+            DialogTexts.Add(If(text, f.Text))
+            f.DialogResult = If(_Answers.Count > 0, _Answers.Dequeue(), DialogResult.OK)
+        Next
+    End Sub
+
+    ''' <summary>Opens the tree node of this MasterFileID as a double-click does and returns its form.</summary>
+    Public Function OpenNode(ByVal masterFileID As String) As Form
+        Return SolteZa.EntryPoint._mainForm.OpenLinkNode(SolteZa.EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = masterFileID))
+    End Function
+
     Public Sub CloseProgram()
+        _Answers.Clear()
+        DialogTexts.Clear()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next

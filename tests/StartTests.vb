@@ -29,7 +29,7 @@ Public Class StartTests
         Assert.True(ended.Wait(60000), "Main did not end when its window closed")
         Assert.Contains("Year: 26", caption)
         Assert.Contains("User: HRUSER", caption)
-        Assert.Equal("1 - SAMPLE UNIFIED SCHOOL DISTRICT", district)
+        Assert.Equal("01", district)
         Assert.True(nodes > 5)
     End Sub
 
@@ -44,6 +44,16 @@ Public Class StartTests
                              Assert.DoesNotContain(hidden, shown)
                              Assert.Equal("R", all.First(Function(n) n.MasterFileID = "MFSCMAP").SecurityFlag)
                              Assert.Equal("W", all.First(Function(n) n.MasterFileID = "CARTCTL").SecurityFlag)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmCloseClosesUnlessTheUserStays()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs(DialogResult.No)
+                             Assert.True(ConfirmClose())
+                             Assert.Contains("changes", ProgramHost.DialogTexts.Single())
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

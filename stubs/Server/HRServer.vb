@@ -3,7 +3,7 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
 ' Stand-in for the HR server behind the framework's sockets. It keeps one table per record type as a
 ' text file (one fixed-width record a line) in a data folder, seeded from stubs/data, and answers each
-' command by the command table commands.txt: Module.Cmd.Opt -> operation, table and key positions.
+' command by the command tables commands*.txt: Module.Cmd.Opt -> operation, table and key positions.
 ' Commands whose message is not a plain key or record list have a handler of their own (AddCommand).
 Namespace StandIn
 
@@ -27,7 +27,7 @@ Namespace StandIn
             End Sub
         End Class
 
-        ''' <summary>One row of commands.txt.</summary>
+        ''' <summary>One row of a command table (commands*.txt).</summary>
         Public Class CommandRow
             Public Operation As String
             Public Table As String
@@ -62,9 +62,7 @@ Namespace StandIn
         End Sub
 
         Private Sub LoadCommandTable()
-            Dim f As String = Path.Combine(DataFolder, "commands.txt")
-            If Not File.Exists(f) Then Return
-            For Each line As String In File.ReadAllLines(f)
+            For Each line As String In Directory.GetFiles(DataFolder, "commands*.txt").SelectMany(Function(f) File.ReadAllLines(f))
                 If line.Trim = "" OrElse line.StartsWith("#") Then Continue For
                 Dim p() As String = line.Split("|"c)
                 Dim row As New CommandRow
@@ -141,6 +139,8 @@ Namespace StandIn
                     Return Records(command, Find(row.Table, Mid(msg, row.KeyStart + 1, row.KeyLength)))
                 Case "list"
                     Return Records(command, Table(row.Table).ToList())
+                Case "table"
+                    Return Records(command, Table(Mid(msg, row.KeyStart + 1, row.KeyLength).Trim).ToList())
                 Case "store"
                     Store(row.Table, Mid(msg, row.RecordStart + 1), row.RecordKeyLength)
                     Return Done(command, "03", "")
