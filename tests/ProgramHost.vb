@@ -83,6 +83,14 @@ Public Module ProgramHost
         Return SolteZa.EntryPoint._mainForm.OpenLinkNode(SolteZa.EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = masterFileID))
     End Function
 
+    ''' <summary>Makes the employee of this SSN (district 01) the main window's selected employee.</summary>
+    Public Sub SelectEmployee(ByVal ssn As String)
+        Dim emp As New SolteZa.Employee.EMP_DATA
+        emp.District = "01"
+        emp.SSN = ssn
+        SolteZa.EntryPoint._mainForm.SelectedEmployee = emp
+    End Sub
+
     Public Sub CloseProgram()
         _Answers.Clear()
         DialogTexts.Clear()
