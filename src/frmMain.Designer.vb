@@ -37,6 +37,11 @@ Partial Class frmMain
         Me.lblDistrict = New System.Windows.Forms.Label()
         Me.cboDistricts = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
         Me.grdResults = New System.Windows.Forms.DataGridView()
+        Me.lblSearch = New System.Windows.Forms.Label()
+        Me.cboSearchBy = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
+        Me.txtSearch = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.chkTerminated = New System.Windows.Forms.CheckBox()
+        Me.btnSearch = New System.Windows.Forms.Button()
         Me.mnuMain.SuspendLayout()
         Me.stsMain.SuspendLayout()
         CType(Me.splMain, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -142,6 +147,11 @@ Partial Class frmMain
         '
         Me.pnlSearch.Controls.Add(Me.lblDistrict)
         Me.pnlSearch.Controls.Add(Me.cboDistricts)
+        Me.pnlSearch.Controls.Add(Me.lblSearch)
+        Me.pnlSearch.Controls.Add(Me.cboSearchBy)
+        Me.pnlSearch.Controls.Add(Me.txtSearch)
+        Me.pnlSearch.Controls.Add(Me.chkTerminated)
+        Me.pnlSearch.Controls.Add(Me.btnSearch)
         Me.pnlSearch.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlSearch.Name = "pnlSearch"
         Me.pnlSearch.Size = New System.Drawing.Size(680, 64)
@@ -160,6 +170,42 @@ Partial Class frmMain
         Me.cboDistricts.Name = "cboDistricts"
         Me.cboDistricts.Size = New System.Drawing.Size(260, 21)
         '
+        'lblSearch
+        '
+        Me.lblSearch.AutoSize = True
+        Me.lblSearch.Location = New System.Drawing.Point(6, 38)
+        Me.lblSearch.Name = "lblSearch"
+        Me.lblSearch.Text = "Search"
+        '
+        'cboSearchBy
+        '
+        Me.cboSearchBy.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSearchBy.Items.AddRange(New Object() {"Last Name", "First Name", "SSN", "External Ref"})
+        Me.cboSearchBy.Location = New System.Drawing.Point(60, 34)
+        Me.cboSearchBy.Name = "cboSearchBy"
+        Me.cboSearchBy.Size = New System.Drawing.Size(110, 21)
+        '
+        'txtSearch
+        '
+        Me.txtSearch.Location = New System.Drawing.Point(176, 34)
+        Me.txtSearch.MaxLength = 40
+        Me.txtSearch.Name = "txtSearch"
+        Me.txtSearch.Size = New System.Drawing.Size(180, 20)
+        '
+        'chkTerminated
+        '
+        Me.chkTerminated.AutoSize = True
+        Me.chkTerminated.Location = New System.Drawing.Point(364, 36)
+        Me.chkTerminated.Name = "chkTerminated"
+        Me.chkTerminated.Text = "Include terminated"
+        '
+        'btnSearch
+        '
+        Me.btnSearch.Location = New System.Drawing.Point(500, 33)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(75, 23)
+        Me.btnSearch.Text = "&Search"
+        '
         'grdResults
         '
         Me.grdResults.AllowUserToAddRows = False
@@ -175,6 +221,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.splMain)
         Me.Controls.Add(Me.stsMain)
         Me.Controls.Add(Me.mnuMain)
+        Me.AcceptButton = Me.btnSearch
         Me.MainMenuStrip = Me.mnuMain
         Me.Name = "frmMain"
         Me.Text = "SolteZa"
@@ -212,4 +259,9 @@ Partial Class frmMain
     Friend WithEvents lblDistrict As System.Windows.Forms.Label
     Friend WithEvents cboDistricts As TELTANORSystem.GUI.Controls.TELTANORComboBox
     Friend WithEvents grdResults As System.Windows.Forms.DataGridView
+    Friend WithEvents lblSearch As System.Windows.Forms.Label
+    Friend WithEvents cboSearchBy As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents txtSearch As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents chkTerminated As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
 End Class

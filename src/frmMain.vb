@@ -80,8 +80,77 @@ Public Class frmMain
 #End Region
 
 #Region "Employees"
-    ''' <summary>The employee the data screens open for.</summary>
+    ''' <summary>The employee the data screens open for: the row picked in grdResults.</summary>
     Public Property SelectedEmployee As Employee.EMP_DATA
+    ''' <summary>GETEMX security bytes: 11 which ID the grid shows, 12 how much of the SSN, 19 the external reference column.</summary>
+    Public _GETEMXByte11 As String = ""
+    Public _GETEMXByte12 As String = ""
+    Public _GETEMXByte19 As String = ""
+    Private _Employees As New List(Of Employee.EMP_DATA)
+
+    ''' <summary>Searches the employees of the district box by the kind chosen; an empty value is refused.</summary>
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
+        If Trim(txtSearch.Text) = "" Then
+            DisplayStatus("Enter a value to search for.")
+            txtSearch.Focus()
+            Return
+        End If
+        Dim spec As New Employee.EMPLOYEE_SEARCH_SPEC_EX
+        spec.SearchType = Employee.EMP_SEARCH_TYPE.Simple
+        spec.District = cboDistricts.Text
+        spec.SearchCategory = CType(Choose(cboSearchBy.SelectedIndex + 1, Employee.EMP_SEARCH_CATEGORY.SearchByLastName, Employee.EMP_SEARCH_CATEGORY.SearchByFirstName,
+                                           Employee.EMP_SEARCH_CATEGORY.SearchBySSN, Employee.EMP_SEARCH_CATEGORY.SearchByExternalReference), Employee.EMP_SEARCH_CATEGORY)
+        spec.Value = Trim(txtSearch.Text)
+        spec.TermFlag = If(chkTerminated.Checked, Employee.EMP_TERM_FLAG.Both, Employee.EMP_TERM_FLAG.ActiveOnly)
+        spec.SearchCoverage = Employee.EMP_SEARCH_COVERAGE.Employees
+        spec.FiscalYear = TELTANORClass.UserYear
+        Dim found As Employee.EMP_DATA() = Employee.Search(_MySocketProxy, spec)
+        CloseProgress()
+        DisplayEmployees(If(found, New Employee.EMP_DATA() {}), False)
+        DisplayStatus(_Employees.Count & " employee(s) found")
+    End Sub
+
+    ''' <summary>Shows employees in grdResults, after the rows there when addInGrid, and selects the first.</summary>
+    Private Sub DisplayEmployees(ByVal employees As Employee.EMP_DATA(), ByVal addInGrid As Boolean)
+        If Not addInGrid Then _Employees.Clear()
+        _Employees.AddRange(employees.Where(Function(emp) Not IsEmployeeInGrid(emp)))
+        grdResults.DataSource = _Employees.Select(Function(emp) New With {.District = emp.District, .Name = getDisplayNameForGrid(emp),
+                                                                            .ID = EnforceUserSecForGrid(emp, _GETEMXByte11, _GETEMXByte12), .ExtRef = emp.ExtRef,
+                                                                            .Type = emp.EmpType, .Location = emp.WorkLocation, .Terminated = emp.TermFlag}).ToList()
+        grdResults.Columns("ExtRef").Visible = _GETEMXByte19 = "Y"
+        SelectedEmployee = If(_Employees.Count > 0, _Employees(0), Nothing)
+    End Sub
+
+    Private Sub grdResults_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles grdResults.SelectionChanged
+        If grdResults.CurrentRow IsNot Nothing AndAlso grdResults.CurrentRow.Index < _Employees.Count Then SelectedEmployee = _Employees(grdResults.CurrentRow.Index)
+    End Sub
+
+    Public Function IsEmployeeInGrid(ByVal emp As Employee.EMP_DATA) As Boolean
+        Return _Employees.Any(Function(g) g.District = emp.District AndAlso g.SSN = emp.SSN)
+    End Function
+
+    ''' <summary>"LAST, FIRST MIDDLE" of the search row.</summary>
+    Public Function getDisplayNameForGrid(ByVal emp As Employee.EMP_DATA) As String
+        Return Trim(Trim(emp.LName) & ", " & Trim(emp.FName) & " " & Trim(emp.MName))
+    End Function
+
+    ''' <summary>
+    ''' The ID the user may see: byte 11 "L"/"R" the Emp/App ID (external reference), "B" SSN|ID,
+    ''' else the SSN; byte 12 "F" the whole SSN, "P" its last four digits, else none of it.
+    ''' </summary>
+    Public Function EnforceUserSecForGrid(ByVal emp As Employee.EMP_DATA, ByVal byte11 As String, ByVal byte12 As String) As String
+        Dim ssn As String = Trim(emp.SSN)
+        Select Case byte12
+            Case "F" : ssn = FormatSSN(ssn)
+            Case "P" : ssn = "***-**-" & Strings.Right(ssn, 4)
+            Case Else : ssn = "***-**-****"
+        End Select
+        Select Case byte11
+            Case "L", "R" : Return Trim(emp.ExtRef)
+            Case "B" : Return ssn & "|" & Trim(emp.ExtRef)
+            Case Else : Return ssn
+        End Select
+    End Function
 #End Region
 
 #Region "Status"
@@ -138,6 +207,11 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Me.Text = TELTANORGlobal.ApplicationFriendlyName & " - Year: " & TELTANORClass.UserYear & " Dist: " & TELTANORClass.UserDiNo & " User: " & TELTANORClass.UserName
         LoadDistrictDropdown(cboDistricts)
+        cboSearchBy.SelectedIndex = 0
+        Dim getemx As String = GetUserSecRecord("GETEMX")
+        _GETEMXByte11 = Mid(getemx, 11, 1)
+        _GETEMXByte12 = Mid(getemx, 12, 1)
+        _GETEMXByte19 = Mid(getemx, 19, 1)
         LoadTree()
         DisplayStatus("Ready")
     End Sub

@@ -70,6 +70,9 @@ Namespace TELTANORSystem.TELTANORNetBase
 
         Private Sub DeliverReplies(ByVal task As ServerTaskInfo, ByVal replies As List(Of StandIn.HRServer.Reply))
             _Responded = True
+            ' Each reply starts a fresh record cache, so a command sent from a reply handler gets
+            ' only its own records.
+            _CallBack.ResetRecords()
             For i As Integer = 0 To replies.Count - 1
                 Dim r As StandIn.HRServer.Reply = replies(i)
                 Dim mh As New MessageHeaderNET
