@@ -86,8 +86,34 @@ Partial Public Module EntryPoint
 
         LoadLinkSecurity()
         LoadStartupData()
+        LoadSettings()
         _mainForm = New frmMain
     End Sub
+
+#Region "Settings"
+    ''' <summary>
+    ''' The Settings* fields of modGlobal (form places and sizes, column widths, options) are kept in
+    ''' the user's settings store, section GENERAL: read at the start, written when the program ends.
+    ''' </summary>
+    Private Function SettingsFields() As IEnumerable(Of System.Reflection.FieldInfo)
+        Return GetType(modGlobal).GetFields(System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic).
+            Where(Function(f) f.Name.StartsWith("Settings") AndAlso (f.FieldType Is GetType(String) OrElse f.FieldType Is GetType(Boolean) OrElse f.FieldType Is GetType(Integer)))
+    End Function
+
+    Private Sub LoadSettings()
+        For Each f As System.Reflection.FieldInfo In SettingsFields()
+            Dim v As String = QSSXDSProxy.SettingValue("GENERAL", f.Name, Nothing)
+            If v IsNot Nothing Then f.SetValue(Nothing, Convert.ChangeType(v, f.FieldType))
+        Next
+    End Sub
+
+    Public Sub SaveSettings()
+        For Each f As System.Reflection.FieldInfo In SettingsFields()
+            Dim v As Object = f.GetValue(Nothing)
+            If v IsNot Nothing Then QSSXDSProxy.AddSettingsUpdate("GENERAL", f.Name, CStr(v), f.Name, False)
+        Next
+    End Sub
+#End Region
 
 #Region "Start-up data"
     ''' <summary>

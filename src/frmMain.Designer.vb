@@ -18,7 +18,17 @@ Partial Class frmMain
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.mnuMain = New System.Windows.Forms.MenuStrip()
+        Me.cmsTree = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuAddFavorite = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRemoveFavorite = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteUp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteDown = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteTop = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteBottom = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShowFavorites = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetHotKey = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuNonEmployeeWindows = New System.Windows.Forms.ToolStripMenuItem()
@@ -137,8 +147,55 @@ Partial Class frmMain
         Me.splMain.Size = New System.Drawing.Size(984, 616)
         Me.splMain.SplitterDistance = 300
         '
+        'cmsTree
+        '
+        Me.cmsTree.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddFavorite, Me.mnuRemoveFavorite, Me.mnuMoveFavoriteUp, Me.mnuMoveFavoriteDown, Me.mnuMoveFavoriteTop, Me.mnuMoveFavoriteBottom, Me.mnuShowFavorites, Me.mnuSetHotKey})
+        Me.cmsTree.Name = "cmsTree"
+        '
+        'mnuAddFavorite
+        '
+        Me.mnuAddFavorite.Name = "mnuAddFavorite"
+        Me.mnuAddFavorite.Text = "Add to Favorites"
+        '
+        'mnuRemoveFavorite
+        '
+        Me.mnuRemoveFavorite.Name = "mnuRemoveFavorite"
+        Me.mnuRemoveFavorite.Text = "Remove from Favorites"
+        '
+        'mnuMoveFavoriteUp
+        '
+        Me.mnuMoveFavoriteUp.Name = "mnuMoveFavoriteUp"
+        Me.mnuMoveFavoriteUp.Text = "Move Up"
+        '
+        'mnuMoveFavoriteDown
+        '
+        Me.mnuMoveFavoriteDown.Name = "mnuMoveFavoriteDown"
+        Me.mnuMoveFavoriteDown.Text = "Move Down"
+        '
+        'mnuMoveFavoriteTop
+        '
+        Me.mnuMoveFavoriteTop.Name = "mnuMoveFavoriteTop"
+        Me.mnuMoveFavoriteTop.Text = "Move to Top"
+        '
+        'mnuMoveFavoriteBottom
+        '
+        Me.mnuMoveFavoriteBottom.Name = "mnuMoveFavoriteBottom"
+        Me.mnuMoveFavoriteBottom.Text = "Move to Bottom"
+        '
+        'mnuShowFavorites
+        '
+        Me.mnuShowFavorites.CheckOnClick = True
+        Me.mnuShowFavorites.Name = "mnuShowFavorites"
+        Me.mnuShowFavorites.Text = "Show Favorites"
+        '
+        'mnuSetHotKey
+        '
+        Me.mnuSetHotKey.Name = "mnuSetHotKey"
+        Me.mnuSetHotKey.Text = "Set Hot Key (press it next)"
+        '
         'treeMain
         '
+        Me.treeMain.ContextMenuStrip = Me.cmsTree
         Me.treeMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.treeMain.HideSelection = False
         Me.treeMain.Name = "treeMain"
@@ -222,6 +279,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.stsMain)
         Me.Controls.Add(Me.mnuMain)
         Me.AcceptButton = Me.btnSearch
+        Me.KeyPreview = True
         Me.MainMenuStrip = Me.mnuMain
         Me.Name = "frmMain"
         Me.Text = "SolteZa"
@@ -255,6 +313,15 @@ Partial Class frmMain
     Friend WithEvents tsslStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents splMain As System.Windows.Forms.SplitContainer
     Friend WithEvents treeMain As System.Windows.Forms.TreeView
+    Friend WithEvents cmsTree As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuAddFavorite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveFavorite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteUp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteDown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteBottom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowFavorites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetHotKey As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents pnlSearch As System.Windows.Forms.Panel
     Friend WithEvents lblDistrict As System.Windows.Forms.Label
     Friend WithEvents cboDistricts As TELTANORSystem.GUI.Controls.TELTANORComboBox

@@ -153,6 +153,89 @@ Public Class frmMain
     End Function
 #End Region
 
+#Region "Favorites and hot keys"
+    Public _Favorites As FavoritesManager
+    ''' <summary>Hot key (KeyCombination.ToString) -> MasterFileID of the node it opens.</summary>
+    Private _HotKeys As New Dictionary(Of String, String)
+    Private _HotKeyNode As LinkNode
+    Private Shared ReadOnly _ValidHotKeys As Keys() = Enumerable.Range(Keys.A, 26).Concat(Enumerable.Range(Keys.F1, 12)).Select(Function(k) CType(k, Keys)).ToArray()
+
+    ''' <summary>The favorites and hot keys saved by the last session.</summary>
+    Private Sub LoadFavoritesAndHotKeys()
+        _Favorites = If(FavoritesManager.Deserialize(), New FavoritesManager)
+        If _Favorites.FavoritesEnabled Then _Favorites.ShowHideFavorites(True)
+        mnuShowFavorites.Checked = _Favorites.FavoritesEnabled
+        For Each ln As LinkNode In _LinkNodes
+            Dim kc As KeyCombination = KeyCombination.DeserializeKeyCombination(ln.MasterFileID)
+            If kc IsNot Nothing Then _HotKeys(kc.ToString) = ln.MasterFileID
+        Next
+    End Sub
+
+    Private ReadOnly Property SelectedLinkNode() As LinkNode
+        Get
+            Return TryCast(treeMain.SelectedNode, LinkNode)
+        End Get
+    End Property
+
+    Private Sub treeMain_NodeMouseClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles treeMain.NodeMouseClick
+        If e.Button = MouseButtons.Right Then treeMain.SelectedNode = e.Node
+    End Sub
+
+    Private Sub FavoritesMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAddFavorite.Click, mnuRemoveFavorite.Click, mnuMoveFavoriteUp.Click, mnuMoveFavoriteDown.Click, mnuMoveFavoriteTop.Click, mnuMoveFavoriteBottom.Click, mnuShowFavorites.Click
+        Dim ln As LinkNode = SelectedLinkNode
+        If sender Is mnuShowFavorites Then
+            _Favorites.FavoritesEnabled = mnuShowFavorites.Checked
+            _Favorites.ShowHideFavorites(mnuShowFavorites.Checked)
+            Return
+        End If
+        If ln Is Nothing Then Return
+        ' A node under FAVORITES is a copy of its link node; both carry the node's name, by which the favorites go.
+        If sender Is mnuAddFavorite Then
+            _Favorites.AddToFavorites(ln)
+        ElseIf sender Is mnuRemoveFavorite Then
+            _Favorites.RemoveFromFavorites(ln)
+        ElseIf sender Is mnuMoveFavoriteUp Then
+            _Favorites.MoveUp(ln)
+        ElseIf sender Is mnuMoveFavoriteDown Then
+            _Favorites.MoveDown(ln)
+        ElseIf sender Is mnuMoveFavoriteTop Then
+            _Favorites.MoveToTop(ln)
+        Else
+            _Favorites.MoveToBottom(ln)
+        End If
+        If _Favorites.FavoritesEnabled Then
+            _Favorites.ShowHideFavorites(False)
+            _Favorites.ShowHideFavorites(True)
+        End If
+    End Sub
+
+    Private Sub mnuSetHotKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSetHotKey.Click
+        _HotKeyNode = SelectedLinkNode
+        If _HotKeyNode IsNot Nothing Then DisplayStatus("Press the hot key (Ctrl, Alt or Shift with a letter or F-key) for " & _HotKeyNode.Text)
+    End Sub
+
+    ''' <summary>The key after Set Hot Key becomes the node's hot key; a hot key opens its node.</summary>
+    Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If Not _ValidHotKeys.Contains(e.KeyCode) OrElse e.Modifiers = Keys.None AndAlso (e.KeyCode < Keys.F1 OrElse e.KeyCode > Keys.F12) Then Return
+        Dim kc As New KeyCombination(e.Control, e.Shift, e.Alt, e.KeyCode, _ValidHotKeys, Nothing)
+        If _HotKeyNode IsNot Nothing Then
+            For Each k As String In _HotKeys.Where(Function(h) h.Value = _HotKeyNode.MasterFileID).Select(Function(h) h.Key).ToList()
+                _HotKeys.Remove(k)
+            Next
+            kc.Tag = _HotKeyNode.MasterFileID
+            KeyCombination.SerializeKeyCombination(kc, _HotKeyNode.MasterFileID)
+            _HotKeys(kc.ToString) = _HotKeyNode.MasterFileID
+            DisplayStatus(kc.ToString & " opens " & _HotKeyNode.Text)
+            _HotKeyNode = Nothing
+            e.Handled = True
+        ElseIf _HotKeys.ContainsKey(kc.ToString) Then
+            Dim ln As LinkNode = _LinkNodes.First(Function(n) n.MasterFileID = _HotKeys(kc.ToString))
+            If LinkNode.ShouldLinkNodeBeDisplayed(ln) Then OpenLinkNode(ln)
+            e.Handled = True
+        End If
+    End Sub
+#End Region
+
 #Region "Status"
     Public Sub DisplayStatus(ByVal message As String)
         tsslStatus.Text = message
@@ -213,7 +296,14 @@ Public Class frmMain
         _GETEMXByte12 = Mid(getemx, 12, 1)
         _GETEMXByte19 = Mid(getemx, 19, 1)
         LoadTree()
+        LoadFavoritesAndHotKeys()
         DisplayStatus("Ready")
+    End Sub
+
+    ''' <summary>Ending the program keeps the user's settings and favorites for the next start.</summary>
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        SaveSettings()
+        If _Favorites.SettingsChanged Then FavoritesManager.Serialize(_Favorites)
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click

@@ -46,4 +46,41 @@ Public Class CoreTests
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub FavoritesAndHotKeysComeBackAtTheNextStart()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim folder As String = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser
+                             With EntryPoint._mainForm
+                                 For Each id As String In {"CARTACC", "CARTCTL"}
+                                     .treeMain.SelectedNode = .LinkNodes.First(Function(n) n.MasterFileID = id)
+                                     .mnuAddFavorite.PerformClick()
+                                 Next
+                                 .mnuShowFavorites.PerformClick()
+                                 .treeMain.SelectedNode = .treeMain.Nodes("FAVORITES").Nodes(1)
+                                 .mnuMoveFavoriteTop.PerformClick()
+                                 .treeMain.SelectedNode = .LinkNodes.First(Function(n) n.MasterFileID = "CARTCTL")
+                                 .mnuSetHotKey.PerformClick()
+                             End With
+                             SendKeysTo(EntryPoint._mainForm, Keys.Control Or Keys.K)
+                             modGlobal.SettingsPERSLocSize = "10,20,700,500"
+                             EntryPoint._mainForm.Close()
+                             Application.DoEvents()
+                             TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser = folder
+                             modGlobal.SettingsPERSLocSize = ""
+                             ProgramHost.StartProgram(folder)
+                             Dim fav As TreeNode = EntryPoint._mainForm.treeMain.Nodes("FAVORITES")
+                             Assert.Equal({"Retirement Control", "Retirement Accumulators"}, fav.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
+                             Assert.Equal("10,20,700,500", modGlobal.SettingsPERSLocSize)
+                             SendKeysTo(EntryPoint._mainForm, Keys.Control Or Keys.K)
+                             Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) f.Name = "frmCARTCTL")
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    Private Shared Sub SendKeysTo(ByVal frm As Form, ByVal key As Keys)
+        Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(frm, {New KeyEventArgs(key)})
+    End Sub
 End Class

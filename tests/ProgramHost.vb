@@ -38,11 +38,18 @@ Public Module ProgramHost
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
-    ''' <summary>Starts the program as Sub Main does, short of Application.Run, and shows the main window.</summary>
-    Public Sub StartProgram()
+    ''' <summary>
+    ''' Starts the program as Sub Main does, short of Application.Run, and shows the main window; the
+    ''' user's folder is a new one unless given (a second start of the same user).
+    ''' </summary>
+    Public Sub StartProgram(Optional ByVal userFolder As String = Nothing)
         Dim root As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
         SolteZa.EntryPoint._ServerDataFolder = Path.Combine(root, "ServerData")
-        TELTANORGlobal.TELTANORPathDataQCCUser = Path.Combine(root, "QCCUser")
+        TELTANORGlobal.TELTANORPathDataQCCUser = If(userFolder, Path.Combine(root, "QCCUser"))
+        ' The favorites keep the tree of the program's one main window: a test's new start begins afresh.
+        For Each name As String In {"TheTree", "AllLinkNodes"}
+            GetType(SolteZa.FavoritesManager).GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        Next
         SolteZa.EntryPoint.Start()
         SolteZa.EntryPoint._mainForm.Show()
         Application.DoEvents()
