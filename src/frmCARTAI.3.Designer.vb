@@ -18,11 +18,11 @@ Partial Class frmCARTAI
 	Friend WithEvents Label11 As System.Windows.Forms.Label
 	Friend WithEvents qtbEffPeriodYYFrom1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
 	Friend WithEvents qtbEffPeriodMMFrom1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
-	Friend WithEvents TeltanorLabel14 As TELTANORSystem.GUI.Controls.TELTANORLabel
-	Friend WithEvents TeltanorLabel1 As TELTANORSystem.GUI.Controls.TELTANORLabel
+	Friend WithEvents QssLabel14 As QSSSystem.GUI.Controls.QSSLabel
+	Friend WithEvents QssLabel1 As QSSSystem.GUI.Controls.QSSLabel
 	Friend WithEvents qtbEffPeriodMMTo1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
 	Friend WithEvents qtbEffPeriodYYTo1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
-	Friend WithEvents TeltanorLabel2 As TELTANORSystem.GUI.Controls.TELTANORLabel
+	Friend WithEvents QssLabel2 As QSSSystem.GUI.Controls.QSSLabel
 	Friend WithEvents qdpEffDate1 As TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2
 	Friend WithEvents qtbCovCode1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
 	Friend WithEvents qtbApptID1 As TELTANORSystem.GUI.Controls.TELTANORTextBox

@@ -298,7 +298,7 @@ Partial Friend Class frmCARTCTL
             btnSSN.Text = "Hide SSN"
         End If
     End Sub
-    Private Sub Form_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub Form_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         ' Ctrl+H toggles the required-field highlighting on and off.
         If e.Control AndAlso e.KeyCode = Keys.H Then
             _PinkON = Not _PinkON

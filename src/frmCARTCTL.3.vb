@@ -103,7 +103,7 @@ Partial Friend Class frmCARTCTL
 		' Clear both the payroll code slots and the pseudocode slots, 0 through
 		' _C_COLPAYTYPE7INDEX, so the record matches the emptied grid.
 		For i As Integer = 0 To _C_COLPAYTYPE7INDEX
-			_ControlRec.RCACONTROLPRLCodeTable.Item(i) = New RCAControlPRLCodeEntry
+			_ControlRec.RCACONTROLPRLCodeTable.PRLCodeEntries(i) = New RCAControlPRLCodeEntry
 			_ControlRec.RCACONTROLPRLCodeTable.PseudoCodeEntry(i) = New RCAControlPseudoCodeEntry
 		Next
 
@@ -189,7 +189,7 @@ Partial Friend Class frmCARTCTL
 	''' <summary>
 	''' Applies an edited entry to its grid row, marks the form dirty and revalidates the grid.
 	''' </summary>
-	Private Sub _EditForm_Commit(CodeEntry As RCAControlPRLCodeEntry, SeqNo As Integer)
+	Private Sub _EditForm_Commit(CodeEntry As RCAControlPRLCodeEntry, SeqNo As Integer) Handles _EditForm.Commit
 
 		Try
 			If SeqNo <> -1 Then
@@ -215,7 +215,7 @@ Partial Friend Class frmCARTCTL
 	''' Hands the edit form the shared control record, the deduction dictionary, the retirement
 	''' system, the sequence number and the mode through ByRef parameters.
 	''' </summary>
-	Private Sub _EditForm_GetStuff(ByRef StatDedDic As SortedDictionary(Of String, StatDedProfile), ByRef ControlRec As RCAControl, ByRef SeqNo As Integer, ByRef theMode As DATA_FORM_MODE, ByRef RetSystem As String)
+	Private Sub _EditForm_GetStuff(ByRef StatDedDic As SortedDictionary(Of String, StatDedProfile), ByRef ControlRec As RCAControl, ByRef SeqNo As Integer, ByRef theMode As DATA_FORM_MODE, ByRef RetSystem As String) Handles _EditForm.GetStuff
 
 		If qcbRetSysMemberCode.SelectedValue IsNot Nothing Then
 			RetSystem = qcbRetSysMemberCode.SelectedValue.ToString
@@ -286,7 +286,7 @@ Partial Friend Class frmCARTCTL
 
 		Try
 			For i As Integer = 0 To _C_COLPAYTYPE7INDEX
-				_ControlRec.RCACONTROLPRLCodeTable.Item(i) = New RCAControlPRLCodeEntry
+				_ControlRec.RCACONTROLPRLCodeTable.PRLCodeEntries(i) = New RCAControlPRLCodeEntry
 			Next
 
 			qgPayrollCodes.ClearGrid()
@@ -550,7 +550,7 @@ Partial Friend Class frmCARTCTL
 				End If
 
 				If pseudo = "" Then
-					_ControlRec.RCACONTROLPRLCodeTable.Item(e.RowIndex) = prce
+					_ControlRec.RCACONTROLPRLCodeTable.PRLCodeEntries(e.RowIndex) = prce
 					_ControlRec.RCACONTROLPRLCodeTable.PseudoCodeEntry(e.RowIndex) = New RCAControlPseudoCodeEntry
 					' A cleared pseudocode blanks every cell, column 0 included, and resets both
 					' record slots for that row.
@@ -568,14 +568,14 @@ Partial Friend Class frmCARTCTL
 				Else
 					'pseudo not is "", has it been changed?
 					'----------------no------get the other cell data
-					If Trim(pseudo).ToUpper = Trim(_ControlRec.RCACONTROLPRLCodeTable.Item(e.RowIndex).PyPseudoCode).ToUpper Then
+					If Trim(pseudo).ToUpper = Trim(_ControlRec.RCACONTROLPRLCodeTable.PRLCodeEntries(e.RowIndex).PyPseudoCode).ToUpper Then
 						Return
 					Else
 						'----------------yes-----create a new pseudo code entry to replace the remove
 						'get the pseudo code attributes for the new pseudo code
 						Dim cpe = GetPseudoCodeByName(pseudo)
 						If cpe Is Nothing Then
-							_ControlRec.RCACONTROLPRLCodeTable.Item(e.RowIndex) = prce
+							_ControlRec.RCACONTROLPRLCodeTable.PRLCodeEntries(e.RowIndex) = prce
 							_ControlRec.RCACONTROLPRLCodeTable.PseudoCodeEntry(e.RowIndex) = New RCAControlPseudoCodeEntry
 							' Column 0 is left alone here, unlike the blank case, so the user
 							' still sees the undefined code in its pink row.
@@ -591,7 +591,7 @@ Partial Friend Class frmCARTCTL
 
 						Else
 							'pseudo has completed pseudo code attributes
-							prce = _ControlRec.RCACONTROLPRLCodeTable.Item(e.RowIndex)
+							prce = _ControlRec.RCACONTROLPRLCodeTable.PRLCodeEntries(e.RowIndex)
 
 							' The pseudocode is stored trimmed and upper-cased, which is the form
 							' the unchanged check above compares against.
@@ -617,7 +617,7 @@ Partial Friend Class frmCARTCTL
 
 	End Sub
 
-	Private Sub tsbLast_Click(sender As Object, e As EventArgs) Handles tsmLast.Click
+	Private Sub tsbLast_Click(sender As Object, e As EventArgs) Handles tsmLast.Click, tsbLast.Click
 		ShowLastEmployee()
 
 	End Sub
@@ -626,7 +626,7 @@ Partial Friend Class frmCARTCTL
 		ShowFirstEmployee()
 	End Sub
 
-	Private Sub tsbNext_Click(sender As Object, e As EventArgs) Handles tsmNext.Click
+	Private Sub tsbNext_Click(sender As Object, e As EventArgs) Handles tsmNext.Click, tsbNext.Click
 		ShowNextEmployee()
 	End Sub
 

@@ -5,7 +5,6 @@ Partial Friend Class frmCARTCTL
     ''' <summary>
     ''' Grid column that holds the per-row changed flag for payroll codes.
     ''' </summary>
-    Const _C_COLCHANGEDINDEX As Integer = 36
 #Region "User Defined Properties"
 
 #End Region
@@ -269,7 +268,7 @@ Partial Friend Class frmCARTCTL
     End Sub
 
 
-    Private Sub ContextMenuStrip_MessagePanel_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStrip_MessagePanel_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip_MessagePanel.Opening
 
         Try
             ' With no status manager there is nothing to copy or clear, so both items are
@@ -291,7 +290,7 @@ Partial Friend Class frmCARTCTL
         End Try
     End Sub
 
-    Private Sub cmsMessagePanel_Clear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmsMessagePanel_Clear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsMessagePanel_Clear.Click
         Try
 
             If _SSManager Is Nothing Then
@@ -304,7 +303,7 @@ Partial Friend Class frmCARTCTL
 
     End Sub
 
-    Private Sub cmsMessagePanel_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmsMessagePanel_Copy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsMessagePanel_Copy.Click
         Try
 
             If _SSManager Is Nothing Then
@@ -327,7 +326,7 @@ Partial Friend Class frmCARTCTL
 #End Region
 
 
-    Private Sub Label12_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label12_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label12.SizeChanged
         Try
             With (Label12)
                 ' Keeps the gender box flush against the label's right edge. A label at Left 100

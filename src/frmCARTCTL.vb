@@ -217,7 +217,7 @@ Partial Friend Class frmCARTCTL
     ''' As with _EditForm, Handles clauses on _RetMaster events bind to whatever object this field
     ''' holds at the time.
     ''' </summary>
-    Dim WithEvents _RetMaster As RetMaster
+    Dim WithEvents _RetMaster As New RetMaster
     ''' <summary>
     ''' This array is also Nothing until assigned.
     ''' </summary>

@@ -479,7 +479,6 @@ Partial Friend Class frmCARTSUB
         qgSubs.Rows.Clear()
     End Sub
 
-    Private WithEvents _RetMaster As RetMaster
     Private Sub GetRetMaster()
 
         Dim tmpRetMaster As New RetMaster

@@ -25,8 +25,10 @@ Namespace TELTANORSystem.TELTANORNetBase
             SetUpStatusStrips(True, True, True, True, True, True, True, True, True, SSMode, InitialMode)
         End Sub
 
-        Public Sub SetUpStatusStrips(bolShowMessagePanel As Boolean, bolShowProgressbarPanel As Boolean, bolShowDirtyPanel As Boolean, bolShowModePanel As Boolean, bolShowUserNamePanel As Boolean, bolShowCurrentDatePanel As Boolean, bolShowCurrentTimePanel As Boolean, bolShowRecordNumberPanel As Boolean, bolShowDatabaseModePanel As Boolean, Optional SSMode As TELTANORStatusStripMode = TELTANORStatusStripMode.Standard, Optional InitialMode As DATA_FORM_MODE = DATA_FORM_MODE.NONE)
-            BuildStrips(bolShowMessagePanel, bolShowModePanel, bolShowUserNamePanel, bolShowCurrentDatePanel, bolShowDatabaseModePanel, InitialMode.ToString())
+        ' Callers name either the panels (bolShow...) or the modes the form allows (Allow..., StartingMode, DataFormMode).
+        Public Sub SetUpStatusStrips(Optional bolShowMessagePanel As Boolean = True, Optional bolShowProgressbarPanel As Boolean = True, Optional bolShowDirtyPanel As Boolean = True, Optional bolShowModePanel As Boolean = True, Optional bolShowUserNamePanel As Boolean = True, Optional bolShowCurrentDatePanel As Boolean = True, Optional bolShowCurrentTimePanel As Boolean = True, Optional bolShowRecordNumberPanel As Boolean = True, Optional bolShowDatabaseModePanel As Boolean = True, Optional SSMode As TELTANORStatusStripMode = TELTANORStatusStripMode.Standard, Optional InitialMode As DATA_FORM_MODE = DATA_FORM_MODE.NONE,
+                                     Optional AllowDeleteMode As Boolean = True, Optional AllowDuplicateMode As Boolean = True, Optional AllowSaveMode As Boolean = True, Optional AllowSearchMode As Boolean = True, Optional AllowViewMode As Boolean = True, Optional AllowInsertMode As Boolean = True, Optional AllowPrintMode As Boolean = True, Optional AllowChangeMode As Boolean = True, Optional AllowCopyMode As Boolean = True, Optional StartingMode As TELTANORStatusStripMode = TELTANORStatusStripMode.Standard, Optional DataFormMode As DATA_FORM_MODE = DATA_FORM_MODE.NONE)
+            BuildStrips(bolShowMessagePanel, bolShowModePanel, bolShowUserNamePanel, bolShowCurrentDatePanel, bolShowDatabaseModePanel, If(DataFormMode <> DATA_FORM_MODE.NONE, DataFormMode, InitialMode).ToString())
         End Sub
 
         ' The progress bar starts hidden; forms show it while they work.
