@@ -30,6 +30,7 @@ Namespace TELTANORSystem.GUI.Controls
         ' Set by the designers; kept only.
         Public Shadows Property AutoCompleteCustomSource As Boolean
         Public Shadows Property Lines As Boolean
+        Public Shadows Property AutoCompleteSource As Boolean
 
         Public Sub New()
             TabStop = True
