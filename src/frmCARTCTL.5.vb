@@ -258,12 +258,12 @@ Partial Friend Class frmCARTCTL
                     lblRetSys.Text = "(RS: " & If(IsNumeric(_CurrentRS), _CurrentRS, "*") & ")"
                     SelectByFirstChar(qcbMR87, .RcmMr87Flag)
                     SelectByFirstChar(qcbOverride, .RcmOverrideFlag)
-                    qdpMembDate.Value = .RcmMemberDate
-                    qdpRetireDate.Value = .RcmRetireDate
-                    qdpLeaveAbsenceStartDate.Value = .RcmLeaveAbsenceStartDate
-                    qdpLeaveAbsenceEndDate.Value = .RcmLeaveAbsenceEndDate
-                    qdpPaybackStartDate.Value = .RcmPaybackStartDate
-                    qdpPaybackEndDate.Value = .RcmPaybackEndDate
+                    qdpMembDate.DateOnScreen = .RcmMemberDate
+                    qdpRetireDate.DateOnScreen = .RcmRetireDate
+                    qdpLeaveAbsenceStartDate.DateOnScreen = .RcmLeaveAbsenceStartDate
+                    qdpLeaveAbsenceEndDate.DateOnScreen = .RcmLeaveAbsenceEndDate
+                    qdpPaybackStartDate.DateOnScreen = .RcmPaybackStartDate
+                    qdpPaybackEndDate.DateOnScreen = .RcmPaybackEndDate
                     qtbPaybacks.Text = .RcmPaybacks.ToString
                     qmbAmount.FormattedValue = .RcmPaybackAmount.ToString
                     qmbControlHoursPERS.FormattedValue = .RcmPersControlHours.ToString

@@ -1,24 +1,89 @@
+Imports System.Reflection
 Imports SolteZa
 
 Public Class PartDTests
+
+    ''' <summary>Starts the program, selects GARCIA and opens the node's screen.</summary>
+    Private Shared Function Open(Of T As Form)(ByVal node As String) As T
+        ProgramHost.StartProgram()
+        ProgramHost.SelectEmployee("123456789")
+        Dim f As T = CType(ProgramHost.OpenNode(node), T)
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Raises a control event handler of the form as the control would.</summary>
+    Private Shared Sub Raise(ByVal f As Form, ByVal handler As String)
+        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Rows(ByVal table As String) As List(Of String)
+        Return EntryPoint._HRServer.Table(table).Where(Function(r) r.Contains("123456789")).ToList()
+    End Function
+
+    ''' <summary>Runs act on the dialog of type T once it is shown (the caller then opens it modally).</summary>
+    Private Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim d As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If d Is Nothing Then Return
+                                tm.Stop()
+                                act(d)
+                            End Sub
+        tm.Start()
+    End Sub
+
     <Fact>
-    Public Sub Probe()
+    Public Sub RetirementControlLoadsEditsSavesAndAsksBeforeClosing()
         ProgramHost.OnUI(Sub()
-                             ProgramHost.StartProgram()
-                             ProgramHost.SelectEmployee("123456789")
-                             For Each id As String In {"CARTCTL", "CARTACC", "CARTAI", "CARTSUB", "CARTPI", "CARTMR87", "CALSTRSRM"}
-                                 Try
-                                     ProgramHost.AnswerDialogs()
-                                     Dim f As Form = ProgramHost.OpenNode(id)
-                                     Application.DoEvents()
-                                     Console.WriteLine(id & ": " & f.Text & " | dialogs: " & String.Join(" / ", ProgramHost.DialogTexts))
-                                     ProgramHost.DialogTexts.Clear()
-                                     f.Close()
-                                 Catch ex As Exception
-                                     Console.WriteLine(id & " FAILED " & ex.ToString())
-                                 End Try
-                             Next
-                             Console.WriteLine(String.Join(vbLf, EntryPoint._HRServer.CommandLog.Select(Function(c) Left(c, 60))))
+                             Dim f As frmCARTCTL = Open(Of frmCARTCTL)("CARTCTL")
+                             Assert.Equal("TEACHER GRADE 3", f.qtbPositionName.Text)
+                             Assert.Equal("01", f.qcbRetSysMemberCode.SelectedValue)
+                             Assert.Equal("REGPAY", f.qgPayrollCodes.Rows(0).Cells(0).Value)
+                             ' Add OVTIME in the edit dialog, remove REGPAY, save.
+                             WhenShown(Of frmCARTCTLEdit)(Sub(d)
+                                                              d.qcbPseudo.SelectedIndex = d.qcbPseudo.FindString("OVTIME")
+                                                              d.tsbSaveClose.PerformClick()
+                                                          End Sub)
+                             f.tsbAddRow.PerformClick()
+                             Assert.Equal(2, f.qgPayrollCodes.Rows.Count)
+                             Assert.Equal("OVTIME", f.qgPayrollCodes.Rows(1).Cells(0).Value.ToString.Trim)
+                             f.qgPayrollCodes.CurrentCell = f.qgPayrollCodes.Rows(0).Cells(0)
+                             f.tsbDeleteRow.PerformClick()
+                             f.tsbSave.PerformClick()
+                             Dim stored As String = Rows("RCACONTROL").Single()
+                             Assert.Contains("OVTIME", stored)
+                             Assert.DoesNotContain("REGPAY", stored)
+                             ' A member code without OVTIME marks the row pink.
+                             f.qcbRetSysMemberCode.SelectedValue = "02"
+                             Raise(f, "qcbRetSysMemberCode_SelectionChangeCommitted")
+                             Assert.Equal(Drawing.Color.Pink, f.qgPayrollCodes.Rows(0).DefaultCellStyle.BackColor)
+                             ' Closing with that change unsaved asks first; Yes stays.
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             f.tsbClose.PerformClick()
+                             Assert.Contains("changes", ProgramHost.DialogTexts.Single())
+                             Assert.False(f.IsDisposed)
+                             f.tsbPrintForm.PerformClick()
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AccumulatorsShowLinesAndTotalsAndSaveEdits()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmCARTACC = Open(Of frmCARTACC)("CARTACC")
+                             f.cboRetSystem.SelectedValue = "01"
+                             f.cboRetAC.SelectedValue = "01"
+                             f.btnSelect.PerformClick()
+                             Assert.Equal(2, f.grdMain.RowCount)
+                             Assert.Contains("22.50", f.txtDistTotal.Text)
+                             Assert.Contains("27.50", f.txtAllTotal.Text)
+                             Assert.Contains("002", f.lblOtherDist.Text)
+                             f.grdMain.CurrentCell = f.grdMain.Rows(0).Cells(1)
+                             f.tsbDeleteRow.PerformClick()
+                             f.tsbSave.PerformClick()
+                             Assert.Equal(2, Rows("D_RCA_ACCUM").Count)
+                             Assert.Contains("001", Rows("D_RCA_ACCUM").First(Function(r) r.StartsWith("001")))
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
