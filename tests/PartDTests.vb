@@ -33,6 +33,17 @@ Public Class PartDTests
         tm.Start()
     End Sub
 
+    ''' <summary>Closes the program; prompts its closing screens show are not kept for the next test.</summary>
+    Private Shared Sub Finish()
+        ProgramHost.CloseProgram()
+        ProgramHost.DialogTexts.Clear()
+    End Sub
+
+    ''' <summary>The text of the screen's status message panel.</summary>
+    Private Shared Function Status(ByVal f As Form) As String
+        Return f.Controls.OfType(Of StatusStrip)().SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Name = "MessagePanel").Text
+    End Function
+
     <Fact>
     Public Sub RetirementControlLoadsEditsSavesAndAsksBeforeClosing()
         ProgramHost.OnUI(Sub()
@@ -64,7 +75,7 @@ Public Class PartDTests
                              Assert.Contains("changes", ProgramHost.DialogTexts.Single())
                              Assert.False(f.IsDisposed)
                              f.tsbPrintForm.PerformClick()
-                             ProgramHost.CloseProgram()
+                             Finish()
                          End Sub)
     End Sub
 
@@ -84,7 +95,75 @@ Public Class PartDTests
                              f.tsbSave.PerformClick()
                              Assert.Equal(2, Rows("D_RCA_ACCUM").Count)
                              Assert.Contains("001", Rows("D_RCA_ACCUM").First(Function(r) r.StartsWith("001")))
-                             ProgramHost.CloseProgram()
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AppointmentsAddRemoveDeleteAllAndSave()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmCARTAI = Open(Of frmCARTAI)("CARTAI")
+                             Assert.Equal(1, f.qgDetails.Rows.Count)
+                             f.qdpEffDate1.DateOnScreen = New Date(2026, 1, 5)
+                             f.qtbApptID1.Text = "2000000002"
+                             f.tsbAddRow.PerformClick()
+                             Assert.Equal(2, f.qgDetails.Rows.Count)
+                             f.tsbSaveAndStay.PerformClick()
+                             Assert.Equal(2, Rows("D_PERS_APPT").Count)
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             f.tsbDeleteAll.PerformClick()
+                             f.tsbSaveAndStay.PerformClick()
+                             Assert.Empty(Rows("D_PERS_APPT"))
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SubstitutesShowTotalsAndSaveEdits()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmCARTSUB = Open(Of frmCARTSUB)("CARTSUB")
+                             Assert.Equal(2, f.qgSubs.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                             Assert.Equal("2.00", f.qtbDaysThis.Text.Trim)
+                             Assert.Equal("450.00", f.qtbGrossThis.Text.Trim)
+                             f.qgSubs.CurrentCell = f.qgSubs.Rows(1).Cells(1)
+                             f.tsbDeleteRow.PerformClick()
+                             f.tsbSave.PerformClick()
+                             Assert.Single(Rows("D_RCA_SUBS"))
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersIdAndMR87EditSaveAndToggleReported()
+        ProgramHost.OnUI(Sub()
+                             Dim p As frmCARTPI = Open(Of frmCARTPI)("CARTPI")
+                             Assert.Equal("8012345678", p.qtbId.Text.Trim)
+                             p.qtbId.Text = "8099999999"
+                             p.tsbSaveAndStay.PerformClick()
+                             Assert.Contains("8099999999", Rows("D_PERS_ID_XREF").Single())
+                             Dim m As frmCARTMR87 = CType(ProgramHost.OpenNode("CARTMR87"), frmCARTMR87)
+                             Assert.Equal(1, m.grdMain.Rows.Count)
+                             m.tsbReported.PerformClick()
+                             Assert.Equal("0042", m.grdMain.Rows(0).Cells("Batch").Value.ToString.Trim)
+                             m.tsbReported.PerformClick()
+                             m.grdMain.Rows(0).Cells("LastName").Value = "GARCIA-LEE"
+                             m.tsbSaveAndStay.PerformClick()
+                             Assert.Contains("GARCIA-LEE", Rows("D_MR87_TRANS").Single(Function(r) Mid(r, 58, 1) <> "R"))
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CalSTRSMasterShowsAndSavesTheName()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmCALSTRSRetMaster = Open(Of frmCALSTRSRetMaster)("CALSTRSRM")
+                             Assert.Equal("GARCIA", f.qtxtLastName.Text.Trim)
+                             f.qtxtLastName.Text = "GARCIA LOPEZ"
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             f.tsbSave.PerformClick()
+                             Assert.Contains("Update Succeeded", ProgramHost.DialogTexts.Single())
+                             Assert.Contains("GARCIA LOPEZ", Rows("RET_CA_MASTER_STRS").Single())
+                             Finish()
                          End Sub)
     End Sub
 End Class
