@@ -621,6 +621,10 @@ Partial Friend Class frmCARTSUB
         qgSubs.Rows.Clear()
     End Sub
 
+    Private Sub tsmGridOutput_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmGridOutput.Click, tsbGridOutput.Click
+        qgSubs.OutputGrid()
+    End Sub
+
     Private Sub tsmClearGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             qgSubs.ClearGrid()

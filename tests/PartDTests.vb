@@ -166,4 +166,77 @@ Public Class PartDTests
                              Finish()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EachScreenWalksTheEmployeesPrintsAndOutputsItsGrid()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs()
+                             EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
+                             Dim printed As Integer = Directory.GetFiles(Path.GetFullPath("Print")).Length
+                             For Each node As String In {"CARTCTL", "CARTACC", "CARTAI", "CARTSUB", "CARTPI", "CARTMR87", "CALSTRSRM"}
+                                 Dim f As Form = ProgramHost.OpenNode(node)
+                                 Dim Click = Sub(names As String()) CType(names.Select(Function(n) f.GetType().GetField("_" & n, BindingFlags.NonPublic Or BindingFlags.Instance)).First(Function(x) x IsNot Nothing).GetValue(f), ToolStripItem).PerformClick()
+                                 Click({"tsbLast"})
+                                 Assert.Equal("987654321", CType(CallByName(f, "CurrentEmployee", CallType.Get), Employee.EMP_DATA).SSN)
+                                 Click({"tsbPrevious"})
+                                 Assert.Equal("123456789", CType(CallByName(f, "CurrentEmployee", CallType.Get), Employee.EMP_DATA).SSN)
+                                 Click({"tsbPrintForm", "tsbPrintScreen"})
+                                 If f.GetType().GetField("_tsbGridOutput", BindingFlags.NonPublic Or BindingFlags.Instance) IsNot Nothing Then Click({"tsbGridOutput"})
+                                 f.Close()
+                             Next
+                             Assert.Equal(printed + 7 + 4, Directory.GetFiles(Path.GetFullPath("Print")).Length)
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RequiredFieldsLeftEmptyAreRefusedWithTheScreensMessage()
+        ProgramHost.OnUI(Sub()
+                             Dim p As frmCARTPI = Open(Of frmCARTPI)("CARTPI")
+                             p.qtbId.Text = "80123"
+                             p.tsbSaveAndStay.PerformClick()
+                             Assert.Equal("You must enter all 10 digits of the PERS ID", Status(p))
+                             Assert.Contains("8012345678", Rows("D_PERS_ID_XREF").Single())
+                             Dim c As frmCARTCTL = CType(ProgramHost.OpenNode("CARTCTL"), frmCARTCTL)
+                             c.qcbRetSysMemberCode.SelectedValue = ""
+                             c.tsbSave.PerformClick()
+                             Assert.Equal("Please choose a Member Code", Status(c))
+                             Dim a As frmCARTAI = CType(ProgramHost.OpenNode("CARTAI"), frmCARTAI)
+                             a.qdpEffDate1.DateOnScreen = New Date(2026, 1, 5)
+                             a.tsbAddRow.PerformClick()
+                             Assert.Equal("Appointment ID is required", Status(a))
+                             Assert.Equal(1, a.qgDetails.Rows.Count)
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadOnlyNodeOpensTheScreenForViewingOnly()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "CARTCTL").SecurityFlag = "R"
+                             Dim c As frmCARTCTL = CType(ProgramHost.OpenNode("CARTCTL"), frmCARTCTL)
+                             Assert.False(c.tsbSave.Enabled)
+                             Assert.False(c.tsbAddRow.Enabled)
+                             Assert.False(c.SaveData())
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeWithoutRecordsShowsEmptyScreens()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("987654321")
+                             Dim c As frmCARTCTL = CType(ProgramHost.OpenNode("CARTCTL"), frmCARTCTL)
+                             Assert.Equal("", c.qtbPositionName.Text)
+                             Assert.Equal(0, c.qgPayrollCodes.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                             Dim s As frmCARTSUB = CType(ProgramHost.OpenNode("CARTSUB"), frmCARTSUB)
+                             Assert.Equal(0, s.qgSubs.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+                             Finish()
+                         End Sub)
+    End Sub
 End Class
