@@ -61,10 +61,17 @@ Public Class PartDTests
                              Assert.Equal("OVTIME", f.qgPayrollCodes.Rows(1).Cells(0).Value.ToString.Trim)
                              f.qgPayrollCodes.CurrentCell = f.qgPayrollCodes.Rows(0).Cells(0)
                              f.tsbDeleteRow.PerformClick()
+                             WhenShown(Of frmCARTCTLEdit)(Sub(d)
+                                                              d.qtbUserNote.Text = "SUMMER"
+                                                              d.tsbSaveClose.PerformClick()
+                                                          End Sub)
+                             f.tsbEditRow.PerformClick()
+                             Assert.Equal("SUMMER", f.qgPayrollCodes.Rows(0).Cells(10).Value)
                              f.tsbSave.PerformClick()
                              Dim stored As String = Rows("RCACONTROL").Single()
                              Assert.Contains("OVTIME", stored)
                              Assert.DoesNotContain("REGPAY", stored)
+                             Assert.Contains("SUMMER", stored)
                              ' A member code without OVTIME marks the row pink.
                              f.qcbRetSysMemberCode.SelectedValue = "02"
                              Raise(f, "qcbRetSysMemberCode_SelectionChangeCommitted")
@@ -92,9 +99,13 @@ Public Class PartDTests
                              Assert.Contains("002", f.lblOtherDist.Text)
                              f.grdMain.CurrentCell = f.grdMain.Rows(0).Cells(1)
                              f.tsbDeleteRow.PerformClick()
+                             f.tsbAddRow.PerformClick()
+                             f.grdMain.Rows(1).Cells(1).Value = "11/02/2025"
+                             f.grdMain.Rows(1).Cells(2).Value = "7.25"
                              f.tsbSave.PerformClick()
-                             Assert.Equal(2, Rows("D_RCA_ACCUM").Count)
-                             Assert.Contains("001", Rows("D_RCA_ACCUM").First(Function(r) r.StartsWith("001")))
+                             Dim mine As List(Of String) = Rows("D_RCA_ACCUM").Where(Function(r) r.StartsWith("001")).ToList()
+                             Assert.Equal(2, mine.Count)
+                             Assert.Contains(mine, Function(r) r.Contains("20251102000000725"))
                              Finish()
                          End Sub)
     End Sub
@@ -108,8 +119,17 @@ Public Class PartDTests
                              f.qtbApptID1.Text = "2000000002"
                              f.tsbAddRow.PerformClick()
                              Assert.Equal(2, f.qgDetails.Rows.Count)
+                             f.qgDetails.CurrentCell = f.qgDetails.Rows(0).Cells(1)
+                             f.tsbEditRow.PerformClick()
+                             f.qtbCovCode1.Text = "77777"
+                             f.tsbUpdateRow.PerformClick()
                              f.tsbSaveAndStay.PerformClick()
                              Assert.Equal(2, Rows("D_PERS_APPT").Count)
+                             Assert.Contains(Rows("D_PERS_APPT"), Function(r) r.Contains("77777"))
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             f.qgDetails.CurrentCell = f.qgDetails.Rows(0).Cells(1)
+                             f.tsbDeleteRow.PerformClick()
+                             Assert.Equal(1, f.qgDetails.Rows.Count)
                              ProgramHost.AnswerDialogs(DialogResult.Yes)
                              f.tsbDeleteAll.PerformClick()
                              f.tsbSaveAndStay.PerformClick()
