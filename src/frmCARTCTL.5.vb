@@ -1,4 +1,3 @@
-Imports System.Text
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 Imports TELTANORSystem.Databases.RETSYS
 Imports TELTANORSystem.GUI.Controls
