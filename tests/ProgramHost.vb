@@ -99,11 +99,11 @@ Public Module ProgramHost
     End Sub
 
     Public Sub CloseProgram()
-        _Answers.Clear()
-        DialogTexts.Clear()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
         Application.DoEvents()
+        _Answers.Clear()
+        DialogTexts.Clear()
     End Sub
 End Module
