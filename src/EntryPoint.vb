@@ -26,6 +26,7 @@ Partial Public Module EntryPoint
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
+    Public __MIVIZA As Boolean
 #End Region
 
 #Region "Job history"

@@ -245,7 +245,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         ''' Upper bound 64 gives 65 slots, the same count the 0 To 64 loops walk.
         ''' </summary>
         Private _CommentEntries(64) As RCACommentEntry
-        Default Property CommentEntries(Index As Integer) As RCACommentEntry
+        Default Property Item(Index As Integer) As RCACommentEntry
             Get
                 Return _CommentEntries(Index)
             End Get
@@ -286,8 +286,8 @@ Partial Public NotInheritable Class GlobalServerCalls
             ' All 65 slots are read whatever CommentCount says, and unused slots come back as
             ' blank entries rather than Nothing.
             For ii As Integer = 0 To 64
-                CommentEntries(ii) = New RCACommentEntry
-                CommentEntries(ii) = CommentEntries(ii).FromString(Mid(s, i, RCACommentEntry.LENGTH)) : i += RCACommentEntry.LENGTH
+                Item(ii) = New RCACommentEntry
+                Item(ii) = Item(ii).FromString(Mid(s, i, RCACommentEntry.LENGTH)) : i += RCACommentEntry.LENGTH
             Next
 
             Return Me
@@ -298,7 +298,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
             sb.Append(Dino) : sb.Append(Ssn) : sb.Append(CommentCount) : sb.Append(CommentType) : sb.Append(CommentFlags)
             For ii As Integer = 0 To 64
-                sb.Append(CommentEntries(ii).AsString)
+                sb.Append(Item(ii).AsString)
             Next
 
             Return sb.ToString

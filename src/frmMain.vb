@@ -92,6 +92,14 @@ Public Class frmMain
     Public Function GetStatusMessage() As String
         Return tsslStatus.Text
     End Function
+
+    ''' <summary>Marks the employee whose comments were just saved: "*" before the status text and the row header of the employee's results row.</summary>
+    Public Sub DisplayCommentAsterisk(ByVal emp As Employee.EMP_DATA)
+        DisplayStatus("* Comments on file: " & Trim(emp.District) & " " & Trim(emp.LName) & " " & Trim(emp.FName))
+        For Each r As DataGridViewRow In grdResults.Rows
+            If r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) Trim(CStr(If(c.Value, ""))) = Trim(emp.SSN)) Then r.HeaderCell.Value = "*"
+        Next
+    End Sub
 #End Region
 
 #Region "Logs"

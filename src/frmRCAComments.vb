@@ -95,7 +95,7 @@ Friend Class frmRCAComments
             modGlobal.SaveColumnWidthsLocSize(Me, qgComments, SettingsRCACOMMENTSFormColWidths,
                                     SettingsRCACOMMENTSFormLocSize)
         Else
-            modGlobal.SaveColumnWidthsLocSize(Nothing, qgComments, SettingsRCACOMMENTSFormColWidths)
+            modGlobal.SaveColumnWidthsLocSize(Nothing, qgComments, SettingsRCACOMMENTSFormColWidths, "")
         End If
 
     End Sub
@@ -1008,7 +1008,7 @@ Friend Class frmRCAComments
 
             Dim s As String = ZeroPad(_CurrentEmployee.District, 3)
             Dim sSSN As String = _CurrentEmployee.SSN
-            _RCAComments = GetRCAComments(EntryPoint._MySocketProxy, s, sSSN)
+            _RCAComments = GetRCAComments(EntryPoint._MySocketProxy, s, sSSN, "")
             ' If nothing comes back, the grid stays empty because it was cleared above.
             If _RCAComments Is Nothing Then
                 Exit Sub

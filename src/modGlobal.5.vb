@@ -544,7 +544,7 @@ Partial Module modGlobal
     ''' <summary>Dynamically sets the dropped width of a combo box per the width of its longest item.</summary>
     ''' <param name="qdd" >QSSComboBox|input|QSSComboBox whose width is to be set.</param>
     ''' <param name="WidenControl" >Boolean|input|Indicates whether to set the width of the control itself to the width of the measured longest item if it's wider than the control's current width.</param>
-    Friend Sub SetDroppedWidth(qdd As Controls.QSSComboBox, Optional WidenControl As Boolean = False)
+    Friend Sub SetDroppedWidth(qdd As TELTANORSystem.GUI.Controls.TELTANORComboBox, Optional WidenControl As Boolean = False)
 
         Try
             If qdd.IsDisposed Then Exit Sub

@@ -163,4 +163,37 @@ Partial Public Class ucRCA002
         AuditTime = 26
     End Enum
 
+    ''' <summary>
+    ''' Grid column ordinals by the names LoadGridRow uses (the same grid columns as cols).
+    ''' </summary>
+    Private Enum ColIndex As Integer
+        MM = 0
+        YY = 1
+        LastName = 2
+        FirstName = 3
+        MI = 4
+        ChangeCause = 5
+        MM1 = 6
+        YY1 = 7
+        Flag1 = 8
+        CovCode1 = 9
+        EffMM1 = 10
+        EffYY1 = 11
+        Flag2 = 12
+        CovCode2 = 13
+        EffMM2 = 14
+        EffYY2 = 15
+        Flag3 = 16
+        CovCode3 = 17
+        EffMM3 = 18
+        EffYY3 = 19
+        Flag4 = 20
+        CovCode4 = 21
+        EffMM4 = 22
+        EffYY4 = 23
+        AuditID = 24
+        AuditDate = 25
+        AuditTime = 26
+    End Enum
+
 End Class

@@ -1,5 +1,6 @@
 ' Stand-in for the framework's D_RET_MASTER record (RETSYS): an employee's CalPERS retirement name, keyed
-' by district and SSN.
+' by SSN and district (the program reads it by position: SSN 1-9, district 10-12, last 13-22,
+' first 23-30, middle 31-32, status 33).
 Namespace TELTANORSystem.Databases.RETSYS
 
     Public Structure D_RET_MASTER
@@ -14,7 +15,7 @@ Namespace TELTANORSystem.Databases.RETSYS
         Public DrmAuditDate As Date
         Public DrmAuditTime As Integer
 
-        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(D_RET_MASTER), "DrmDiNo 3, DrmSsn 9, DrmStatus 1, DrmSsn0 1, DrmLastName 10, DrmFirstName 8, DrmMidInit 1, DrmAuditId 4, DrmAuditDate 8, DrmAuditTime 8")
+        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(D_RET_MASTER), "DrmSsn 9, DrmDiNo 3, DrmLastName 10, DrmFirstName 8, DrmMidInit 2, DrmStatus 1, DrmAuditId 4, DrmAuditDate 8, DrmAuditTime 8, DrmSsn0 1")
 
         Public Sub New(ByVal init As Object)
         End Sub
