@@ -38,6 +38,12 @@ Public Class QuickPeekManager
     ''' <summary>The retirement names (D_RET_MASTER) of the employees.</summary>
     Public Shared ReadOnly RetirementNames As New QUICK_PEEK With {.ID = "RETMAST", .Description = "Quick Peek - Retirement Names"}
 
+    ''' <summary>The employees of the main window's search results, or else its selected employee.</summary>
+    Public Shared Function SelectedEmployees() As Employee.EMP_DATA()
+        If EmployeeLoader.EmployeePoolArray IsNot Nothing Then Return EmployeeLoader.EmployeePoolArray.Select(Function(e) Employee.ToStructure(e)).ToArray()
+        Return {EntryPoint._mainForm.SelectedEmployee}
+    End Function
+
     Private WithEvents _RetMaster As New RetMaster
     Private _IsSearching As Boolean
 
@@ -47,7 +53,7 @@ Public Class QuickPeekManager
     ''' </summary>
     Public Function ShowRetirementNames(ByVal emps As IEnumerable(Of Employee.EMP_DATA)) As frmQuickPeeksGridView
         Dim recs As New List(Of D_RET_MASTER)
-        For Each emp As Employee.EMP_DATA In emps
+        For Each emp As Employee.EMP_DATA In emps.Where(Function(e) Trim(e.SSN) <> "")
             _RetMaster.SearchParms = New RetMaster.RetMasterSearchParms With {.SSN = emp.SSN, .District = emp.District, .Status = ""}
             _IsSearching = True
             _RetMaster.GetRecords(EntryPoint._MySocketProxy)

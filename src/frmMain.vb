@@ -61,7 +61,8 @@ Public Class frmMain
             DisplayStatus(ln.Text & " is not in this build.")
             Return Nothing
         End If
-        Dim frm As Form = CType(Activator.CreateInstance(t), Form)
+        If ln.OpenKind = "quickpeek" Then Return New QuickPeekManager().ShowRetirementNames(QuickPeekManager.SelectedEmployees())
+        Dim frm As Form = If(ln.OpenKind = "pyhdate", New frmPYHDATERange(SettingsPYHDATEStartDate, SettingsPYHDATEEndDate), CType(Activator.CreateInstance(t), Form))
         SetMember(frm, "MyLinkNode", ln)
         If ln.OpenKind = "rca" Then
             Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")

@@ -39,9 +39,9 @@ Public Class StartTests
                              ProgramHost.StartProgram()
                              Dim all As LinkNode() = EntryPoint._mainForm.LinkNodes
                              Dim shown = EntryPoint._mainForm.treeMain.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)().Concat({n})).ToList()
-                             Dim hidden As LinkNode = all.First(Function(n) n.MasterFileID = "QUICKPK")
-                             Assert.Equal("N", hidden.SecurityFlag)
-                             Assert.DoesNotContain(hidden, shown)
+                             For Each n As LinkNode In all.Where(Function(l) l.FormName <> "")
+                                 Assert.Equal(n.SecurityFlag <> "N", shown.Contains(n))
+                             Next
                              Assert.Equal("R", all.First(Function(n) n.MasterFileID = "MFSCMAP").SecurityFlag)
                              Assert.Equal("W", all.First(Function(n) n.MasterFileID = "CARTCTL").SecurityFlag)
                              ProgramHost.CloseProgram()
