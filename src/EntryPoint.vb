@@ -100,10 +100,23 @@ Partial Public Module EntryPoint
         TELTANORClass.UserSecurity = _SecuritySettings
         _SoftwareDate = GlobalServerCalls.GetSoftwareDate(_MySocketProxy, TELTANORClass.UserYear)
         LoadMasterDictionary(_DistrictsDictionary, "DISTRICT", 2, Function(s) New DISTRICT(Nothing).FromString(s))
+        LoadDistrictRecords()
         LoadMasterDictionary(_RetirementSystemDictionary, "M_RET_SYSTEM", 2, Function(s) New M_RET_SYSTEM(Nothing).FromString(s))
         LoadMasterDictionary(_PayCodesDictionary, "M_PAY_CODE", 2, Function(s) New M_PAY_CODE(Nothing).FromString(s))
         LoadMasterDictionary(_PayTypeDictionary, "M_PAY_TYPE", 4, Function(s) New M_PAY_TYPE(Nothing).FromString(s))
         LoadMasterDictionary(_BonusCodeDictionary, "M_PC_BONUS_CODE", 10, Function(s) New M_PC_BONUS_CODE(Nothing).FromString(s))
+    End Sub
+
+    ''' <summary>The district list of DistrictRecords (No, DataObject, Access "Y" where CHGDIS allows the district).</summary>
+    Private Sub LoadDistrictRecords()
+        Dim t As New DataTable("DistrictsDataSet")
+        t.Columns.Add("No", GetType(String))
+        t.Columns.Add("DataObject", GetType(Object))
+        t.Columns.Add("Access", GetType(String))
+        For Each d As DISTRICT In _DistrictsDictionary.Values
+            t.Rows.Add(d.No, d, If(IsDistrictAllowed(d.No), "Y", "N"))
+        Next
+        DistrictRecords.DistrictDataSet = t
     End Sub
 
     ''' <summary>

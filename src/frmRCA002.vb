@@ -609,6 +609,10 @@ Public Class frmRCA002
         TELTANORSystem.TELTANORNetBase.TELTANORFormPrinter.PrintForm(Me, True, True)
 
     End Sub
+    Private Sub tsbEditRow_Click(sender As Object, e As EventArgs) Handles tsbEditRow.Click, tsmEditRow.Click
+        DisplayStatus()
+        RCA002.EditCurrentRow()
+    End Sub
     Private Sub tsbAddRow_Click(sender As Object, e As EventArgs) Handles tsbAddRow.Click, tsmAddRow.Click
         DisplayStatus()
         RCA002.AddRow()

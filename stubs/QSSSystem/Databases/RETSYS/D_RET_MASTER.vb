@@ -1,5 +1,5 @@
 ' Stand-in for the QSS framework's D_RET_MASTER record (RETSYS): an employee's CalPERS retirement name,
-' keyed by district and SSN.
+' keyed by SSN and district, in the TELTANOR twin's layout.
 Namespace QSSSystem.Databases.RETSYS
 
     Public Structure D_RET_MASTER
@@ -14,7 +14,7 @@ Namespace QSSSystem.Databases.RETSYS
         Public DrmAuditDate As Date
         Public DrmAuditTime As Integer
 
-        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(D_RET_MASTER), "DrmDiNo 3, DrmSsn 9, DrmStatus 1, DrmSsn0 1, DrmLastName 10, DrmFirstName 8, DrmMidInit 1, DrmAuditId 4, DrmAuditDate 8, DrmAuditTime 8")
+        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(D_RET_MASTER), "DrmSsn 9, DrmDiNo 3, DrmLastName 10, DrmFirstName 8, DrmMidInit 2, DrmStatus 1, DrmAuditId 4, DrmAuditDate 8, DrmAuditTime 8, DrmSsn0 1")
 
         Public Sub New(ByVal init As Object)
         End Sub
