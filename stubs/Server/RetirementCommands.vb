@@ -35,18 +35,30 @@ Namespace StandIn
             Return server.Done(command, "03", "")
         End Function
 
-        ''' <summary>district3 ssn9 type2 (blank: any type): the comment records, district3 ssn9 count2 type2 ...</summary>
+        ' RCA_COMMENTS: district3 ssn9 count2 type2 flags18, then 65 lines of type2 comment50 date8 seq2;
+        ' one record a comment type. A blank type stands for all of the employee's types in one record.
+        Private Const HEADER As Integer = 34, LINE As Integer = 62
+
+        ''' <summary>district3 ssn9 type2: the record of that type (blank type: all lines of all types).</summary>
         Private Function GetComments(ByVal server As HRServer, ByVal task As ServerTaskInfo, ByVal command As ServerCommandInfo) As List(Of HRServer.Reply)
             Dim key As String = Left(command.Message, 12), type As String = Mid(command.Message, 13, 2)
-            Return server.Records(command, server.Table("RCA_COMMENTS").Where(Function(r) r.StartsWith(key) AndAlso (type.Trim = "" OrElse Mid(r, 15, 2) = type)).ToList())
+            Dim recs As List(Of String) = server.Table("RCA_COMMENTS").Where(Function(r) r.StartsWith(key) AndAlso (type.Trim = "" OrElse Mid(r, 15, 2) = type)).ToList()
+            If type.Trim = "" AndAlso recs.Count > 0 Then
+                Dim lines As List(Of String) = recs.SelectMany(Function(r) Enumerable.Range(0, CInt(Mid(r, 13, 2))).Select(Function(i) Mid(r, HEADER + i * LINE + 1, LINE))).Take(65).ToList()
+                recs = New List(Of String) From {(key & lines.Count.ToString("00") & "  " & Mid(recs(0), 17, 18) & String.Concat(lines)).PadRight(HEADER + 65 * LINE)}
+            End If
+            Return server.Records(command, recs)
         End Function
 
-        ''' <summary>The record replaces the one of its district, SSN and type; with no lines it is removed.</summary>
+        ''' <summary>The record replaces the one of its type (blank type: its lines replace all types, by line type); no lines, no record.</summary>
         Private Function UpdateComments(ByVal server As HRServer, ByVal task As ServerTaskInfo, ByVal command As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim rec As String = command.Message
+            Dim rec As String = command.Message.PadRight(HEADER + 65 * LINE), key As String = Left(rec, 12), type As String = Mid(rec, 15, 2)
             Dim t As List(Of String) = server.Table("RCA_COMMENTS")
-            t.RemoveAll(Function(r) Left(r, 12) = Left(rec, 12) AndAlso Mid(r, 15, 2) = Mid(rec, 15, 2))
-            If Mid(rec, 13, 2) <> "00" Then t.Add(rec)
+            t.RemoveAll(Function(r) Left(r, 12) = key AndAlso (type.Trim = "" OrElse Mid(r, 15, 2) = type))
+            Dim lines = Enumerable.Range(0, CInt(Mid(rec, 13, 2))).Select(Function(i) Mid(rec, HEADER + i * LINE + 1, LINE))
+            For Each g In lines.GroupBy(Function(l) If(type.Trim = "", Left(l, 2), type))
+                t.Add((key & g.Count.ToString("00") & g.Key & Mid(rec, 17, 18) & String.Concat(g)).PadRight(HEADER + 65 * LINE))
+            Next
             server.SaveTable("RCA_COMMENTS")
             Return server.Done(command, "03", "")
         End Function
