@@ -36,15 +36,24 @@ Public Class StartTests
     <Fact>
     Public Sub TreeNodesFollowTheUsersSecurity()
         ProgramHost.OnUI(Sub()
-                             ProgramHost.StartProgram()
-                             Dim all As LinkNode() = EntryPoint._mainForm.LinkNodes
-                             Dim shown = EntryPoint._mainForm.treeMain.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)().Concat({n})).ToList()
-                             For Each n As LinkNode In all.Where(Function(l) l.FormName <> "")
-                                 Assert.Equal(n.SecurityFlag <> "N", shown.Contains(n))
-                             Next
-                             Assert.Equal("R", all.First(Function(n) n.MasterFileID = "MFSCMAP").SecurityFlag)
-                             Assert.Equal("W", all.First(Function(n) n.MasterFileID = "CARTCTL").SecurityFlag)
-                             ProgramHost.CloseProgram()
+                             Dim user As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName
+                             TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName = "HRVIEW"
+                             Try
+                                 ProgramHost.StartProgram()
+                                 Dim all As LinkNode() = EntryPoint._mainForm.LinkNodes
+                                 Dim shown = EntryPoint._mainForm.treeMain.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)().Concat({n})).ToList()
+                                 Dim hidden As LinkNode = all.First(Function(n) n.MasterFileID = "PERSDEV")
+                                 Assert.Equal("N", hidden.SecurityFlag)
+                                 Assert.DoesNotContain(hidden, shown)
+                                 Assert.Equal("R", all.First(Function(n) n.MasterFileID = "MFSCMAP").SecurityFlag)
+                                 ProgramHost.SelectEmployee("123456789")
+                                 Dim ctl As frmCARTCTL = CType(ProgramHost.OpenNode("CARTCTL"), frmCARTCTL)
+                                 Assert.Equal("R", ctl.MyLinkNode.SecurityFlag)
+                                 Assert.False(ctl.tsbSave.Enabled)
+                             Finally
+                                 TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName = user
+                                 ProgramHost.CloseProgram()
+                             End Try
                          End Sub)
     End Sub
 
