@@ -26,6 +26,7 @@ Partial Public Module EntryPoint
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
+    Public _MTransCtl As MTransCtl
 #End Region
 
 #Region "Job history"
@@ -82,6 +83,8 @@ Partial Public Module EntryPoint
         _MySocketProxy = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCB, _HRServer, New ServerTaskInfo("HRE", "HRPPMN", "GENERAL"))
         _SCBJobMenu = New MySocketCallBack
         _SocketProxyJobMenu = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCBJobMenu, _HRServer, New ServerTaskInfo("HRE", "HRJOBS", "GENERAL"))
+        _MTransCtl = New MTransCtl
+        GlobalAPICalls.InitializeRestClientBaseUrl()
         Directory.CreateDirectory(Path.Combine(TELTANORGlobal.TELTANORPathDataQCCUser, "Data"))
 
         LoadLinkSecurity()

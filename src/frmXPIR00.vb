@@ -997,7 +997,7 @@ Public Class frmXPIR00
 
                 grdResults("colRecord", grdResults.RowIndex).Value = returnrec
         End Select
-
+        Return True
     End Function
 
     Private Sub qdateDateFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles qdateDateFrom.KeyDown, qdateDateTo.KeyDown
