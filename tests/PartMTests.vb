@@ -83,20 +83,17 @@ Public Class PartMTests
                              Dim frm As frmXPIR00 = OpenXPIR()
                              Search(frm, #10/1/2026#, #12/31/2026#)
                              ProgramHost.AnswerDialogs(DialogResult.No, DialogResult.No, DialogResult.No)
-Assert.Equal("Update Successful", EditRow(Of frmXPIREditA)(frm, "A", Sub(d) d.qtxtName.Text = "SAMPLE, PATRICIA"))
+                             Assert.Equal("Update Successful", EditRow(Of frmXPIREditA)(frm, "A", Sub(d) d.qtxtName.Text = "SAMPLE, PATRICIA"))
                              Assert.Equal("Update Successful", EditRow(Of frmXPIREditB)(frm, "B", Sub(d) d.qtxtJobClass.Text = "TCH02"))
                              Assert.Equal("Update Successful", EditRow(Of frmXPIREditC)(frm, "C", Sub(d) d.qtxtCurrCode.Text = "ACC2"))
                              Assert.Equal("Update Successful", EditRow(Of frmXPIREditD)(frm, "D", Sub(d) d.qtxtJobStatus.Text = "T"))
-                             For Each shown As List(Of String) In {Lines(frm), Nothing}
-                                 If shown Is Nothing Then
-                                     frm.tsbSearch.PerformClick()
-                                     shown = Lines(frm)
-                                 End If
-                                 Assert.Contains(shown, Function(l) l.StartsWith("A OCT MONTHLY Name:SAMPLE, PATRICIA"))
-                                 Assert.Contains(shown, Function(l) l.Contains(" JC:TCH02 "))
-                                 Assert.Contains(shown, Function(l) l.Contains("Accrual Code: ACC2"))
-                                 Assert.Contains(shown, Function(l) l.StartsWith("D DEC SUPPLEMENTAL JS:T/"))
-                             Next
+                             Dim shown As List(Of String) = Lines(frm)
+                             Assert.Contains(shown, Function(l) l.StartsWith("A OCT MONTHLY Name:SAMPLE, PATRICIA"))
+                             Assert.Contains(shown, Function(l) l.Contains(" JC:TCH02 "))
+                             Assert.Contains(shown, Function(l) l.Contains("Accrual Code: ACC2"))
+                             Assert.Contains(shown, Function(l) l.StartsWith("D DEC SUPPLEMENTAL JS:T/"))
+                             frm.tsbSearch.PerformClick()
+                             Assert.Equal(shown, Lines(frm))
                              Dim stored As String = File.ReadAllText(Path.Combine(StandIn.WebApi.DataFolder, "XPIRB.json"))
                              Assert.Contains("TCH02", stored)
                              Assert.Contains("HRUSER", stored)
