@@ -27,6 +27,7 @@ Partial Public Module EntryPoint
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
     Public __MIVIZA As Boolean
+    Public _MTransCtl As MTransCtl
 #End Region
 
 #Region "Job history"
@@ -83,6 +84,8 @@ Partial Public Module EntryPoint
         _MySocketProxy = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCB, _HRServer, New ServerTaskInfo("HRE", "HRPPMN", "GENERAL"))
         _SCBJobMenu = New MySocketCallBack
         _SocketProxyJobMenu = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCBJobMenu, _HRServer, New ServerTaskInfo("HRE", "HRJOBS", "GENERAL"))
+        _MTransCtl = New MTransCtl
+        GlobalAPICalls.InitializeRestClientBaseUrl()
         Directory.CreateDirectory(Path.Combine(TELTANORGlobal.TELTANORPathDataQCCUser, "Data"))
 
         LoadLinkSecurity()
