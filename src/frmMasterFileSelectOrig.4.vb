@@ -260,7 +260,7 @@ Partial Public Class frmMasterFileSelectOrig
                 End If
 
                 'Dictionary Operation - Adding Retirement Account to the list box.
-                .Items.Add(vsRetAcct)
+                .Items.Add(vsRetAcct & " - " & kvpRetAcct.Value.RetStatDedDescription.TrimEnd)
                 For i = 0 To arrayEntryValue.Length - 1
                     If IsNumeric(arrayEntryValue(i)) Then
                         Integer.TryParse(arrayEntryValue(i), vnRetAcct2)
@@ -268,7 +268,7 @@ Partial Public Class frmMasterFileSelectOrig
                         ' entry "12".
                         If vnRetAcct2 = vnRetAcct Then
                             arrayEntryFound(i) = True
-                            vasRetAccts(i) = vsRetAcct
+                            vasRetAccts(i) = vsRetAcct & " - " & kvpRetAcct.Value.RetStatDedDescription.TrimEnd
                             Exit For
                         End If
                     End If

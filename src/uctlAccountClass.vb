@@ -185,6 +185,10 @@ Public Class uctlAccountClass
         End If
     End Sub
 
+    Private Sub acctAccount_TextChanged(sender As Object, e As EventArgs) Handles acctAccount.TextChanged
+        RaiseEvent AccountTextChanged(Me, acctAccount.Text)
+    End Sub
+
     Private Sub acctAccount_RequestLookUp(sender As Object, e As EventArgs) Handles acctAccount.RequestLookUp
         Dim rc As Integer
 
