@@ -26,6 +26,18 @@ Partial Public Module EntryPoint
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
+    Public _RCA660form As frmRCA660
+    Public _RCA670form As frmRCA670
+    Public _RCA680form As frmRCA680
+    Public _RCA681form As frmRCA681
+    Public _RCA730form As frmRCA730
+    Public _RCA820form As frmRCA820
+    Public _RCA825form As frmRCA825
+    Public __Usersec_RCA640 As New USERSEC_RCADISTRICT("RCA640")
+    Public __Usersec_RCA645 As New USERSEC_RCADISTRICT("RCA645")
+    Public __Usersec_RCA650 As New USERSEC_RCADISTRICT("RCA650")
+    Public __Usersec_RCA660 As New USERSEC_RCADISTRICT("RCA660")
+    Public __Usersec_RCA670 As New USERSEC_RCADISTRICT("RCA670")
 #End Region
 
 #Region "Job history"
