@@ -26,13 +26,23 @@ Partial Public Module EntryPoint
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
+    Public _RCA610form As frmEmployeeCommentList_RCA610
+    Public _RCA620form As frmEmployeeControlList_RCA620
+    Public _RCA630form As frmRCA630
+    Public _RCA640form As frmRCA640
+    Public _RCA650form As frmRCA650
     Public _RCA660form As frmRCA660
     Public _RCA670form As frmRCA670
     Public _RCA680form As frmRCA680
     Public _RCA681form As frmRCA681
+    Public _RCA710form As frmRCA710
+    Public _RCA720form As frmRCA720
     Public _RCA730form As frmRCA730
+    Public _RCA740form As frmRCA740
+    Public _RCA810form As frmRCA810
     Public _RCA820form As frmRCA820
     Public _RCA825form As frmRCA825
+    Public _RCA900form As frmRCA900
     Public __Usersec_RCA640 As New USERSEC_RCADISTRICT("RCA640")
     Public __Usersec_RCA645 As New USERSEC_RCADISTRICT("RCA645")
     Public __Usersec_RCA650 As New USERSEC_RCADISTRICT("RCA650")

@@ -8,7 +8,7 @@ Imports QSSSystem.QSSNetBase.QSSForms
 Imports QSSSystem.QSSNetBase.QSSGlobal
 Imports QSSSystem.QSSNetBase.QSSSocketProxy
 Imports QSSSystem.QSSNetDatabases.OASISDBS
-Imports QSSSystem.GUI.Controls.RequiredFieldsHighlighter
+Imports TELTANORSystem.TELTANORNetBase.RequiredFieldsHighlighter
 
 Public Class frmRCA650
 
@@ -25,7 +25,7 @@ Public Class frmRCA650
     Friend snapshotFile() As String
     Friend snapshotSize As Integer
     Friend retrieveClick As Boolean = False
-    Private _SSManager As QSSNetBase.QSSStatusStripManager
+    Private _SSManager As QSSStatusStripManager
     Friend errorMsg As String
     Public Shared holdJobScript(1) As String
     Dim intJobScriptEntries As Integer

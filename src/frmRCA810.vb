@@ -8,7 +8,7 @@ Imports TELTANORSystem.TELTANORNetBase.TELTANORClass
 Imports TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy
 
 Imports TELTANORSystem.TELTANORNetBase.TELTANORNetWinToolkits
-Imports TELTANORSystem.TELTANORNetBase.TELTANORNetWinToolkits.RequiredFieldsHighlighter
+Imports TELTANORSystem.TELTANORNetBase.RequiredFieldsHighlighter
 
 
 Public Class frmRCA810

@@ -136,17 +136,17 @@ Public Class ucRCA670
         With sbBuffer
             ' The title fills a 30-character field, the same as the text box MaxLength.
             .Append(GetFixedLengthString(_RCA670form.RCA670.qtxtReportName.Text, 30, " ", True))
-            .Append(GetFixedLengthString(Left(_RCA670form.RCA670.qcboSortBy.Text, 1), 1, " ", True))
+            .Append(GetFixedLengthString(Strings.Left(_RCA670form.RCA670.qcboSortBy.Text, 1), 1, " ", True))
             .Append(GetFixedLengthString(qcbDistricts.Text, 2, " ", True))
 
             .Append(FormatNumericTextBox(qtbReportingPeriodFrom))
             .Append(FormatNumericTextBox(qtbReportingPeriodTo))
             ' This relies on an item being selected. The blank first item gives one space, meaning
             ' no filter, so the field stays one character wide.
-            .Append(Left(qcbStatus.Text, 1))
+            .Append(Strings.Left(qcbStatus.Text, 1))
             .Append(BooleanToHPYesNo(qchkEmpNewPage.Checked))
-            .Append(Left(qcbPERSCoverageCode.Text, 1))
-            .Append(Left(qcbPERSWorkSchedule.Text, 1))
+            .Append(Strings.Left(qcbPERSCoverageCode.Text, 1))
+            .Append(Strings.Left(qcbPERSWorkSchedule.Text, 1))
             'txtSSN1, 9, Justify_Left
             If IsNumeric(mskSSN1.Text) Then
                 ' With ExcludePromptAndLiterals, Text holds only the digits. An ID is sent only

@@ -1,0 +1,246 @@
+''' <summary>
+''' The shortest host of an RCA report panel whose own form is missing (frmRCA640, 680, 681, 730), in
+''' the pattern of frmRCA650: the panel at (40,80), Submit (03/01 on the job socket) showing the job
+''' number, View Job Script, Recent Jobs, Clear, Print Screen and Close.
+''' </summary>
+Public MustInherit Class frmRCAHost
+    Inherits System.Windows.Forms.Form
+
+#Region "Class Level Vars"
+    Private Shared _IsSearching As Boolean = False
+    Private Shared _IsProcessing As Boolean = False
+    Public Shared holdJobScript(1) As String
+    Private intJobScriptEntries As Integer
+    Private _MyLinkNode As LinkNode
+    Private _ReportSelection As String = ""
+    Private _ReportMessage As String
+    Private _StatusMessage As String
+    Friend WithEvents tlStrpBttnSubmit As New ToolStripButton("Submit")
+    Friend WithEvents tlStrpBttnClear As New ToolStripButton("Clear")
+    Friend WithEvents tlStrpBttnPrtScreen As New ToolStripButton("Print Screen")
+    Friend WithEvents tlStrpBttnClose As New ToolStripButton("Close")
+    Friend WithEvents FileToolStripMenuItem As New ToolStripMenuItem("File")
+    Friend WithEvents tsmRecentJobs As New ToolStripMenuItem("Recently submitted jobs")
+    Friend WithEvents ViewJobScriptToolStripMenuItem As New ToolStripMenuItem("View Job Script")
+    Friend tsslStatus As New ToolStripStatusLabel
+#End Region
+
+#Region " Class Properties "
+    Public Property MyLinkNode() As LinkNode
+        Get
+            Return _MyLinkNode
+        End Get
+        Set(ByVal Value As LinkNode)
+            _MyLinkNode = Value
+        End Set
+    End Property
+
+    Friend Property ReportSelection() As String
+        Get
+            Return _ReportSelection
+        End Get
+        Set(ByVal Value As String)
+            _ReportSelection = Value.ToUpper
+        End Set
+    End Property
+
+    ''' <summary>The hosted panel (the form's RCAnnn field).</summary>
+    Protected MustOverride ReadOnly Property Panel() As UserControl
+    Protected MustOverride ReadOnly Property Title() As String
+    ''' <summary>The panel's Shared Send: builds the request.</summary>
+    Protected MustOverride Sub Send(ByRef msg As String)
+
+    ''' <summary>The form's criteria check; a refusal shows its message and nothing is sent.</summary>
+    Protected Overridable Function Check() As String
+        Return ""
+    End Function
+
+    ''' <summary>An SSN box may be empty, but a filled one must hold 9 digits.</summary>
+    Protected Shared Function CheckSSNs(ByVal ParamArray boxes() As MaskedTextBox) As String
+        If boxes.Any(Function(b) b.Text <> "" AndAlso b.Text.Length <> 9) Then Return "if an ssn is entered, it must have 9 digits"
+        Return ""
+    End Function
+
+    ''' <summary>The 'To' date may not be earlier than the 'From' date when both are set.</summary>
+    Protected Shared Function CheckDates(ByVal dateFrom As Date, ByVal dateTo As Date) As String
+        If Not isZeroDate(dateFrom) AndAlso Not isZeroDate(dateTo) AndAlso dateTo < dateFrom Then Return "'To' date cannot be earlier than 'From' date."
+        Return ""
+    End Function
+#End Region
+
+    Public Sub New()
+        Dim tls As New ToolStrip(New ToolStripItem() {tlStrpBttnSubmit, tlStrpBttnClear, tlStrpBttnPrtScreen, tlStrpBttnClose})
+        FileToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {tsmRecentJobs, ViewJobScriptToolStripMenuItem})
+        Dim mnu As New MenuStrip
+        mnu.Items.Add(FileToolStripMenuItem)
+        Dim sts As New StatusStrip
+        sts.Items.Add(tsslStatus)
+        Controls.AddRange(New Control() {tls, mnu, sts})
+        MainMenuStrip = mnu
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+
+#Region "Form Functions"
+    Private Sub frmRCAHost_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Panel.Left = 40
+        Panel.Top = 80
+        Controls.Add(Panel)
+        Size = New Size(Panel.Width + 100, Panel.Height + 170)
+        Text = Title
+        RequiredFieldsHighlighter.RegisterForm(Me, CType(CallByName(Panel, "GetRequiredFields", CallType.Method), Control()))
+        If SettingsAutoHighlightRequiredFields Then RequiredFieldsHighlighter.HighlightRequiredFields(Me)
+        EntryPoint.SetJobHistoryMenuState(tsmRecentJobs)
+        WindowMenu_Add(Me, Description(), False)
+    End Sub
+
+    Private Sub frmRCAHost_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        WindowMenu_Add(Me, "", True)
+    End Sub
+
+    Private Function Description() As String
+        If _MyLinkNode Is Nothing Then Return Title
+        Return Trim(_MyLinkNode.Description)
+    End Function
+
+    Friend Sub DisplayMsg(ByVal msg As String)
+        tsslStatus.Text = msg
+    End Sub
+#End Region
+
+#Region "Submit"
+    Private Sub tlStrpBttnSubmit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlStrpBttnSubmit.Click
+        Submit()
+    End Sub
+
+    ''' <summary>Sends the request and waits for the job number and script, as frmRCA650 does.</summary>
+    Private Sub Submit()
+        Dim strSubmit As String = ""
+        Dim StartTime As Date
+        Dim refusal As String = Check()
+        If refusal <> "" Then
+            DisplayMsg(refusal)
+            Exit Sub
+        End If
+        intJobScriptEntries = 0
+        ReDim holdJobScript(1)
+        DisplayMsg("")
+        Send(strSubmit)
+
+        EntryPoint._SCBJobMenu._MyLocalName = "_SCBJobMenu"
+        EntryPoint._SCBJobMenu._MyConsumerFormName = Me.Name
+        EntryPoint._SCBJobMenu.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
+        EntryPoint._SCBJobMenu.ResetRecords()
+        _IsSearching = True
+        _ReportMessage = ""
+        _StatusMessage = ""
+        EntryPoint.__LastJobTime = Now
+        EntryPoint.__LastLinkNodeText = Description()
+        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
+        AddHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
+        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
+        AddHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
+
+        DisplayMsg("Sending Request ...")
+        EntryPoint._SocketProxyJobMenu.SendCommand(New ServerCommandInfo(EntryPoint._SocketProxyJobMenu.TaskInfo, "03", "01", "00", "Y", strSubmit))
+        StartTime = Now
+        Do While _IsSearching
+            Application.DoEvents()
+            If (Now - StartTime).TotalSeconds >= 120 Then
+                HandleTimeout(Nothing)
+                DisplayMsg("Request timed out after 2 minutes.  Request cancelled.")
+            End If
+        Loop
+        Do While _IsProcessing
+            Application.DoEvents()
+        Loop
+
+        If _ReportMessage <> "" Then
+            DisplayMsg(_StatusMessage)
+            MsgBox(_ReportMessage, If(_ReportMessage.StartsWith("Error"), MsgBoxStyle.Critical, MsgBoxStyle.Information), "Launch Job")
+        End If
+        EntryPoint.CheckJobComplete()
+        EntryPoint.SetJobHistoryMenuState(tsmRecentJobs)
+        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
+        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
+    End Sub
+
+    Private Sub HandleTimeout(ByVal sender As Object)
+        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
+        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
+        _IsSearching = False
+        _IsProcessing = False
+    End Sub
+
+    ''' <summary>
+    ''' 01/01 02-03 launch error; 03/00 the job number (first 10 characters; blank is an error);
+    ''' 03/01 the job script: 01 start, 02 a chunk of 72 (MPE) or 128 character lines, else the end.
+    ''' </summary>
+    Protected Friend Sub ProcessReport(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
+        _IsProcessing = True
+        _IsSearching = False
+        Select Case MH.strCmd & MH.strOption
+            Case "0101"
+                If MH.strStatus = "02" OrElse MH.strStatus = "03" Then
+                    _StatusMessage = "Error launching Job! (code:" & MH.strCmd & MH.strOption & MH.strStatus & ")"
+                    _ReportMessage = _StatusMessage
+                    HandleTimeout(Nothing)
+                End If
+            Case "0300"
+                If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
+                    _StatusMessage = "Error launching Job!"
+                    _ReportMessage = _StatusMessage
+                    HandleTimeout(Nothing)
+                Else
+                    EntryPoint.__LastJobNumber = Strings.Left(strInfo, 10).Trim
+                    _StatusMessage = "Last Job " & EntryPoint.__LastJobNumber
+                    _ReportMessage = "Job launched: " & EntryPoint.__LastJobNumber
+                End If
+                EntryPoint.booServerResponse = True
+            Case "0301"
+                Select Case MH.strStatus
+                    Case "01"
+                    Case "02"
+                        Dim intLineLength As Integer = If(CType(sender, TELTANORSocketProxy).ServerDataType = "MPE", 72, 128)
+                        For i As Integer = 0 To strInfo.Length - 1 Step intLineLength
+                            ReDim Preserve holdJobScript(intJobScriptEntries)
+                            holdJobScript(intJobScriptEntries) = " " & Mid(strInfo, i + 1, intLineLength).Trim & Environment.NewLine
+                            intJobScriptEntries += 1
+                        Next
+                    Case Else
+                        HandleTimeout(Nothing)
+                End Select
+        End Select
+    End Sub
+#End Region
+
+#Region "Tool Bar Functions"
+    Private Sub tlStrpBttnClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlStrpBttnClear.Click
+        CallByName(Panel, "ClearField", CallType.Method)
+    End Sub
+
+    Private Sub tlStrpBttnPrtScreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlStrpBttnPrtScreen.Click
+        TELTANORFormPrinter.PrintForm(Me, True, True)
+    End Sub
+
+    Private Sub tlStrpBttnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tlStrpBttnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ViewJobScriptToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewJobScriptToolStripMenuItem.Click
+        With EntryPoint.JobScriptForm
+            .RichText = Join(holdJobScript, "")
+            .Show()
+        End With
+    End Sub
+
+    Private Sub FileToolStripMenuItem_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles FileToolStripMenuItem.DropDownOpening
+        EntryPoint.SetJobHistoryMenuState(tsmRecentJobs)
+    End Sub
+
+    Private Sub tsmRecentJobs_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmRecentJobs.Click
+        frmRecentJobs.UpdateGrid()
+        frmRecentJobs.Show()
+    End Sub
+#End Region
+
+End Class
