@@ -544,7 +544,7 @@ Partial Module modGlobal
     ''' <summary>Dynamically sets the dropped width of a combo box per the width of its longest item.</summary>
     ''' <param name="qdd" >QSSComboBox|input|QSSComboBox whose width is to be set.</param>
     ''' <param name="WidenControl" >Boolean|input|Indicates whether to set the width of the control itself to the width of the measured longest item if it's wider than the control's current width.</param>
-    Friend Sub SetDroppedWidth(qdd As Controls.QSSComboBox, Optional WidenControl As Boolean = False)
+    Friend Sub SetDroppedWidth(qdd As TELTANORSystem.GUI.Controls.TELTANORComboBox, Optional WidenControl As Boolean = False)
 
         Try
             If qdd.IsDisposed Then Exit Sub
@@ -577,7 +577,7 @@ Partial Module modGlobal
     ''' <param name="ColumnName" >String|input|DataSource column name.</param>
     ''' <param name="ColumnIndex" >Integer|input|DataSource column ordinal position (used when ColumnName is not specified.</param>
     ''' <param name="WidenControl" >Boolean|input|Indicates whether to set the width of the control itself to the width of the measured longest item if it's wider than the control's current width.</param>
-    Friend Sub SetDroppedWidth(qdd As Controls.QSSComboBox, ColumnName As String, Optional ColumnIndex As Integer = 0, Optional WidenControl As Boolean = False)
+    Friend Sub SetDroppedWidth(qdd As TELTANORSystem.GUI.Controls.TELTANORComboBox, ColumnName As String, Optional ColumnIndex As Integer = 0, Optional WidenControl As Boolean = False)
 
         Try
 
@@ -772,7 +772,7 @@ Partial Module modGlobal
 
     End Function
 
-    Public Function FormatNumericTextBox(ByVal qtb As Controls.QSSTextBox) As String
+    Public Function FormatNumericTextBox(ByVal qtb As TELTANORSystem.GUI.Controls.TELTANORTextBox) As String
         Dim maxlen As Integer
         maxlen = qtb.MaxLength
         Dim txt As String

@@ -27,9 +27,9 @@ Partial Class ucRCA810
         Me.qlReportTitle = New TELTANORSystem.GUI.Controls.TELTANORLabel
         Me.qtbReportTitle = New TELTANORSystem.GUI.Controls.TELTANORTextBox
         Me.qlSortOption = New TELTANORSystem.GUI.Controls.TELTANORLabel
-        Me.qcbSortOption = New QSSSystem.GUI.Controls.QSSComboBox
+        Me.qcbSortOption = New TELTANORSystem.GUI.Controls.TELTANORComboBox
         Me.qlComments = New TELTANORSystem.GUI.Controls.TELTANORLabel
-        Me.qcbComments = New QSSSystem.GUI.Controls.QSSComboBox
+        Me.qcbComments = New TELTANORSystem.GUI.Controls.TELTANORComboBox
         Me.qlOptSelCriteria = New TELTANORSystem.GUI.Controls.TELTANORLabel
         Me.qlErrorCodes = New TELTANORSystem.GUI.Controls.TELTANORLabel
         Me.qtbErrorCodes1 = New TELTANORSystem.GUI.Controls.TELTANORTextBox
@@ -584,9 +584,9 @@ Partial Class ucRCA810
     Friend WithEvents qlReportTitle As TELTANORSystem.GUI.Controls.TELTANORLabel
     Friend WithEvents qtbReportTitle As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents qlSortOption As TELTANORSystem.GUI.Controls.TELTANORLabel
-    Friend WithEvents qcbSortOption As QSSSystem.GUI.Controls.QSSComboBox
+    Friend WithEvents qcbSortOption As TELTANORSystem.GUI.Controls.TELTANORComboBox
     Friend WithEvents qlComments As TELTANORSystem.GUI.Controls.TELTANORLabel
-    Friend WithEvents qcbComments As QSSSystem.GUI.Controls.QSSComboBox
+    Friend WithEvents qcbComments As TELTANORSystem.GUI.Controls.TELTANORComboBox
     Friend WithEvents qlOptSelCriteria As TELTANORSystem.GUI.Controls.TELTANORLabel
     Friend WithEvents qlErrorCodes As TELTANORSystem.GUI.Controls.TELTANORLabel
     Friend WithEvents qtbErrorCodes1 As TELTANORSystem.GUI.Controls.TELTANORTextBox
