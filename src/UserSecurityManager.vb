@@ -343,6 +343,27 @@ Public Module UserSecurityManager
     End Class
 
     ''' <summary>
+    ''' The access a user security flag grants to data.
+    ''' </summary>
+    Public Class UserSec
+        Public Enum DataAccess
+            None = 0
+            Full = 1
+        End Enum
+    End Class
+
+    ''' <summary>
+    ''' Record RTSMAF, byte 1 "Y": the report may be run for any district; else only the login district.
+    ''' </summary>
+    Public Class USERSEC_RTSMAF
+        Public Shared ReadOnly Property DistrictAccess() As UserSec.DataAccess
+            Get
+                Return CType(GetFlagIndex("RTSMAF", 1, "Y"), UserSec.DataAccess)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>
     ''' Record PRSTRS: entry rule of four STRS detail fields (R required, D disallowed, else
     ''' allowed): 1 time base, 2 service type, 3 expected pay, 4 earnings type.
     ''' </summary>

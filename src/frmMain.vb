@@ -56,6 +56,12 @@ Public Class frmMain
     ''' </summary>
     Public Function OpenLinkNode(ByVal ln As LinkNode) As Form
         If ln.FormName = "" Then Return Nothing
+        If ln.OpenKind = "report" Then
+            My.Forms.frmReport.MyLinkNode = ln
+            My.Forms.frmReport.ReportSelection = ln.MasterFileID
+            My.Forms.frmReport.Show()
+            Return My.Forms.frmReport
+        End If
         Dim t As Type = GetType(frmMain).Assembly.GetType("SolteZa." & ln.FormName)
         If t Is Nothing Then
             DisplayStatus(ln.Text & " is not in this build.")

@@ -111,7 +111,7 @@ Public Class ucPCL100
         Return requiredFields
 
     End Function
-    Private Sub TextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles qtxtReportName.Enter, qtxtRefFrom.Enter, qtxtRefTo.Enter, qtxtPayFrom.Enter, qtxtPayTo.Enter
         Dim obj As TELTANORSystem.GUI.Controls.TELTANORTextBox
         obj = TryCast(sender, TELTANORSystem.GUI.Controls.TELTANORTextBox)
         If Not obj Is Nothing Then

@@ -201,6 +201,10 @@ Public Class ucRCA645
         Return sb.ToString
     End Function
 
+    Private Sub UcRetAC1_GetRetSysCodes(ByRef RetSysCodes As String) Handles UcRetAC1.GetRetSysCodes
+        RetSysCodes = UcRetSys1.GetValuesAsString
+    End Sub
+
     Public Sub ClearField()
 
         qtxtReportName.Clear()

@@ -58,10 +58,10 @@ Public Class ucRCA910
         ClearField()
         SetupPresetDate()
     End Sub
-    Private Sub qtxtYear_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub qtxtYear_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles qtxtYear.Enter
         qtxtYear.SelectAll()
     End Sub
-    Private Sub qtxtYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub qtxtYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles qtxtYear.KeyDown
         If e.KeyCode = Keys.Tab OrElse _
             e.KeyCode = Keys.Back OrElse e.KeyCode = Keys.Delete OrElse _
             e.KeyCode = Keys.Enter OrElse e.Control OrElse e.Alt Then
@@ -80,7 +80,7 @@ Public Class ucRCA910
             e.SuppressKeyPress = Not modGlobal.IsNumberKey(e.KeyCode)
         End If
     End Sub
-    Private Sub qtxtYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub qtxtYear_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles qtxtYear.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
