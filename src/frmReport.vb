@@ -33,7 +33,7 @@ Public Class frmReport
     Private _IsProcessing As Boolean
     Private _ReportMessage As String = ""
     Private _JobScript As New List(Of String)
-    Private _Status As New ToolStripStatusLabel
+    Friend tsslStatus As New ToolStripStatusLabel
     Friend WithEvents tsbSubmit, tsbClear, tsbPrint, tsbJobScript, tsbClose As ToolStripButton
     Friend WithEvents tsmRecentJobs As ToolStripMenuItem
 
@@ -62,7 +62,7 @@ Public Class frmReport
         Dim ts As New ToolStrip
         ts.Items.AddRange(New ToolStripItem() {tsbSubmit, tsbClear, tsbPrint, tsmRecentJobs, tsbJobScript, tsbClose})
         Dim ss As New StatusStrip
-        ss.Items.Add(_Status)
+        ss.Items.Add(tsslStatus)
         Controls.Add(ts)
         Controls.Add(ss)
         Name = "frmReport"
@@ -87,7 +87,7 @@ Public Class frmReport
     End Property
 
     Friend Sub DisplayStatus(ByVal message As String)
-        _Status.Text = message
+        tsslStatus.Text = message
     End Sub
 
     ''' <summary>
