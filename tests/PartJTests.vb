@@ -12,6 +12,7 @@ Public Class PartJTests
         Dim request As String = ""
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
+                             EntryPoint._JobHistory.Clear()
                              Dim frm As frmReport = CType(ProgramHost.OpenNode(node), frmReport)
                              Application.DoEvents()
                              frm.tsbClear.PerformClick()
