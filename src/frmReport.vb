@@ -79,6 +79,7 @@ Public Class frmReport
             If _Panel IsNot Nothing Then Controls.Remove(_Panel)
             Dim field As String = UCase(If(_ReportSelection = "rutsubp", "rutsub", _ReportSelection))
             _Panel = CType(GetType(frmReport).GetField(field, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Me), UserControl)
+            RUTSUB.qcmbFileOption.Visible = _ReportSelection <> "rutsubp"
             _Panel.Location = New Point(40, 50)
             Controls.Add(_Panel)
             ClientSize = New Size(_Panel.Right + 40, _Panel.Bottom + 40)

@@ -1,6 +1,6 @@
 Imports SolteZa
 
-''' <summary>Part K: the code pickers on the report panels open frmMasterFileSelectOrig and return its codes.</summary>
+''' <summary>Part K: the code pickers on the report panels open frmMasterFileSelectOrig and return its codes; the numbered grid.</summary>
 Public Class PickerTests
 
     ''' <summary>Clicks the picker button and runs act on the code picker (modal) it opens; a failure in act closes it.</summary>
@@ -99,6 +99,25 @@ Public Class PickerTests
                                              End Sub)
                              Assert.Equal("GNSV", Strings.Left(ct.GetValuesAsString(), 4))
                              ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NumberedGridWidensItsRowHeadersForTheRowNumbers()
+        ProgramHost.OnUI(Sub()
+                             Using frm As New Form, grid As New uctlTELTANORNetGridNumbered
+                                 grid.Dock = DockStyle.Fill
+                                 grid.ColumnCount = 1
+                                 grid.RowHeadersWidth = 4
+                                 frm.Controls.Add(grid)
+                                 frm.Show()
+                                 grid.Rows.Add(120)
+                                 grid.Refresh()
+                                 Application.DoEvents()
+                                 Using g As System.Drawing.Graphics = grid.CreateGraphics()
+                                     Assert.True(grid.RowHeadersWidth >= CInt(g.MeasureString("001", grid.Font).Width + 20))
+                                 End Using
+                             End Using
                          End Sub)
     End Sub
 
