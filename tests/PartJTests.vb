@@ -84,15 +84,15 @@ Public Class PartJTests
     Public Sub RCA645SubmitsTheRetSystemsAndAccountsPicked()
         Dim req As String = SubmitReport("RCA645", "", Sub(f)
                                                            PickerTests.Pick(f.RCA645.UcRetSys1.btnRetSysSelections, Sub(p)
-                                                                                           PickerTests.Add(p, "02")
-                                                                                           p.tlStrpBttnReturn.PerformClick()
-                                                                                       End Sub)
+                                                               PickerTests.Add(p, "02")
+                                                               p.tlStrpBttnReturn.PerformClick()
+                                                           End Sub)
                                                            Dim listed As Integer = 0
                                                            PickerTests.Pick(f.RCA645.UcRetAC1.btnRetACSelections, Sub(p)
-                                                                                           listed = p.qlstBxFrom.Items.Count
-                                                                                           PickerTests.Add(p, "11")
-                                                                                           p.tlStrpBttnReturn.PerformClick()
-                                                                                       End Sub)
+                                                               listed = p.qlstBxFrom.Items.Count
+                                                               PickerTests.Add(p, "11")
+                                                               p.tlStrpBttnReturn.PerformClick()
+                                                           End Sub)
                                                            Assert.Equal(2, listed)
                                                        End Sub)
         Assert.Equal("RCA645ST" & LOGON & "0139" & Space(30) & "1000N000" & "02" & Space(8) & "11" & Space(18 + 45 + 26), req)
