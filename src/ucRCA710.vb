@@ -162,7 +162,7 @@ Partial Public Class ucRCA710
 
 #Region " Events "
 
-    Private Sub NumericKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumericKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles mskSSN1.KeyPress, mskSSN2.KeyPress, mskSSN3.KeyPress, mskSSN4.KeyPress, mskSSN5.KeyPress
         ' Only the digits 0 to 9, character codes 48 to 57, are accepted. Backspace, code 8, is
         ' let through afterwards so editing still works.
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then

@@ -118,7 +118,7 @@ Public Class ucRCA720
 
   End Function
 
-  Private Sub NumericKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub NumericKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles mskSSN1.KeyPress, mskSSN2.KeyPress, mskSSN3.KeyPress, mskSSN4.KeyPress, mskSSN5.KeyPress
     If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
       e.Handled = True
     End If

@@ -137,7 +137,7 @@ Public Class ucRCA740
         Return x
     End Function
 
-    Private Sub TextBox_Enter(sender As Object, e As System.EventArgs)
+    Private Sub TextBox_Enter(sender As Object, e As System.EventArgs) Handles qtbOldFY.Enter, qtbNewFY.Enter
         Dim tb As TELTANORTextBox
         tb = TryCast(sender, TELTANORTextBox)
         If tb IsNot Nothing Then

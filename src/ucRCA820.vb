@@ -68,7 +68,7 @@ Public Class ucRCA820
     End Function
 
 
-    Private Sub NumericKeyPressCheck(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumericKeyPressCheck(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles qtxtYear.KeyPress
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
         End If

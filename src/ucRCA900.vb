@@ -90,7 +90,7 @@ Public Class ucRCA900
         Return sb.ToString
     End Function
 
-    Private Sub NumericKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumericKeyPressCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles qtbStartingPayrollsBefore.KeyPress, qtbEndingPayrollsAfter.KeyPress
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
             e.Handled = True
         End If
@@ -144,7 +144,7 @@ Public Class ucRCA900
         End If
     End Sub
 
-    Private Sub NumericTELTANORTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub NumericTELTANORTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles qtbStartingPayrollsBefore.Validating, qtbEndingPayrollsAfter.Validating
 
         Dim tb As TELTANORTextBox = TryCast(sender, TELTANORTextBox)
         If Not tb Is Nothing Then
