@@ -87,7 +87,7 @@ Public MustInherit Class frmRCAHost
         Controls.Add(Panel)
         Size = New Size(Panel.Width + 100, Panel.Height + 170)
         Text = Title
-        RequiredFieldsHighlighter.RegisterForm(Me, CType(CallByName(Panel, "GetRequiredFields", CallType.Method), Control()))
+        RequiredFieldsHighlighter.RegisterForm(Me, CType(Panel.GetType().GetMethod("GetRequiredFields", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Panel, Nothing), Control()))
         If SettingsAutoHighlightRequiredFields Then RequiredFieldsHighlighter.HighlightRequiredFields(Me)
         EntryPoint.SetJobHistoryMenuState(tsmRecentJobs)
         WindowMenu_Add(Me, Description(), False)

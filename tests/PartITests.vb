@@ -5,10 +5,11 @@ Imports SolteZa
 Public Class PartITests
 
 #Region "Helpers"
-    ''' <summary>Starts the program, opens the node and runs body on its form.</summary>
+    ''' <summary>Starts the program with no jobs in its history, opens the node and runs body on its form.</summary>
     Private Shared Sub WithReport(Of T As Form)(ByVal id As String, ByVal body As Action(Of T))
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
+                             EntryPoint._JobHistory.Clear()
                              Try
                                  body(CType(ProgramHost.OpenNode(id), T))
                              Finally
@@ -75,5 +76,208 @@ Public Class PartITests
                                                                    f.RCA620.qdpRetTo.DateOnScreen = #4/1/2026#
                                                                    AssertSubmitted(f, "RCA620ST", "03012026")
                                                                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA630_MissingFromControlRefusesWithoutSort()
+        WithReport(Of frmRCA630)("RCA630", Sub(f)
+                                               f.RCA630.qcboSortBy.SelectedIndex = -1
+                                               AssertRefused(f, "You must select the Sort Option.")
+                                               f.RCA630.qcboSortBy.SelectedIndex = 1
+                                               f.RCA630.qtxtReportName.Text = "MISSING"
+                                               AssertSubmitted(f, "RCA630ST", "MISSING")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA640_HostSubmitsThresholdsAndRefusesAShortSSN()
+        WithReport(Of frmRCA640)("RCA640", Sub(f)
+                                               f.RCA640.mskSSN2.Text = "98765"
+                                               AssertRefused(f, "must have 9 digits")
+                                               f.RCA640.mskSSN2.Text = "987654321"
+                                               f.RCA640.qtbDays.Text = "20"
+                                               AssertSubmitted(f, "RCA640ST", "00000020", "987654321")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA650_SubstituteListPresetClearAndPrint()
+        WithReport(Of frmRCA650)("RCA650", Sub(f)
+                                               f.RCA650.qtxtReportName.Text = "SUBS"
+                                               f.RCA650.mskSSN1.Text = "123456789"
+                                               Click(f, "tlStrpBttnSave")
+                                               Click(f, "tlStrpBttnClear")
+                                               Assert.Equal("", f.RCA650.qtxtReportName.Text & f.RCA650.mskSSN1.Text)
+                                               Click(f, "tlStrpBttnRetrieve")
+                                               Assert.Equal("SUBS123456789", f.RCA650.qtxtReportName.Text & f.RCA650.mskSSN1.Text)
+                                               Dim printed As Integer = PrintFiles("frmRCA650")
+                                               Click(f, "tlStrpBttnPrtScreen")
+                                               Assert.Equal(printed + 1, PrintFiles("frmRCA650"))
+                                               f.RCA650.qcboSortBy.SelectedIndex = -1
+                                               AssertRefused(f, "You must select the Sort Option.")
+                                               f.RCA650.qcboSortBy.SelectedIndex = 0
+                                               AssertSubmitted(f, "RCA650ST", "SUBS", "123456789")
+                                           End Sub)
+    End Sub
+
+    Private Shared Function PrintFiles(ByVal name As String) As Integer
+        Dim folder As String = Path.Combine(Environment.CurrentDirectory, "Print")
+        Return If(Directory.Exists(folder), Directory.GetFiles(folder, name & "_*").Length, 0)
+    End Function
+
+    <Fact>
+    Public Sub RCA660_STRSHistoryRefusesToBeforeFrom()
+        WithReport(Of frmRCA660)("RCA660", Sub(f)
+                                               f.RCA660.qtbReportingPeriodFrom.Text = "2605"
+                                               f.RCA660.qtbReportingPeriodTo.Text = "2603"
+                                               AssertRefused(f, "Reporting Period To must not be earlier than From.")
+                                               f.RCA660.qtbReportingPeriodTo.Text = "2613"
+                                               AssertSubmitted(f, "RCA660ST", "2605", "2613")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA670_PERSHistoryRefusesMonth13()
+        WithReport(Of frmRCA670)("RCA670", Sub(f)
+                                               f.RCA670.qtbReportingPeriodFrom.Text = "2613"
+                                               f.RCA670.qtbReportingPeriodTo.Text = "2612"
+                                               AssertRefused(f, "Reporting Period From month should be 1 to 12.")
+                                               f.RCA670.qtbReportingPeriodFrom.Text = "2601"
+                                               AssertSubmitted(f, "RCA670ST", "26012612")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA680_HostRefusesReportedToBeforeFrom()
+        WithReport(Of frmRCA680)("RCA680", Sub(f)
+                                               f.RCA680.qdpReportedDateFrom.DateOnScreen = #5/1/2026#
+                                               f.RCA680.qdpReportedDateTo.DateOnScreen = #4/1/2026#
+                                               AssertRefused(f, "'To' date cannot be earlier")
+                                               f.RCA680.qdpReportedDateTo.DateOnScreen = #5/31/2026#
+                                               f.RCA680.qtbTRCode1.Text = "41"
+                                               AssertSubmitted(f, "RCA680ST", "05012026", "05312026")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA681_HostNeedsTheBatch()
+        WithReport(Of frmRCA681)("RCA681", Sub(f)
+                                               AssertRefused(f, "You must enter the Batch #.")
+                                               f.RCA681.qtbBatchNo.Text = "7"
+                                               AssertSubmitted(f, "RCA681ST", "00037  ")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA710_InitAccumulatorsRefusesFromAfterTo()
+        WithReport(Of frmRCA710)("RCA710", Sub(f)
+                                               f.RCA710.qdpFromDatePaid.DateOnScreen = #7/1/2026#
+                                               f.RCA710.qdpToDatePaid.DateOnScreen = #6/30/2026#
+                                               AssertRefused(f, "'From' date must not be later than 'To' date")
+                                               f.RCA710.qdpToDatePaid.DateOnScreen = #6/30/2027#
+                                               AssertSubmitted(f, "RCA710ST", "07012026")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA720_ConvertMastersSubmits()
+        WithReport(Of frmRCA720)("RCA720", Sub(f)
+                                               f.RCA720.mskSSN1.Text = "987654321"
+                                               AssertSubmitted(f, "RCA720ST", "987654321")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA730_HostNeedsTheDateRange()
+        WithReport(Of frmRCA730)("RCA730", Sub(f)
+                                               AssertRefused(f, "You must enter the date range.")
+                                               f.RCA730.qdpRangeFrom.DateOnScreen = #1/1/2025#
+                                               f.RCA730.qdpRangeTo.DateOnScreen = #12/31/2025#
+                                               AssertSubmitted(f, "RCA730ST", "0018" & "01012025  12312025")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA740_RolloverNeedsTheFiscalYears()
+        WithReport(Of frmRCA740)("RCA740", Sub(f)
+                                               AssertRefused(f, "Old Fiscal year is required")
+                                               f.RCA740.qtbOldFY.Text = "26"
+                                               f.RCA740.qtbNewFY.Text = "27"
+                                               AssertSubmitted(f, "RCA740ST", "2627")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA810_ExceptionReportNeedsBothDates()
+        WithReport(Of frmRCA810)("RCA810", Sub(f)
+                                               f.RCA810.qdpCommentDateFrom.DateOnScreen = #1/1/2026#
+                                               AssertRefused(f, "If one date is entered, so should the other.")
+                                               f.RCA810.qdpCommentDateTo.DateOnScreen = #1/31/2026#
+                                               AssertSubmitted(f, "RCA810ST", "01012026")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA820_STRSTapeLoadNeedsTheYear()
+        WithReport(Of frmRCA820)("RCA820", Sub(f)
+                                               f.RCA820.qtxtYear.Text = ""
+                                               AssertRefused(f, "A year is required")
+                                               f.RCA820.qtxtYear.Text = "26"
+                                               AssertSubmitted(f, "RCA820ST", "0126")
+                                               Assert.Equal("2026", f.RCA820.qtxtYear.Text)
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA825_PERSTapeLoadRefusesMonth97()
+        WithReport(Of frmRCA825)("RCA825", Sub(f)
+                                               f.RCA825.qtbYear.Text = "2026"
+                                               f.RCA825.qtbMonth.Text = "97"
+                                               AssertRefused(f, "Enter a month between 01 and 96")
+                                               f.RCA825.qtbMonth.Text = "13"
+                                               AssertSubmitted(f, "RCA825ST", "202613")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA900_CreateControlRecordsRefusesADuplicateCode()
+        WithReport(Of frmRCA900)("RCA900", Sub(f)
+                                               f.RCA900.ucRetSys1.qtbRetSys1.Text = "1"
+                                               f.RCA900.ucRetSys1.qtbRetSys2.Text = "1"
+                                               AssertRefused(f, "duplicate entry")
+                                               f.RCA900.ucRetSys1.qtbRetSys2.Text = "2"
+                                               AssertSubmitted(f, "RCA900ST", "0102")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA340_CalPERSXmlForAClosedPeriod()
+        WithReport(Of frmRCA340)("RCA340", Sub(f)
+                                               ChoosePeriod(f, "2025", 5)
+                                               Assert.Equal("Reporting Period Status: Closed", f.lblStatus.Text)
+                                               f.qcboReportType.SelectedIndex = 0
+                                               AssertSubmitted(f, "RCA340ST", "0038" & "12506")
+                                               f.qcboReportType.SelectedIndex = 1
+                                               AssertSubmitted(f, "RCA340ST", "0038" & "22506NN")
+                                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RCA340_AnOpenPeriodCannotBeSubmitted()
+        WithReport(Of frmRCA340)("RCA340", Sub(f)
+                                               ChoosePeriod(f, "2025", 6)
+                                               Assert.Equal("Reporting Period Status: Open", f.lblStatus.Text)
+                                               Assert.False(f.tsbSubmit.Enabled)
+                                           End Sub)
+    End Sub
+
+    ''' <summary>Enters the year and month as a user does and waits for the period's status.</summary>
+    Private Shared Sub ChoosePeriod(ByVal f As frmRCA340, ByVal year As String, ByVal monthIndex As Integer)
+        f.qtxtYear.Text = year
+        f.qcboMonth.SelectedIndex = monthIndex
+        Dim until As Date = Now.AddSeconds(10)
+        Do While Not f.lblStatus.Text.StartsWith("Reporting Period Status: ") AndAlso Now < until
+            Application.DoEvents()
+        Loop
     End Sub
 End Class
