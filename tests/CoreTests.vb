@@ -79,6 +79,32 @@ Public Class CoreTests
                          End Sub)
     End Sub
 
+    <Fact>
+    Public Sub StatusAndServerCallLogsAreKeptAndDeletedFromTheMenu()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             With EntryPoint._mainForm
+                                 .mnuStatusLogging.PerformClick()
+                                 .mnuCallLogging.PerformClick()
+                                 ProgramHost.SelectEmployee("123456789")
+                                 CType(ProgramHost.OpenNode("CARTPI"), frmCARTPI).DisplayStatus("PERS ID checked")
+                                 Dim task As New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo("HRE", "HRPPMN", "GENERAL")
+                                 SendCommand("CoreTests", EntryPoint._MySocketProxy, task, New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(task, "12", "24", "00", "N", "26"))
+                                 .UpdateStatusLogMenu()
+                                 Assert.True(.mnuDeleteStatusLog.Enabled AndAlso .mnuDeleteCallLog.Enabled)
+                                 Assert.Contains("PERS ID checked", File.ReadAllText(STATUSLogPath()))
+                                 Assert.Contains("HRE.HRPPMN.GENERAL.12.24", File.ReadAllText(CallLogPath()))
+                                 .mnuStatusLogging.PerformClick()
+                                 .mnuCallLogging.PerformClick()
+                                 .mnuDeleteStatusLog.PerformClick()
+                                 .mnuDeleteCallLog.PerformClick()
+                                 Assert.False(File.Exists(STATUSLogPath()) OrElse File.Exists(CallLogPath()))
+                                 Assert.False(.mnuViewStatusLog.Enabled OrElse .mnuViewCallLog.Enabled)
+                             End With
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
     Private Shared Sub SendKeysTo(ByVal frm As Form, ByVal key As Keys)
         Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         m.Invoke(frm, {New KeyEventArgs(key)})
