@@ -26,6 +26,8 @@ Partial Public Module EntryPoint
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
+    Public _LoadSTRSorPERS As New LoadSTRSorPERS
+    Public _PrelistFinalSTRSorPERS As New PrelistFinalSTRSorPERS
 #End Region
 
 #Region "Job history"

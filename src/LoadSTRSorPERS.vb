@@ -320,6 +320,9 @@ Partial Public Class LoadSTRSorPERS
                 MsgBox("Error launching job")
             Else
                 ' On success strInfo carries the job number.
+                __LastJobNumber = Trim(strInfo)
+                __LastStreamFile = Split(_CheckPayrollFileParms.StreamFile, ".!")(0)
+                booServerResponse = True
                 MsgBox("Job Number:" & strInfo)
                 JobScriptForm.RichText = ""
                 ' Allows L+2 characters per line for the CR/LF that AppendLine adds. For

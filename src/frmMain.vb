@@ -51,7 +51,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Opens the screen of a node the way its code expects: MyLinkNode is set before anything reads
-    ''' its SecurityFlag; an RCA report form is also the EntryPoint field _RCAnnnform and loads its
+    ''' its SecurityFlag; an OpenKind "Property=Value" sets that property (LaunchType); an RCA
+    ''' report form is also the EntryPoint field _RCAnnnform and loads its
     ''' selection. Returns the form, or Nothing when the screen is not in this build.
     ''' </summary>
     Public Function OpenLinkNode(ByVal ln As LinkNode) As Form
@@ -63,6 +64,7 @@ Public Class frmMain
         End If
         Dim frm As Form = CType(Activator.CreateInstance(t), Form)
         SetMember(frm, "MyLinkNode", ln)
+        If ln.OpenKind.Contains("=") Then SetMember(frm, ln.OpenKind.Split("="c)(0), ln.OpenKind.Split("="c)(1))
         If ln.OpenKind = "rca" Then
             Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
             If f IsNot Nothing Then f.SetValue(Nothing, frm)
@@ -75,6 +77,7 @@ Public Class frmMain
     Private Shared Sub SetMember(ByVal target As Object, ByVal name As String, ByVal value As Object)
         Dim p As PropertyInfo = target.GetType().GetProperty(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
         If p Is Nothing Then p = target.GetType().GetProperty(name)
+        If p IsNot Nothing AndAlso p.PropertyType.IsEnum Then value = [Enum].Parse(p.PropertyType, CStr(value))
         If p IsNot Nothing AndAlso p.CanWrite Then p.SetValue(target, value, Nothing)
     End Sub
 #End Region

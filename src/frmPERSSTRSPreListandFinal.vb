@@ -369,7 +369,7 @@ End Sub
                                                                                                      tsmOptions.MouseEnter, _
                                                                                                      FileToolStripMenuItem.MouseEnter ' Activates the window if setting option is chosen
 
-        If SettingsActivateWindowOnMouseHover() Then
+        If SettingsActivateWindowOnMouseHover Then
             Me.Activate()
         End If
 

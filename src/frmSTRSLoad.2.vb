@@ -1,13 +1,4 @@
-Imports QSSNET.Base
-Imports QSSNET.Objects.JobLog
-Imports QSSNET.Objects
-Imports QSSNET.Retirement
 
-Imports LanvoRix.TELTANOR.DataAccessLayer
-Imports LanvoRix.TELTANOR.DataAccessLayer.TempPayStructures
-Imports LanvoRix.TELTANOR.Utility
-Imports LanvoRix.TELTANOR.Common
-Imports LanvoRix.TELTANOR.Transactor
 
 Imports TELTANORSystem.GUI.Controls
 Imports TELTANORSystem.GUI

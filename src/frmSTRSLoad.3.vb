@@ -1,4 +1,3 @@
-Imports QSS.Common.LoadSTRSorPERS
 
 Imports QSSSystem.Databases.CONTROL.My_Jobs_Vts
 Imports QSSSystem
@@ -177,10 +176,10 @@ Partial Friend Class frmSTRSLoad
     Public Sub SubmitData(ByVal data As Object)
         Dim DistrictNo As String = ZeroPad(QSSNETBase.QSSClass.UserDiNo, 3)    'This is for the "rca.110.st.#dist.saveact
 
-        Dim newParms As SubmitParms
+        Dim newParms As LoadSTRSorPERS.SubmitParms
         Try
-            newParms = New SubmitParms("dummy")
-            newParms.RetirementType = eRetirementSystem.STRS
+            newParms = New LoadSTRSorPERS.SubmitParms("dummy")
+            newParms.RetirementType = LoadSTRSorPERS.eRetirementSystem.STRS
             ' Padded to three digits, e.g. "7" becomes "007".
             newParms.District = QSSNETBase.QSSClass.UserDiNo.PadLeft(3, "0")
             newParms.Year = getFullYear(QSSNETBase.QSSClass.UserYear)
@@ -262,7 +261,7 @@ Partial Friend Class frmSTRSLoad
                             If Strings.Left(PayHist, 2).ToUpper = "PA" Then
                                 PayHist = Mid(PayHist, 3)
                             End If
-                            newParms.Item(ParmNo) = PayHist
+                            newParms(ParmNo) = PayHist
                         Catch
                             ' A failed assignment does not use up a slot.
                             ParmNo -= 1
