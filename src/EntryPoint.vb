@@ -28,6 +28,9 @@ Partial Public Module EntryPoint
     Private _MasterRecords As String()
     Public _LoadSTRSorPERS As New LoadSTRSorPERS
     Public _PrelistFinalSTRSorPERS As New PrelistFinalSTRSorPERS
+    Public _STRSData As New STRSTrans
+    Friend _STRSDataForm As FrmSTRSData
+    Public _PERSDataForm As Object
 #End Region
 
 #Region "Job history"

@@ -83,7 +83,7 @@ Partial Friend Class FrmSTRSData
                 .SetCellValue(.Columns("colServEndedDate").Index, row, dst.DstServEndedDate.ToShortDateString())
             End If
             .SetCellValue(.Columns("colWrNo").Index, row, dst.DstWrNo)
-            .SetCellValue(.Columns("colAuditId").Index, row, dst.DstAuditId)
+            .SetCellValue(.Columns("colAuditID").Index, row, dst.DstAuditId)
             .SetCellValue(.Columns("colCcClassCode").Index, row, dst.DstCcClassCode)
             If dst.DstCcBaseHours = 0 Then
                 .SetCellValue(.Columns("colCcBaseHours").Index, row, IIf(BlankRow, "", "0").ToString())

@@ -273,7 +273,7 @@ Partial Friend Class FrmSTRSData
         End If
     End Function
 
-    Private Sub MTransCtl_DisplayStatusMessage(msg As String)
+    Private Sub MTransCtl_DisplayStatusMessage(msg As String) Handles MTransCtl.DisplayStatusMessage
         DisplayStatus(msg)
     End Sub
 

@@ -87,6 +87,21 @@ Public Class frmMain
     Public Property SelectedEmployee As Employee.EMP_DATA
 #End Region
 
+#Region "Reporting periods"
+    ''' <summary>
+    ''' The default reporting periods (modGlobal _Default{PERS,STRS}{Year,Month}, month IDs) become
+    ''' the preset dates the data screens start from, and show in the status strip.
+    ''' </summary>
+    Public Sub BuildPERSandSTRSDefaultMonths()
+        If IsNumeric(_DefaultPERSYear) AndAlso _DefaultPERSMonth <> "" Then _PERSPresetDate = DateSerial(CInt(_DefaultPERSYear), GetPERSActualMonth(_DefaultPERSMonth), 1)
+        If IsNumeric(_DefaultSTRSYear) AndAlso _DefaultSTRSMonth <> "" Then
+            Dim m As Integer = GetSTRSActualMonth(_DefaultSTRSMonth)
+            _STRSPresetDate = DateSerial(CInt(_DefaultSTRSYear) - If(m > 6, 1, 0), m, 1)
+        End If
+        DisplayStatus("Default periods: PERS " & _DefaultPERSYear & " " & _DefaultPERSMonth & ", STRS " & _DefaultSTRSYear & " " & _DefaultSTRSMonth)
+    End Sub
+#End Region
+
 #Region "Status"
     Public Sub DisplayStatus(ByVal message As String)
         tsslStatus.Text = message

@@ -1824,7 +1824,7 @@ WindUp:
     End Sub
 
 
-    Private Sub qchkShowOpen_CheckedChanged(sender As Object, e As EventArgs) Handles qchkShowOpen.CheckedChanged, qchkShowClosed.CheckedChanged, qchkShowReopened.CheckedChanged, qchkNew.CheckedChanged, qchkNew.CheckedChanged
+    Private Sub qchkShowOpen_CheckedChanged(sender As Object, e As EventArgs) Handles qchkShowOpen.CheckedChanged, qchkShowClosed.CheckedChanged, qchkShowReopened.CheckedChanged, qchkNew.CheckedChanged
         ShowRows()
     End Sub
     ''' <summary>

@@ -23,6 +23,23 @@ Namespace TELTANORSystem.Databases.RETSYS
             End Function
         End Structure
 
+        Public Structure STRSTransUpdateParms
+            Public District As String
+            Public EmployeeSSN As String
+            Public ReportingPeriodYearYYYY As String
+            Public ReportingPeriodMonthMM As String
+            Public RecCount As Integer
+
+            ''' <summary>The update header: district3, ssn9, year4, month2, count3, then 20 spaces (PERSTrans's layout).</summary>
+            Public Overrides Function ToString() As String
+                Return CoreRoutines.GetFixedLengthString(Trim(District), 3, "0"c) &
+                    CoreRoutines.GetFixedLengthString(Trim(EmployeeSSN), 9, "0"c) &
+                    CoreRoutines.GetFixedLengthString(CoreRoutines.getFullYear(ReportingPeriodYearYYYY), 4, "0"c) &
+                    CoreRoutines.GetFixedLengthString(Trim(ReportingPeriodMonthMM), 2, "0"c) &
+                    CoreRoutines.GetFixedLengthString(RecCount.ToString, 3, "0"c) & Space(20)
+            End Function
+        End Structure
+
         Public SearchParms As STRSTransSearchParms
 
         ''' <summary>
@@ -45,6 +62,21 @@ Namespace TELTANORSystem.Databases.RETSYS
             Next
             If found.Count = 0 Then found.Add(Nothing)
             Return found.ToArray()
+        End Function
+
+        ''' <summary>
+        ''' Saves the records (added, changed or set inactive) of the employee's period (HRCART 04/24:
+        ''' the header, then each record) and waits for the server; True when it saved them.
+        ''' </summary>
+        Public Function Update(ByVal socket As TELTANORSocketProxy, ByVal parms As STRSTransUpdateParms, ByVal records() As D_STRS_TRANS) As Boolean
+            Dim message As New System.Text.StringBuilder(parms.ToString)
+            For Each r As D_STRS_TRANS In records
+                message.Append(r.AsString(socket.ServerDataType))
+            Next
+            Dim saved As Boolean
+            Dim request As New RetsysServerCall(socket, "04", "24", message.ToString, Sub(status, info, recs) saved = (status = "03"))
+            request.Wait()
+            Return saved
         End Function
     End Class
 End Namespace
