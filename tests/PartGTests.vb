@@ -4,10 +4,10 @@ Imports SolteZa
 Public Class PartGTests
 
     ''' <summary>Runs act on the next visible form of type T (a modal dialog included) once it has opened.</summary>
-    Friend Shared Sub WhenOpen(Of T As Form)(ByVal act As Action(Of T))
+    Friend Shared Sub WhenOpen(Of T As Form)(ByVal act As Action(Of T), Optional ByVal which As Func(Of T, Boolean) = Nothing)
         Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
-                                 Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                 Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (which Is Nothing OrElse which(x)))
                                  If f Is Nothing Then Return
                                  tmr.Stop()
                                  act(f)
@@ -15,16 +15,31 @@ Public Class PartGTests
         tmr.Start()
     End Sub
 
-    ''' <summary>Runs body on the UI thread between the program's start and its close, even when it fails.</summary>
+    ''' <summary>Answers the next Open file dialog with this file, as a user typing its name and pressing Open.</summary>
+    Friend Shared Sub PickFile(ByVal fileName As String)
+        WhenOpen(Of Form)(Sub(f)
+                              f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = fileName
+                              f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                          End Sub, Function(f) f.GetType().Assembly Is GetType(Form).Assembly AndAlso f.Text = "Open")
+    End Sub
+
+    ''' <summary>Runs body on the UI thread between the program's start (with no jobs of an earlier start) and its close, even when it fails.</summary>
     Friend Shared Sub Run(ByVal body As Action)
         ProgramHost.OnUI(Sub()
                              Try
+                                 EntryPoint._JobHistory.Clear()
                                  ProgramHost.StartProgram()
                                  body()
                              Finally
                                  ProgramHost.CloseProgram()
                              End Try
                          End Sub)
+    End Sub
+
+    ''' <summary>Clicks a menu item or button as a user can: only while it is enabled.</summary>
+    Friend Shared Sub Click(ByVal item As ToolStripItem)
+        Assert.True(item.Enabled, item.Name & " is disabled")
+        item.PerformClick()
     End Sub
 
     Friend Shared Sub Pump(ByVal until As Func(Of Boolean))
@@ -49,20 +64,20 @@ Public Class PartGTests
                 WhenOpen(Of frmSearchPERSLoadHistory)(Sub(s)
                                                           s.qtbFrom.Text = "11012026"
                                                           s.qtbTo.Text = "11302026"
-                                                          s.tsbSearch.PerformClick()
-                                                          s.tsbSelectAll.PerformClick()
-                                                          s.tsbReturn.PerformClick()
+                                                          Click(s.tsbSearch)
+                                                          Click(s.tsbSelectAll)
+                                                          Click(s.tsbReturn)
                                                       End Sub)
-                frm.tsbSearch.PerformClick()
+                Click(frm.tsbSearch)
                 Assert.Equal("11012026", frm.qtbPayHist01.Text)
                 frm.qtbPayHist02.Text = "11152026"
                 Dim offered As Integer = 0
                 WhenOpen(Of frmPERSorSTRSLoadVerifyFiles)(Sub(v)
                                                               offered = v.qgRecs.RowCount
-                                                              v.tsbReturn.PerformClick()
+                                                              Click(v.tsbReturn)
                                                           End Sub)
                 ProgramHost.AnswerDialogs(DialogResult.OK)
-                frm.tsbSubmit.PerformClick()
+                Click(frm.tsbSubmit)
                 Assert.Equal(1, offered)
                 Assert.Equal("Job Number:#J1", ProgramHost.DialogTexts.Single())
                 Dim job As String = Jobs().Single()
@@ -84,18 +99,18 @@ Public Class PartGTests
                 WhenOpen(Of frmSearchSTRSLoadHistory)(Sub(s)
                                                           s.qtbFrom.Text = "11012026"
                                                           s.qtbTo.Text = "11012026"
-                                                          s.tsbSearch.PerformClick()
-                                                          s.tsbSelectAll.PerformClick()
-                                                          s.tsbReturn.PerformClick()
+                                                          Click(s.tsbSearch)
+                                                          Click(s.tsbSelectAll)
+                                                          Click(s.tsbReturn)
                                                       End Sub)
-                frm.tsbSearch.PerformClick()
+                Click(frm.tsbSearch)
                 Assert.Equal("11012026", frm.qtbPayHist01.Text)
                 WhenOpen(Of frmPERSorSTRSLoadVerifyFiles)(Sub(v)
-                                                              v.tsbSelectAll.PerformClick()
-                                                              v.tsbReturn.PerformClick()
+                                                              Click(v.tsbSelectAll)
+                                                              Click(v.tsbReturn)
                                                           End Sub)
                 ProgramHost.AnswerDialogs(DialogResult.OK)
-                frm.tsbSubmit.PerformClick()
+                Click(frm.tsbSubmit)
                 Assert.StartsWith("Job Number:#J1", ProgramHost.DialogTexts.Single())
                 Assert.Contains("rca110st.!pjsch.!pact", Jobs().Single())
                 Assert.Contains("11012026", Jobs().Single())
@@ -113,13 +128,13 @@ Public Class PartGTests
                 frm.cboDistricts.Text = "01"
                 frm.qtbInterimFileVersion.Text = "a"
                 ProgramHost.AnswerDialogs(DialogResult.OK)
-                frm.tsbSubmit.PerformClick()
+                Click(frm.tsbSubmit)
                 Assert.Equal("Job Number: #J1", ProgramHost.DialogTexts.Single())
                 Dim job As String = Jobs().Single()
                 Assert.Contains("rca311st.!pjsch.!pact", job)
                 Assert.EndsWith("A", job.TrimEnd())
                 Assert.Contains("rca311st", EntryPoint.JobScriptForm.RichText)
-                frm.tsmRecentJobs.PerformClick()
+                Click(frm.tsmRecentJobs)
                 Dim grid As DataGridView = Application.OpenForms.OfType(Of frmRecentJobs)().Single().grdJobs
                 Assert.Equal("#J1", grid.Rows(0).Cells("JobNumber").Value)
                 Assert.Equal("rca311st", grid.Rows(0).Cells("StreamFile").Value)
@@ -135,7 +150,7 @@ Public Class PartGTests
                 Pump(Function() frm.lblStatus.Text.EndsWith("Closed"))
                 frm.qtbPayHist01.Text = "11152026"
                 ProgramHost.AnswerDialogs(DialogResult.OK)
-                frm.tsbSubmit.PerformClick()
+                Click(frm.tsbSubmit)
                 Assert.Equal("Unable to continue because this Reporting Period isn't open", ProgramHost.DialogTexts.Single())
                 Assert.Empty(Jobs())
                 End Sub)
@@ -149,7 +164,7 @@ Public Class PartGTests
                 frm.qtbPayHist01.Text = "11152026"
                 frm.qtbPayHist02.Text = "01012099"
                 ProgramHost.AnswerDialogs(DialogResult.OK)
-                frm.tsbSubmit.PerformClick()
+                Click(frm.tsbSubmit)
                 Assert.StartsWith("No files or one or more files were not found.", ProgramHost.DialogTexts.Single())
                 Assert.Empty(Jobs())
                 Assert.True(frm.Visible)
@@ -162,7 +177,7 @@ Public Class PartGTests
                 Dim frm As frmPERSSTRSPreListandFinal = CType(ProgramHost.OpenNode("CARTIFP"), frmPERSSTRSPreListandFinal)
                 Pump(Function() frm.lblStatus.Text.StartsWith("Reporting Period Status:"))
                 ProgramHost.AnswerDialogs(DialogResult.OK)
-                frm.tsbSubmit.PerformClick()
+                Click(frm.tsbSubmit)
                 Assert.Equal("The Interim file version is required", ProgramHost.DialogTexts.Single())
                 Assert.Empty(Jobs())
                 End Sub)

@@ -19,7 +19,7 @@ Public Class PartHTests
         frm.qcboMonth.SelectedIndex = 4
         LoadSTRSMonthIDCombo(frm.qcboMonthID, 4)
         frm.qcboMonthID.SelectedIndex = 0
-        frm.tsbSearch.PerformClick()
+        PartGTests.Click(frm.tsbSearch)
         Return frm
     End Function
 
@@ -36,24 +36,24 @@ Public Class PartHTests
                            Assert.Equal("00001234", Rows(frm)(0).Cells("colWrNo").Value)
                            Rows(frm)(0).Cells("colRetGross").Value = "4600.00"
                            frm.qgRetTrans.CurrentCell = Rows(frm)(1).Cells("colStatus")
-                           frm.tsbCopyRow.PerformClick()
+                           PartGTests.Click(frm.tsbCopyRow)
                            ProgramHost.AnswerDialogs(DialogResult.OK)
-                           frm.tsbSave.PerformClick()
+                           PartGTests.Click(frm.tsbSave)
                            Assert.Equal("Update Succeeded", ProgramHost.DialogTexts.Single())
                            Dim mine = Table("D_STRS_TRANS").Where(Function(r) r.StartsWith("001123456789")).ToList()
                            Assert.Equal(3, mine.Count)
                            Assert.Contains(mine, Function(r) Mid(r, 18, 4) = "0001" AndAlso Mid(r, 87, 9) = "000460000")
                            Assert.Contains(mine, Function(r) Mid(r, 18, 4) = "0003" AndAlso Mid(r, 35, 8) = "00001235")
                            Assert.Equal(3, Rows(frm).Count)
-                           frm.tsmOutputGrid.PerformClick()
-                           frm.tsbPrintForm.PerformClick()
+                           PartGTests.Click(frm.tsmOutputGrid)
+                           PartGTests.Click(frm.tsbPrintForm)
                            EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
-                           frm.tsbLast.PerformClick()
+                           PartGTests.Click(frm.tsbLast)
                            Assert.Equal("987654321", frm.CurrentEmployee.SSN)
                            Assert.Equal("00001236", Rows(frm).Single().Cells("colWrNo").Value)
-                           frm.tsbFirst.PerformClick()
+                           PartGTests.Click(frm.tsbFirst)
                            Assert.Equal("123456789", frm.CurrentEmployee.SSN)
-                           frm.mnuQlipboard.PerformClick()
+                           PartGTests.Click(frm.mnuQlipboard)
                            Dim q As frmSTRSQlipboard = Application.OpenForms.OfType(Of frmSTRSQlipboard)().Single()
                            Assert.Equal(2, q.grdMain.RowCount)
                            EmployeeLoader.EmployeePoolArray = Nothing
@@ -68,10 +68,22 @@ Public Class PartHTests
                            Rows(frm)(0).Cells("colRetGross").Value = "1.00"
                            Dim before As List(Of String) = Table("D_STRS_TRANS").ToList()
                            ProgramHost.AnswerDialogs(DialogResult.OK)
-                           frm.tsbSaveClose.PerformClick()
+                           PartGTests.Click(frm.tsbSaveClose)
                            Assert.Contains("Warrant # is required.", ProgramHost.DialogTexts.Single())
                            Assert.Equal(before, Table("D_STRS_TRANS"))
                            Assert.True(frm.Visible)
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StrsDataIsReadOnlyForAViewOnlyUser()
+        PartGTests.Run(Sub()
+                           EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "STRSDATA").SecurityFlag = "R"
+                           Dim frm As FrmSTRSData = OpenStrsData()
+                           Assert.Equal(2, Rows(frm).Count)
+                           Assert.False(frm.tsbSave.Enabled)
+                           Assert.False(frm.tsbImportData.Enabled)
+                           Assert.True(frm.qgRetTrans.ReadOnly)
                        End Sub)
     End Sub
 
@@ -83,17 +95,74 @@ Public Class PartHTests
                            Assert.Equal("1002003004", frm.qtbId.Text)
                            frm.qtbId.Text = "9998887776"
                            ProgramHost.AnswerDialogs(DialogResult.OK)
-                           frm.tsbSaveAndStay.PerformClick()
+                           PartGTests.Click(frm.tsbSaveAndStay)
                            Assert.Equal("ID 9998887776 is already in use by another employee", ProgramHost.DialogTexts.Single())
                            frm.qtbId.Text = "1112223334"
-                           frm.tsbSaveAndStay.PerformClick()
+                           PartGTests.Click(frm.tsbSaveAndStay)
                            Assert.Contains(Table("D_STRS_ID_XREF"), Function(r) r.StartsWith("12345678901112223334HRUS"))
-                           frm.tsbRefresh.PerformClick()
+                           PartGTests.Click(frm.tsbRefresh)
                            Assert.Equal("1112223334", frm.qtbId.Text)
                            ProgramHost.AnswerDialogs(DialogResult.Yes)
-                           frm.tsbDelete.PerformClick()
+                           PartGTests.Click(frm.tsbDelete)
                            Assert.DoesNotContain(Table("D_STRS_ID_XREF"), Function(r) r.StartsWith("123456789"))
                            Assert.Equal("", frm.qtbId.Text)
+                       End Sub)
+    End Sub
+
+    ''' <summary>Opens the F496 import for district 01, fiscal 2027, November (05) and imports these lines from a file.</summary>
+    Private Shared Function ImportF496(ByVal ParamArray lines() As String) As frmSTRSImport
+        Dim frm As frmSTRSImport = CType(ProgramHost.OpenNode("STRSIMP"), frmSTRSImport)
+        frm.qcboDistricts.SelectedIndex = 0
+        frm.qcboYear.SelectedItem = "2027"
+        frm.qcboMonth.SelectedIndex = 4
+        Dim file As String = Path.Combine(TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser, "f496.txt")
+        IO.File.WriteAllLines(file, {"H01202705F496".PadRight(80)}.Concat(lines.Select(Function(l) l.PadRight(80))))
+        PartGTests.PickFile(file)
+        PartGTests.Click(frm.tsbBulkImport)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub F496ImportIsVerifiedThenPostedAsTransactions()
+        PartGTests.Run(Sub()
+                           Dim frm As frmSTRSImport = ImportF496("L987654321" & "021106" & "000310000" & "000031000" & "20261101" & "20261130" & "00001300")
+                           Assert.Equal(1, frm.grdMain.RowCount)
+                           PartGTests.Click(frm.tsbVerify)
+                           Assert.Equal("Verified", frm.grdMain.GetCellValue(0, 0))
+                           Assert.True(frm.tsbSave.Enabled)
+                           PartGTests.Click(frm.tsbSave)
+                           Assert.Equal("Saved, Job Number: #J1", frm.grdMain.GetCellValue(0, 0))
+                           Dim posted As String = Table("D_STRS_TRANS").Single(Function(r) r.StartsWith("001987654321027050002"))
+                           Assert.Equal("000310000", Mid(posted, 87, 9))
+                           Assert.Equal("00001300", Mid(posted, 35, 8))
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F496LineWithABadDateIsReportedAndCannotBePosted()
+        PartGTests.Run(Sub()
+                           Dim frm As frmSTRSImport = ImportF496("L987654321" & "021106" & "000310000" & "000031000" & "20261101" & "20261131" & "00001300",
+                                                                 "L123456789" & "011106" & "000100000" & "000010000" & "20261101" & "20261130" & "00001301")
+                           PartGTests.Click(frm.tsbVerify)
+                           Assert.Equal("Invalid Service Ended", frm.grdMain.GetCellValue(0, 0))
+                           Assert.Equal("Verified", frm.grdMain.GetCellValue(0, 1))
+                           Assert.False(frm.tsbSave.Enabled)
+                           Assert.Equal(3, Table("D_STRS_TRANS").Count)
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EachStrsScreenPrints()
+        PartGTests.Run(Sub()
+                           ProgramHost.SelectEmployee("123456789")
+                           Dim folder As String = Path.Combine(Environment.CurrentDirectory, "Print")
+                           For Each node As String In {"STRSID", "STRSIMP", "STRSQLIP", "TRANSCTL", "TRANSALL"}
+                               Dim frm As Form = ProgramHost.OpenNode(node)
+                               Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
+                               frm.Controls.OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.OfType(Of ToolStripButton)()).First(Function(b) b.Name.StartsWith("tsbPrint")).PerformClick()
+                               Assert.True(Directory.GetFiles(folder).Length = before + 1, node & " did not print")
+                               frm.Close()
+                           Next
                        End Sub)
     End Sub
 
@@ -104,7 +173,7 @@ Public Class PartHTests
                            frm.qtxtYear.Text = "2027"
                            frm.qcboMonth.SelectedIndex = frm.qcboMonth.Items.Cast(Of Object)().ToList().FindIndex(Function(i) i.ToString.StartsWith("05"))
                            PartGTests.Pump(Function() frm.qlStatus.Text = "Open")
-                           frm.tsbSave.PerformClick()
+                           PartGTests.Click(frm.tsbSave)
                            PartGTests.Pump(Function() frm.qlStatus.Text = "Closed")
                            Assert.Equal("Closed", frm.qlStatus.Text)
                            Assert.Equal("C", Mid(Period("01", "202705"), 9, 1))
@@ -117,7 +186,7 @@ Public Class PartHTests
         PartGTests.Run(Sub()
                            Dim frm As frmTransCtlAllSTRS = CType(ProgramHost.OpenNode("TRANSALL"), frmTransCtlAllSTRS)
                            frm.qtxtYear.Text = "2027"
-                           frm.tsbSearch.PerformClick()
+                           PartGTests.Click(frm.tsbSearch)
                            PartGTests.Pump(Function() frm.qgDetails.Rows.Cast(Of DataGridViewRow)().Any(Function(r) "Open".Equals(r.Cells("colStatus").Value)))
                            frm.qchkShowClosed.Checked = False
                            Dim visible = frm.qgDetails.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Visible).ToList()
@@ -127,7 +196,7 @@ Public Class PartHTests
                                If m.StartsWith("04") OrElse m.StartsWith("06") Then r.Cells("colChangeStatus").Value = True
                            Next
                            ProgramHost.AnswerDialogs(DialogResult.OK)
-                           frm.tsbSave.PerformClick()
+                           PartGTests.Click(frm.tsbSave)
                            Assert.Equal("Saved: 2 records", ProgramHost.DialogTexts.Single())
                            Assert.Equal("R", Mid(Period("01", "202704"), 9, 1))
                            Assert.Equal("O", Mid(Period("01", "202706"), 9, 1))
@@ -139,12 +208,12 @@ Public Class PartHTests
         PartGTests.Run(Sub()
                            Dim frm As frmTransCtlAllSTRS = CType(ProgramHost.OpenNode("TRANSALL"), frmTransCtlAllSTRS)
                            frm.qtxtYear.Text = "2027"
-                           frm.tsbSearch.PerformClick()
+                           PartGTests.Click(frm.tsbSearch)
                            PartGTests.Pump(Function() frm.qgDetails.Rows.Cast(Of DataGridViewRow)().Any(Function(r) "Open".Equals(r.Cells("colStatus").Value)))
                            frm.qgDetails.Rows(0).Cells("colChangeStatus").Value = True
                            frm.qtxtYear.Text = "2028"
                            Dim before As List(Of String) = Table("M_TRANS_CTL").ToList()
-                           frm.tsbSave.PerformClick()
+                           PartGTests.Click(frm.tsbSave)
                            Assert.Equal(before, Table("M_TRANS_CTL"))
                            Assert.Empty(ProgramHost.DialogTexts)
                        End Sub)

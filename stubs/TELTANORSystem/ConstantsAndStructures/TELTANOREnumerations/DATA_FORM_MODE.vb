@@ -1,4 +1,4 @@
-' Stand-in for the framework's data-form modes. The forms name the same few modes many ways; each name here is an alias of one of them: -1 not set, 0 inspect (view only), 1 change, 2 add, 3 extend (the values frmCARTCTLEdit and frmXPIREditC rely on).
+' Stand-in for the framework's data-form modes. The forms name the same few modes many ways; each name here is an alias of one of them: -1 not set, 0 inspect (view only), 1 change, 2 add, 3 extend (the values frmCARTCTLEdit and frmXPIREditC rely on), 4 query only (frmPERSLoad tells it from browsing).
 ' (TELTANOREnumerations is a module: its enums are also used unqualified where TELTANORSystem.ConstantsAndStructures is imported.)
 Namespace TELTANORSystem.ConstantsAndStructures
 
@@ -39,7 +39,6 @@ Namespace TELTANORSystem.ConstantsAndStructures
             BROWSE = INSPECT_RECORD
             BROWSE_MODE = INSPECT_RECORD
             FormModeBrowse = INSPECT_RECORD
-            QUERY = INSPECT_RECORD
             SEARCH = INSPECT_RECORD
             SEARCH_MODE = INSPECT_RECORD
             NOSEARCH = INSPECT_RECORD
@@ -80,6 +79,7 @@ Namespace TELTANORSystem.ConstantsAndStructures
             DataEntryMode = ADD_RECORD
             ADVANCED_DATA_ACCESS_MODE = ADD_RECORD
             EXTEND_RECORD = 3
+            QUERY = 4
         End Enum
     End Module
 End Namespace
