@@ -76,6 +76,27 @@ Public Class PartHTests
     End Sub
 
     <Fact>
+    Public Sub StrsDataImportsRowsFromAFileAndClearsAnAddedRow()
+        PartGTests.Run(Sub()
+                           Dim frm As FrmSTRSData = OpenStrsData()
+                           Dim values As New Dictionary(Of String, String) From {{"colMembCode", "01"}, {"colRetPayCode", "11"}, {"colRetContCode", "06"},
+                               {"colRetGross", "100.00"}, {"colServBeganDate", "11/01/2026"}, {"colServEndedDate", "11/30/2026"}, {"colWrNo", "00001299"}}
+                           Dim cols = frm.qgRetTrans.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible AndAlso Not c.Name.StartsWith("colAudit")).ToList()
+                           Dim file As String = Path.Combine(TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser, "strs.csv")
+                           IO.File.WriteAllLines(file, {String.Join(",", cols.Select(Function(c) c.HeaderText.Replace(vbCrLf, " "))),
+                                                        String.Join(",", cols.Select(Function(c) If(values.ContainsKey(c.Name), values(c.Name), "")))})
+                           PartGTests.PickFile(file)
+                           PartGTests.Click(frm.tsbImportData)
+                           Dim added As DataGridViewRow = Rows(frm).Single(Function(r) CStr(r.Cells("colWrNo").Value) = "00001299")
+                           Assert.Equal("new", added.Cells("colStatus").Value)
+                           frm.qgRetTrans.CurrentCell = added.Cells("colMembCode")
+                           PartGTests.Click(frm.tsbClearRow)
+                           Assert.Equal("", added.Cells("colWrNo").Value)
+                           Assert.Equal(2, Rows(frm).Count)
+                       End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StrsDataIsReadOnlyForAViewOnlyUser()
         PartGTests.Run(Sub()
                            EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "STRSDATA").SecurityFlag = "R"
