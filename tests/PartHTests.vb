@@ -152,7 +152,7 @@ Public Class PartHTests
                            Assert.Equal("Verified", frm.grdMain.GetCellValue(0, 0))
                            Assert.True(frm.tsbSave.Enabled)
                            PartGTests.Click(frm.tsbSave)
-                           Assert.Equal("Saved, Job Number: #J1", frm.grdMain.GetCellValue(0, 0))
+                           Assert.Equal("Saved, Job Number: #J1001", frm.grdMain.GetCellValue(0, 0))
                            Dim posted As String = Table("D_STRS_TRANS").Single(Function(r) r.StartsWith("001987654321027050002"))
                            Assert.Equal("000310000", Mid(posted, 87, 9))
                            Assert.Equal("00001300", Mid(posted, 35, 8))

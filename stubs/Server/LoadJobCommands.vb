@@ -2,7 +2,8 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
 ' Stand-in server: the PERS/STRS payroll-load and report-job commands. The payroll files on hand are
 ' table PAYFILES (one file ID a line); loaded files are logged in LOADLOG (name10 process20 audit8
-' date10 time5 rfu20, the program's LoggedFiles layout); submitted jobs are numbered and kept in JOBLOG.
+' date10 time5 rfu20, the program's LoggedFiles layout); submitted jobs are numbered and kept in the job
+' log JOBLOG (job number10, submit time14, stream file8, request), as the report jobs are.
 Namespace StandIn
 
     Public Class LoadJobCommands
@@ -64,17 +65,16 @@ Namespace StandIn
         End Function
 
         ''' <summary>
-        ''' district3 year4 site4 stream30 + job parameters: numbers the job, keeps it in JOBLOG (job8
-        ''' CCYYMMDDHHMMSS user10 stream30 parameters) and replies the job script, "03" with the job number.
+        ''' district3 year4 site4 stream30 + job parameters: numbers the job, keeps it in JOBLOG and
+        ''' replies the job script, "03" with the job number.
         ''' </summary>
         Private Function SubmitJob(ByVal server As HRServer, ByVal task As ServerTaskInfo, ByVal command As ServerCommandInfo) As List(Of HRServer.Reply)
             Dim msg As String = command.Message
             Dim stream As String = Mid(msg, 12, 30).Trim
             If stream = "" Then Return server.Done(command, "04", "No stream file given")
             Dim user As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName
-            Dim jobNumber As String = "#J" & (server.Table("JOBLOG").Count + 1).ToString
-            server.Table("JOBLOG").Add(jobNumber.PadRight(8) & Now.ToString("yyyyMMddHHmmss") & user.PadRight(10) & stream.PadRight(30) & Mid(msg, 42))
-            server.SaveTable("JOBLOG")
+            Dim jobNumber As String = "#J" & (1001 + server.Table("JOBLOG").Count).ToString
+            server.Store("JOBLOG", jobNumber.PadRight(10) & Now.ToString("yyyyMMddHHmmss") & Left(stream, 8).PadRight(8) & msg, 10)
             Dim script As New List(Of String) From {
                 "!JOB " & Split(stream, ".")(0).ToUpper & "," & user & ".HR;OUTCLASS=,1",
                 "!COMMENT " & jobNumber & " submitted " & Now.ToString("MM/dd/yyyy HH:mm:ss"),

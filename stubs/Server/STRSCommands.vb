@@ -140,9 +140,8 @@ Namespace StandIn
                     .DstServBeganDate = Date.ParseExact(Mid(line, 35, 8), "yyyyMMdd", Nothing), .DstServEndedDate = Date.ParseExact(Mid(line, 43, 8), "yyyyMMdd", Nothing), .DstWrNo = Mid(line, 51, 8)}
                 UpdateSTRSTrans(server, task, New ServerCommandInfo(task, "04", "24", "00", "Y", di & t.DstSsn & "20" & yy & month & "001" & Space(20) & t.AsString()))
             Next
-            Dim jobNumber As String = "#J" & (server.Table("JOBLOG").Count + 1).ToString
-            server.Table("JOBLOG").Add(jobNumber.PadRight(8) & Now.ToString("yyyyMMddHHmmss") & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName.PadRight(10) & "STRS F496 import".PadRight(30) & Left(msg, 45))
-            server.SaveTable("JOBLOG")
+            Dim jobNumber As String = "#J" & (1001 + server.Table("JOBLOG").Count).ToString
+            server.Store("JOBLOG", jobNumber.PadRight(10) & Now.ToString("yyyyMMddHHmmss") & "STRSF496" & Left(msg, 45), 10)
             Return server.Done(command, "03", " " & jobNumber)
         End Function
     End Class
