@@ -114,7 +114,6 @@ Public Class PartGTests
                 Assert.StartsWith("Job Number:#J1001", ProgramHost.DialogTexts.Single())
                 Assert.Contains("rca110st.!pjsch.!pact", Jobs().Single())
                 Assert.Contains("11012026", Jobs().Single())
-                EntryPoint.JobScriptForm.Show()
                 Assert.Contains("!STREAM rca110st", EntryPoint.JobScriptForm.RichText)
                 End Sub)
     End Sub
@@ -133,7 +132,9 @@ Public Class PartGTests
                 Dim job As String = Jobs().Single()
                 Assert.Contains("rca311st.!pjsch.!pact", job)
                 Assert.EndsWith("A", job.TrimEnd())
-                Assert.Contains("rca311st", EntryPoint.JobScriptForm.RichText)
+                Click(frm.ViewJobScriptToolStripMenuItem)
+                Assert.True(EntryPoint.JobScriptForm.Visible)
+                Assert.Contains("!STREAM rca311st", EntryPoint.JobScriptForm.RichText)
                 Click(frm.tsmRecentJobs)
                 Dim grid As DataGridView = Application.OpenForms.OfType(Of frmRecentJobs)().Single().grdJobs
                 Assert.Equal("#J1001", grid.Rows(0).Cells("JobNumber").Value)
