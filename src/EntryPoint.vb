@@ -50,6 +50,11 @@ Partial Public Module EntryPoint
     Public __Usersec_RCA650 As New USERSEC_RCADISTRICT("RCA650")
     Public __Usersec_RCA660 As New USERSEC_RCADISTRICT("RCA660")
     Public __Usersec_RCA670 As New USERSEC_RCADISTRICT("RCA670")
+    Public _LoadSTRSorPERS As New LoadSTRSorPERS
+    Public _PrelistFinalSTRSorPERS As New PrelistFinalSTRSorPERS
+    Public _STRSData As New STRSTrans
+    Friend _STRSDataForm As FrmSTRSData
+    Public _PERSDataForm As Object
 #End Region
 
 #Region "Job history"

@@ -48,7 +48,7 @@ Partial Class frmCARTACC
     End Sub
 
     ''' <summary>
-    ''' Replaces the employee's lines of this district and RS/AC (HRCART 04.10: d3 ssn9 rs2 ac2 count3 + records).
+    ''' Replaces the employee's lines of this district and RS/AC (HRCART 04.17: d3 ssn9 rs2 ac2 count3 + records).
     ''' </summary>
     Private Function UpdateAccumRecords(ByVal recs() As D_RCA_ACCUM) As Boolean
         Dim msg As New System.Text.StringBuilder
@@ -60,7 +60,7 @@ Partial Class frmCARTACC
                 msg.Append(r.AsString(_MySocketProxy.ServerDataType))
             Next
         End If
-        If SendAccCommand("10", "04", msg.ToString) Then Return True
+        If SendAccCommand("17", "04", msg.ToString) Then Return True
         MsgBox("Save failed.  " & _AccReplyInfo)
         Return False
     End Function

@@ -51,7 +51,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Opens the screen of a node the way its code expects: MyLinkNode is set before anything reads
-    ''' its SecurityFlag; an RCA report form is also the EntryPoint field _RCAnnnform and loads its
+    ''' its SecurityFlag; an OpenKind "Property=Value" sets that property (LaunchType); an RCA
+    ''' report form is also the EntryPoint field _RCAnnnform and loads its
     ''' selection. Returns the form, or Nothing when the screen is not in this build.
     ''' </summary>
     Public Function OpenLinkNode(ByVal ln As LinkNode) As Form
@@ -70,6 +71,7 @@ Public Class frmMain
         If ln.OpenKind = "quickpeek" Then Return New QuickPeekManager().ShowRetirementNames(QuickPeekManager.SelectedEmployees())
         Dim frm As Form = If(ln.OpenKind = "pyhdate", New frmPYHDATERange(SettingsPYHDATEStartDate, SettingsPYHDATEEndDate), CType(Activator.CreateInstance(t), Form))
         SetMember(frm, "MyLinkNode", ln)
+        If ln.OpenKind.Contains("=") Then SetMember(frm, ln.OpenKind.Split("="c)(0), ln.OpenKind.Split("="c)(1))
         If ln.OpenKind = "rca" Then
             Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
             If f IsNot Nothing Then f.SetValue(Nothing, frm)
@@ -82,6 +84,7 @@ Public Class frmMain
     Private Shared Sub SetMember(ByVal target As Object, ByVal name As String, ByVal value As Object)
         Dim p As PropertyInfo = target.GetType().GetProperty(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
         If p Is Nothing Then p = target.GetType().GetProperty(name)
+        If p IsNot Nothing AndAlso p.PropertyType.IsEnum Then value = [Enum].Parse(p.PropertyType, CStr(value))
         If p IsNot Nothing AndAlso p.CanWrite Then p.SetValue(target, value, Nothing)
     End Sub
 #End Region
@@ -240,6 +243,21 @@ Public Class frmMain
             If LinkNode.ShouldLinkNodeBeDisplayed(ln) Then OpenLinkNode(ln)
             e.Handled = True
         End If
+    End Sub
+#End Region
+
+#Region "Reporting periods"
+    ''' <summary>
+    ''' The default reporting periods (modGlobal _Default{PERS,STRS}{Year,Month}, month IDs) become
+    ''' the preset dates the data screens start from, and show in the status strip.
+    ''' </summary>
+    Public Sub BuildPERSandSTRSDefaultMonths()
+        If IsNumeric(_DefaultPERSYear) AndAlso _DefaultPERSMonth <> "" Then _PERSPresetDate = DateSerial(CInt(_DefaultPERSYear), GetPERSActualMonth(_DefaultPERSMonth), 1)
+        If IsNumeric(_DefaultSTRSYear) AndAlso _DefaultSTRSMonth <> "" Then
+            Dim m As Integer = GetSTRSActualMonth(_DefaultSTRSMonth)
+            _STRSPresetDate = DateSerial(CInt(_DefaultSTRSYear) - If(m > 6, 1, 0), m, 1)
+        End If
+        DisplayStatus("Default periods: PERS " & _DefaultPERSYear & " " & _DefaultPERSMonth & ", STRS " & _DefaultSTRSYear & " " & _DefaultSTRSMonth)
     End Sub
 #End Region
 

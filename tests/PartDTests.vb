@@ -18,7 +18,7 @@ Public Class PartDTests
     End Sub
 
     Private Shared Function Rows(ByVal table As String) As List(Of String)
-        Return EntryPoint._HRServer.Table(table).Where(Function(r) r.Contains("123456789")).ToList()
+        Return EntryPoint._HRServer.Table(table).Where(Function(r) r.Contains("123456789") AndAlso Not r.StartsWith("002")).ToList()
     End Function
 
     ''' <summary>Runs act on the dialog of type T once it is shown (the caller then opens it modally).</summary>

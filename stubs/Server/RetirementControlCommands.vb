@@ -1,7 +1,7 @@
 Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
 ' Stand-in server commands of the CART retirement screens whose messages are more than a key or one
-' record: control (04.07), substitutes (03.15/04.09), RCA accumulators (03.17/04.10), PERS appointments
+' record: control (04.07), substitutes (03.15/04.09), RCA accumulators (03.17/04.17), PERS appointments
 ' (04.06) and MR-87 transactions (04.11).
 Namespace StandIn
 
@@ -12,7 +12,7 @@ Namespace StandIn
             server.AddCommand("HRCART.03.15", AddressOf GetSubstitutes)
             server.AddCommand("HRCART.04.09", Function(s, t, c) ReplaceRows(s, c, "D_RCA_SUBS", 12, 35))
             server.AddCommand("HRCART.03.17", AddressOf GetAccumulators)
-            server.AddCommand("HRCART.04.10", Function(s, t, c) ReplaceRows(s, c, "D_RCA_ACCUM", 16, 19))
+            server.AddCommand("HRCART.04.17", Function(s, t, c) ReplaceRows(s, c, "D_RCA_ACCUM", 16, 19))
             server.AddCommand("HRCART.04.06", Function(s, t, c) ReplaceRows(s, c, "D_PERS_APPT", 12, 35))
             server.AddCommand("HRCART.04.11", AddressOf SaveMR87)
             server.AddCommand("HRCART.04.07", Function(s, t, c)
