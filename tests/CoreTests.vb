@@ -105,6 +105,19 @@ Public Class CoreTests
                          End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MasterFilesAnswerFromTheServerTables()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Assert.Equal("CALSTRS", Trim(CType(_RetirementSystemDictionary("02"), TELTANORSystem.Databases.PERPAY.M_RET_SYSTEM).MrsName))
+                             Assert.Equal("SAMPLE UNIFIED SCHOOL DISTRICT", GetDistrictName("1"))
+                             Dim parms As New GlobalServerCalls.StatDedProfileSearchParms With {.DiNo = "01", .SendAll = "Y"}
+                             Dim profiles = GlobalServerCalls.GetStatDedProfiles(EntryPoint._MySocketProxy, parms, EntryPoint._MySocketProxy.ServerDataType)
+                             Assert.Equal({"PERS01", "PERS02", "STRS01"}, profiles.Select(Function(p) Trim(p.SPNo)).ToArray())
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
     Private Shared Sub SendKeysTo(ByVal frm As Form, ByVal key As Keys)
         Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         m.Invoke(frm, {New KeyEventArgs(key)})
