@@ -797,6 +797,10 @@ Friend Class frmAZASRS
                 End With
 
                 _holdRetMasterData.UpdateType = ArizonaServerCalls.RetMasterData.TypeOfUpdate.Change
+                If Not ArizonaServerCalls.UpdateRetMasterRecord(_holdRetMasterData) Then
+                    MsgBox(_holdRetMasterData.DBError, MsgBoxStyle.OkOnly, "")
+                    Return False
+                End If
 
             End If
 

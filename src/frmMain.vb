@@ -61,14 +61,24 @@ Public Class frmMain
             DisplayStatus(ln.Text & " is not in this build.")
             Return Nothing
         End If
-        Dim frm As Form = CType(Activator.CreateInstance(t), Form)
-        SetMember(frm, "MyLinkNode", ln)
+        Dim frm As Form
+        If t.GetConstructor(Type.EmptyTypes) Is Nothing Then
+            ' An employee screen made for (mode, node, employee): change mode on a "W" node, else view.
+            Dim ctor As ConstructorInfo = t.GetConstructors().First(Function(c) c.GetParameters().Length = 3)
+            Dim mode As Object = [Enum].Parse(ctor.GetParameters()(0).ParameterType, If(ln.SecurityFlag = "W", "CHANGE_MODE", "VIEW_ONLY_MODE"))
+            frm = CType(ctor.Invoke(New Object() {mode, ln, SelectedEmployee}), Form)
+        Else
+            frm = CType(Activator.CreateInstance(t), Form)
+            SetMember(frm, "MyLinkNode", ln)
+        End If
         If ln.OpenKind = "rca" Then
             Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
             If f IsNot Nothing Then f.SetValue(Nothing, frm)
             CallByName(frm, "LoadSelection", CallType.Method, ln.MasterFileID)
         End If
         frm.Show()
+        ' A master file asks for change mode once shown; its Mode setter lowers it on a node not "W".
+        If ln.OpenKind = "mf" Then SetMember(frm, "Mode", DATA_FORM_MODE.CHANGE_MODE)
         Return frm
     End Function
 
