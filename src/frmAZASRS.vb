@@ -680,8 +680,8 @@ Friend Class frmAZASRS
                 .Year = txtRepYear.Text.Trim.PadLeft(4, "0"c)
             End If
 
-            ' The 1900 placeholder date is treated as no date and sends an empty filter.
-            If qdpPeriodEndDate.DateOnScreen = #1/1/1900# Then
+            ' The cleared picker shows the framework's zero date and sends an empty filter.
+            If qdpPeriodEndDate.DateOnScreen = #12/31/1899# Then
                 .PeriodEndDate = ""
             Else
                 .PeriodEndDate = getCCYYMMDDStringFromDate(qdpPeriodEndDate.DateOnScreen)

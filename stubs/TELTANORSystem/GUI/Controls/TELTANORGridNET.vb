@@ -225,6 +225,19 @@ Namespace TELTANORSystem.GUI.Controls
             If IsCurrentCellDirty Then RaiseEvent Dirty("CellChanged")
         End Sub
 
+        ' The forms call EndEdit inside CellValidating; a grid validates a cell once, not again from there.
+        Private _Validating As Boolean
+
+        Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
+            If _Validating Then Return
+            _Validating = True
+            Try
+                MyBase.OnCellValidating(e)
+            Finally
+                _Validating = False
+            End Try
+        End Sub
+
         Protected Overrides Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
             MyBase.OnUserAddedRow(e)
             RaiseEvent Dirty("RowAdded")
