@@ -52,7 +52,9 @@ Public Class frmMain
     ''' <summary>
     ''' Opens the screen of a node the way its code expects: MyLinkNode is set before anything reads
     ''' its SecurityFlag; an RCA report form is also the EntryPoint field _RCAnnnform and loads its
-    ''' selection. Returns the form, or Nothing when the screen is not in this build.
+    ''' selection; an employee screen without a parameterless New is made for the selected employee;
+    ''' a master file ("mf") is then asked for change mode. Returns the form, or Nothing when the
+    ''' screen is not in this build (or no employee is selected).
     ''' </summary>
     Public Function OpenLinkNode(ByVal ln As LinkNode) As Form
         If ln.FormName = "" Then Return Nothing
@@ -64,6 +66,10 @@ Public Class frmMain
         Dim frm As Form
         If t.GetConstructor(Type.EmptyTypes) Is Nothing Then
             ' An employee screen made for (mode, node, employee): change mode on a "W" node, else view.
+            If String.IsNullOrEmpty(SelectedEmployee.SSN) Then
+                DisplayStatus("Select an employee first.")
+                Return Nothing
+            End If
             Dim ctor As ConstructorInfo = t.GetConstructors().First(Function(c) c.GetParameters().Length = 3)
             Dim mode As Object = [Enum].Parse(ctor.GetParameters()(0).ParameterType, If(ln.SecurityFlag = "W", "CHANGE_MODE", "VIEW_ONLY_MODE"))
             frm = CType(ctor.Invoke(New Object() {mode, ln, SelectedEmployee}), Form)
