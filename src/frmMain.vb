@@ -52,8 +52,10 @@ Public Class frmMain
     ''' <summary>
     ''' Opens the screen of a node the way its code expects: MyLinkNode is set before anything reads
     ''' its SecurityFlag; an OpenKind "Property=Value" sets that property (LaunchType); an RCA
-    ''' report form is also the EntryPoint field _RCAnnnform and loads its
-    ''' selection. Returns the form, or Nothing when the screen is not in this build.
+    ''' report form is also the EntryPoint field _RCAnnnform and loads its selection; an employee
+    ''' screen without a parameterless New is made for the selected employee; a master file ("mf") is
+    ''' then asked for change mode. Returns the form, or Nothing when the screen is not in this build
+    ''' (or no employee is selected).
     ''' </summary>
     Public Function OpenLinkNode(ByVal ln As LinkNode) As Form
         If ln.FormName = "" Then Return Nothing
@@ -69,8 +71,23 @@ Public Class frmMain
             Return Nothing
         End If
         If ln.OpenKind = "quickpeek" Then Return New QuickPeekManager().ShowRetirementNames(QuickPeekManager.SelectedEmployees())
-        Dim frm As Form = If(ln.OpenKind = "pyhdate", New frmPYHDATERange(SettingsPYHDATEStartDate, SettingsPYHDATEEndDate), CType(Activator.CreateInstance(t), Form))
-        SetMember(frm, "MyLinkNode", ln)
+        Dim frm As Form
+        If ln.OpenKind = "pyhdate" Then
+            frm = New frmPYHDATERange(SettingsPYHDATEStartDate, SettingsPYHDATEEndDate)
+            SetMember(frm, "MyLinkNode", ln)
+        ElseIf t.GetConstructor(Type.EmptyTypes) Is Nothing Then
+            ' An employee screen made for (mode, node, employee): change mode on a "W" node, else view.
+            If String.IsNullOrEmpty(SelectedEmployee.SSN) Then
+                DisplayStatus("Select an employee first.")
+                Return Nothing
+            End If
+            Dim ctor As ConstructorInfo = t.GetConstructors().First(Function(c) c.GetParameters().Length = 3)
+            Dim mode As Object = [Enum].Parse(ctor.GetParameters()(0).ParameterType, If(ln.SecurityFlag = "W", "CHANGE_MODE", "VIEW_ONLY_MODE"))
+            frm = CType(ctor.Invoke(New Object() {mode, ln, SelectedEmployee}), Form)
+        Else
+            frm = CType(Activator.CreateInstance(t), Form)
+            SetMember(frm, "MyLinkNode", ln)
+        End If
         If ln.OpenKind.Contains("=") Then SetMember(frm, ln.OpenKind.Split("="c)(0), ln.OpenKind.Split("="c)(1))
         If ln.OpenKind = "rca" Then
             Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
@@ -78,6 +95,8 @@ Public Class frmMain
             CallByName(frm, "LoadSelection", CallType.Method, ln.MasterFileID)
         End If
         frm.Show()
+        ' A master file asks for change mode once shown; its Mode setter lowers it on a node not "W".
+        If ln.OpenKind = "mf" Then SetMember(frm, "Mode", DATA_FORM_MODE.CHANGE_MODE)
         Return frm
     End Function
 
