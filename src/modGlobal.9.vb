@@ -122,7 +122,7 @@ Partial Module modGlobal
     Friend Function NotepadPath() As String
         Dim retval As String = ""
         Try
-            retval = "c:\windows\system32\notepad.exe"
+            retval = TELTANORClass.Setting("NotepadPath", "c:\windows\system32\notepad.exe")
         Catch ex As Exception
         End Try
         Return retval

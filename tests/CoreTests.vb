@@ -96,6 +96,15 @@ Public Class CoreTests
                                  Assert.Contains("HRE.HRPPMN.GENERAL.12.24", File.ReadAllText(CallLogPath()))
                                  .mnuStatusLogging.PerformClick()
                                  .mnuCallLogging.PerformClick()
+                                 .mnuViewCallLog.PerformClick()
+                                 Dim viewer As Process = Nothing
+                                 For i As Integer = 1 To 50
+                                     viewer = Process.GetProcessesByName("xedit").FirstOrDefault()
+                                     If viewer IsNot Nothing Then Exit For
+                                     Threading.Thread.Sleep(100)
+                                 Next
+                                 Assert.NotNull(viewer)
+                                 viewer.Kill()
                                  .mnuDeleteStatusLog.PerformClick()
                                  .mnuDeleteCallLog.PerformClick()
                                  Assert.False(File.Exists(STATUSLogPath()) OrElse File.Exists(CallLogPath()))
