@@ -2,15 +2,18 @@ Imports System.Reflection
 
 ' The one way the record stand-ins read and write their fixed-width fields. A record stub names its
 ' fields and widths in order ("Ssn 9, Name 30, Amount 9.2, BirthDate 8"): strings are padded, numbers
-' zero-filled (".2" implies two decimals, a leading "-" a trailing sign), dates CCYYMMDD.
+' zero-filled (".2" implies two decimals, a leading "-" a trailing sign), dates CCYYMMDD. An array field
+' "Codes 2*8" takes eight elements of its element type, each as a field of width 2.
 Namespace StandIn
 
     Public Class RecordLayout
 
         Private Class Field
             Public Info As FieldInfo
+            Public Type As Type
             Public Width As Integer
             Public Decimals As Integer
+            Public Count As Integer
         End Class
 
         Private _Fields As New List(Of Field)
@@ -22,11 +25,14 @@ Namespace StandIn
                 Dim f As New Field
                 f.Info = recordType.GetField(p(0), BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
                 If f.Info Is Nothing Then Throw New ArgumentException(recordType.Name & " has no field " & p(0))
-                Dim w() As String = p(1).Split("."c)
+                Dim c() As String = p(1).Split("*"c)
+                Dim w() As String = c(0).Split("."c)
                 f.Width = CInt(w(0))
                 f.Decimals = If(w.Length > 1, CInt(w(1)), 0)
+                f.Count = If(c.Length > 1, CInt(c(1)), 0)
+                f.Type = If(f.Count > 0, f.Info.FieldType.GetElementType, f.Info.FieldType)
                 _Fields.Add(f)
-                Size += f.Width
+                Size += f.Width * Math.Max(f.Count, 1)
             Next
         End Sub
 
@@ -36,8 +42,12 @@ Namespace StandIn
             Dim text As String = If(s, "").PadRight(Size)
             Dim pos As Integer = 0
             For Each f As Field In _Fields
-                f.Info.SetValue(o, FromText(text.Substring(pos, f.Width), f))
-                pos += f.Width
+                Dim a As Array = Array.CreateInstance(f.Type, Math.Max(f.Count, 1))
+                For i As Integer = 0 To a.Length - 1
+                    a.SetValue(FromText(text.Substring(pos, f.Width), f), i)
+                    pos += f.Width
+                Next
+                f.Info.SetValue(o, If(f.Count > 0, a, a.GetValue(0)))
             Next
             Return CType(CObj(o), T)
         End Function
@@ -45,13 +55,18 @@ Namespace StandIn
         Public Function Format(ByVal record As Object) As String
             Dim sb As New System.Text.StringBuilder(Size)
             For Each f As Field In _Fields
-                sb.Append(ToText(f.Info.GetValue(record), f))
+                Dim v As Object = f.Info.GetValue(record)
+                If f.Count = 0 Then sb.Append(ToText(v, f)) : Continue For
+                Dim a As Array = CType(v, Array)
+                For i As Integer = 0 To f.Count - 1
+                    sb.Append(ToText(If(a IsNot Nothing AndAlso i < a.Length, a.GetValue(i), Nothing), f))
+                Next
             Next
             Return sb.ToString
         End Function
 
         Private Shared Function FromText(ByVal s As String, ByVal f As Field) As Object
-            Dim t As Type = f.Info.FieldType
+            Dim t As Type = f.Type
             If t Is GetType(String) Then Return s
             If t Is GetType(Char) Then Return If(s = "", " "c, s(0))
             If t Is GetType(Date) Then
@@ -72,7 +87,7 @@ Namespace StandIn
         End Function
 
         Private Shared Function ToText(ByVal value As Object, ByVal f As Field) As String
-            Dim t As Type = f.Info.FieldType
+            Dim t As Type = f.Type
             If t Is GetType(String) OrElse t Is GetType(Char) Then
                 Dim s As String = If(value Is Nothing, "", value.ToString())
                 Return s.PadRight(f.Width).Substring(0, f.Width)

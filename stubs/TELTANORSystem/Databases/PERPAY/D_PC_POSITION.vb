@@ -33,45 +33,23 @@ Namespace TELTANORSystem.Databases.PERPAY
         Public BenMaskX1() As String
         Public BonusCode() As String
 
-        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(D_PC_POSITION), "Dist 2, Year 2, Code 6, Name 30, NameAbbr 10, SchedNo 2, SchedRange 2, SchedStep 2, StartDate 8, EndDate 8, Location 4, PayRate 11.4, DaysWeek 1, MonthsYear 4.2, DaysYear 5.1, HoursDay 4.2, Shift 1, JobFte 5.3, JobCode 6, ApplOpenDate 8, SeniorityClass 2, ContractType 2, WorkCalendar 4, EffDate 8, PayType 4, CalcFlag 1, SupPos 6")
+        Private Shared ReadOnly _Layout As New StandIn.RecordLayout(GetType(D_PC_POSITION), "Dist 2, Year 2, Code 6, Name 30, NameAbbr 10, SchedNo 2, SchedRange 2, SchedStep 2, StartDate 8, EndDate 8, Location 4, PayRate 11.4, DaysWeek 1, MonthsYear 4.2, DaysYear 5.1, HoursDay 4.2, Shift 1, JobFte 5.3, JobCode 6, ApplOpenDate 8, SeniorityClass 2, ContractType 2, WorkCalendar 4, EffDate 8, PayType 4, CalcFlag 1, SupPos 6, BenMaskX1 1*10, BonusCode 6*5")
 
         Public Sub New(ByVal init As Object)
             BenMaskX1 = New String(9) {}
             BonusCode = New String(4) {}
         End Sub
 
-        ' The arrays follow the layout's fields, each as count x width characters.
         Public Function FromString(ByVal s As String, Optional ByVal serverDataType As String = "") As D_PC_POSITION
-            Dim r As D_PC_POSITION = _Layout.Parse(Of D_PC_POSITION)(s)
-            Dim p As Integer = _Layout.Size
-            r.BenMaskX1 = Cut(s, p, 1, 10)
-            r.BonusCode = Cut(s, p, 6, 5)
-            Return r
+            Return _Layout.Parse(Of D_PC_POSITION)(s)
         End Function
 
         Public Function AsString(Optional ByVal serverDataType As String = "") As String
-            Return _Layout.Format(Me) & Join(BenMaskX1, 1, 10) & Join(BonusCode, 6, 5)
+            Return _Layout.Format(Me)
         End Function
 
         Public Shared Function GetSize(Optional ByVal serverDataType As String = "") As Integer
-            Return _Layout.Size + 40
-        End Function
-
-        Private Shared Function Cut(ByVal s As String, ByRef p As Integer, ByVal width As Integer, ByVal count As Integer) As String()
-            Dim a(count - 1) As String
-            For i As Integer = 0 To count - 1
-                a(i) = Mid(s, p + 1, width).PadRight(width)
-                p += width
-            Next
-            Return a
-        End Function
-
-        Private Shared Function Join(ByVal a() As String, ByVal width As Integer, ByVal count As Integer) As String
-            Dim s As String = ""
-            For i As Integer = 0 To count - 1
-                s &= (If(a IsNot Nothing AndAlso i < a.Length, a(i), "") & "").PadRight(width).Substring(0, width)
-            Next
-            Return s
+            Return _Layout.Size
         End Function
     End Structure
 End Namespace
