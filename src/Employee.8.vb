@@ -239,6 +239,18 @@ Partial Public Class Employee
     End Function
 
     ''' <summary>
+    ''' getEmployeeArrayEx for keys of district + "0" + SSN or external reference; invalidIDs gets
+    ''' the keys no employee answered (Nothing when all did).
+    ''' </summary>
+    Public Shared Function getEmployeeArrayNew(ByRef SearchSocket As TELTANORSocketProxy, ByVal fiscalYear As String, ByVal empKeys As String(), ByVal addlFieldIDs As String(), ByRef invalidIDs As String(), ByVal requestType As String, ByVal showProgress As Boolean) As EMP_DATA()
+        Dim found As EMP_DATA() = getEmployeeArrayEx(SearchSocket, fiscalYear, empKeys, addlFieldIDs, requestType, showProgress)
+        Dim answered As String() = If(found, New EMP_DATA() {}).SelectMany(Function(ed) {ed.DI0SSNKey, Left(ed.DI0SSNKey, 3) & Trim(ed.ExtRef)}).ToArray
+        invalidIDs = If(empKeys, New String() {}).Where(Function(k) Not answered.Contains(Trim(k))).ToArray
+        If invalidIDs.Length = 0 Then invalidIDs = Nothing
+        Return found
+    End Function
+
+    ''' <summary>
     ''' Reads the employees again with the enabled additional search fields.
     ''' </summary>
     Public Shared Function UpdateAdditionalPropertiesOfEmployeeArray(ByVal emps As EMP_DATA()) As EMP_DATA()

@@ -49,6 +49,10 @@ Public Class dlgEmpListNameInput
 #Region " Events "
 
    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+      If Not ValidateData() Then
+         MsgBox("Enter a name.", MsgBoxStyle.Exclamation, Me.Text)
+         Return
+      End If
       GetData()
       Me.DialogResult = System.Windows.Forms.DialogResult.OK
       Me.Close()
@@ -103,7 +107,9 @@ Public Class dlgEmpListNameInput
 
    Private Function ValidateData() As Boolean
 
-      Dim bSuccess As Boolean
+      ' A name that can be entered may not be left blank.
+      Dim bSuccess As Boolean = (Not txtCollectionName.Editable OrElse Trim(txtCollectionName.Text) <> "") AndAlso
+                                (Not txtEmployeeListName.Editable OrElse Trim(txtEmployeeListName.Text) <> "")
 
       ValidateData = bSuccess
 

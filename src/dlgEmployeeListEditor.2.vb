@@ -25,7 +25,7 @@ Partial Public Class dlgEmployeeListEditor
     Private ReadOnly DS As New DataSet("dslists")
     Private ReadOnly dtNodes As New DataTable("dtnodes")
     Private ReadOnly dtLists As New DataTable("dtlists")
-    Private ReadOnly dtListsBU As New DataTable("dtlistsbu")
+    Private dtListsBU As New DataTable("dtlistsbu")
 
     Private ReadOnly dtEmployees As New DataTable("dtemployees")
 
@@ -40,7 +40,7 @@ Partial Public Class dlgEmployeeListEditor
     ''' This copies MappingInfo once, when the form is created. Later changes to the shared value
     ''' are not seen here.
     ''' </summary>
-    Private _currCollectionsListMappingInfo As String = CollectionListMappingObject.MappingInfo
+    Private _currCollectionsListMappingInfo As CollectionListMappingObject = CollectionListMappingObject.MappingInfo
 
 
     'changes to catch user list/collection manipulation

@@ -502,7 +502,7 @@ Partial Public Class dlgEmployeeListEditor
                 dtLists.Rows.Add({toColID, newListID, newListName, listObj, New EmployeeList(toColID, newListID, listObj), listObj.ListFileName, False})
                 ' The tree is always refreshed here, before the employees are added; the
                 ' refreshTree flag only adds a second refresh at the end.
-                RefreshTree()
+                Me.RefreshTree()
 
                 If emps IsNot Nothing Then
 
@@ -511,7 +511,7 @@ Partial Public Class dlgEmployeeListEditor
 
                 ClearGridAndEmployeeSet(sender, e)
                 If refreshTree Then
-                    RefreshTree()
+                    Me.RefreshTree()
                 End If
 
             Catch ex As Exception
@@ -597,7 +597,7 @@ Partial Public Class dlgEmployeeListEditor
                 ChangeColIDInEmployeeTable(fromColID, listID, toColID)
                 RemoveListFromCollection(fromColID, listID)
                 If refreshTree Then
-                    RefreshTree()
+                    Me.RefreshTree()
                 End If
             Catch ex As Exception
 

@@ -53,6 +53,10 @@ Partial Public Class dlgEmployeeListEditor
     Public Const ROOTNODE_NAME As String = "Unassigned"
     Public Const DEFAULT_COLLECTION_NAME As String = "New Collection"
     Public Const DEFAULT_LIST_NAME As String = "New List"
+    ''' <summary>Column indexes of grdResults (ShowSearchResults fills them by index).</summary>
+    Private Enum GRDCOL
+        grdcolFullName = 2
+    End Enum
 
     ''' <summary>
     ''' Shared, so one value serves every instance of this dialog for the life of the process.

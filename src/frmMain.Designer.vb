@@ -32,6 +32,8 @@ Partial Class frmMain
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuNonEmployeeWindows = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuEmployees = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuEmployeeLists = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuLogs = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuStatusLogging = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuViewStatusLog = New System.Windows.Forms.ToolStripMenuItem()
@@ -64,7 +66,7 @@ Partial Class frmMain
         '
         'mnuMain
         '
-        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuLogs, Me.mnuNonEmployeeWindows})
+        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuEmployees, Me.mnuLogs, Me.mnuNonEmployeeWindows})
         Me.mnuMain.Location = New System.Drawing.Point(0, 0)
         Me.mnuMain.Name = "mnuMain"
         Me.mnuMain.Size = New System.Drawing.Size(984, 24)
@@ -79,6 +81,17 @@ Partial Class frmMain
         '
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "E&xit"
+        '
+        'mnuEmployees
+        '
+        Me.mnuEmployees.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuEmployeeLists})
+        Me.mnuEmployees.Name = "mnuEmployees"
+        Me.mnuEmployees.Text = "&Employees"
+        '
+        'mnuEmployeeLists
+        '
+        Me.mnuEmployeeLists.Name = "mnuEmployeeLists"
+        Me.mnuEmployeeLists.Text = "Employee &Lists..."
         '
         'mnuLogs
         '
@@ -302,6 +315,8 @@ Partial Class frmMain
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuNonEmployeeWindows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEmployees As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEmployeeLists As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuLogs As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuStatusLogging As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuViewStatusLog As System.Windows.Forms.ToolStripMenuItem

@@ -158,6 +158,52 @@ Public Class frmMain
             Case Else : Return ssn
         End Select
     End Function
+
+    ''' <summary>A search replaces the grid's rows (btnSearch), never adds to them.</summary>
+    Public ReadOnly Property IsCumulativeSearchMode As Boolean
+
+    ''' <summary>The user may see more than one district: imported IDs then carry their district.</summary>
+    Public ReadOnly Property IsMultiDistrictMode As Boolean
+        Get
+            Return cboDistricts.Items.Count > 1
+        End Get
+    End Property
+
+    ''' <summary>The user's employee lists as the list editor last saved them.</summary>
+    Public EmployeeLists As Employee.EMPLOYEE_LIST()
+
+    Public Sub RefreshEmployeeLists(ByVal sender As Object, ByVal e As EventArgs, ByVal lists As Employee.EMPLOYEE_LIST())
+        EmployeeLists = lists
+    End Sub
+
+    Public Function GetEmployeesInGrid() As Employee.EMP_DATA()
+        Return If(_Employees.Count = 0, Nothing, _Employees.ToArray())
+    End Function
+
+    Public Sub DisplayImportedEmployees(ByVal sender As Object, ByVal e As EventArgs, ByVal employees As Employee.EMP_DATA(), ByVal addInGrid As Boolean)
+        DisplayEmployees(employees, addInGrid)
+        DisplayStatus(_Employees.Count & " employee(s) in the grid")
+    End Sub
+
+    ''' <summary>An SSN or Emp/App ID as typed or imported: upper case, without blanks and dashes.</summary>
+    Public Function getProcessedEmployeeID(ByVal id As String) As String
+        Return UCase(Trim(id)).Replace("-", "").Replace(" ", "")
+    End Function
+
+    ''' <summary>The phone as shown, blank when it has no digits.</summary>
+    Public Function GetTrimmedPhoneNumber(ByVal phone As String) As String
+        Return If(Trim(phone).Any(AddressOf Char.IsDigit), Trim(phone), "")
+    End Function
+
+    ''' <summary>Keeps the list editor's collections for the next start.</summary>
+    Public Sub SaveEmployeeCollectionListMapping()
+        dlgEmployeeListEditor.CollectionListMappingObject.Serialize()
+    End Sub
+
+    Private Sub mnuEmployeeLists_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEmployeeLists.Click
+        dlgEmployeeListEditor.LoadMe(Me, e)
+        If Not dlgEmployeeListEditor.WasEditorLoaded Then DisplayStatus("The employee list editor could not be loaded.")
+    End Sub
 #End Region
 
 #Region "Favorites and hot keys"
@@ -312,6 +358,7 @@ Public Class frmMain
         _GETEMXByte19 = Mid(getemx, 19, 1)
         LoadTree()
         LoadFavoritesAndHotKeys()
+        dlgEmployeeListEditor.CollectionListMappingObject.LoadSavedData(If(dlgEmployeeListEditor.CollectionListMappingObject.Deserialize(), New dlgEmployeeListEditor.CollectionListMappingObject))
         DisplayStatus("Ready")
     End Sub
 
