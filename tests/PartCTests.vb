@@ -193,4 +193,85 @@ Public Class PartCTests
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EmployeesAreMovedCopiedAndRemoved()
+        ProgramHost.OnUI(Sub()
+                             Dim f As dlgEmployeeListEditor = OpenEditor()
+                             AnswerName("NEW HIRES")
+                             Raise(f, "tsbNewEmployeeList_DropDownOpening", f.tsbNewEmployeeList)
+                             f.tsmiAddListIn.DropDownItems(0).PerformClick()
+                             OpenList(f, "RETIREMENT REVIEW")
+                             Choose(f, "tsbImportEmployees_DropDownOpening", f.tsbImportEmployees, f.tsmiImportFromList, "STAFF 2025")
+                             Assert.Equal({"GARCIA, MARIA L", "NGUYEN, DAVID"}, Names(f))
+                             f.grdResults.Rows(0).Cells(0).Value = False
+                             Choose(f, "tsbExportEmployees_DropDownOpening", f.tsbExportEmployees, f.tsmiMoveEmployeesTo, "NEW HIRES")
+                             Assert.Equal({"GARCIA, MARIA L"}, Names(f))
+                             Choose(f, "tsbExportEmployees_DropDownOpening", f.tsbExportEmployees, f.tsmiCopyEmployeesTo, "NEW HIRES")
+                             Raise(f, "tsmRemoveSelected_Click", f.tsmRemoveSelected)
+                             Assert.Empty(Names(f))
+                             OpenList(f, "NEW HIRES")
+                             Assert.Equal({"GARCIA, MARIA L", "NGUYEN, DAVID"}, Names(f))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AListsEmployeesAreAddedToTheMainGrid()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             EntryPoint._mainForm.txtSearch.Text = "GARCIA"
+                             EntryPoint._mainForm.btnSearch.PerformClick()
+                             EntryPoint._mainForm.mnuEmployeeLists.PerformClick()
+                             Dim f As dlgEmployeeListEditor = Application.OpenForms.OfType(Of dlgEmployeeListEditor)().Single()
+                             OpenList(f, "STAFF 2025")
+                             f.chkAddToGrid.Checked = True
+                             Raise(f, "tsmiExportToSearchGrid_Click", f.tsmiExportToSearchGrid)
+                             Assert.Equal({"GARCIA, MARIA L", "NGUYEN, DAVID"}, EntryPoint._mainForm.grdResults.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Name").Value)).ToArray())
+                             Assert.Equal("***-**-4321", EntryPoint._mainForm.grdResults.Rows(1).Cells("ID").Value)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndCloseSendsTheListsAndKeepsTheCollections()
+        ProgramHost.OnUI(Sub()
+                             Dim f As dlgEmployeeListEditor = OpenEditor()
+                             AnswerName("NEW HIRES", "AUDIT")
+                             Raise(f, "tsbNewEmployeeList_DropDownOpening", f.tsbNewEmployeeList)
+                             f.tsmiAddListInNew.PerformClick()
+                             Choose(f, "tsbImportEmployees_DropDownOpening", f.tsbImportEmployees, f.tsmiImportFromList, "STAFF 2025")
+                             f.tsbEditLists.PerformClick()
+                             f.treeEmp.SelectedNode = Node(f, "RETIREMENT REVIEW")
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             f.tsbDeleteListOrNode.PerformClick()
+                             f.tsbSaveClose.PerformClick()
+                             Assert.True(f.IsDisposed)
+                             Dim server = EntryPoint._HRServer
+                             Assert.Equal({"HRE.HRELSX.03.07|001A      NEW HIRES", "HRE.HRELSX.03.07|001D*00001"}, server.CommandLog.Where(Function(c) c.Contains("03.07")).Select(Function(c) c.Substring(0, Math.Min(c.Length, 36)).TrimEnd).ToArray())
+                             Assert.Equal({"001*00002  001123456789", "001*00002  001987654321"}, server.Table("EMPLISTMEMBERS").Where(Function(r) r.StartsWith("001*")).ToArray())
+                             Assert.Contains("AUDIT", dlgEmployeeListEditor.CollectionListMappingObject.Deserialize().CollectionsDataTable.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))))
+                             EntryPoint._mainForm.mnuEmployeeLists.PerformClick()
+                             f = Application.OpenForms.OfType(Of dlgEmployeeListEditor)().Single()
+                             Assert.Equal({"Unassigned: STAFF 2025( Readonly)", "AUDIT: NEW HIRES"}, Tree(f))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheFormIsPrintedAndTheGridOutput()
+        ProgramHost.OnUI(Sub()
+                             Dim f As dlgEmployeeListEditor = OpenEditor()
+                             OpenList(f, "STAFF 2025")
+                             Dim before As Date = Now.AddSeconds(-2)
+                             f.tsbGridOutput.PerformClick()
+                             f.tsbPrintForm.PerformClick()
+                             Dim grid As String = Directory.GetFiles(Path.Combine(TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser, "temp"), "grdResults_*.txt").Single()
+                             Assert.Contains("NGUYEN, DAVID", File.ReadAllText(grid))
+                             Assert.DoesNotContain("987654321", File.ReadAllText(grid))
+                             Dim folder As String = Path.GetFullPath(Configuration.ConfigurationManager.AppSettings("PrintOutputFolder"))
+                             Assert.Contains(Directory.GetFiles(folder, "dlgEmployeeListEditor_*.png"), Function(p) File.GetLastWriteTime(p) >= before)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class
