@@ -200,9 +200,15 @@ Public Class frmMain
         dlgEmployeeListEditor.CollectionListMappingObject.Serialize()
     End Sub
 
+    Private _EmployeeListEditor As dlgEmployeeListEditor
+
+    ''' <summary>Shows the employee list editor, made again when closed or when its start (lists, tree) failed.</summary>
     Private Sub mnuEmployeeLists_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEmployeeLists.Click
-        dlgEmployeeListEditor.LoadMe(Me, e)
-        If Not dlgEmployeeListEditor.WasEditorLoaded Then DisplayStatus("The employee list editor could not be loaded.")
+        If _EmployeeListEditor Is Nothing OrElse _EmployeeListEditor.IsDisposed OrElse Not dlgEmployeeListEditor.WasEditorLoaded Then
+            dlgEmployeeListEditor.WasEditorLoaded = False
+            _EmployeeListEditor = New dlgEmployeeListEditor
+        End If
+        If dlgEmployeeListEditor.WasEditorLoaded Then _EmployeeListEditor.LoadMe(Me, e) Else DisplayStatus("The employee list editor could not be loaded.")
     End Sub
 #End Region
 

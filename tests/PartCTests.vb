@@ -156,6 +156,9 @@ Public Class PartCTests
                              AnswerName("NEW HIRES")
                              Raise(f, "tsbNewEmployeeList_DropDownOpening", f.tsbNewEmployeeList)
                              f.tsmiAddListIn.DropDownItems(0).PerformClick()
+                             ' The selected ones of the main grid (all checked in the selector), then all: no duplicate.
+                             WhenShown(Function(x) TypeOf x Is dlgCopyEmployeesFromListToGrid, Sub(x) CType(x, dlgCopyEmployeesFromListToGrid).OK_Button.PerformClick())
+                             Raise(f, "tsmiImportSelectedFromSearchGrid_Click", f.tsmiImportSelectedFromSearchGrid)
                              Raise(f, "tsmiImportAllFromSearchGrid_Click", f.tsmiImportAllFromSearchGrid)
                              Assert.Equal({"NGUYEN, DAVID"}, Names(f))
                              ' The search asks for the ID (InputBox).
