@@ -512,8 +512,6 @@ Partial Public Class dlgEmployeeListEditor
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
         _SCB.SuppressStatus = False
-        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddUpdateDeleteEmployeeList
-        AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
 
         SearchSocket.TaskInfo = New ServerTaskInfo("HRE", "HRELSX", "GENERAL")
@@ -553,6 +551,9 @@ Partial Public Class dlgEmployeeListEditor
             End If
 
             CommandInfo = New TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "03", "07", "00", "N", strParms)
+            ' Each reply removes these handlers, so every message of 500 IDs adds them again.
+            AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddUpdateDeleteEmployeeList
+            AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
             With SearchSocket
                 .CommandInfo = CommandInfo
                 .SendCommand(.TaskInfo, .CommandInfo)
@@ -560,7 +561,7 @@ Partial Public Class dlgEmployeeListEditor
             Do While _IsProcessing
                 Application.DoEvents()
             Loop
-            If i >= endRange Then
+            If i <= nTotalNumEmployees Then
                 k = endRange + 1
             Else
                 Exit Do

@@ -277,4 +277,18 @@ Public Class PartCTests
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AListOfMoreThan500EmployeesGoesInMessagesOf500()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim ids As String() = Enumerable.Range(1, 501).Select(Function(n) "001" & (100000000 + n).ToString()).ToArray()
+                             Dim result = dlgEmployeeListEditor.AddUpdateDeleteEmployeeList(EntryPoint._MySocketProxy, New dlgEmployeeListEditor.EmployeeListUpdateRequestParms(dlgEmployeeListEditor.EmployeeListUpdateMode.A, "", "BIG LIST", ids))
+                             Assert.True(result.Successful)
+                             Assert.Equal("*00002", result.newListID)
+                             Assert.Equal(2, EntryPoint._HRServer.CommandLog.Where(Function(c) c.Contains("03.07")).Count())
+                             Assert.Equal(501, EntryPoint._HRServer.Table("EMPLISTMEMBERS").Where(Function(r) r.StartsWith("001*00002")).Count())
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class

@@ -44,8 +44,11 @@ Namespace StandIn
             Return server.Records(command, members.Select(Function(m) Employee(server, m.Substring(11, 3), m.Substring(14, 9))).Where(Function(r) r IsNot Nothing).ToList())
         End Function
 
+        ''' <summary>Header (district mode listID desc) and list file of the last message of 500 IDs: the next message with that header goes on with it.</summary>
+        Private _Continued As String
+
         ''' <summary>
-        ''' district3 mode1 listID6 desc30 count3 rfu50 + count DISSN12: A makes a list "*nnnnn" for the
+        ''' district3 mode1 listID6 desc30 count3 rfu50 + count DISSN12 (500 a message): A makes a list "*nnnnn" for the
         ''' signed-on user (reply "*nnnnn"), R replaces its name and employees, U adds employees, D deletes it.
         ''' </summary>
         Private Function UpdateList(ByVal server As HRServer, ByVal task As ServerTaskInfo, ByVal command As ServerCommandInfo) As List(Of HRServer.Reply)
@@ -54,6 +57,10 @@ Namespace StandIn
             Dim mode As String = msg.Substring(3, 1)
             Dim listFile As String = msg.Substring(4, 6).PadRight(8)
             Dim lists As List(Of String) = server.Table("EMPLISTS")
+            If _Continued IsNot Nothing AndAlso _Continued.StartsWith(msg.Substring(0, 40)) Then
+                mode = "U"
+                listFile = _Continued.Substring(40)
+            End If
             If mode = "A" Then
                 listFile = ("*" & (lists.Where(Function(r) r.Substring(13, 1) = "*").Select(Function(r) CInt(r.Substring(14, 5))).DefaultIfEmpty(0).Max + 1).ToString("00000")).PadRight(8)
             End If
@@ -72,6 +79,7 @@ Namespace StandIn
                 Dim row As String = district & user & listFile & Space(8) & msg.Substring(10, 30) & "02" & created & count.ToString("000000000") & Space(7)
                 If i < 0 Then lists.Add(row) Else lists(i) = row
             End If
+            _Continued = If(msg.Substring(40, 3) = "500" AndAlso mode <> "D", msg.Substring(0, 40) & listFile, Nothing)
             server.SaveTable("EMPLISTS")
             server.SaveTable("EMPLISTMEMBERS")
             Return server.Done(command, "03", listFile.Trim)
