@@ -13,6 +13,7 @@ Public Class StartTests
         Dim ui As New Thread(Sub()
                                  Dim t As New Windows.Forms.Timer With {.Interval = 200}
                                  AddHandler t.Tick, Sub()
+                                                        If EntryPoint._mainForm Is Nothing OrElse Not EntryPoint._mainForm.Visible Then Return
                                                         t.Stop()
                                                         caption = EntryPoint._mainForm.Text
                                                         district = EntryPoint._mainForm.cboDistricts.Text
