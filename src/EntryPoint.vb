@@ -26,6 +26,8 @@ Partial Public Module EntryPoint
     Public _ServerDataFolder As String = TELTANORClass.Setting("ServerDataFolder", "ServerData")
     Private _IsSearching As Boolean
     Private _MasterRecords As String()
+    Public _PERSData As New PERSTrans
+    Public __Usersec_CAPDLXML As New USERSEC_CAPDLXML
 #End Region
 
 #Region "Job history"

@@ -538,7 +538,7 @@ Public Class PERSTrans
                     _PERSTransData(forindex) = _PERSTransData(forindex).FromString(s2(forindex), _MySocketProxy.ServerDataType)
                     If _MySocketProxy.ServerDataType = "MPE" Then
                         Try
-                            _PERSTransData(forindex).DptApptId = Mid(ind, size - 10, 10)
+                            _PERSTransData(forindex).DptApptId = Mid(ind, size - 9, 10)
                         Catch ex As Exception
                         End Try
                     End If

@@ -48,7 +48,7 @@ Partial Class frmPERSData
                 _rowindex = ROW.Index
                 currentDPT = CType(ROW.Tag, D_PERS_TRANS)
                 If currentDPT.DptStatus <> "I" AndAlso RowHasValue(ROW.Index) Then
-                    newDPT = NewDpt()
+                    newDPT = Me.NewDpt()
                     ' This replaces the "New" tag set by NewDpt.
                     newDPT.Tag = "temp"  'these are not db records so their tag should mark them as temp
 
@@ -281,7 +281,7 @@ HandleError:
     ''' </summary>
     Private Function NewDpt() As D_PERS_TRANS
         Dim iNewSeqNo As Integer = GetNewSeqNo()
-        Dim newDPT As New D_PERS_TRANS
+        newDPT = New D_PERS_TRANS
         newDPT.Tag = "New"
         newDPT.DptSeqNo = iNewSeqNo
         newDPT.DptAuditDate = TELTANORDateTimePicker.ZERO_DATE

@@ -28,7 +28,7 @@ Partial Friend Class frmPERSData_Developer
         ' Add any initialization after the InitializeComponent() call.        
     End Sub
 
-    Public Property MyLinkNode As QSSSystem.LinkNode
+    Public Property MyLinkNode As LinkNode
 
     Private Sub DataForm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 

@@ -7,7 +7,6 @@ Partial Class frmPERSData_Developer
 
 #Region " Form declarations "
 
-    Public Property CurrentEmployee As Employee.EMP_DATA
 
 #End Region
 

@@ -71,6 +71,7 @@ Partial Friend Class frmPERSData_Developer
     Private _HatchColor As Color
 
     Private _CurrentEmployee As Employee.EMP_DATA
+    Private _LastSearchMonth As String, _LastSearchYear As String
     Private _IsLinked As Boolean
     Private _CloseCaller As Object
     Private _CloseCancelled As Boolean

@@ -273,7 +273,7 @@ Partial Public Class frmPERSEmpInfo
 
 #Region "Data Saving Function(s)"
 
-    Public Function SaveData(ByVal data As Object) As Boolean
+    Public Function SaveData(Optional ByVal data As Object = Nothing) As Boolean
 
         Dim numRetRecs As Integer
         Dim NumAppRecs As Integer

@@ -684,7 +684,7 @@ Partial Public Class frmPERSEmpInfo
 
                     ' Status is trimmed and uppercased before matching; if several records are
                     ' active, the last one read fills the fields.
-                    Select Case UCase(Trim(rec.DrmStatus()))
+                    Select Case UCase(Trim(rec.DrmStatus))
                         Case "A"
                             qtxtActLName.Text = Trim(rec.DrmLastName)
                             qtxtActFName.Text = Trim(rec.DrmFirstName)

@@ -430,6 +430,5 @@ Partial Public Class frmPERSEmpInfo
         RateType = 7
     End Enum
 
-    Private Property _RetMaster As RetMaster
 
 End Class

@@ -1,7 +1,6 @@
 Partial Public Class frmPERSImport
     Inherits System.Windows.Forms.Form
 
-    Private Property FormMode As ImportMode
 
     ''' <summary>
     ''' Sets up the grid's fixed-width import from the "003" field layout, then appends the imported

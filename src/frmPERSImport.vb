@@ -20,21 +20,21 @@ Partial Public Class frmPERSImport
     ''' renaming it in those clauses.
     ''' </summary>
     Friend WithEvents QssLabel1 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents qlReportTitle As QSSSystem.GUI.Controls.QSSLabel
+    Friend WithEvents qlReportTitle As TELTANORSystem.GUI.Controls.TELTANORLabel
     Friend WithEvents ssStatus As System.Windows.Forms.StatusStrip
     Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents qtbReportTitle As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents qtbReportTitle As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents tsbPrintForm As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents grp1 As System.Windows.Forms.GroupBox
-    Friend WithEvents qlDiName As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents qlDistrict As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents qcboDistricts As QSSSystem.GUI.Controls.QSSComboBox
-    Friend WithEvents qcboMonthID As QSSSystem.GUI.Controls.QSSComboBox
-    Friend WithEvents qlMonthID As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents qcboMonth As QSSSystem.GUI.Controls.QSSComboBox
+    Friend WithEvents qlDiName As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qlDistrict As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcboDistricts As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents qcboMonthID As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents qlMonthID As TELTANORSystem.GUI.Controls.TELTANORLabel
+    Friend WithEvents qcboMonth As TELTANORSystem.GUI.Controls.TELTANORComboBox
     Friend WithEvents QssLabel2 As QSSSystem.GUI.Controls.QSSLabel
-    Friend WithEvents grdMain As QSSSystem.GUI.Controls.QSSGridNET
+    Friend WithEvents grdMain As TELTANORSystem.GUI.Controls.TELTANORGridNET
     Friend WithEvents tsbGridOutput As System.Windows.Forms.ToolStripButton
     Friend WithEvents ss1 As System.Windows.Forms.StatusStrip
     Friend WithEvents tsbClearGrid As System.Windows.Forms.ToolStripButton
@@ -62,7 +62,7 @@ Partial Public Class frmPERSImport
     Friend WithEvents tsbType002 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsbType003 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents qtxtYear As QSSSystem.GUI.Controls.QSSTextBox
+    Friend WithEvents qtxtYear As TELTANORSystem.GUI.Controls.TELTANORTextBox
     Friend WithEvents tsmHelp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmHelp001 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmHelp002 As System.Windows.Forms.ToolStripMenuItem
@@ -88,7 +88,7 @@ Partial Public Class frmPERSImport
     Private _UpdateRecords As UpdateSet()
 
     Private _ValidatedRecords() As ValidationData
-    Private _OriginalDic As Dictionary(Of String, RETSYS.M_TRANS_CTL)
+    Private _OriginalDic As Dictionary(Of String, TELTANORSystem.Databases.RETSYS.M_TRANS_CTL)
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

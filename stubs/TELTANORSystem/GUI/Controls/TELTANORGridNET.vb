@@ -241,6 +241,14 @@ Namespace TELTANORSystem.GUI.Controls
         End Sub
 #End Region
 
+        ' Clears the grid's columns and makes unbound text columns fromIndex to toIndex - 1.
+        Public Sub SetUpColumns(fromIndex As Integer, toIndex As Integer)
+            Columns.Clear()
+            For i As Integer = fromIndex To toIndex - 1
+                Columns.Add("Column" & i, "")
+            Next
+        End Sub
+
 #Region "Import"
         Private _ImportColumns As Integer
         Private _ImportDataTable As DataTable
