@@ -1,0 +1,135 @@
+Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
+
+' Stand-in server: the PERS commands (HRCART) whose key or update is not a plain record key: PERS
+' transactions (03/03 read, 04/03 replace a period's rows), retirement-master names (03/01, 03/02,
+' 04/02), myCalPERS master rows (03/08, 04/04), PERS ID cross reference (03/09, 04/05, 03/11),
+' appointments (03/10, 04/06) and the CalPERS XML files (07/05 list, 07/06 file text).
+Namespace StandIn
+
+    Public Class PERSCommands
+        Implements IServerCommands
+
+        Public Sub Register(ByVal server As HRServer) Implements IServerCommands.Register
+            server.AddCommand("HRCART.03.03", AddressOf GetPERSTrans)
+            server.AddCommand("HRCART.04.03", AddressOf UpdatePERSTrans)
+            server.AddCommand("HRCART.03.01", AddressOf GetAllNames)
+            server.AddCommand("HRCART.03.02", AddressOf GetRetMaster)
+            server.AddCommand("HRCART.04.02", AddressOf UpdateRetMaster)
+            server.AddCommand("HRCART.04.04", AddressOf UpdateMasterPERS)
+            server.AddCommand("HRCART.04.05", AddressOf UpdateIDXref)
+            server.AddCommand("HRCART.03.11", AddressOf GetIDXrefByID)
+            server.AddCommand("HRCART.03.10", AddressOf GetAppts)
+            server.AddCommand("HRCART.04.06", AddressOf UpdateAppts)
+            server.AddCommand("HRCART.07.05", AddressOf GetXMLs)
+            server.AddCommand("HRCART.07.06", AddressOf GetXMLFile)
+        End Sub
+
+        ' District as a number, so "01", "001" and "01 " match.
+        Private Shared Function SameDi(ByVal a As String, ByVal b As String) As Boolean
+            Return Val(a) = Val(b)
+        End Function
+
+        ' district3 ssn9 year4 month2 status2: the rows of that reporting period (D_PERS_TRANS: di3 ssn9 ssn0 1 year2 month2).
+        Private Function GetPERSTrans(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Return s.Records(c, s.Table("D_PERS_TRANS").Where(Function(r) IsPeriod(r, Mid(m, 1, 3), Mid(m, 4, 9), Mid(m, 13, 4), Mid(m, 17, 2))).ToList())
+        End Function
+
+        Private Shared Function IsPeriod(ByVal r As String, ByVal di As String, ByVal ssn As String, ByVal year As String, ByVal month As String) As Boolean
+            Return SameDi(Mid(r, 1, 3), di) AndAlso Mid(r, 4, 9) = ssn AndAlso Mid(r, 14, 2) = Right(year, 2) AndAlso Val(Mid(r, 16, 2)) = Val(month)
+        End Function
+
+        ' Header district3 ssn9 year4 month2 count3 + 20 spaces, then the period's rows: they replace the stored ones.
+        Private Function UpdatePERSTrans(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Dim size As Integer = TELTANORSystem.Databases.RETSYS.D_PERS_TRANS.GetSize(s.ServerDataType) + If(s.ServerDataType = "MPE", 10, 0)
+            Dim recs As New List(Of String)
+            For p As Integer = 42 To m.Length Step size
+                recs.Add(Mid(m, p, size))
+            Next
+            If recs.Count <> Val(Mid(m, 19, 3)) Then Return s.Done(c, "04", "Record count does not match")
+            Dim tbl As List(Of String) = s.Table("D_PERS_TRANS")
+            For Each r As String In recs
+                tbl.RemoveAll(Function(x) Left(x, 19) = Left(r, 19))
+            Next
+            tbl.AddRange(recs)
+            s.SaveTable("D_PERS_TRANS")
+            Return s.Done(c, "03", "")
+        End Function
+
+        ' 34 characters: ssn at 4, status at 13: the names of that status in every district.
+        Private Function GetAllNames(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso Mid(r, 13, 1) = Mid(m, 13, 1)).ToList())
+        End Function
+
+        ' ssn9 district3 status2: the employee's names in the district (D_RET_MASTER: di3 ssn9 status1).
+        Private Function GetRetMaster(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Mid(r, 4, 9) = Mid(m, 1, 9) AndAlso SameDi(Mid(r, 1, 3), Mid(m, 10, 3)) AndAlso
+                                                                  (Trim(Mid(m, 13, 2)) = "" OrElse Mid(r, 13, 1) = Trim(Mid(m, 13, 2)))).ToList())
+        End Function
+
+        ' district3 ssn9 + 20 spaces, then the active name: it replaces the active one.
+        Private Function UpdateRetMaster(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim rec As String = Mid(c.Message, 33)
+            s.Table("D_RET_MASTER").RemoveAll(Function(r) Left(r, 13) = Left(rec, 13))
+            s.Store("D_RET_MASTER", rec, 13)
+            Return s.Done(c, "03", "")
+        End Function
+
+        ' ssn9 count3 + 20 spaces, then the employee's rows, each after its update type: they replace the stored ones.
+        Private Function UpdateMasterPERS(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Dim size As Integer = TELTANORSystem.Databases.RETSYS.D_MASTER_PERS.GetSize(s.ServerDataType)
+            s.Table("D_MASTER_PERS").RemoveAll(Function(r) Left(r, 9) = Left(m, 9))
+            For p As Integer = 33 To m.Length - size Step size + 1
+                s.Table("D_MASTER_PERS").Add(Mid(m, p + 1, size))
+            Next
+            s.SaveTable("D_MASTER_PERS")
+            Return s.Done(c, "03", "")
+        End Function
+
+        ' ssn9 + 20 spaces, then the record; a blank record deletes the employee's ID.
+        Private Function UpdateIDXref(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim rec As String = Mid(c.Message, 30)
+            If Trim(rec) = "" Then s.Remove("D_PERS_ID_XREF", Left(c.Message, 9)) Else s.Store("D_PERS_ID_XREF", rec, 9)
+            Return s.Done(c, "03", "")
+        End Function
+
+        ' PERS ID 10: the employee holding it (D_PERS_ID_XREF: ssn9 ssn0 1 id10).
+        Private Function GetIDXrefByID(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Return s.Records(c, s.Table("D_PERS_ID_XREF").Where(Function(r) Mid(r, 11, 10) = Left(c.Message, 10)).ToList())
+        End Function
+
+        ' district3 (blank: all) ssn9.
+        Private Function GetAppts(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Return s.Records(c, s.Table("D_PERS_APPT").Where(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso (Trim(Left(m, 3)) = "" OrElse SameDi(Left(r, 3), Left(m, 3)))).ToList())
+        End Function
+
+        ' district3 ssn9 count3 + 20 spaces, then the district's appointments: they replace the stored ones.
+        Private Function UpdateAppts(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Dim size As Integer = TELTANORSystem.Databases.RETSYS.D_PERS_APPT.GetSize(s.ServerDataType)
+            s.Table("D_PERS_APPT").RemoveAll(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso SameDi(Left(r, 3), Left(m, 3)))
+            For p As Integer = 36 To m.Length - size + 1 Step size
+                s.Table("D_PERS_APPT").Add(Mid(m, p, size))
+            Next
+            s.SaveTable("D_PERS_APPT")
+            Return s.Done(c, "03", "")
+        End Function
+
+        ' The XML file list of PERSXML rows (mode1, year/district ...): rows whose mode and key start match.
+        Private Function GetXMLs(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Return s.Records(c, s.Find("PERSXML", Left(c.Message, XMLKeyLength)))
+        End Function
+
+        Public Shared XMLKeyLength As Integer = 1
+
+        ' mode1 PERyymmX8: the file's text (PERSXMLFILE rows: mode1 PERyymmX8 text).
+        Private Function GetXMLFile(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Return s.Records(c, s.Find("PERSXMLFILE", Left(c.Message, 9)).Select(Function(r) Mid(r, 10)).ToList())
+        End Function
+    End Class
+End Namespace
