@@ -192,7 +192,7 @@ DoIt:           Me._CurrentEmployee = value
             .SetCellValue(.Columns("colServMonth").Index, row, CStr(IIf(BlankRow, "", dpt.DptServMonth)))
             .SetCellValue(.Columns("colWrNo").Index, row, dpt.DptWrNo)
             .SetCellValue(.Columns("colWrNo2").Index, row, dpt.DptWrNo2)
-            .SetCellValue(.Columns("colAuditId").Index, row, dpt.DptAuditId)
+            .SetCellValue(.Columns("colAuditID").Index, row, dpt.DptAuditId)
             .SetCellValue(.Columns("colAuditDate").Index, row, IIf(BlankRow OrElse isZeroDate(dpt.DptAuditDate), "", dpt.DptAuditDate.ToShortDateString))
             ' If anything in this block throws, the remaining cells up to the service category
             ' fields are left as they were. The audit time and the row locking after the block
