@@ -502,7 +502,7 @@ Partial Friend Class frmPERSData_Developer
             .SetCellValue(.Columns("colWrNo").Index, row, dpt.DptWrNo)
             .SetCellValue(.Columns("colWrNo2").Index, row, dpt.DptWrNo2)
 
-            .SetCellValue(.Columns("colAuditId").Index, row, dpt.DptAuditId)
+            .SetCellValue(.Columns("colAuditID").Index, row, dpt.DptAuditId)
             ' The audit date is left empty on blank rows and when it holds a zero date.
             .SetCellValue(.Columns("colAuditDate").Index, row, IIf(BlankRow OrElse isZeroDate(dpt.DptAuditDate), _
                                                                     "", dpt.DptAuditDate.ToShortDateString))

@@ -105,11 +105,11 @@ Partial Public Class frmPERSEmpInfo
 #End Region
 #Region "Grid Level Variables"
 
-    Dim _EFFMMCol As TELTANORTextBoxColumn
-    Dim _EFFYYCol As TELTANORTextBoxColumn
-    Dim _LastNameCol As TELTANORTextBoxColumn
-    Dim _FirstNameCol As TELTANORTextBoxColumn
-    Dim _MiddleNameCol As TELTANORTextBoxColumn
+    Dim _EFFMMCol As New TELTANORTextBoxColumn
+    Dim _EFFYYCol As New TELTANORTextBoxColumn
+    Dim _LastNameCol As New TELTANORTextBoxColumn
+    Dim _FirstNameCol As New TELTANORTextBoxColumn
+    Dim _MiddleNameCol As New TELTANORTextBoxColumn
 
     ''' <summary>
     ''' These indexes run 0 through 7 without gaps: effective month and year first, then the three
@@ -134,15 +134,15 @@ Partial Public Class frmPERSEmpInfo
 
 #End Region
 #Region "Retirement Master Grid"
-    Private _InactiveCol As DataGridViewCheckBoxColumn
-    Private _EffPeriodCol As TELTANORMaskedTextBoxColumn
-    Private _EffDateCol As TELTANORTextBoxColumn
-    Private _LastDateCol As TELTANORTextBoxColumn
-    Private _ApptIDCol As TELTANORTextBoxColumn
-    Private _CovCodeCol As TELTANORTextBoxColumn
+    Private _InactiveCol As New DataGridViewCheckBoxColumn
+    Private _EffPeriodCol As New TELTANORMaskedTextBoxColumn
+    Private _EffDateCol As New TELTANORTextBoxColumn
+    Private _LastDateCol As New TELTANORTextBoxColumn
+    Private _ApptIDCol As New TELTANORTextBoxColumn
+    Private _CovCodeCol As New TELTANORTextBoxColumn
 
-    Private _RateCol As TELTANORMoneyTextBoxColumn2
-    Private _RateTypeCol As DataGridViewComboBoxColumn
+    Private _RateCol As New TELTANORMoneyTextBoxColumn2
+    Private _RateTypeCol As New DataGridViewComboBoxColumn
 
     Private _CurrentAppIDDist As String
 

@@ -2,23 +2,73 @@ Imports SolteZa
 
 Public Class PartFTests
 
+    Private Shared Function OpenPersData() As frmPERSData
+        ProgramHost.StartProgram()
+        ProgramHost.SelectEmployee("123456789")
+        Dim frm As frmPERSData = CType(ProgramHost.OpenNode("PERSDATA"), frmPERSData)
+        frm.tsbSearch.PerformClick()
+        Application.DoEvents()
+        Return frm
+    End Function
+
     <Fact>
     Public Sub PersDataSearchesAndSavesTheEmployeesTransactions()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSData = OpenPersData()
+                             Assert.Equal("11 - November", frm.qcboMonthID.Text)
+                             Assert.Equal("4250.00", Format(CDec(frm.qgRetTrans.Rows(0).Cells("colRetGross").Value), "0.00"))
+                             frm.qgRetTrans.Rows(0).Cells("colUnits").Value = "2.00"
+                             frm.tsbSave.PerformClick()
+                             Application.DoEvents()
+                             Assert.Contains("Update Succeeded", ProgramHost.DialogTexts)
+                             Dim saved As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS = Nothing
+                             Assert.Equal(2D, saved.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 18, 4) = "0001")).DptUnits)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersDataRefusesASaveWithoutANumericCoverageCode()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSData = OpenPersData()
+                             Dim before As String = String.Join("|", EntryPoint._HRServer.Table("D_PERS_TRANS"))
+                             frm.qgRetTrans.Rows(0).Cells("colPersCoverageCode").Value = "ABC"
+                             frm.tsbSave.PerformClick()
+                             Application.DoEvents()
+                             Assert.Contains(ProgramHost.DialogTexts, Function(t) t.Contains("Coverage code is always required"))
+                             Assert.Equal(before, String.Join("|", EntryPoint._HRServer.Table("D_PERS_TRANS")))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersEmpInfoShowsTheCalPersIdAndMasterRows()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
                              ProgramHost.SelectEmployee("123456789")
                              ProgramHost.AnswerDialogs()
-                             Console.WriteLine("new cols=" & New frmPERSData().qgRetTrans.Columns.Count)
-                             Dim frm As frmPERSData = CType(ProgramHost.OpenNode("PERSDATA"), frmPERSData)
+                             Dim frm As frmPERSEmpInfo = CType(ProgramHost.OpenNode("PERSEMP"), frmPERSEmpInfo)
                              Application.DoEvents()
-                             Console.WriteLine("mid=" & frm.qcboMonthID.Text & " cols=" & frm.qgRetTrans.Columns.Count & " src=" & (frm.qgRetTrans.DataSource Is Nothing))
-                             frm.tsbSearch.PerformClick()
-                             Application.DoEvents()
-                             Console.WriteLine("got=" & EntryPoint._PERSData.Requested_PERSTrans.Length & " " & EntryPoint._PERSData.Requested_PERSTrans(0).DptSsn)
-                             Console.WriteLine("year=" & frm.qtxtYear.Text & " month=" & frm.qcboMonth.Text & " rows=" & frm.qgRetTrans.Rows.Count & " name=" & frm.qtxtRetireName.Text)
-                             Console.WriteLine(String.Join("|", ProgramHost.DialogTexts))
-                             Console.WriteLine(String.Join(vbLf, EntryPoint._HRServer.CommandLog))
+                             Assert.Equal("4455667788", Trim(frm.Controls.Find("qtbId", True)(0).Text))
+                             Assert.Equal(1, CType(frm.Controls.Find("grdRetMaster", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PersDeveloperVariantOpensForTheEmployee()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As Form = ProgramHost.OpenNode("PERSDEV")
+                             Application.DoEvents()
+                             Assert.IsType(Of frmPERSData_Developer)(frm)
+                             Console.WriteLine("dev " & String.Join("|", ProgramHost.DialogTexts))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
 End Class
