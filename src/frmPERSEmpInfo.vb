@@ -62,7 +62,7 @@ Partial Public Class frmPERSEmpInfo
     ''' Fields declared with Dim at class level are Private, so unlike the Friend controls above
     ''' they cannot be reached from elsewhere in the assembly.
     ''' </summary>
-    Dim _SSNClass As SSNClass
+    Dim _SSNClass As New SSNClass
     Dim _MyMode As TELTANOREnumerations.DATA_FORM_MODE
     Dim _MyID As String
     Dim _Header As String

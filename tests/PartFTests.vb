@@ -11,6 +11,11 @@ Public Class PartFTests
         Return frm
     End Function
 
+    ''' <summary>A form's private control (its WithEvents property).</summary>
+    Private Shared Function Member(Of T)(ByVal frm As Object, ByVal name As String) As T
+        Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm, Nothing), T)
+    End Function
+
     <Fact>
     Public Sub PersDataSearchesAndSavesTheEmployeesTransactions()
         ProgramHost.OnUI(Sub()
@@ -51,8 +56,8 @@ Public Class PartFTests
                              ProgramHost.AnswerDialogs()
                              Dim frm As frmPERSEmpInfo = CType(ProgramHost.OpenNode("PERSEMP"), frmPERSEmpInfo)
                              Application.DoEvents()
-                             Assert.Equal("4455667788", Trim(frm.Controls.Find("qtbId", True)(0).Text))
-                             Assert.Equal(1, CType(frm.Controls.Find("grdRetMaster", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                             Assert.Equal("4455667788", Trim(Member(Of Control)(frm, "qtbId").Text))
+                             Assert.Equal(1, Member(Of DataGridView)(frm, "grdRetMaster").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

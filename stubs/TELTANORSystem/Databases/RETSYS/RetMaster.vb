@@ -27,7 +27,7 @@ Namespace TELTANORSystem.Databases.RETSYS
 
         ''' <summary>
         ''' Asks for the employee's records (HRCART 03/02: ssn9, district3, status2, 20 spaces);
-        ''' NotifyGetRecordsDone is raised when they have come.
+        ''' NotifyGetRecordsDone is raised when they have come, before GetRecords returns.
         ''' </summary>
         Public Sub GetRecords(ByVal socket As TELTANORSocketProxy)
             _Records = New Collection
@@ -35,6 +35,7 @@ Namespace TELTANORSystem.Databases.RETSYS
                 CoreRoutines.GetFixedLengthString(Trim(SearchParms.District), 3, "0"c) &
                 CoreRoutines.GetFixedLengthString(SearchParms.Status, 2) & Space(20)
             Dim request As New RetsysServerCall(socket, "03", "02", key, AddressOf RecordsReceived)
+            request.Wait()
         End Sub
 
         Private Sub RecordsReceived(ByVal status As String, ByVal info As String, ByVal records() As String)
