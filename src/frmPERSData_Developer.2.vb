@@ -25,7 +25,7 @@ Partial Friend Class frmPERSData_Developer
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        ' Add any initialization after the InitializeComponent() call.        
+        LoadPERSMonthCombo2(qcboMonth)
     End Sub
 
     Public Property MyLinkNode As LinkNode
@@ -399,7 +399,7 @@ Partial Friend Class frmPERSData_Developer
                 InitNewRow(_PERSTransData.Length)
             Else
                 InitNewRow(0)
-                _PERSTransData(0) = CType(.Rows(0).Tag, D_PERS_TRANS)
+                _PERSTransData(0) = CType(.Rows(0).Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS)
                 _AddingRows = False
                 Exit Sub
             End If
@@ -430,7 +430,7 @@ Partial Friend Class frmPERSData_Developer
 
         With qgRetTrans
 
-            .Rows(row).Tag = dpt
+            .Rows(row).Tag = CType(dpt, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS)
             .SetCellValue(.Columns("colRowNumber").Index, row, row.ToString)
 
             ' The sort key is the status fitted to one character, followed by the sequence number
