@@ -265,7 +265,7 @@ Partial Class frmPERSData_Developer
         If e.ColumnIndex >= 0 AndAlso e.RowIndex >= 0 Then
             With Me.TeltanorGridNET1
                 Dim strYear As String = .GetCellValue(.Columns("qcolYear").Index, e.RowIndex).ToString
-                Dim strMonth As String = .GetCellValue(.Columns("qcolMonth").Index, e.RowIndex).ToString
+                Dim strMonth As String = .GetCellValue(.Columns("qcolmonth").Index, e.RowIndex).ToString
                 Me.qtxtYear.Text = strYear
                 ' Month 1 maps to index 0, so the combo is assumed to list months in order
                 ' starting with January.

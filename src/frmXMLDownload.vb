@@ -392,6 +392,7 @@ Partial Public Class frmXMLDownload
         ' the hidden column filled by X records.
         Dim f As New frmXMLDownloadFile(filename, typ, XFilename)
         f.ShowDialog()
+        Return True
 
     End Function
 

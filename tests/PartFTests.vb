@@ -63,17 +63,53 @@ Public Class PartFTests
     End Sub
 
     <Fact>
-    Public Sub PersDeveloperVariantOpensForTheEmployee()
+    Public Sub PersDeveloperVariantListsAllPeriodsAndLoadsTheOneClicked()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
                              ProgramHost.SelectEmployee("123456789")
                              ProgramHost.AnswerDialogs()
-                             Dim frm As Form = ProgramHost.OpenNode("PERSDEV")
+                             Dim frm As frmPERSData_Developer = CType(ProgramHost.OpenNode("PERSDEV"), frmPERSData_Developer)
+                             frm.btnGetAllPeriods.PerformClick()
+                             Dim periods As DataGridView = frm.TeltanorGridNET1
+                             Assert.Equal(1, periods.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                             Assert.Equal("C201106", CStr(periods.Rows(0).Cells("qcolStatusYearMonth").Value))
+                             GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(periods, {New DataGridViewCellEventArgs(0, 0)})
                              Application.DoEvents()
-                             Assert.IsType(Of frmPERSData_Developer)(frm)
-                             Console.WriteLine("dev " & String.Join("|", ProgramHost.DialogTexts))
+                             Assert.Equal("2011", frm.qtxtYear.Text)
+                             Assert.Equal("June", frm.qcboMonth.Text)
+                             Assert.Equal(1, frm.qgRetTrans.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptRepYear = "11"))
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
 
+    <Fact>
+    Public Sub XmlDownloadListsLiveFilesAndWritesTheChosenOne()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As frmXMLDownload = CType(ProgramHost.OpenNode("XMLDOWN"), frmXMLDownload)
+                             Application.DoEvents()
+                             frm.optLive.Checked = True
+                             frm.qtbYr.Text = "26"
+                             frm.tsbShowFiles.PerformClick()
+                             Dim row As DataGridViewRow = frm.qgDetails.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "11-00")
+                             frm.qgDetails.CurrentCell = row.Cells(0)
+                             Dim t As New Timer With {.Interval = 100}
+                             AddHandler t.Tick, Sub()
+                                                    Dim dlg As frmXMLDownloadFile = Application.OpenForms.OfType(Of frmXMLDownloadFile)().FirstOrDefault()
+                                                    If dlg Is Nothing OrElse Not dlg.Visible Then Return
+                                                    t.Stop()
+                                                    dlg.DestinationFolder = folder
+                                                    dlg.btnDownload.PerformClick()
+                                                    dlg.Close()
+                                                End Sub
+                             t.Start()
+                             frm.tsbSaveAndStay.PerformClick()
+                             Assert.Contains("Download succeeded", ProgramHost.DialogTexts)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+        Assert.Equal({"<?xml version=""1.0""?>", "<PERSFile period=""2611"">", "<Member id=""4455667788""/>", "</PERSFile>"}, File.ReadAllLines(Path.Combine(folder, "PER2611F.xml")))
+    End Sub
 End Class

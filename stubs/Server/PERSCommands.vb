@@ -120,14 +120,12 @@ Namespace StandIn
             Return s.Done(c, "03", "")
         End Function
 
-        ' The XML file list of PERSXML rows (mode1, year/district ...): rows whose mode and key start match.
+        ' type1 year-or-district2 ...: the files of PERSXML rows (type1 year-or-district2, then the 140-character file record).
         Private Function GetXMLs(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Return s.Records(c, s.Find("PERSXML", Left(c.Message, XMLKeyLength)))
+            Return s.Records(c, s.Find("PERSXML", Left(c.Message, 3)).Select(Function(r) Mid(r, 4)).ToList())
         End Function
 
-        Public Shared XMLKeyLength As Integer = 1
-
-        ' mode1 PERyymmX8: the file's text (PERSXMLFILE rows: mode1 PERyymmX8 text).
+        ' mode1 PERyymmX8: the file's text as length-prefixed lines (PERSXMLFILE rows: mode1 PERyymmX8 text).
         Private Function GetXMLFile(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
             Return s.Records(c, s.Find("PERSXMLFILE", Left(c.Message, 9)).Select(Function(r) Mid(r, 10)).ToList())
         End Function
