@@ -77,7 +77,7 @@ Public Class PartFTests
                              Application.DoEvents()
                              Assert.Equal("2011", frm.qtxtYear.Text)
                              Assert.Equal("June", frm.qcboMonth.Text)
-                             Assert.Equal(1, frm.qgRetTrans.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptRepYear = "11"))
+                             Assert.Equal(1, frm.qgRetTrans.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptRepYear = "11" AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptStatus = "A"))
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
