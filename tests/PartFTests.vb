@@ -112,4 +112,32 @@ Public Class PartFTests
                          End Sub)
         Assert.Equal({"<?xml version=""1.0""?>", "<PERSFile period=""2611"">", "<Member id=""4455667788""/>", "</PERSFile>"}, File.ReadAllLines(Path.Combine(folder, "PER2611F.xml")))
     End Sub
+    <Fact>
+    Public Sub PersImportVerifiesAFileReportsAMalformedLineAndPostsAGoodOne()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim bad As String = Path.Combine(dir, "bad.txt"), good As String = Path.Combine(dir, "good.txt")
+        File.WriteAllLines(bad, {"01123456789GARCIA MARIA L      0000425000", "0112345678XNGUYEN DAVID        0000100000"})
+        File.WriteAllLines(good, {"01123456789GARCIA MARIA L      0000425000"})
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs(DialogResult.Yes, DialogResult.Yes, DialogResult.Yes)
+                             Dim frm As frmPERSImport = CType(ProgramHost.OpenNode("PERSIMP"), frmPERSImport)
+                             Application.DoEvents()
+                             frm.tsbType001.PerformClick()
+                             Assert.Equal("11 - November", frm.qcboMonthID.Text)
+                             frm.grdMain.ImportFileLocation = bad
+                             frm.tsbBulkImport.PerformClick()
+                             frm.tsbVerify.PerformClick()
+                             Assert.Equal({"Verified", "Invalid SSN"}, frm.grdMain.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                             Assert.Empty(EntryPoint._HRServer.Table("PERS_IMPORT"))
+                             frm.tsbClearGrid.PerformClick()
+                             frm.grdMain.ImportFileLocation = good
+                             frm.tsbBulkImport.PerformClick()
+                             frm.tsbVerify.PerformClick()
+                             frm.tsbSave.PerformClick()
+                             Assert.Equal({"0010012611" & "01123456789GARCIA MARIA L      0000425000"}, EntryPoint._HRServer.Table("PERS_IMPORT"))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class

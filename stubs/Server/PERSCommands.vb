@@ -3,7 +3,8 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 ' Stand-in server: the PERS commands (HRCART) whose key or update is not a plain record key: PERS
 ' transactions (03/03 read, 04/03 replace a period's rows), retirement-master names (03/01, 03/02,
 ' 04/02), myCalPERS master rows (03/08, 04/04), PERS ID cross reference (03/09, 04/05, 03/11),
-' appointments (03/10, 04/06) and the CalPERS XML files (07/05 list, 07/06 file text).
+' appointments (03/10, 04/06), the CalPERS XML files (07/05 list, 07/06 file text) and the PERS
+' import (13/02 verify or post a batch of lines).
 Namespace StandIn
 
     Public Class PERSCommands
@@ -22,6 +23,7 @@ Namespace StandIn
             server.AddCommand("HRCART.04.06", AddressOf UpdateAppts)
             server.AddCommand("HRCART.07.05", AddressOf GetXMLs)
             server.AddCommand("HRCART.07.06", AddressOf GetXMLFile)
+            server.AddCommand("HRCART.13.02", AddressOf VerifyOrPostImport)
         End Sub
 
         ' District as a number, so "01", "001" and "01 " match.
@@ -128,6 +130,42 @@ Namespace StandIn
         ' mode1 PERyymmX8: the file's text as length-prefixed lines (PERSXMLFILE rows: mode1 PERyymmX8 text).
         Private Function GetXMLFile(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
             Return s.Records(c, s.Find("PERSXMLFILE", Left(c.Message, 9)).Select(Function(r) Mid(r, 10)).ToList())
+        End Function
+        ' format3 district3 yy2 month2 count3 post1 (Y post, N verify) continue1 title30 + 20 spaces, then the
+        ' lines, each as wide as the format's fields (PERS_IMPORT_META FF rows). Verify answers one 80-character
+        ' result a line (ssn9, Y/N, message50): the SSN field must be 9 digits, S and Z fields numbers.
+        ' Post keeps the lines in PERS_IMPORT (format, district, yy, month, line) and answers the job number.
+        Private Function VerifyOrPostImport(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Dim fields = s.Table("PERS_IMPORT_META").Where(Function(r) Left(r, 2) = "FF" AndAlso Mid(r, 4, 3) = Left(m, 3)).ToList()
+            Dim width As Integer = fields.Sum(Function(r) CInt(Mid(r, 13, 4)))
+            Dim count As Integer = CInt(Mid(m, 11, 3))
+            Dim lines As New List(Of String)
+            For n As Integer = 0 To count - 1
+                lines.Add(Mid(m, 66 + n * width, width).PadRight(width))
+            Next
+            If Mid(m, 14, 1) = "Y" Then
+                For Each l As String In lines
+                    s.Table("PERS_IMPORT").Add(Mid(m, 1, 10) & l)
+                Next
+                s.SaveTable("PERS_IMPORT")
+                Return s.Done(c, "03", " #J" & (s.Table("PERS_IMPORT").Count + 1000).ToString)
+            End If
+            Dim results As New System.Text.StringBuilder
+            For Each l As String In lines
+                Dim ssn As String = "", msg As String = ""
+                For Each f As String In fields
+                    Dim v As String = Mid(l, CInt(Mid(f, 8, 4)), CInt(Mid(f, 13, 4)))
+                    If Trim(Mid(f, 23, 10)) = "SSN" Then
+                        ssn = v
+                        If Not System.Text.RegularExpressions.Regex.IsMatch(v, "^[0-9]{9}$") Then msg = "Invalid SSN"
+                    ElseIf "SZ".Contains(Left(Mid(f, 18, 4), 1)) AndAlso Not IsNumeric(v) AndAlso msg = "" Then
+                        msg = Trim(Mid(f, 34, 30)) & " is not a number"
+                    End If
+                Next
+                results.Append((ssn.PadRight(9).Substring(0, 9) & If(msg = "", "Y", "N") & msg.PadRight(50)).PadRight(80))
+            Next
+            Return New List(Of HRServer.Reply) From {New HRServer.Reply(c.CMD, c.OPT, "02", results.ToString, 80, lines.Count), New HRServer.Reply(c.CMD, c.OPT, "03", "", 0, 0)}
         End Function
     End Class
 End Namespace

@@ -301,8 +301,13 @@ Namespace TELTANORSystem.GUI.Controls
             Return _ImportDataTable.Rows(row)(columnName)
         End Function
 
-        ' Asks for a file and reads it into ImportDataTable; False when cancelled.
+        ' Asks for a file and reads it into ImportDataTable; False when cancelled. A file (not a folder)
+        ' named by ImportFileLocation is read without asking.
         Public Function ImportUserData() As Boolean
+            If File.Exists(ImportFileLocation) Then
+                ImportFile(ImportFileLocation)
+                Return True
+            End If
             Using dlg As New OpenFileDialog With {.InitialDirectory = ImportFileLocation, .Filter = "Data files|*.txt;*.csv;*.dat;*.prn|All files|*.*"}
                 If dlg.ShowDialog(FindForm()) <> DialogResult.OK Then Return False
                 ImportFile(dlg.FileName)
