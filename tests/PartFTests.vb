@@ -28,8 +28,9 @@ Public Class PartFTests
                              Application.DoEvents()
                              Assert.Contains("Update Succeeded", ProgramHost.DialogTexts)
                              Dim saved As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS = Nothing
-                             Assert.Equal(2D, saved.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 18, 4) = "0001")).DptUnits)
+                             Assert.Equal(2D, saved.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 14, 8) = "26110001")).DptUnits)
                              ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
                          End Sub)
     End Sub
 
@@ -45,6 +46,7 @@ Public Class PartFTests
                              Assert.Contains(ProgramHost.DialogTexts, Function(t) t.Contains("Coverage code is always required"))
                              Assert.Equal(before, String.Join("|", EntryPoint._HRServer.Table("D_PERS_TRANS")))
                              ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
                          End Sub)
     End Sub
 
@@ -59,6 +61,7 @@ Public Class PartFTests
                              Assert.Equal("4455667788", Trim(Member(Of Control)(frm, "qtbId").Text))
                              Assert.Equal(1, Member(Of DataGridView)(frm, "grdRetMaster").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                              ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
                          End Sub)
     End Sub
 
@@ -79,6 +82,7 @@ Public Class PartFTests
                              Assert.Equal("June", frm.qcboMonth.Text)
                              Assert.Equal(1, frm.qgRetTrans.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptRepYear = "11" AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptStatus = "A"))
                              ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
                          End Sub)
     End Sub
 
@@ -109,6 +113,7 @@ Public Class PartFTests
                              frm.tsbSaveAndStay.PerformClick()
                              Assert.Contains("Download succeeded", ProgramHost.DialogTexts)
                              ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
                          End Sub)
         Assert.Equal({"<?xml version=""1.0""?>", "<PERSFile period=""2611"">", "<Member id=""4455667788""/>", "</PERSFile>"}, File.ReadAllLines(Path.Combine(folder, "PER2611F.xml")))
     End Sub
@@ -138,6 +143,7 @@ Public Class PartFTests
                              frm.tsbSave.PerformClick()
                              Assert.Equal({"0010012611" & "01123456789GARCIA MARIA L      0000425000"}, EntryPoint._HRServer.Table("PERS_IMPORT"))
                              ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
                          End Sub)
     End Sub
 End Class
