@@ -28,6 +28,7 @@ Partial Public Module EntryPoint
     Private _MasterRecords As String()
     Public _PERSData As New PERSTrans
     Public __Usersec_CAPDLXML As New USERSEC_CAPDLXML
+    Public __MIVIZA As Boolean
 #End Region
 
 #Region "Job history"
@@ -88,8 +89,34 @@ Partial Public Module EntryPoint
 
         LoadLinkSecurity()
         LoadStartupData()
+        LoadSettings()
         _mainForm = New frmMain
     End Sub
+
+#Region "Settings"
+    ''' <summary>
+    ''' The Settings* fields of modGlobal (form places and sizes, column widths, options) are kept in
+    ''' the user's settings store, section GENERAL: read at the start, written when the program ends.
+    ''' </summary>
+    Private Function SettingsFields() As IEnumerable(Of System.Reflection.FieldInfo)
+        Return GetType(modGlobal).GetFields(System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic).
+            Where(Function(f) f.Name.StartsWith("Settings") AndAlso (f.FieldType Is GetType(String) OrElse f.FieldType Is GetType(Boolean) OrElse f.FieldType Is GetType(Integer)))
+    End Function
+
+    Private Sub LoadSettings()
+        For Each f As System.Reflection.FieldInfo In SettingsFields()
+            Dim v As String = QSSXDSProxy.SettingValue("GENERAL", f.Name, Nothing)
+            If v IsNot Nothing Then f.SetValue(Nothing, Convert.ChangeType(v, f.FieldType))
+        Next
+    End Sub
+
+    Public Sub SaveSettings()
+        For Each f As System.Reflection.FieldInfo In SettingsFields()
+            Dim v As Object = f.GetValue(Nothing)
+            If v IsNot Nothing Then QSSXDSProxy.AddSettingsUpdate("GENERAL", f.Name, CStr(v), f.Name, False)
+        Next
+    End Sub
+#End Region
 
 #Region "Start-up data"
     ''' <summary>
@@ -101,10 +128,23 @@ Partial Public Module EntryPoint
         TELTANORClass.UserSecurity = _SecuritySettings
         _SoftwareDate = GlobalServerCalls.GetSoftwareDate(_MySocketProxy, TELTANORClass.UserYear)
         LoadMasterDictionary(_DistrictsDictionary, "DISTRICT", 2, Function(s) New DISTRICT(Nothing).FromString(s))
+        LoadDistrictRecords()
         LoadMasterDictionary(_RetirementSystemDictionary, "M_RET_SYSTEM", 2, Function(s) New M_RET_SYSTEM(Nothing).FromString(s))
         LoadMasterDictionary(_PayCodesDictionary, "M_PAY_CODE", 2, Function(s) New M_PAY_CODE(Nothing).FromString(s))
         LoadMasterDictionary(_PayTypeDictionary, "M_PAY_TYPE", 4, Function(s) New M_PAY_TYPE(Nothing).FromString(s))
         LoadMasterDictionary(_BonusCodeDictionary, "M_PC_BONUS_CODE", 10, Function(s) New M_PC_BONUS_CODE(Nothing).FromString(s))
+    End Sub
+
+    ''' <summary>The district list of DistrictRecords (No, DataObject, Access "Y" where CHGDIS allows the district).</summary>
+    Private Sub LoadDistrictRecords()
+        Dim t As New DataTable("DistrictsDataSet")
+        t.Columns.Add("No", GetType(String))
+        t.Columns.Add("DataObject", GetType(Object))
+        t.Columns.Add("Access", GetType(String))
+        For Each d As DISTRICT In _DistrictsDictionary.Values
+            t.Rows.Add(d.No, d, If(IsDistrictAllowed(d.No), "Y", "N"))
+        Next
+        DistrictRecords.DistrictDataSet = t
     End Sub
 
     ''' <summary>

@@ -479,7 +479,6 @@ Partial Friend Class frmCARTSUB
         qgSubs.Rows.Clear()
     End Sub
 
-    Private WithEvents _RetMaster As RetMaster
     Private Sub GetRetMaster()
 
         Dim tmpRetMaster As New RetMaster
@@ -620,6 +619,10 @@ Partial Friend Class frmCARTSUB
 
     Private Sub tsmDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDeleteAll.Click, tsbDeleteAll.Click, tscmDeleteAll.Click
         qgSubs.Rows.Clear()
+    End Sub
+
+    Private Sub tsmGridOutput_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmGridOutput.Click, tsbGridOutput.Click
+        qgSubs.OutputGrid()
     End Sub
 
     Private Sub tsmClearGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -18,7 +18,17 @@ Partial Class frmMain
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.mnuMain = New System.Windows.Forms.MenuStrip()
+        Me.cmsTree = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuAddFavorite = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRemoveFavorite = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteUp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteDown = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteTop = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuMoveFavoriteBottom = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShowFavorites = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetHotKey = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuNonEmployeeWindows = New System.Windows.Forms.ToolStripMenuItem()
@@ -37,6 +47,11 @@ Partial Class frmMain
         Me.lblDistrict = New System.Windows.Forms.Label()
         Me.cboDistricts = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
         Me.grdResults = New System.Windows.Forms.DataGridView()
+        Me.lblSearch = New System.Windows.Forms.Label()
+        Me.cboSearchBy = New TELTANORSystem.GUI.Controls.TELTANORComboBox()
+        Me.txtSearch = New TELTANORSystem.GUI.Controls.TELTANORTextBox()
+        Me.chkTerminated = New System.Windows.Forms.CheckBox()
+        Me.btnSearch = New System.Windows.Forms.Button()
         Me.mnuMain.SuspendLayout()
         Me.stsMain.SuspendLayout()
         CType(Me.splMain, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -132,8 +147,55 @@ Partial Class frmMain
         Me.splMain.Size = New System.Drawing.Size(984, 616)
         Me.splMain.SplitterDistance = 300
         '
+        'cmsTree
+        '
+        Me.cmsTree.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddFavorite, Me.mnuRemoveFavorite, Me.mnuMoveFavoriteUp, Me.mnuMoveFavoriteDown, Me.mnuMoveFavoriteTop, Me.mnuMoveFavoriteBottom, Me.mnuShowFavorites, Me.mnuSetHotKey})
+        Me.cmsTree.Name = "cmsTree"
+        '
+        'mnuAddFavorite
+        '
+        Me.mnuAddFavorite.Name = "mnuAddFavorite"
+        Me.mnuAddFavorite.Text = "Add to Favorites"
+        '
+        'mnuRemoveFavorite
+        '
+        Me.mnuRemoveFavorite.Name = "mnuRemoveFavorite"
+        Me.mnuRemoveFavorite.Text = "Remove from Favorites"
+        '
+        'mnuMoveFavoriteUp
+        '
+        Me.mnuMoveFavoriteUp.Name = "mnuMoveFavoriteUp"
+        Me.mnuMoveFavoriteUp.Text = "Move Up"
+        '
+        'mnuMoveFavoriteDown
+        '
+        Me.mnuMoveFavoriteDown.Name = "mnuMoveFavoriteDown"
+        Me.mnuMoveFavoriteDown.Text = "Move Down"
+        '
+        'mnuMoveFavoriteTop
+        '
+        Me.mnuMoveFavoriteTop.Name = "mnuMoveFavoriteTop"
+        Me.mnuMoveFavoriteTop.Text = "Move to Top"
+        '
+        'mnuMoveFavoriteBottom
+        '
+        Me.mnuMoveFavoriteBottom.Name = "mnuMoveFavoriteBottom"
+        Me.mnuMoveFavoriteBottom.Text = "Move to Bottom"
+        '
+        'mnuShowFavorites
+        '
+        Me.mnuShowFavorites.CheckOnClick = True
+        Me.mnuShowFavorites.Name = "mnuShowFavorites"
+        Me.mnuShowFavorites.Text = "Show Favorites"
+        '
+        'mnuSetHotKey
+        '
+        Me.mnuSetHotKey.Name = "mnuSetHotKey"
+        Me.mnuSetHotKey.Text = "Set Hot Key (press it next)"
+        '
         'treeMain
         '
+        Me.treeMain.ContextMenuStrip = Me.cmsTree
         Me.treeMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.treeMain.HideSelection = False
         Me.treeMain.Name = "treeMain"
@@ -142,6 +204,11 @@ Partial Class frmMain
         '
         Me.pnlSearch.Controls.Add(Me.lblDistrict)
         Me.pnlSearch.Controls.Add(Me.cboDistricts)
+        Me.pnlSearch.Controls.Add(Me.lblSearch)
+        Me.pnlSearch.Controls.Add(Me.cboSearchBy)
+        Me.pnlSearch.Controls.Add(Me.txtSearch)
+        Me.pnlSearch.Controls.Add(Me.chkTerminated)
+        Me.pnlSearch.Controls.Add(Me.btnSearch)
         Me.pnlSearch.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlSearch.Name = "pnlSearch"
         Me.pnlSearch.Size = New System.Drawing.Size(680, 64)
@@ -160,6 +227,42 @@ Partial Class frmMain
         Me.cboDistricts.Name = "cboDistricts"
         Me.cboDistricts.Size = New System.Drawing.Size(260, 21)
         '
+        'lblSearch
+        '
+        Me.lblSearch.AutoSize = True
+        Me.lblSearch.Location = New System.Drawing.Point(6, 38)
+        Me.lblSearch.Name = "lblSearch"
+        Me.lblSearch.Text = "Search"
+        '
+        'cboSearchBy
+        '
+        Me.cboSearchBy.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSearchBy.Items.AddRange(New Object() {"Last Name", "First Name", "SSN", "External Ref"})
+        Me.cboSearchBy.Location = New System.Drawing.Point(60, 34)
+        Me.cboSearchBy.Name = "cboSearchBy"
+        Me.cboSearchBy.Size = New System.Drawing.Size(110, 21)
+        '
+        'txtSearch
+        '
+        Me.txtSearch.Location = New System.Drawing.Point(176, 34)
+        Me.txtSearch.MaxLength = 40
+        Me.txtSearch.Name = "txtSearch"
+        Me.txtSearch.Size = New System.Drawing.Size(180, 20)
+        '
+        'chkTerminated
+        '
+        Me.chkTerminated.AutoSize = True
+        Me.chkTerminated.Location = New System.Drawing.Point(364, 36)
+        Me.chkTerminated.Name = "chkTerminated"
+        Me.chkTerminated.Text = "Include terminated"
+        '
+        'btnSearch
+        '
+        Me.btnSearch.Location = New System.Drawing.Point(500, 33)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(75, 23)
+        Me.btnSearch.Text = "&Search"
+        '
         'grdResults
         '
         Me.grdResults.AllowUserToAddRows = False
@@ -175,6 +278,8 @@ Partial Class frmMain
         Me.Controls.Add(Me.splMain)
         Me.Controls.Add(Me.stsMain)
         Me.Controls.Add(Me.mnuMain)
+        Me.AcceptButton = Me.btnSearch
+        Me.KeyPreview = True
         Me.MainMenuStrip = Me.mnuMain
         Me.Name = "frmMain"
         Me.Text = "SolteZa"
@@ -208,8 +313,22 @@ Partial Class frmMain
     Friend WithEvents tsslStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents splMain As System.Windows.Forms.SplitContainer
     Friend WithEvents treeMain As System.Windows.Forms.TreeView
+    Friend WithEvents cmsTree As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuAddFavorite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveFavorite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteUp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteDown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMoveFavoriteBottom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowFavorites As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetHotKey As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents pnlSearch As System.Windows.Forms.Panel
     Friend WithEvents lblDistrict As System.Windows.Forms.Label
     Friend WithEvents cboDistricts As TELTANORSystem.GUI.Controls.TELTANORComboBox
     Friend WithEvents grdResults As System.Windows.Forms.DataGridView
+    Friend WithEvents lblSearch As System.Windows.Forms.Label
+    Friend WithEvents cboSearchBy As TELTANORSystem.GUI.Controls.TELTANORComboBox
+    Friend WithEvents txtSearch As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents chkTerminated As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
 End Class

@@ -61,7 +61,8 @@ Public Class frmMain
             DisplayStatus(ln.Text & " is not in this build.")
             Return Nothing
         End If
-        Dim frm As Form = CType(Activator.CreateInstance(t), Form)
+        If ln.OpenKind = "quickpeek" Then Return New QuickPeekManager().ShowRetirementNames(QuickPeekManager.SelectedEmployees())
+        Dim frm As Form = If(ln.OpenKind = "pyhdate", New frmPYHDATERange(SettingsPYHDATEStartDate, SettingsPYHDATEEndDate), CType(Activator.CreateInstance(t), Form))
         SetMember(frm, "MyLinkNode", ln)
         If ln.OpenKind = "rca" Then
             Dim f As System.Reflection.FieldInfo = GetType(EntryPoint).GetField("_" & ln.MasterFileID & "form")
@@ -80,8 +81,160 @@ Public Class frmMain
 #End Region
 
 #Region "Employees"
-    ''' <summary>The employee the data screens open for.</summary>
+    ''' <summary>The employee the data screens open for: the row picked in grdResults.</summary>
     Public Property SelectedEmployee As Employee.EMP_DATA
+    ''' <summary>GETEMX security bytes: 11 which ID the grid shows, 12 how much of the SSN, 19 the external reference column.</summary>
+    Public _GETEMXByte11 As String = ""
+    Public _GETEMXByte12 As String = ""
+    Public _GETEMXByte19 As String = ""
+    Private _Employees As New List(Of Employee.EMP_DATA)
+
+    ''' <summary>Searches the employees of the district box by the kind chosen; an empty value is refused.</summary>
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
+        If Trim(txtSearch.Text) = "" Then
+            DisplayStatus("Enter a value to search for.")
+            txtSearch.Focus()
+            Return
+        End If
+        Dim spec As New Employee.EMPLOYEE_SEARCH_SPEC_EX
+        spec.SearchType = Employee.EMP_SEARCH_TYPE.Simple
+        spec.District = cboDistricts.Text
+        spec.SearchCategory = CType(Choose(cboSearchBy.SelectedIndex + 1, Employee.EMP_SEARCH_CATEGORY.SearchByLastName, Employee.EMP_SEARCH_CATEGORY.SearchByFirstName,
+                                           Employee.EMP_SEARCH_CATEGORY.SearchBySSN, Employee.EMP_SEARCH_CATEGORY.SearchByExternalReference), Employee.EMP_SEARCH_CATEGORY)
+        spec.Value = Trim(txtSearch.Text)
+        spec.TermFlag = If(chkTerminated.Checked, Employee.EMP_TERM_FLAG.Both, Employee.EMP_TERM_FLAG.ActiveOnly)
+        spec.SearchCoverage = Employee.EMP_SEARCH_COVERAGE.Employees
+        spec.FiscalYear = TELTANORClass.UserYear
+        Dim found As Employee.EMP_DATA() = Employee.Search(_MySocketProxy, spec)
+        CloseProgress()
+        DisplayEmployees(If(found, New Employee.EMP_DATA() {}), False)
+        DisplayStatus(_Employees.Count & " employee(s) found")
+    End Sub
+
+    ''' <summary>Shows employees in grdResults, after the rows there when addInGrid, and selects the first.</summary>
+    Private Sub DisplayEmployees(ByVal employees As Employee.EMP_DATA(), ByVal addInGrid As Boolean)
+        If Not addInGrid Then _Employees.Clear()
+        _Employees.AddRange(employees.Where(Function(emp) Not IsEmployeeInGrid(emp)))
+        grdResults.DataSource = _Employees.Select(Function(emp) New With {.District = emp.District, .Name = getDisplayNameForGrid(emp),
+                                                                            .ID = EnforceUserSecForGrid(emp, _GETEMXByte11, _GETEMXByte12), .ExtRef = emp.ExtRef,
+                                                                            .Type = emp.EmpType, .Location = emp.WorkLocation, .Terminated = emp.TermFlag}).ToList()
+        grdResults.Columns("ExtRef").Visible = _GETEMXByte19 = "Y"
+        SelectedEmployee = If(_Employees.Count > 0, _Employees(0), Nothing)
+    End Sub
+
+    Private Sub grdResults_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles grdResults.SelectionChanged
+        If grdResults.CurrentRow IsNot Nothing AndAlso grdResults.CurrentRow.Index < _Employees.Count Then SelectedEmployee = _Employees(grdResults.CurrentRow.Index)
+    End Sub
+
+    Public Function IsEmployeeInGrid(ByVal emp As Employee.EMP_DATA) As Boolean
+        Return _Employees.Any(Function(g) g.District = emp.District AndAlso g.SSN = emp.SSN)
+    End Function
+
+    ''' <summary>"LAST, FIRST MIDDLE" of the search row.</summary>
+    Public Function getDisplayNameForGrid(ByVal emp As Employee.EMP_DATA) As String
+        Return Trim(Trim(emp.LName) & ", " & Trim(emp.FName) & " " & Trim(emp.MName))
+    End Function
+
+    ''' <summary>
+    ''' The ID the user may see: byte 11 "L"/"R" the Emp/App ID (external reference), "B" SSN|ID,
+    ''' else the SSN; byte 12 "F" the whole SSN, "P" its last four digits, else none of it.
+    ''' </summary>
+    Public Function EnforceUserSecForGrid(ByVal emp As Employee.EMP_DATA, ByVal byte11 As String, ByVal byte12 As String) As String
+        Dim ssn As String = Trim(emp.SSN)
+        Select Case byte12
+            Case "F" : ssn = FormatSSN(ssn)
+            Case "P" : ssn = "***-**-" & Strings.Right(ssn, 4)
+            Case Else : ssn = "***-**-****"
+        End Select
+        Select Case byte11
+            Case "L", "R" : Return Trim(emp.ExtRef)
+            Case "B" : Return ssn & "|" & Trim(emp.ExtRef)
+            Case Else : Return ssn
+        End Select
+    End Function
+#End Region
+
+#Region "Favorites and hot keys"
+    Public _Favorites As FavoritesManager
+    ''' <summary>Hot key (KeyCombination.ToString) -> MasterFileID of the node it opens.</summary>
+    Private _HotKeys As New Dictionary(Of String, String)
+    Private _HotKeyNode As LinkNode
+    Private Shared ReadOnly _ValidHotKeys As Keys() = Enumerable.Range(Keys.A, 26).Concat(Enumerable.Range(Keys.F1, 12)).Select(Function(k) CType(k, Keys)).ToArray()
+
+    ''' <summary>The favorites and hot keys saved by the last session.</summary>
+    Private Sub LoadFavoritesAndHotKeys()
+        _Favorites = If(FavoritesManager.Deserialize(), New FavoritesManager)
+        If _Favorites.FavoritesEnabled Then _Favorites.ShowHideFavorites(True)
+        mnuShowFavorites.Checked = _Favorites.FavoritesEnabled
+        For Each ln As LinkNode In _LinkNodes
+            Dim kc As KeyCombination = KeyCombination.DeserializeKeyCombination(ln.MasterFileID)
+            If kc IsNot Nothing Then _HotKeys(kc.ToString) = ln.MasterFileID
+        Next
+    End Sub
+
+    Private ReadOnly Property SelectedLinkNode() As LinkNode
+        Get
+            Return TryCast(treeMain.SelectedNode, LinkNode)
+        End Get
+    End Property
+
+    Private Sub treeMain_NodeMouseClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles treeMain.NodeMouseClick
+        If e.Button = MouseButtons.Right Then treeMain.SelectedNode = e.Node
+    End Sub
+
+    Private Sub FavoritesMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAddFavorite.Click, mnuRemoveFavorite.Click, mnuMoveFavoriteUp.Click, mnuMoveFavoriteDown.Click, mnuMoveFavoriteTop.Click, mnuMoveFavoriteBottom.Click, mnuShowFavorites.Click
+        Dim ln As LinkNode = SelectedLinkNode
+        If sender Is mnuShowFavorites Then
+            _Favorites.FavoritesEnabled = mnuShowFavorites.Checked
+            _Favorites.ShowHideFavorites(mnuShowFavorites.Checked)
+            Return
+        End If
+        If ln Is Nothing Then Return
+        ' A node under FAVORITES is a copy of its link node; both carry the node's name, by which the favorites go.
+        If sender Is mnuAddFavorite Then
+            _Favorites.AddToFavorites(ln)
+        ElseIf sender Is mnuRemoveFavorite Then
+            _Favorites.RemoveFromFavorites(ln)
+        ElseIf sender Is mnuMoveFavoriteUp Then
+            _Favorites.MoveUp(ln)
+        ElseIf sender Is mnuMoveFavoriteDown Then
+            _Favorites.MoveDown(ln)
+        ElseIf sender Is mnuMoveFavoriteTop Then
+            _Favorites.MoveToTop(ln)
+        Else
+            _Favorites.MoveToBottom(ln)
+        End If
+        If _Favorites.FavoritesEnabled Then
+            _Favorites.ShowHideFavorites(False)
+            _Favorites.ShowHideFavorites(True)
+        End If
+    End Sub
+
+    Private Sub mnuSetHotKey_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSetHotKey.Click
+        _HotKeyNode = SelectedLinkNode
+        If _HotKeyNode IsNot Nothing Then DisplayStatus("Press the hot key (Ctrl, Alt or Shift with a letter or F-key) for " & _HotKeyNode.Text)
+    End Sub
+
+    ''' <summary>The key after Set Hot Key becomes the node's hot key; a hot key opens its node.</summary>
+    Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If Not _ValidHotKeys.Contains(e.KeyCode) OrElse e.Modifiers = Keys.None AndAlso (e.KeyCode < Keys.F1 OrElse e.KeyCode > Keys.F12) Then Return
+        Dim kc As New KeyCombination(e.Control, e.Shift, e.Alt, e.KeyCode, _ValidHotKeys, Nothing)
+        If _HotKeyNode IsNot Nothing Then
+            For Each k As String In _HotKeys.Where(Function(h) h.Value = _HotKeyNode.MasterFileID).Select(Function(h) h.Key).ToList()
+                _HotKeys.Remove(k)
+            Next
+            kc.Tag = _HotKeyNode.MasterFileID
+            KeyCombination.SerializeKeyCombination(kc, _HotKeyNode.MasterFileID)
+            _HotKeys(kc.ToString) = _HotKeyNode.MasterFileID
+            DisplayStatus(kc.ToString & " opens " & _HotKeyNode.Text)
+            _HotKeyNode = Nothing
+            e.Handled = True
+        ElseIf _HotKeys.ContainsKey(kc.ToString) Then
+            Dim ln As LinkNode = _LinkNodes.First(Function(n) n.MasterFileID = _HotKeys(kc.ToString))
+            If LinkNode.ShouldLinkNodeBeDisplayed(ln) Then OpenLinkNode(ln)
+            e.Handled = True
+        End If
+    End Sub
 #End Region
 
 #Region "Status"
@@ -92,6 +245,14 @@ Public Class frmMain
     Public Function GetStatusMessage() As String
         Return tsslStatus.Text
     End Function
+
+    ''' <summary>Marks the employee whose comments were just saved: "*" before the status text and the row header of the employee's results row.</summary>
+    Public Sub DisplayCommentAsterisk(ByVal emp As Employee.EMP_DATA)
+        DisplayStatus("* Comments on file: " & Trim(emp.District) & " " & Trim(emp.LName) & " " & Trim(emp.FName))
+        For Each r As DataGridViewRow In grdResults.Rows
+            If r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) Trim(CStr(If(c.Value, ""))) = Trim(emp.SSN)) Then r.HeaderCell.Value = "*"
+        Next
+    End Sub
 #End Region
 
 #Region "Logs"
@@ -138,8 +299,20 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Me.Text = TELTANORGlobal.ApplicationFriendlyName & " - Year: " & TELTANORClass.UserYear & " Dist: " & TELTANORClass.UserDiNo & " User: " & TELTANORClass.UserName
         LoadDistrictDropdown(cboDistricts)
+        cboSearchBy.SelectedIndex = 0
+        Dim getemx As String = GetUserSecRecord("GETEMX")
+        _GETEMXByte11 = Mid(getemx, 11, 1)
+        _GETEMXByte12 = Mid(getemx, 12, 1)
+        _GETEMXByte19 = Mid(getemx, 19, 1)
         LoadTree()
+        LoadFavoritesAndHotKeys()
         DisplayStatus("Ready")
+    End Sub
+
+    ''' <summary>Ending the program keeps the user's settings and favorites for the next start.</summary>
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        SaveSettings()
+        If _Favorites.SettingsChanged Then FavoritesManager.Serialize(_Favorites)
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click

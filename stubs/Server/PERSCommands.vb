@@ -1,9 +1,9 @@
 Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
 ' Stand-in server: the PERS commands (HRCART) whose key or update is not a plain record key: PERS
-' transactions (03/03 read, 04/03 replace a period's rows), retirement-master names (03/01, 03/02,
-' 04/02), myCalPERS master rows (03/08, 04/04), PERS ID cross reference (03/09, 04/05, 03/11),
-' appointments (03/10, 04/06), the CalPERS XML files (07/05 list, 07/06 file text) and the PERS
+' transactions (03/03 read, 04/03 replace a period's rows), retirement-master names of every district
+' (03/01), PERS ID cross reference (04/05 with delete, 03/11), appointments of one or every district
+' (03/10), the CalPERS XML files (07/05 list, 07/06 file text) and the PERS
 ' import (13/02 verify or post a batch of lines).
 Namespace StandIn
 
@@ -14,13 +14,9 @@ Namespace StandIn
             server.AddCommand("HRCART.03.03", AddressOf GetPERSTrans)
             server.AddCommand("HRCART.04.03", AddressOf UpdatePERSTrans)
             server.AddCommand("HRCART.03.01", AddressOf GetAllNames)
-            server.AddCommand("HRCART.03.02", AddressOf GetRetMaster)
-            server.AddCommand("HRCART.04.02", AddressOf UpdateRetMaster)
-            server.AddCommand("HRCART.04.04", AddressOf UpdateMasterPERS)
             server.AddCommand("HRCART.04.05", AddressOf UpdateIDXref)
             server.AddCommand("HRCART.03.11", AddressOf GetIDXrefByID)
             server.AddCommand("HRCART.03.10", AddressOf GetAppts)
-            server.AddCommand("HRCART.04.06", AddressOf UpdateAppts)
             server.AddCommand("HRCART.07.05", AddressOf GetXMLs)
             server.AddCommand("HRCART.07.06", AddressOf GetXMLFile)
             server.AddCommand("HRCART.13.02", AddressOf VerifyOrPostImport)
@@ -59,37 +55,10 @@ Namespace StandIn
             Return s.Done(c, "03", "")
         End Function
 
-        ' 34 characters: ssn at 4, status at 13: the names of that status in every district.
+        ' 34 characters: ssn at 4, status at 13: the names of that status in every district (D_RET_MASTER: ssn9 ... status at 33).
         Private Function GetAllNames(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
             Dim m As String = c.Message
-            Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso Mid(r, 13, 1) = Mid(m, 13, 1)).ToList())
-        End Function
-
-        ' ssn9 district3 status2: the employee's names in the district (D_RET_MASTER: di3 ssn9 status1).
-        Private Function GetRetMaster(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim m As String = c.Message
-            Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Mid(r, 4, 9) = Mid(m, 1, 9) AndAlso SameDi(Mid(r, 1, 3), Mid(m, 10, 3)) AndAlso
-                                                                  (Trim(Mid(m, 13, 2)) = "" OrElse Mid(r, 13, 1) = Trim(Mid(m, 13, 2)))).ToList())
-        End Function
-
-        ' district3 ssn9 + 20 spaces, then the active name: it replaces the active one.
-        Private Function UpdateRetMaster(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim rec As String = Mid(c.Message, 33)
-            s.Table("D_RET_MASTER").RemoveAll(Function(r) Left(r, 13) = Left(rec, 13))
-            s.Store("D_RET_MASTER", rec, 13)
-            Return s.Done(c, "03", "")
-        End Function
-
-        ' ssn9 count3 + 20 spaces, then the employee's rows, each after its update type: they replace the stored ones.
-        Private Function UpdateMasterPERS(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim m As String = c.Message
-            Dim size As Integer = TELTANORSystem.Databases.RETSYS.D_MASTER_PERS.GetSize(s.ServerDataType)
-            s.Table("D_MASTER_PERS").RemoveAll(Function(r) Left(r, 9) = Left(m, 9))
-            For p As Integer = 33 To m.Length - size Step size + 1
-                s.Table("D_MASTER_PERS").Add(Mid(m, p + 1, size))
-            Next
-            s.SaveTable("D_MASTER_PERS")
-            Return s.Done(c, "03", "")
+            Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Left(r, 9) = Mid(m, 4, 9) AndAlso Mid(r, 33, 1) = Mid(m, 13, 1)).ToList())
         End Function
 
         ' ssn9 + 20 spaces, then the record; a blank record deletes the employee's ID.
@@ -108,18 +77,6 @@ Namespace StandIn
         Private Function GetAppts(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
             Dim m As String = c.Message
             Return s.Records(c, s.Table("D_PERS_APPT").Where(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso (Trim(Left(m, 3)) = "" OrElse SameDi(Left(r, 3), Left(m, 3)))).ToList())
-        End Function
-
-        ' district3 ssn9 count3 + 20 spaces, then the district's appointments: they replace the stored ones.
-        Private Function UpdateAppts(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim m As String = c.Message
-            Dim size As Integer = TELTANORSystem.Databases.RETSYS.D_PERS_APPT.GetSize(s.ServerDataType)
-            s.Table("D_PERS_APPT").RemoveAll(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso SameDi(Left(r, 3), Left(m, 3)))
-            For p As Integer = 36 To m.Length - size + 1 Step size
-                s.Table("D_PERS_APPT").Add(Mid(m, p, size))
-            Next
-            s.SaveTable("D_PERS_APPT")
-            Return s.Done(c, "03", "")
         End Function
 
         ' type1 year-or-district2 ...: the files of PERSXML rows (type1 year-or-district2, then the 140-character file record).

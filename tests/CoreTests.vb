@@ -1,0 +1,86 @@
+Imports SolteZa
+
+''' <summary>Part B: the core jobs from the program's start.</summary>
+Public Class CoreTests
+
+    <Fact>
+    Public Sub LogOnTakesTheSoftwareDateFromTheServer()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Assert.Equal(#12/15/2026#, modGlobal._SoftwareDate)
+                             Assert.Equal("01", EntryPoint._mainForm.cboDistricts.Text)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SearchFindsEmployeesAndSelectsOne()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             With EntryPoint._mainForm
+                                 .txtSearch.Text = "garcia"
+                                 .btnSearch.PerformClick()
+                                 Assert.Equal(1, .grdResults.Rows.Count)
+                                 Assert.Equal("GARCIA, MARIA L", .grdResults.Rows(0).Cells("Name").Value)
+                                 Assert.Equal("***-**-6789", .grdResults.Rows(0).Cells("ID").Value)
+                                 Assert.Equal("123456789", .SelectedEmployee.SSN)
+                                 .chkTerminated.Checked = True
+                                 .btnSearch.PerformClick()
+                                 Assert.Equal(2, .grdResults.Rows.Count)
+                                 .txtSearch.Text = " "
+                                 .btnSearch.PerformClick()
+                                 Assert.Equal("Enter a value to search for.", .GetStatusMessage())
+                             End With
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GetEmployeeReadsTheEmployeeRecords()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim emp As Employee = Employee.GetEmployee(EntryPoint._MySocketProxy, "010123456789")
+                             Assert.Equal("GARCIA", Trim(emp.LastName))
+                             Assert.Equal(#4/12/1980#, emp.DOB)
+                             Assert.True(emp.HasNameHistory)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FavoritesAndHotKeysComeBackAtTheNextStart()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim folder As String = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser
+                             With EntryPoint._mainForm
+                                 For Each id As String In {"CARTACC", "CARTCTL"}
+                                     .treeMain.SelectedNode = .LinkNodes.First(Function(n) n.MasterFileID = id)
+                                     .mnuAddFavorite.PerformClick()
+                                 Next
+                                 .mnuShowFavorites.PerformClick()
+                                 .treeMain.SelectedNode = .treeMain.Nodes("FAVORITES").Nodes(1)
+                                 .mnuMoveFavoriteTop.PerformClick()
+                                 .treeMain.SelectedNode = .LinkNodes.First(Function(n) n.MasterFileID = "CARTCTL")
+                                 .mnuSetHotKey.PerformClick()
+                             End With
+                             SendKeysTo(EntryPoint._mainForm, Keys.Control Or Keys.K)
+                             modGlobal.SettingsPERSLocSize = "10,20,700,500"
+                             EntryPoint._mainForm.Close()
+                             Application.DoEvents()
+                             TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser = folder
+                             modGlobal.SettingsPERSLocSize = ""
+                             ProgramHost.StartProgram(folder)
+                             Dim fav As TreeNode = EntryPoint._mainForm.treeMain.Nodes("FAVORITES")
+                             Assert.Equal({"Retirement Control", "Retirement Accumulators"}, fav.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
+                             Assert.Equal("10,20,700,500", modGlobal.SettingsPERSLocSize)
+                             SendKeysTo(EntryPoint._mainForm, Keys.Control Or Keys.K)
+                             Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) f.Name = "frmCARTCTL")
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    Private Shared Sub SendKeysTo(ByVal frm As Form, ByVal key As Keys)
+        Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        m.Invoke(frm, {New KeyEventArgs(key)})
+    End Sub
+End Class
