@@ -1,4 +1,8 @@
-' District names for the district pickers, and the field-mnemonic table the master-file picker reads.
+Option Strict Off
+Option Explicit On
+
+' District names for the district pickers, the field-mnemonic table the master-file picker reads,
+' and the zero-date check of the web API's nullable dates.
 Partial Module modGlobal
 
     ''' <summary>
@@ -14,6 +18,15 @@ Partial Module modGlobal
         If IsNumeric(key) Then key = CInt(key).ToString.PadLeft(2, "0"c)
         If Not _DistrictsDictionary.ContainsKey(key) Then Return ""
         Return CType(_DistrictsDictionary(key), TELTANORSystem.Databases.PERPAY.DISTRICT).Name.TrimEnd
+    End Function
+
+    ' Description: Returns true when a nullable date (web API records) is Nothing or a zero date.
+    '
+    ' Overload: The method is overloaded.
+    '
+    '***********************************************************************************
+    Public Function isZeroDate(ByVal myDate As Date?) As Boolean
+        Return Not myDate.HasValue OrElse isZeroDate(myDate.Value)
     End Function
 
 End Module
