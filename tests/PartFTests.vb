@@ -101,8 +101,9 @@ Public Class PartFTests
                              Dim row As DataGridViewRow = frm.qgDetails.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "11-00")
                              frm.qgDetails.CurrentCell = row.Cells(0)
                              Dim t As New Timer With {.Interval = 100}
+                             Dim dlg As frmXMLDownloadFile = Nothing
                              AddHandler t.Tick, Sub()
-                                                    Dim dlg As frmXMLDownloadFile = Application.OpenForms.OfType(Of frmXMLDownloadFile)().FirstOrDefault()
+                                                    dlg = Application.OpenForms.OfType(Of frmXMLDownloadFile)().FirstOrDefault()
                                                     If dlg Is Nothing OrElse Not dlg.Visible Then Return
                                                     t.Stop()
                                                     dlg.DestinationFolder = folder
@@ -111,6 +112,8 @@ Public Class PartFTests
                                                 End Sub
                              t.Start()
                              frm.tsbSaveAndStay.PerformClick()
+                             t.Dispose()
+                             dlg.Dispose()
                              Assert.Contains("Download succeeded", ProgramHost.DialogTexts)
                              ProgramHost.CloseProgram()
                              ProgramHost.DialogTexts.Clear()
