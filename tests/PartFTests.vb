@@ -51,7 +51,7 @@ Public Class PartFTests
     End Sub
 
     <Fact>
-    Public Sub PersEmpInfoShowsTheCalPersIdAndMasterRows()
+    Public Sub PersEmpInfoShowsTheCalPersIdMasterRowsNamesAndAppointments()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
                              ProgramHost.SelectEmployee("123456789")
@@ -60,6 +60,21 @@ Public Class PartFTests
                              Application.DoEvents()
                              Assert.Equal("8012345678", Trim(Member(Of Control)(frm, "qtbId").Text))
                              Assert.Equal(2, Member(Of DataGridView)(frm, "grdRetMaster").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                             Dim shown As New List(Of String)
+                             Dim t As New Timer With {.Interval = 100}
+                             AddHandler t.Tick, Sub()
+                                                    For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                                                        Dim g As DataGridView = d.Controls.OfType(Of DataGridView)().Concat(d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of DataGridView)())).First()
+                                                        shown.Add(d.GetType().Name & ":" & g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                                        d.Close()
+                                                    Next
+                                                End Sub
+                             t.Start()
+                             Member(Of Button)(frm, "btnAllNames").PerformClick()
+                             Member(Of ToolStripButton)(frm, "tsbAllApptIDs").PerformClick()
+                             Member(Of Button)(frm, "btnHistory").PerformClick()
+                             t.Dispose()
+                             Assert.Equal({"frmPERSAllNames:1", "frmPERSAllAppIDs:1", "frmPrevNames:1"}, shown)
                              ProgramHost.CloseProgram()
                              ProgramHost.DialogTexts.Clear()
                          End Sub)
