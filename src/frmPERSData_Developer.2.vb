@@ -25,10 +25,10 @@ Partial Friend Class frmPERSData_Developer
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        ' Add any initialization after the InitializeComponent() call.        
+        LoadPERSMonthCombo2(qcboMonth)
     End Sub
 
-    Public Property MyLinkNode As QSSSystem.LinkNode
+    Public Property MyLinkNode As LinkNode
 
     Private Sub DataForm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
@@ -399,7 +399,7 @@ Partial Friend Class frmPERSData_Developer
                 InitNewRow(_PERSTransData.Length)
             Else
                 InitNewRow(0)
-                _PERSTransData(0) = CType(.Rows(0).Tag, D_PERS_TRANS)
+                _PERSTransData(0) = CType(.Rows(0).Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS)
                 _AddingRows = False
                 Exit Sub
             End If
@@ -430,7 +430,7 @@ Partial Friend Class frmPERSData_Developer
 
         With qgRetTrans
 
-            .Rows(row).Tag = dpt
+            .Rows(row).Tag = CType(dpt, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS)
             .SetCellValue(.Columns("colRowNumber").Index, row, row.ToString)
 
             ' The sort key is the status fitted to one character, followed by the sequence number
@@ -502,7 +502,7 @@ Partial Friend Class frmPERSData_Developer
             .SetCellValue(.Columns("colWrNo").Index, row, dpt.DptWrNo)
             .SetCellValue(.Columns("colWrNo2").Index, row, dpt.DptWrNo2)
 
-            .SetCellValue(.Columns("colAuditId").Index, row, dpt.DptAuditId)
+            .SetCellValue(.Columns("colAuditID").Index, row, dpt.DptAuditId)
             ' The audit date is left empty on blank rows and when it holds a zero date.
             .SetCellValue(.Columns("colAuditDate").Index, row, IIf(BlankRow OrElse isZeroDate(dpt.DptAuditDate), _
                                                                     "", dpt.DptAuditDate.ToShortDateString))

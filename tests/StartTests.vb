@@ -67,4 +67,21 @@ Public Class StartTests
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EveryTreeNodeOpensItsScreen()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             Dim notOpened As New List(Of String)
+                             For Each ln As LinkNode In EntryPoint._mainForm.LinkNodes.Where(Function(n) n.FormName <> "")
+                                 ProgramHost.AnswerDialogs(DialogResult.OK, DialogResult.OK)
+                                 Dim frm As Form = EntryPoint._mainForm.OpenLinkNode(ln)
+                                 Application.DoEvents()
+                                 If frm Is Nothing OrElse frm.GetType().Name <> ln.FormName Then notOpened.Add(ln.MasterFileID) Else frm.Close()
+                             Next
+                             Assert.Empty(notOpened)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class

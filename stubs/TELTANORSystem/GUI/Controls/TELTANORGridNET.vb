@@ -254,6 +254,14 @@ Namespace TELTANORSystem.GUI.Controls
         End Sub
 #End Region
 
+        ' Clears the grid's columns and makes unbound text columns fromIndex to toIndex - 1.
+        Public Sub SetUpColumns(fromIndex As Integer, toIndex As Integer)
+            Columns.Clear()
+            For i As Integer = fromIndex To toIndex - 1
+                Columns.Add("Column" & i, "")
+            Next
+        End Sub
+
 #Region "Import"
         Private _ImportColumns As Integer
         Private _ImportDataTable As DataTable
@@ -306,8 +314,13 @@ Namespace TELTANORSystem.GUI.Controls
             Return _ImportDataTable.Rows(row)(columnName)
         End Function
 
-        ' Asks for a file and reads it into ImportDataTable; False when cancelled.
+        ' Asks for a file and reads it into ImportDataTable; False when cancelled. A file (not a folder)
+        ' named by ImportFileLocation is read without asking.
         Public Function ImportUserData() As Boolean
+            If File.Exists(ImportFileLocation) Then
+                ImportFile(ImportFileLocation)
+                Return True
+            End If
             Using dlg As New OpenFileDialog With {.InitialDirectory = ImportFileLocation, .Filter = "Data files|*.txt;*.csv;*.dat;*.prn|All files|*.*"}
                 If dlg.ShowDialog(FindForm()) <> DialogResult.OK Then Return False
                 ImportFile(dlg.FileName)

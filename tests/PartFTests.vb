@@ -1,0 +1,167 @@
+Imports SolteZa
+
+Public Class PartFTests
+
+    Private Shared Function OpenPersData() As frmPERSData
+        ProgramHost.StartProgram()
+        ProgramHost.SelectEmployee("123456789")
+        Dim frm As frmPERSData = CType(ProgramHost.OpenNode("PERSDATA"), frmPERSData)
+        frm.tsbSearch.PerformClick()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    ''' <summary>A form's private control (its WithEvents property).</summary>
+    Private Shared Function Member(Of T)(ByVal frm As Object, ByVal name As String) As T
+        Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm, Nothing), T)
+    End Function
+
+    <Fact>
+    Public Sub PersDataSearchesAndSavesTheEmployeesTransactions()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSData = OpenPersData()
+                             Assert.Equal("11 - November", frm.qcboMonthID.Text)
+                             Assert.Equal("4250.00", Format(CDec(frm.qgRetTrans.Rows(0).Cells("colRetGross").Value), "0.00"))
+                             frm.qgRetTrans.Rows(0).Cells("colUnits").Value = "2.00"
+                             frm.tsbSave.PerformClick()
+                             Application.DoEvents()
+                             Assert.Contains("Update Succeeded", ProgramHost.DialogTexts)
+                             Dim saved As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS = Nothing
+                             Assert.Equal(2D, saved.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 14, 8) = "26110001")).DptUnits)
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersDataRefusesASaveWithoutANumericCoverageCode()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSData = OpenPersData()
+                             Dim before As String = String.Join("|", EntryPoint._HRServer.Table("D_PERS_TRANS"))
+                             frm.qgRetTrans.Rows(0).Cells("colPersCoverageCode").Value = "ABC"
+                             frm.tsbSave.PerformClick()
+                             Application.DoEvents()
+                             Assert.Contains(ProgramHost.DialogTexts, Function(t) t.Contains("Coverage code is always required"))
+                             Assert.Equal(before, String.Join("|", EntryPoint._HRServer.Table("D_PERS_TRANS")))
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersEmpInfoShowsTheCalPersIdMasterRowsNamesAndAppointments()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As frmPERSEmpInfo = CType(ProgramHost.OpenNode("PERSEMP"), frmPERSEmpInfo)
+                             Application.DoEvents()
+                             Assert.Equal("8012345678", Trim(Member(Of Control)(frm, "qtbId").Text))
+                             Assert.Equal(2, Member(Of DataGridView)(frm, "grdRetMaster").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                             Dim shown As New List(Of String)
+                             Dim t As New Timer With {.Interval = 100}
+                             AddHandler t.Tick, Sub()
+                                                    For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                                                        Dim g As DataGridView = d.Controls.OfType(Of DataGridView)().Concat(d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of DataGridView)())).First()
+                                                        shown.Add(d.GetType().Name & ":" & g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                                        d.Close()
+                                                    Next
+                                                End Sub
+                             t.Start()
+                             Member(Of Button)(frm, "btnAllNames").PerformClick()
+                             Member(Of ToolStripButton)(frm, "tsbAllApptIDs").PerformClick()
+                             Member(Of Button)(frm, "btnHistory").PerformClick()
+                             t.Dispose()
+                             Assert.Equal({"frmPERSAllNames:1", "frmPERSAllAppIDs:2", "frmPrevNames:1"}, shown)
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersDeveloperVariantListsAllPeriodsAndLoadsTheOneClicked()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As frmPERSData_Developer = CType(ProgramHost.OpenNode("PERSDEV"), frmPERSData_Developer)
+                             frm.btnGetAllPeriods.PerformClick()
+                             Dim periods As DataGridView = frm.TeltanorGridNET1
+                             Assert.Equal(1, periods.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                             Assert.Equal("C201106", CStr(periods.Rows(0).Cells("qcolStatusYearMonth").Value))
+                             GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(periods, {New DataGridViewCellEventArgs(0, 0)})
+                             Application.DoEvents()
+                             Assert.Equal("2011", frm.qtxtYear.Text)
+                             Assert.Equal("June", frm.qcboMonth.Text)
+                             Assert.Equal(1, frm.qgRetTrans.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptRepYear = "11" AndAlso CType(r.Tag, TELTANORSystem.Databases.RETSYS.D_PERS_TRANS).DptStatus = "A"))
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub XmlDownloadListsLiveFilesAndWritesTheChosenOne()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As frmXMLDownload = CType(ProgramHost.OpenNode("XMLDOWN"), frmXMLDownload)
+                             Application.DoEvents()
+                             frm.optLive.Checked = True
+                             frm.qtbYr.Text = "26"
+                             frm.tsbShowFiles.PerformClick()
+                             Dim row As DataGridViewRow = frm.qgDetails.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "11-00")
+                             frm.qgDetails.CurrentCell = row.Cells(0)
+                             Dim t As New Timer With {.Interval = 100}
+                             Dim dlg As frmXMLDownloadFile = Nothing
+                             AddHandler t.Tick, Sub()
+                                                    dlg = Application.OpenForms.OfType(Of frmXMLDownloadFile)().FirstOrDefault()
+                                                    If dlg Is Nothing OrElse Not dlg.Visible Then Return
+                                                    t.Stop()
+                                                    dlg.DestinationFolder = folder
+                                                    dlg.btnDownload.PerformClick()
+                                                    dlg.Close()
+                                                End Sub
+                             t.Start()
+                             frm.tsbSaveAndStay.PerformClick()
+                             t.Dispose()
+                             dlg.Dispose()
+                             Assert.Contains("Download succeeded", ProgramHost.DialogTexts)
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+        Assert.Equal({"<?xml version=""1.0""?>", "<PERSFile period=""2611"">", "<Member id=""4455667788""/>", "</PERSFile>"}, File.ReadAllLines(Path.Combine(folder, "PER2611F.xml")))
+    End Sub
+    <Fact>
+    Public Sub PersImportVerifiesAFileReportsAMalformedLineAndPostsAGoodOne()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim bad As String = Path.Combine(dir, "bad.txt"), good As String = Path.Combine(dir, "good.txt")
+        File.WriteAllLines(bad, {"01123456789GARCIA MARIA L      0000425000", "0112345678XNGUYEN DAVID        0000100000"})
+        File.WriteAllLines(good, {"01123456789GARCIA MARIA L      0000425000"})
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs(DialogResult.Yes, DialogResult.Yes, DialogResult.Yes)
+                             Dim frm As frmPERSImport = CType(ProgramHost.OpenNode("PERSIMP"), frmPERSImport)
+                             Application.DoEvents()
+                             frm.tsbType001.PerformClick()
+                             Assert.Equal("11 - November", frm.qcboMonthID.Text)
+                             frm.grdMain.ImportFileLocation = bad
+                             frm.tsbBulkImport.PerformClick()
+                             frm.tsbVerify.PerformClick()
+                             Assert.Equal({"Verified", "Invalid SSN"}, frm.grdMain.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                             Assert.Empty(EntryPoint._HRServer.Table("PERS_IMPORT"))
+                             frm.tsbClearGrid.PerformClick()
+                             frm.grdMain.ImportFileLocation = good
+                             frm.tsbBulkImport.PerformClick()
+                             frm.tsbVerify.PerformClick()
+                             frm.tsbSave.PerformClick()
+                             Assert.Equal({"0010012611" & "01123456789GARCIA MARIA L      0000425000"}, EntryPoint._HRServer.Table("PERS_IMPORT"))
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+End Class
