@@ -90,12 +90,14 @@ Public Module ProgramHost
         Return SolteZa.EntryPoint._mainForm.OpenLinkNode(SolteZa.EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = masterFileID))
     End Function
 
-    ''' <summary>Makes the employee of this SSN (district 01) the main window's selected employee.</summary>
+    ''' <summary>Finds the employee of this SSN with the main window's search and selects it.</summary>
     Public Sub SelectEmployee(ByVal ssn As String)
-        Dim emp As New SolteZa.Employee.EMP_DATA
-        emp.District = "01"
-        emp.SSN = ssn
-        SolteZa.EntryPoint._mainForm.SelectedEmployee = emp
+        With SolteZa.EntryPoint._mainForm
+            .cboSearchBy.SelectedIndex = .cboSearchBy.Items.IndexOf("SSN")
+            .txtSearch.Text = ssn
+            .btnSearch.PerformClick()
+            If .SelectedEmployee.SSN <> ssn Then Throw New InvalidOperationException("No employee " & ssn & " found")
+        End With
     End Sub
 
     Public Sub CloseProgram()
