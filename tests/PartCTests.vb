@@ -175,7 +175,7 @@ Public Class PartCTests
     End Sub
 
     <Fact>
-    Public Sub EmployeeIDsFromAFileAreAddedAndTheRefusedOnesReported()
+    Public Sub EmployeeIDsFromAFileOrTheClipboardAreAddedAndTheRefusedOnesReported()
         ProgramHost.OnUI(Sub()
                              Dim file As String = Path.GetTempFileName()
                              IO.File.WriteAllLines(file, {"Dist,ID", "01,987-65-4321", "01,123456789", "01,999999999", "03,222334444"})
@@ -193,6 +193,14 @@ Public Class PartCTests
                              f.tsmImportEmployees.PerformClick()
                              Assert.Equal({"GARCIA, MARIA L", "NGUYEN, DAVID"}, Names(f))
                              Assert.Equal({"Invalid: 01 999999999", "Inaccessible: 03 222334444", "Duplicate: 01 GARCIA, MARIA L"}, report)
+                             ' The same IDs from the clipboard.
+                             Clipboard.SetText("Dist,ID" & vbCrLf & "01,123456789")
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             report.Clear()
+                             CloseWithOK(Of dlgImportErrors)(report)
+                             f.tsmImportEmployees.PerformClick()
+                             Clipboard.Clear()
+                             Assert.Equal({"Duplicate: 01 GARCIA, MARIA L"}, report)
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

@@ -318,19 +318,24 @@ Namespace TELTANORSystem.GUI.Controls
         ' named by ImportFileLocation is read without asking.
         Public Function ImportUserData() As Boolean
             If File.Exists(ImportFileLocation) Then
-                ImportFile(ImportFileLocation)
+                ImportFile(File.ReadAllLines(ImportFileLocation))
+                Return True
+            End If
+            ' Text on the clipboard is offered first; No picks a file instead.
+            If Clipboard.ContainsText() AndAlso MessageBox.Show("Import the data on the clipboard? (No picks a file.)", "Import", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                ImportFile(Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.None))
                 Return True
             End If
             Using dlg As New OpenFileDialog With {.InitialDirectory = ImportFileLocation, .Filter = "Data files|*.txt;*.csv;*.dat;*.prn|All files|*.*"}
                 If dlg.ShowDialog(FindForm()) <> DialogResult.OK Then Return False
-                ImportFile(dlg.FileName)
+                ImportFile(File.ReadAllLines(dlg.FileName))
             End Using
             Return True
         End Function
 
-        ' A fixed-length file is cut by position and size; any other is split at tabs or commas.
+        ' A fixed-length file (or clipboard text) is cut by position and size; any other is split at tabs or commas.
         ' FilterRecordColumn keeps each fixed-length line as read.
-        Private Sub ImportFile(fileName As String)
+        Private Sub ImportFile(lines() As String)
             Dim t As New DataTable("Import")
             For i As Integer = 0 To _ImportColumns - 1
                 t.Columns.Add(If(String.IsNullOrEmpty(ImportColumnDataName(i)), "Column" & i, ImportColumnDataName(i)), GetType(Object)).Caption = ImportColumnHeader(i)
@@ -338,7 +343,6 @@ Namespace TELTANORSystem.GUI.Controls
             Dim keepLine As Boolean = ImportReturnFixedLengthFileRow AndAlso ImportAllowFixedLengthFile
             If keepLine Then t.Columns.Add("FilterRecordColumn", GetType(String))
             Dim seen As New HashSet(Of String)
-            Dim lines() As String = File.ReadAllLines(fileName)
             For n As Integer = If(ImportRemoveHeader AndAlso Not ImportAllowFixedLengthFile, 1, 0) To lines.Length - 1
                 Dim line As String = lines(n)
                 If t.Rows.Count >= ImportMaximumRows Then Exit For
