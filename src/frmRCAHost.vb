@@ -7,14 +7,9 @@ Public MustInherit Class frmRCAHost
     Inherits System.Windows.Forms.Form
 
 #Region "Class Level Vars"
-    Private Shared _IsSearching As Boolean = False
-    Private Shared _IsProcessing As Boolean = False
     Public Shared holdJobScript(1) As String
-    Private intJobScriptEntries As Integer
     Private _MyLinkNode As LinkNode
     Private _ReportSelection As String = ""
-    Private _ReportMessage As String
-    Private _StatusMessage As String
     Friend WithEvents tlStrpBttnSubmit As New ToolStripButton("Submit")
     Friend WithEvents tlStrpBttnClear As New ToolStripButton("Clear")
     Friend WithEvents tlStrpBttnPrtScreen As New ToolStripButton("Print Screen")
@@ -112,104 +107,26 @@ Public MustInherit Class frmRCAHost
         Submit()
     End Sub
 
-    ''' <summary>Sends the request and waits for the job number and script, as frmRCA650 does.</summary>
+    ''' <summary>Sends the request through the job launcher and shows the job number; the script is kept for View Job Script.</summary>
     Private Sub Submit()
         Dim strSubmit As String = ""
-        Dim StartTime As Date
         Dim refusal As String = Check()
         If refusal <> "" Then
             DisplayMsg(refusal)
             Exit Sub
         End If
-        intJobScriptEntries = 0
-        ReDim holdJobScript(1)
         DisplayMsg("")
         Send(strSubmit)
-
-        EntryPoint._SCBJobMenu._MyLocalName = "_SCBJobMenu"
-        EntryPoint._SCBJobMenu._MyConsumerFormName = Me.Name
-        EntryPoint._SCBJobMenu.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
-        EntryPoint._SCBJobMenu.ResetRecords()
-        _IsSearching = True
-        _ReportMessage = ""
-        _StatusMessage = ""
-        EntryPoint.__LastJobTime = Now
-        EntryPoint.__LastLinkNodeText = Description()
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
-        AddHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
-        AddHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
-
         DisplayMsg("Sending Request ...")
-        EntryPoint._SocketProxyJobMenu.SendCommand(New ServerCommandInfo(EntryPoint._SocketProxyJobMenu.TaskInfo, "03", "01", "00", "Y", strSubmit))
-        StartTime = Now
-        Do While _IsSearching
-            Application.DoEvents()
-            If (Now - StartTime).TotalSeconds >= 120 Then
-                HandleTimeout(Nothing)
-                DisplayMsg("Request timed out after 2 minutes.  Request cancelled.")
-            End If
-        Loop
-        Do While _IsProcessing
-            Application.DoEvents()
-        Loop
-
-        If _ReportMessage <> "" Then
-            DisplayMsg(_StatusMessage)
-            MsgBox(_ReportMessage, If(_ReportMessage.StartsWith("Error"), MsgBoxStyle.Critical, MsgBoxStyle.Information), "Launch Job")
+        Dim launcher As New HRJobLauncher
+        launcher.SubmitJob(strSubmit, Description())
+        holdJobScript = launcher.GetJobScriptLines().Select(Function(l) l & Environment.NewLine).ToArray()
+        If launcher.GetReportMessage() <> "" Then
+            DisplayMsg(launcher.GetStatusMessage())
+            MsgBox(launcher.GetReportMessage(), If(launcher.GetReportMessage().StartsWith("Error"), MsgBoxStyle.Critical, MsgBoxStyle.Information), "Launch Job")
         End If
         EntryPoint.CheckJobComplete()
         EntryPoint.SetJobHistoryMenuState(tsmRecentJobs)
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
-    End Sub
-
-    Private Sub HandleTimeout(ByVal sender As Object)
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
-        _IsSearching = False
-        _IsProcessing = False
-    End Sub
-
-    ''' <summary>
-    ''' 01/01 02-03 launch error; 03/00 the job number (first 10 characters; blank is an error);
-    ''' 03/01 the job script: 01 start, 02 a chunk of 72 (MPE) or 128 character lines, else the end.
-    ''' </summary>
-    Protected Friend Sub ProcessReport(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
-        _IsProcessing = True
-        _IsSearching = False
-        Select Case MH.strCmd & MH.strOption
-            Case "0101"
-                If MH.strStatus = "02" OrElse MH.strStatus = "03" Then
-                    _StatusMessage = "Error launching Job! (code:" & MH.strCmd & MH.strOption & MH.strStatus & ")"
-                    _ReportMessage = _StatusMessage
-                    HandleTimeout(Nothing)
-                End If
-            Case "0300"
-                If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
-                    _StatusMessage = "Error launching Job!"
-                    _ReportMessage = _StatusMessage
-                    HandleTimeout(Nothing)
-                Else
-                    EntryPoint.__LastJobNumber = Strings.Left(strInfo, 10).Trim
-                    _StatusMessage = "Last Job " & EntryPoint.__LastJobNumber
-                    _ReportMessage = "Job launched: " & EntryPoint.__LastJobNumber
-                End If
-                EntryPoint.booServerResponse = True
-            Case "0301"
-                Select Case MH.strStatus
-                    Case "01"
-                    Case "02"
-                        Dim intLineLength As Integer = If(CType(sender, TELTANORSocketProxy).ServerDataType = "MPE", 72, 128)
-                        For i As Integer = 0 To strInfo.Length - 1 Step intLineLength
-                            ReDim Preserve holdJobScript(intJobScriptEntries)
-                            holdJobScript(intJobScriptEntries) = " " & Mid(strInfo, i + 1, intLineLength).Trim & Environment.NewLine
-                            intJobScriptEntries += 1
-                        Next
-                    Case Else
-                        HandleTimeout(Nothing)
-                End Select
-        End Select
     End Sub
 #End Region
 
