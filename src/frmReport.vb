@@ -29,9 +29,6 @@ Public Class frmReport
     Public MyLinkNode As LinkNode
     Private _ReportSelection As String = ""
     Private _Panel As UserControl
-    Private _IsSearching As Boolean
-    Private _IsProcessing As Boolean
-    Private _ReportMessage As String = ""
     Private _JobScript As New List(Of String)
     Friend tsslStatus As New ToolStripStatusLabel
     Friend WithEvents tsbSubmit, tsbClear, tsbPrint, tsbJobScript, tsbClose As ToolStripButton
@@ -93,7 +90,7 @@ Public Class frmReport
 
     ''' <summary>
     ''' Checks the report's required entries, builds its request (the panel's Send) and sends it as job
-    ''' 03/01; the replies give the job number and script, and the job goes into the job history.
+    ''' 03/01 (HRJobLauncher); the replies give the job number and script, and the job goes into the job history.
     ''' </summary>
     Private Sub Submit()
         For i As Integer = 0 To _Required.GetUpperBound(0)
@@ -109,86 +106,20 @@ Public Class frmReport
         _Panel.GetType().GetMethod("Send").Invoke(Nothing, args)
         Dim msg As String = CStr(args(0))
 
-        _JobScript.Clear()
-        _ReportMessage = ""
-        EntryPoint.__LastJobTime = Now
-        EntryPoint.__LastLinkNodeText = Text
         EntryPoint.__LastStreamFile = Strings.Left(msg, 30)
-        With EntryPoint._SCBJobMenu
-            ._MyLocalName = "_SCBJobMenu"
-            ._MyConsumerFormName = Name
-            .Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
-            .ResetRecords()
-        End With
-        AddHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
-        AddHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
-        _IsSearching = True
         DisplayStatus("Sending Request ...")
-        EntryPoint._SocketProxyJobMenu.SendCommand(New ServerCommandInfo(EntryPoint._SocketProxyJobMenu.TaskInfo, "03", "01", "00", "Y", msg))
-        Dim started As Date = Now
-        Do While _IsSearching OrElse _IsProcessing
-            Application.DoEvents()
-            If (Now - started).TotalSeconds >= 120 Then
-                HandleTimeout(Nothing)
-                _ReportMessage = "Request timed out after 2 minutes.  Request cancelled."
-            End If
-        Loop
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
-        RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
-
-        DisplayStatus(If(_ReportMessage.StartsWith("Job launched: "), "Last Job " & EntryPoint.__LastJobNumber, _ReportMessage))
-        If _ReportMessage.StartsWith("Error") Then
-            MsgBox(_ReportMessage, MsgBoxStyle.Critical, "Launch Job")
-        ElseIf _ReportMessage.StartsWith("Job launched: ") Then
-            MsgBox(_ReportMessage, MsgBoxStyle.Information, "Launch Job")
+        Dim launcher As New HRJobLauncher
+        launcher.SubmitJob(msg, Text)
+        _JobScript = launcher.GetJobScriptLines().Select(Function(l) l & Environment.NewLine).ToList()
+        Dim report As String = launcher.GetReportMessage()
+        DisplayStatus(If(report.StartsWith("Job launched: "), "Last Job " & EntryPoint.__LastJobNumber, report))
+        If report.StartsWith("Error") Then
+            MsgBox(report, MsgBoxStyle.Critical, "Launch Job")
+        ElseIf report.StartsWith("Job launched: ") Then
+            MsgBox(report, MsgBoxStyle.Information, "Launch Job")
         End If
         EntryPoint.CheckJobComplete()
         EntryPoint.SetJobHistoryMenuState(tsmRecentJobs)
-    End Sub
-
-    Private Sub HandleTimeout(ByVal sender As Object)
-        _IsSearching = False
-        _IsProcessing = False
-    End Sub
-
-    ''' <summary>
-    ''' Replies to the submit: 01/01 status 02 or 03 an error; 03/00 the job number (first 10 characters,
-    ''' none when the first 4 are blank); 03/01 the job script, status 01 start, 02 lines of 72 (MPE) or
-    ''' 128 characters, any other the end.
-    ''' </summary>
-    Private Sub ProcessReport(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
-        _IsProcessing = True
-        _IsSearching = False
-        Select Case MH.strCmd & MH.strOption
-            Case "0101"
-                If MH.strStatus = "02" OrElse MH.strStatus = "03" Then
-                    _ReportMessage = "Error launching Job! (code:" & MH.strCmd & MH.strOption & MH.strStatus & ")"
-                    _IsProcessing = False
-                End If
-            Case "0300"
-                If Trim(Strings.Left(strInfo, 4)) = "" Then
-                    _ReportMessage = "Error launching Job!"
-                    _IsProcessing = False
-                Else
-                    EntryPoint.__LastJobNumber = Trim(Strings.Left(strInfo, 10))
-                    _ReportMessage = "Job launched: " & EntryPoint.__LastJobNumber
-                End If
-                EntryPoint.booServerResponse = True
-            Case "0301"
-                Select Case MH.strStatus
-                    Case "01"
-                        _JobScript.Clear()
-                    Case "02"
-                        Dim width As Integer = If(CType(sender, TELTANORSocketProxy).ServerDataType = "MPE", 72, 128)
-                        For i As Integer = 1 To strInfo.Length Step width
-                            _JobScript.Add(" " & Trim(Mid(strInfo, i, width)) & Environment.NewLine)
-                        Next
-                    Case Else
-                        _IsProcessing = False
-                End Select
-            Case Else
-                _IsProcessing = False
-        End Select
     End Sub
 
 #Region "Tool bar"
