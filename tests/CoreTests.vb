@@ -8,6 +8,8 @@ Public Class CoreTests
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
                              Assert.Equal(#12/15/2026#, modGlobal._SoftwareDate)
+                             Assert.Equal(#7/1/2026#, modGlobal._SoftwareFYBeginDate)
+                             Assert.Equal(#6/30/2027#, modGlobal._SoftwareFYEndDate)
                              Assert.Equal("01", EntryPoint._mainForm.cboDistricts.Text)
                              ProgramHost.CloseProgram()
                          End Sub)
