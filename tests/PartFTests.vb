@@ -35,6 +35,48 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub PersDataCopiesClearsSavesAndClosesThenPrintsOutputsAndWalksTheEmployees()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSData = OpenPersData()
+                             Dim g As TELTANORSystem.GUI.Controls.TELTANORGridNET = frm.qgRetTrans
+                             g.CurrentCell = g.Rows(0).Cells("colUnits")
+                             g.ClearSelection()
+                             PartGTests.Click(frm.tsbCopyRow)
+                             g.CurrentCell = g.Rows(1).Cells("colUnits")
+                             g.ClearSelection()
+                             PartGTests.Click(frm.tsbCopyRow)
+                             g.CurrentCell = g.Rows(3).Cells("colUnits")
+                             g.ClearSelection()
+                             PartGTests.Click(frm.tsbClearRow)
+                             Assert.Equal("", CStr(g.Rows(3).Cells("colPersCoverageCode").Value))
+                             PartGTests.Click(frm.tsbSaveClose)
+                             Assert.Contains("Update Succeeded", ProgramHost.DialogTexts)
+                             Assert.False(frm.Visible)
+                             Assert.Equal(3, EntryPoint._HRServer.Table("D_PERS_TRANS").Where(Function(r) Mid(r, 4, 9) = "123456789" AndAlso Mid(r, 14, 4) = "2611").Count)
+                             frm = OpenPersData()
+                             g = frm.qgRetTrans
+                             Dim printed As Integer = Directory.GetFiles(Path.GetFullPath("Print")).Length
+                             PartGTests.Click(frm.tsbPrintForm)
+                             Assert.Equal(printed + 1, Directory.GetFiles(Path.GetFullPath("Print")).Length)
+                             PartGTests.Click(frm.tsbOutputGrid)
+                             Assert.Contains("4250.00", File.ReadAllText(Directory.GetFiles(g.FileSaveLocation, "qgRetTrans_*.txt").Single()))
+                             EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
+                             PartGTests.Click(frm.tsbLast)
+                             Assert.Equal("987654321", frm.CurrentEmployee.SSN)
+                             PartGTests.Click(frm.tsbPrevious)
+                             Assert.Equal("123456789", frm.CurrentEmployee.SSN)
+                             PartGTests.Click(frm.tsbNext)
+                             Assert.Equal("987654321", frm.CurrentEmployee.SSN)
+                             PartGTests.Click(frm.tsbFirst)
+                             Assert.Equal("123456789", frm.CurrentEmployee.SSN)
+                             Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing))
+                             EmployeeLoader.EmployeePoolArray = Nothing
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PersDataRefusesASaveWithoutANumericCoverageCode()
         ProgramHost.OnUI(Sub()
                              ProgramHost.AnswerDialogs(DialogResult.OK)
@@ -77,6 +119,38 @@ Public Class PartFTests
                              Assert.Equal({"frmPERSAllNames:1", "frmPERSAllAppIDs:2", "frmPrevNames:1"}, shown)
                              ProgramHost.CloseProgram()
                              ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersEmpInfoAddsEditsAndDeletesMyCalPersMasterRowsAndSaves()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSEmpInfo = CType(ProgramHost.OpenNode("PERSEMP"), frmPERSEmpInfo)
+                             Application.DoEvents()
+                             Dim g As DataGridView = Member(Of DataGridView)(frm, "grdRetMaster")
+                             Dim Edit = Sub(row As Integer, col As String, v As String)
+                                            g.CurrentCell = g.Rows(row).Cells(col)
+                                            g.BeginEdit(True)
+                                            g.EditingControl.Text = v
+                                            g.EndEdit()
+                                        End Sub
+                             Edit(1, "FirstName", "MARIE")
+                             g.CurrentCell = g.Rows(0).Cells(0)
+                             PartGTests.Click(Member(Of ToolStripButton)(frm, "tsbDeleteRow"))
+                             PartGTests.Click(Member(Of ToolStripButton)(frm, "tsbAddRow"))
+                             Edit(1, "EFFMM", "5")
+                             Edit(1, "EFFYY", "26")
+                             Edit(1, "LastName", "GARCIA-LOPEZ")
+                             Edit(1, "FirstName", "MARIA")
+                             PartGTests.Click(Member(Of ToolStripButton)(frm, "tsbSave"))
+                             Dim rows As List(Of String) = EntryPoint._HRServer.Table("D_MASTER_PERS").Where(Function(r) r.StartsWith("123456789")).ToList()
+                             Assert.Equal(2, rows.Count)
+                             Assert.Contains(rows, Function(r) Mid(r, 14, 4) = "2407" AndAlso Mid(r, 48, 5) = "MARIE")
+                             Assert.Contains(rows, Function(r) Mid(r, 14, 4) = "2605" AndAlso Mid(r, 18, 12) = "GARCIA-LOPEZ")
+                             ProgramHost.CloseProgram()
                          End Sub)
     End Sub
 
@@ -135,6 +209,31 @@ Public Class PartFTests
                          End Sub)
         Assert.Equal({"<?xml version=""1.0""?>", "<PERSFile period=""2611"">", "<Member id=""4455667788""/>", "</PERSFile>"}, File.ReadAllLines(Path.Combine(folder, "PER2611F.xml")))
     End Sub
+    <Fact>
+    Public Sub PersImportPostsTheServiceCreditAndContributionLayouts()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.WriteAllLines(Path.Combine(dir, "002.txt"), {"0112345678900000250"})
+        File.WriteAllLines(Path.Combine(dir, "003.txt"), {"011234567890000012500"})
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs(DialogResult.Yes, DialogResult.Yes, DialogResult.Yes, DialogResult.Yes)
+                             Dim frm As frmPERSImport = CType(ProgramHost.OpenNode("PERSIMP"), frmPERSImport)
+                             Application.DoEvents()
+                             For Each layout As ToolStripItem In {frm.tsbType002, frm.tsbType003}
+                                 layout.PerformClick()
+                                 frm.grdMain.ImportFileLocation = Path.Combine(dir, layout.Name.Substring(7) & ".txt")
+                                 frm.tsbBulkImport.PerformClick()
+                                 frm.tsbVerify.PerformClick()
+                                 Assert.Equal("Verified", CStr(frm.grdMain.Rows(0).Cells(0).Value))
+                                 frm.tsbSave.PerformClick()
+                                 frm.tsbClearGrid.PerformClick()
+                             Next
+                             Assert.Equal({"0020012611" & "0112345678900000250", "0030012611" & "011234567890000012500"}, EntryPoint._HRServer.Table("PERS_IMPORT"))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
     <Fact>
     Public Sub PersImportVerifiesAFileReportsAMalformedLineAndPostsAGoodOne()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))

@@ -3,7 +3,7 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 ' Stand-in server: the PERS commands (HRCART) whose key or update is not a plain record key: PERS
 ' transactions (03/03 read, 04/03 replace a period's rows), retirement-master names of every district
 ' (03/01), PERS ID cross reference (04/05 with delete, 03/11), appointments of one or every district
-' (03/10), the CalPERS XML files (07/05 list, 07/06 file text) and the PERS
+' (03/10), myCalPERS master rows (04/04), the CalPERS XML files (07/05 list, 07/06 file text) and the PERS
 ' import (13/02 verify or post a batch of lines).
 Namespace StandIn
 
@@ -20,6 +20,7 @@ Namespace StandIn
             server.AddCommand("HRCART.07.05", AddressOf GetXMLs)
             server.AddCommand("HRCART.07.06", AddressOf GetXMLFile)
             server.AddCommand("HRCART.13.02", AddressOf VerifyOrPostImport)
+            server.AddCommand("HRCART.04.04", AddressOf UpdateMasterPERS)
         End Sub
 
         ' District as a number, so "01", "001" and "01 " match.
@@ -59,6 +60,20 @@ Namespace StandIn
         Private Function GetAllNames(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
             Dim m As String = c.Message
             Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Left(r, 9) = Mid(m, 4, 9) AndAlso Mid(r, 33, 1) = Mid(m, 13, 1)).ToList())
+        End Function
+
+        ' ssn9 count3 + 20 spaces, then the records, each led by its update type: they replace the employee's
+        ' myCalPERS master rows (D_MASTER_PERS: ssn9 ...), so a row not sent is deleted.
+        Private Function UpdateMasterPERS(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
+            Dim m As String = c.Message
+            Dim size As Integer = 1 + TELTANORSystem.Databases.RETSYS.D_MASTER_PERS.GetSize(s.ServerDataType)
+            Dim tbl As List(Of String) = s.Table("D_MASTER_PERS")
+            tbl.RemoveAll(Function(r) Left(r, 9) = Left(m, 9))
+            For p As Integer = 33 To m.Length Step size
+                tbl.Add(Mid(m, p + 1, size - 1))
+            Next
+            s.SaveTable("D_MASTER_PERS")
+            Return s.Done(c, "03", "")
         End Function
 
         ' ssn9 + 20 spaces, then the record; a blank record deletes the employee's ID.
