@@ -2,9 +2,8 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
 ' Stand-in server: the PERS commands (HRCART) whose key or update is not a plain record key: PERS
 ' transactions (03/03 read, 04/03 replace a period's rows), retirement-master names of every district
-' (03/01), PERS ID cross reference (04/05 with delete, 03/11), appointments of one or every district
-' (03/10), myCalPERS master rows (04/04), the CalPERS XML files (07/05 list, 07/06 file text) and the PERS
-' import (13/02 verify or post a batch of lines).
+' (03/01), PERS ID cross reference (04/05 with delete, 03/11), the CalPERS XML files (07/05 list, 07/06
+' file text) and the PERS import (13/02 verify or post a batch of lines).
 Namespace StandIn
 
     Public Class PERSCommands
@@ -16,11 +15,9 @@ Namespace StandIn
             server.AddCommand("HRCART.03.01", AddressOf GetAllNames)
             server.AddCommand("HRCART.04.05", AddressOf UpdateIDXref)
             server.AddCommand("HRCART.03.11", AddressOf GetIDXrefByID)
-            server.AddCommand("HRCART.03.10", AddressOf GetAppts)
             server.AddCommand("HRCART.07.05", AddressOf GetXMLs)
             server.AddCommand("HRCART.07.06", AddressOf GetXMLFile)
             server.AddCommand("HRCART.13.02", AddressOf VerifyOrPostImport)
-            server.AddCommand("HRCART.04.04", AddressOf UpdateMasterPERS)
         End Sub
 
         ' District as a number, so "01", "001" and "01 " match.
@@ -62,19 +59,6 @@ Namespace StandIn
             Return s.Records(c, s.Table("D_RET_MASTER").Where(Function(r) Left(r, 9) = Mid(m, 4, 9) AndAlso Mid(r, 33, 1) = Mid(m, 13, 1)).ToList())
         End Function
 
-        ' ssn9 count3 + 20 spaces, then the records, each led by its update type: they replace the employee's
-        ' myCalPERS master rows (D_MASTER_PERS: ssn9 ...), so a row not sent is deleted.
-        Private Function UpdateMasterPERS(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim m As String = c.Message
-            Dim size As Integer = 1 + TELTANORSystem.Databases.RETSYS.D_MASTER_PERS.GetSize(s.ServerDataType)
-            Dim tbl As List(Of String) = s.Table("D_MASTER_PERS")
-            tbl.RemoveAll(Function(r) Left(r, 9) = Left(m, 9))
-            For p As Integer = 33 To m.Length Step size
-                tbl.Add(Mid(m, p + 1, size - 1))
-            Next
-            s.SaveTable("D_MASTER_PERS")
-            Return s.Done(c, "03", "")
-        End Function
 
         ' ssn9 + 20 spaces, then the record; a blank record deletes the employee's ID.
         Private Function UpdateIDXref(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
@@ -88,11 +72,6 @@ Namespace StandIn
             Return s.Records(c, s.Table("D_PERS_ID_XREF").Where(Function(r) Mid(r, 11, 10) = Left(c.Message, 10)).ToList())
         End Function
 
-        ' district3 (blank: all) ssn9.
-        Private Function GetAppts(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
-            Dim m As String = c.Message
-            Return s.Records(c, s.Table("D_PERS_APPT").Where(Function(r) Mid(r, 4, 9) = Mid(m, 4, 9) AndAlso (Trim(Left(m, 3)) = "" OrElse SameDi(Left(r, 3), Left(m, 3)))).ToList())
-        End Function
 
         ' type1 year-or-district2 ...: the files of PERSXML rows (type1 year-or-district2, then the 140-character file record).
         Private Function GetXMLs(ByVal s As HRServer, ByVal t As ServerTaskInfo, ByVal c As ServerCommandInfo) As List(Of HRServer.Reply)
