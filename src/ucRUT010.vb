@@ -171,9 +171,9 @@ Public Class ucRUT010
                             ' QDBI skips empty cells, so this part holds only the names entered,
                             ' each upper-cased and padded to 10, and its length varies with the
                             ' entries.
-                            If Not .qgrdFiles.GetCellValue(j, i) Is Nothing Then
-                                If Not .qgrdFiles.GetCellValue(j, i).ToString.Trim = "" Then
-                                    retValue.Append(CoreRoutines.GetFixedLengthString(.qgrdFiles.GetCellValue(j, i).ToString.ToUpper, intQDBIJCLFileLength, " "c, True))
+                            If Not .qgrdFiles.GetCellValue(i, j) Is Nothing Then
+                                If Not .qgrdFiles.GetCellValue(i, j).ToString.Trim = "" Then
+                                    retValue.Append(CoreRoutines.GetFixedLengthString(.qgrdFiles.GetCellValue(i, j).ToString.ToUpper, intQDBIJCLFileLength, " "c, True))
                                 End If
                             End If
 
@@ -195,9 +195,9 @@ Public Class ucRUT010
                             'This check for NULL and sending NULL is important.  When processing in the server
                             'NULL allows us to follow the correct path in processing the data from the client.
 
-                            If Not .qgrdFiles.GetCellValue(j, i) Is Nothing Then
-                                If Not .qgrdFiles.GetCellValue(j, i).ToString.Trim = "" Then
-                                    retValue.Append(CoreRoutines.GetFixedLengthString(.qgrdFiles.GetCellValue(j, i).ToString, intFileLength, " "c, True))
+                            If Not .qgrdFiles.GetCellValue(i, j) Is Nothing Then
+                                If Not .qgrdFiles.GetCellValue(i, j).ToString.Trim = "" Then
+                                    retValue.Append(CoreRoutines.GetFixedLengthString(.qgrdFiles.GetCellValue(i, j).ToString, intFileLength, " "c, True))
                                 Else
                                     retValue.Append(CoreRoutines.GetFixedLengthString("NULL", intFileLength, " "c, True))
                                 End If
