@@ -392,6 +392,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
                 Case STR_04
                     _UpdateRetirementSubstituesResult = False
+                    _UpdateRetirementSubstituesResultErrorMsg = Trim(strInfo)
             End Select
         Catch ex As Exception
 

@@ -645,7 +645,7 @@ AnotherRecord:
         Else
             ' The error text comes from a shared field on GlobalServerCalls, not from the return
             ' value.
-            DisplayStatus("Save failed.  " & Trim(GlobalServerCalls._UpdateRCAControlResultErrorMsg))
+            DisplayStatus("Save failed.  " & Trim(GlobalServerCalls._UpdateRetirementSubstituesResultErrorMsg))
         End If
         Return success
 
