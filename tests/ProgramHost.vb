@@ -50,6 +50,12 @@ Public Module ProgramHost
         For Each name As String In {"TheTree", "AllLinkNodes"}
             GetType(SolteZa.FavoritesManager).GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
         Next
+        ' Nor does a request an earlier test left waiting keep the one-request-at-a-time calls busy.
+        For Each t As Type In {GetType(SolteZa.GlobalServerCalls), GetType(SolteZa.Employee)}
+            For Each name As String In {"_IsProcessing", "_IsSearching"}
+                t.GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, False)
+            Next
+        Next
         SolteZa.EntryPoint.Start()
         SolteZa.EntryPoint._mainForm.Show()
         Application.DoEvents()
