@@ -113,6 +113,8 @@ Partial Public Module EntryPoint
         _MySocketProxy = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCB, _HRServer, New ServerTaskInfo("HRE", "HRPPMN", "GENERAL"))
         _SCBJobMenu = New MySocketCallBack
         _SocketProxyJobMenu = New QSSSystem.QSSNetBase.QSSSocketProxy(_SCBJobMenu, _HRServer, New ServerTaskInfo("HRE", "HRJOBS", "GENERAL"))
+        AddHandler _MySocketProxy.CommandSending, AddressOf LogServerCall
+        AddHandler _SocketProxyJobMenu.CommandSending, AddressOf LogServerCall
         _MTransCtl = New MTransCtl
         GlobalAPICalls.InitializeRestClientBaseUrl()
         Directory.CreateDirectory(Path.Combine(TELTANORGlobal.TELTANORPathDataQCCUser, "Data"))
@@ -127,23 +129,24 @@ Partial Public Module EntryPoint
     ''' <summary>
     ''' The Settings* fields of modGlobal (form places and sizes, column widths, options) are kept in
     ''' the user's settings store, section GENERAL: read at the start, written when the program ends.
+    ''' A String() field (column widths, folders) is kept as one value, its items joined by "|".
     ''' </summary>
     Private Function SettingsFields() As IEnumerable(Of System.Reflection.FieldInfo)
         Return GetType(modGlobal).GetFields(System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic).
-            Where(Function(f) f.Name.StartsWith("Settings") AndAlso (f.FieldType Is GetType(String) OrElse f.FieldType Is GetType(Boolean) OrElse f.FieldType Is GetType(Integer)))
+            Where(Function(f) f.Name.StartsWith("Settings") AndAlso (f.FieldType Is GetType(String) OrElse f.FieldType Is GetType(String()) OrElse f.FieldType Is GetType(Boolean) OrElse f.FieldType Is GetType(Integer)))
     End Function
 
     Private Sub LoadSettings()
         For Each f As System.Reflection.FieldInfo In SettingsFields()
             Dim v As String = QSSXDSProxy.SettingValue("GENERAL", f.Name, Nothing)
-            If v IsNot Nothing Then f.SetValue(Nothing, Convert.ChangeType(v, f.FieldType))
+            If v IsNot Nothing Then f.SetValue(Nothing, If(f.FieldType Is GetType(String()), v.Split("|"c), Convert.ChangeType(v, f.FieldType)))
         Next
     End Sub
 
     Public Sub SaveSettings()
         For Each f As System.Reflection.FieldInfo In SettingsFields()
             Dim v As Object = f.GetValue(Nothing)
-            If v IsNot Nothing Then QSSXDSProxy.AddSettingsUpdate("GENERAL", f.Name, CStr(v), f.Name, False)
+            If v IsNot Nothing Then QSSXDSProxy.AddSettingsUpdate("GENERAL", f.Name, If(TypeOf v Is String(), String.Join("|", CType(v, String())), CStr(v)), f.Name, False)
         Next
     End Sub
 #End Region

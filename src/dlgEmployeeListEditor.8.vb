@@ -629,7 +629,7 @@ Partial Public Class dlgEmployeeListEditor
                     ' removal is guarded so that one failure does not stop the rest.
                     For Each aNode As TreeNode In alCheckedNodes
                         Try
-                            treeEmp.Nodes.Remove(aNode)
+                            aNode.Remove()
                         Catch ex As Exception
                         End Try
                     Next
@@ -668,7 +668,7 @@ Partial Public Class dlgEmployeeListEditor
                         dtLists.Rows.Remove(selNodeDR)
 
                     End If
-                    treeEmp.Nodes.Remove(selNode)
+                    selNode.Remove()
                     If removingActiveNode Then
                         ClearGridAndEmployeeSet(sender, e)
                     End If

@@ -55,10 +55,14 @@ Public Class frmMain
     ''' report form is also the EntryPoint field _RCAnnnform and loads its selection; an employee
     ''' screen without a parameterless New is made for the selected employee; a master file ("mf") is
     ''' then asked for change mode. Returns the form, or Nothing when the screen is not in this build
-    ''' (or no employee is selected).
+    ''' (or no employee is selected for an "emp" node or an employee screen).
     ''' </summary>
     Public Function OpenLinkNode(ByVal ln As LinkNode) As Form
         If ln.FormName = "" Then Return Nothing
+        If ln.OpenKind = "emp" AndAlso String.IsNullOrEmpty(SelectedEmployee.SSN) Then
+            DisplayStatus("Select an employee first.")
+            Return Nothing
+        End If
         If ln.OpenKind = "report" Then
             My.Forms.frmReport.MyLinkNode = ln
             My.Forms.frmReport.ReportSelection = ln.MasterFileID
@@ -139,7 +143,7 @@ Public Class frmMain
         DisplayStatus(_Employees.Count & " employee(s) found")
     End Sub
 
-    ''' <summary>Shows employees in grdResults, after the rows there when addInGrid, and selects the first.</summary>
+    ''' <summary>Shows employees in grdResults, after the rows there when addInGrid, selects the first and makes the grid's employees the pool the data screens step through.</summary>
     Private Sub DisplayEmployees(ByVal employees As Employee.EMP_DATA(), ByVal addInGrid As Boolean)
         If Not addInGrid Then _Employees.Clear()
         _Employees.AddRange(employees.Where(Function(emp) Not IsEmployeeInGrid(emp)))
@@ -148,6 +152,7 @@ Public Class frmMain
                                                                             .Type = emp.EmpType, .Location = emp.WorkLocation, .Terminated = emp.TermFlag}).ToList()
         grdResults.Columns("ExtRef").Visible = _GETEMXByte19 = "Y"
         SelectedEmployee = If(_Employees.Count > 0, _Employees(0), Nothing)
+        EmployeeLoader.EmployeePoolArray = _Employees.Select(Function(emp) Employee.FromStructure(emp)).ToArray()
     End Sub
 
     Private Sub grdResults_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles grdResults.SelectionChanged

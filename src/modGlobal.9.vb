@@ -17,14 +17,29 @@ Imports TELTANORSystem.ApplicationSupport
 Partial Module modGlobal
 
 #Region "_CallLogging"
+    Private _CallerID As String = ""
 #End Region
     ''' <summary>
     ''' Logging and sending have separate Try blocks so a logging failure never stops the command
     ''' from being sent. Errors from the send itself are swallowed, so the caller gets no exception.
+    ''' The entry is written by LogServerCall, which the socket proxy calls for the command under this CallerID.
     ''' </summary>
     Friend Sub SendCommand(CallerID As String, ByRef SearchSocket As TELTANORSocketProxy, TI As TELTANORDataStructures.ServerTaskInfo, CI As TELTANORDataStructures.ServerCommandInfo)
+        _CallerID = CallerID
+        Try
+            SearchSocket.SendCommand(TI, CI)
+        Catch ex As Exception
+        End Try
+        _CallerID = ""
+    End Sub
+    ''' <summary>
+    ''' Joined at the start to each of the program's socket proxies (CommandSending): every command sent
+    ''' is logged while call logging is on, under SendCommand's CallerID, else the name of the newest open form.
+    ''' </summary>
+    Friend Sub LogServerCall(SearchSocket As TELTANORSocketProxy, TI As TELTANORDataStructures.ServerTaskInfo, CI As TELTANORDataStructures.ServerCommandInfo)
         Try
             If _CallLogging Then
+                Dim CallerID As String = If(_CallerID <> "", _CallerID, If(Application.OpenForms.Count > 0, Application.OpenForms(Application.OpenForms.Count - 1).Name, "EntryPoint"))
                 ' The entry layout is
                 ' CallerID|Server|App.Module.Task.CMD.OPT.Status.RecordSize.NumberOfRecords, with
                 ' the message on the next line after a tab. This matches the header written in
@@ -36,11 +51,6 @@ Partial Module modGlobal
             End If
         Catch ex As Exception
         End Try
-        Try
-            SearchSocket.SendCommand(TI, CI)
-        Catch ex As Exception
-        End Try
-
     End Sub
     Private Sub AppendToCALLLog(entry As String)
         Try

@@ -75,8 +75,41 @@ Public Class CoreTests
                              Dim fav As TreeNode = EntryPoint._mainForm.treeMain.Nodes("FAVORITES")
                              Assert.Equal({"Retirement Control", "Retirement Accumulators"}, fav.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
                              Assert.Equal("10,20,700,500", modGlobal.SettingsPERSLocSize)
+                             ProgramHost.SelectEmployee("123456789")
                              SendKeysTo(EntryPoint._mainForm, Keys.Control Or Keys.K)
                              Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) f.Name = "frmCARTCTL")
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeScreenWantsAnEmployeeFirst()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Assert.Null(ProgramHost.OpenNode("CARTMR87"))
+                             Assert.Equal("Select an employee first.", EntryPoint._mainForm.GetStatusMessage())
+                             Assert.False(EntryPoint._mainForm.IsDisposed)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavedColumnWidthsComeBackAtTheNextStart()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim folder As String = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs()
+                             Dim f As frmCARTAI = CType(ProgramHost.OpenNode("CARTAI"), frmCARTAI)
+                             f.qgDetails.Columns(1).Width = 173
+                             f.Close()
+                             EntryPoint._mainForm.Close()
+                             Application.DoEvents()
+                             ' A new process has only the saved settings.
+                             modGlobal.SettingsCARTAIFormColWidths = Nothing
+                             ProgramHost.StartProgram(folder)
+                             ProgramHost.SelectEmployee("123456789")
+                             Assert.Equal(173, CType(ProgramHost.OpenNode("CARTAI"), frmCARTAI).qgDetails.Columns(1).Width)
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
@@ -90,12 +123,11 @@ Public Class CoreTests
                                  .mnuCallLogging.PerformClick()
                                  ProgramHost.SelectEmployee("123456789")
                                  CType(ProgramHost.OpenNode("CARTPI"), frmCARTPI).DisplayStatus("PERS ID checked")
-                                 Dim task As New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo("HRE", "HRPPMN", "GENERAL")
-                                 SendCommand("CoreTests", EntryPoint._MySocketProxy, task, New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(task, "12", "24", "00", "N", "26"))
                                  .UpdateStatusLogMenu()
                                  Assert.True(.mnuDeleteStatusLog.Enabled AndAlso .mnuDeleteCallLog.Enabled)
                                  Assert.Contains("PERS ID checked", File.ReadAllText(STATUSLogPath()))
-                                 Assert.Contains("HRE.HRPPMN.GENERAL.12.24", File.ReadAllText(CallLogPath()))
+                                 Assert.Contains("frmMain|localhost|HRE.HRELSX.GENERAL.02.04", File.ReadAllText(CallLogPath()))
+                                 Assert.Contains("frmCARTPI|localhost|HRE.", File.ReadAllText(CallLogPath()))
                                  .mnuStatusLogging.PerformClick()
                                  .mnuCallLogging.PerformClick()
                                  .mnuViewCallLog.PerformClick()

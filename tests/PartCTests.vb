@@ -124,6 +124,19 @@ Public Class PartCTests
     End Sub
 
     <Fact>
+    Public Sub ADeletedListLeavesTheTree()
+        ProgramHost.OnUI(Sub()
+                             Dim f As dlgEmployeeListEditor = OpenEditor()
+                             f.tsbEditLists.PerformClick()
+                             Node(f, "RETIREMENT REVIEW").Checked = True
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             f.tsbDeleteListOrNode.PerformClick()
+                             Assert.Equal({"Unassigned: STAFF 2025( Readonly)"}, Tree(f))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyListNameIsRefused()
         ProgramHost.OnUI(Sub()
                              Dim f As dlgEmployeeListEditor = OpenEditor()

@@ -191,9 +191,8 @@ Public Class PartDTests
     Public Sub EachScreenWalksTheEmployeesPrintsAndOutputsItsGrid()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
-                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.Search("External Ref", "1002")
                              ProgramHost.AnswerDialogs()
-                             EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
                              Dim printed As Integer = Directory.GetFiles(Path.GetFullPath("Print")).Length
                              For Each node As String In {"CARTCTL", "CARTACC", "CARTAI", "CARTSUB", "CARTPI", "CARTMR87", "CALSTRSRM"}
                                  Dim f As Form = ProgramHost.OpenNode(node)

@@ -61,7 +61,7 @@ Public Class PartFTests
                              Assert.Equal(printed + 1, Directory.GetFiles(Path.GetFullPath("Print")).Length)
                              PartGTests.Click(frm.tsbOutputGrid)
                              Assert.Contains("4250.00", File.ReadAllText(Directory.GetFiles(g.FileSaveLocation, "qgRetTrans_*.txt").Single()))
-                             EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
+                             ProgramHost.Search("External Ref", "1002")
                              PartGTests.Click(frm.tsbLast)
                              Assert.Equal("987654321", frm.CurrentEmployee.SSN)
                              PartGTests.Click(frm.tsbPrevious)
@@ -71,7 +71,6 @@ Public Class PartFTests
                              PartGTests.Click(frm.tsbFirst)
                              Assert.Equal("123456789", frm.CurrentEmployee.SSN)
                              Assert.Equal(3, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Tag IsNot Nothing))
-                             EmployeeLoader.EmployeePoolArray = Nothing
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

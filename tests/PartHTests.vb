@@ -47,7 +47,7 @@ Public Class PartHTests
                            Assert.Equal(3, Rows(frm).Count)
                            PartGTests.Click(frm.tsmOutputGrid)
                            PartGTests.Click(frm.tsbPrintForm)
-                           EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
+                           ProgramHost.Search("External Ref", "1002")
                            PartGTests.Click(frm.tsbLast)
                            Assert.Equal("987654321", frm.CurrentEmployee.SSN)
                            Assert.Equal("00001236", Rows(frm).Single().Cells("colWrNo").Value)
@@ -56,7 +56,6 @@ Public Class PartHTests
                            PartGTests.Click(frm.mnuQlipboard)
                            Dim q As frmSTRSQlipboard = Application.OpenForms.OfType(Of frmSTRSQlipboard)().Single()
                            Assert.Equal(2, q.grdMain.RowCount)
-                           EmployeeLoader.EmployeePoolArray = Nothing
                        End Sub)
     End Sub
 

@@ -127,7 +127,7 @@ Public Class PartMTests
                              Dim written = Directory.GetFiles(folder).Where(Function(f) File.GetLastWriteTime(f) >= before.AddSeconds(-2)).OrderByDescending(Function(f) File.GetLastWriteTime(f)).ToList()
                              Assert.Contains("Accrual Code: ACC1", File.ReadAllText(written.First(Function(f) f.EndsWith(".txt"))))
                              Assert.Contains(written, Function(f) Path.GetFileName(f).StartsWith("frmXPIR00_") AndAlso f.EndsWith(".png"))
-                             EmployeeLoader.EmployeePoolArray = {New Employee("01", "123456789"), New Employee("01", "987654321")}
+                             ProgramHost.Search("External Ref", "1002")
                              frm.tsbNext.PerformClick()
                              Assert.Equal("987654321", frm.CurrentEmployee.SSN)
                              Assert.Equal({"A NOV MONTHLY Name:OTHER, LEE"}, Lines(frm).Select(Function(l) l.Substring(0, 29)).ToArray())
@@ -136,7 +136,6 @@ Public Class PartMTests
                              frm.tsbLast.PerformClick()
                              frm.tsbPrevious.PerformClick()
                              Assert.Equal("123456789", frm.CurrentEmployee.SSN)
-                             EmployeeLoader.EmployeePoolArray = Nothing
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

@@ -91,19 +91,28 @@ Public Module ProgramHost
         Next
     End Sub
 
-    ''' <summary>Opens the tree node of this MasterFileID as a double-click does and returns its form.</summary>
+    ''' <summary>Opens the node of this MasterFileID that the tree shows as a double-click does and returns its form.</summary>
     Public Function OpenNode(ByVal masterFileID As String) As Form
-        Return SolteZa.EntryPoint._mainForm.OpenLinkNode(SolteZa.EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = masterFileID))
+        Dim shown As Func(Of TreeNodeCollection, IEnumerable(Of TreeNode)) = Nothing
+        shown = Function(nodes) nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(shown(n.Nodes)))
+        Dim ln As SolteZa.LinkNode = shown(SolteZa.EntryPoint._mainForm.treeMain.Nodes).OfType(Of SolteZa.LinkNode)().FirstOrDefault(Function(n) n.MasterFileID = masterFileID)
+        If ln Is Nothing Then Throw New InvalidOperationException("The tree shows no node " & masterFileID)
+        Return SolteZa.EntryPoint._mainForm.OpenLinkNode(ln)
     End Function
+
+    ''' <summary>Searches with the main window's search (by "Last Name", "SSN", "External Ref" ...); the first row found is selected.</summary>
+    Public Sub Search(ByVal by As String, ByVal value As String)
+        With SolteZa.EntryPoint._mainForm
+            .cboSearchBy.SelectedIndex = .cboSearchBy.Items.IndexOf(by)
+            .txtSearch.Text = value
+            .btnSearch.PerformClick()
+        End With
+    End Sub
 
     ''' <summary>Finds the employee of this SSN with the main window's search and selects it.</summary>
     Public Sub SelectEmployee(ByVal ssn As String)
-        With SolteZa.EntryPoint._mainForm
-            .cboSearchBy.SelectedIndex = .cboSearchBy.Items.IndexOf("SSN")
-            .txtSearch.Text = ssn
-            .btnSearch.PerformClick()
-            If .SelectedEmployee.SSN <> ssn Then Throw New InvalidOperationException("No employee " & ssn & " found")
-        End With
+        Search("SSN", ssn)
+        If SolteZa.EntryPoint._mainForm.SelectedEmployee.SSN <> ssn Then Throw New InvalidOperationException("No employee " & ssn & " found")
     End Sub
 
     Public Sub CloseProgram()

@@ -30,6 +30,9 @@ Namespace TELTANORSystem.TELTANORNetBase
         Private _Marshal As Control
         Private _Responded As Boolean
 
+        ''' <summary>Raised with each command as it is sent; the program's call log joins it at the start.</summary>
+        Public Event CommandSending(ByVal sender As TELTANORSocketProxy, ByVal task As ServerTaskInfo, ByVal command As ServerCommandInfo)
+
         Public Sub New(ByVal callBack As API_DLL.MySocketCallBack, ByVal hrServer As StandIn.HRServer, ByVal task As ServerTaskInfo)
             _CallBack = callBack
             _HRServer = hrServer
@@ -64,6 +67,7 @@ Namespace TELTANORSystem.TELTANORNetBase
         Public Sub SendCommand(ByVal command As ServerCommandInfo)
             CommandInfo = command
             Dim task As ServerTaskInfo = If(command.TaskInfo, TaskInfo)
+            RaiseEvent CommandSending(Me, task, command)
             Dim replies As List(Of StandIn.HRServer.Reply) = _HRServer.Execute(task, command)
             _Marshal.BeginInvoke(New Action(Sub() DeliverReplies(task, replies)))
         End Sub
