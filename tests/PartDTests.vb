@@ -97,6 +97,7 @@ Public Class PartDTests
                              Assert.Contains("22.50", f.txtDistTotal.Text)
                              Assert.Contains("27.50", f.txtAllTotal.Text)
                              Assert.Contains("002", f.lblOtherDist.Text)
+                             Assert.Equal("09/15/2025", f.grdMain.Rows(0).Cells(1).FormattedValue)
                              f.grdMain.CurrentCell = f.grdMain.Rows(0).Cells(1)
                              f.tsbDeleteRow.PerformClick()
                              f.tsbAddRow.PerformClick()

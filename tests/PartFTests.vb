@@ -23,12 +23,14 @@ Public Class PartFTests
                              Dim frm As frmPERSData = OpenPersData()
                              Assert.Equal("11 - November", frm.qcboMonthID.Text)
                              Assert.Equal("4250.00", Format(CDec(frm.qgRetTrans.Rows(0).Cells("colRetGross").Value), "0.00"))
-                             frm.qgRetTrans.Rows(0).Cells("colUnits").Value = "2.00"
+                             PartKTests.TypeInCell(frm.qgRetTrans, 0, "colUnits", "2.00")
                              frm.tsbSave.PerformClick()
                              Application.DoEvents()
                              Assert.Contains("Update Succeeded", ProgramHost.DialogTexts)
                              Dim saved As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS = Nothing
-                             Assert.Equal(2D, saved.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 14, 8) = "26110001")).DptUnits)
+                             saved = saved.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 14, 8) = "26110001"))
+                             Assert.Equal(2D, saved.DptUnits)
+                             Assert.Equal("01", saved.DptRetContCode)
                              ProgramHost.CloseProgram()
                              ProgramHost.DialogTexts.Clear()
                          End Sub)
@@ -150,6 +152,21 @@ Public Class PartFTests
                              Assert.Equal(2, rows.Count)
                              Assert.Contains(rows, Function(r) Mid(r, 14, 4) = "2407" AndAlso Mid(r, 48, 5) = "MARIE")
                              Assert.Contains(rows, Function(r) Mid(r, 14, 4) = "2605" AndAlso Mid(r, 18, 12) = "GARCIA-LOPEZ")
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersEmpInfoSavesAMasterRowWhoseMiddleNameAloneChanged()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSEmpInfo = CType(ProgramHost.OpenNode("PERSEMP"), frmPERSEmpInfo)
+                             Application.DoEvents()
+                             PartKTests.TypeInCell(Member(Of DataGridView)(frm, "grdRetMaster"), 0, "MiddleName", "LOUISE")
+                             PartGTests.Click(Member(Of ToolStripButton)(frm, "tsbSave"))
+                             Assert.Contains(EntryPoint._HRServer.Table("D_MASTER_PERS"), Function(r) r.StartsWith("123456789") AndAlso Mid(r, 78, 6) = "LOUISE")
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

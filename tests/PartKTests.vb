@@ -3,16 +3,19 @@ Imports TELTANORSystem.GUI.Controls
 
 Public Class PartKTests
 
-    ''' <summary>Types value into a grid cell as a user does: select it, edit, end the edit.</summary>
+    ''' <summary>
+    ''' Types value into a grid cell as a user does: select it, edit, end the edit; in a drop-down it
+    ''' picks the first item whose text starts with value.
+    ''' </summary>
     Friend Shared Sub TypeInCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As String)
         grid.CurrentCell = grid.Rows(row).Cells(column)
-        If TypeOf grid.CurrentCell Is DataGridViewComboBoxCell Then
-            grid.CurrentCell.Value = value
+        grid.BeginEdit(True)
+        Dim combo As ComboBox = TryCast(grid.EditingControl, ComboBox)
+        If combo IsNot Nothing Then
+            combo.SelectedIndex = combo.FindString(value)
         Else
-            grid.BeginEdit(True)
             grid.EditingControl.Text = value
         End If
-        grid.NotifyCurrentCellDirty(True)
         grid.EndEdit()
     End Sub
 
@@ -120,6 +123,23 @@ Public Class PartKTests
     End Sub
 
     <Fact>
+    Public Sub SCUseTypeRefusesATypeAlreadyListed()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim frm As frmMFUseType = CType(ProgramHost.OpenNode("MFUSETY"), frmMFUseType)
+                             frm.tsbAddLine.PerformClick()
+                             TypeInCell(frm.grdMain, 2, "Type", "AIR")
+                             TypeInCell(frm.grdMain, 2, "AccessFlag", "I")
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             frm.tsbSave.PerformClick()
+                             Assert.Equal("You cannot have multiple types that are the same.", ProgramHost.DialogTexts.Last())
+                             Assert.Contains(Rows("D_PERS_SC_USE_TY"), Function(r) r.StartsWith("001AIR 001AIR X"))
+                             CloseUnsaved(frm)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SCMapListsAddsChangesAndDeletes()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
@@ -127,7 +147,8 @@ Public Class PartKTests
                              Dim g As TELTANORGridNET = frm.grdMain
                              Assert.Equal(2, g.RowCount)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(g, 2, "MapType", "DMSC")
+                             TypeInCell(g, 2, "MapType", "BC")
+                             TypeInCell(g, 2, "BonusCode", "MASTER")
                              TypeInCell(g, 2, "RepType", "SICK")
                              TypeInCell(g, 0, "RepType", "AIR ")
                              g.CurrentCell = g.Rows(1).Cells("RepType")
@@ -136,7 +157,7 @@ Public Class PartKTests
                              frm.tsbSave.PerformClick()
                              Dim t As List(Of String) = Rows("D_PERS_SC_MAP")
                              Assert.Equal(2, t.Count)
-                             Assert.Contains(t, Function(r) r.StartsWith("001DMSC") AndAlso r.Substring(25, 4) = "SICK")
+                             Assert.Contains(t, Function(r) r.StartsWith("001BC  MASTER") AndAlso r.Substring(25, 4) = "SICK")
                              Assert.Contains(t, Function(r) r.StartsWith("001PT  REG") AndAlso r.Substring(25, 4) = "AIR ")
                              ProgramHost.CloseProgram()
                          End Sub)

@@ -87,10 +87,11 @@ Namespace TELTANORSystem.GUI.Controls
             End Set
         End Property
 
-        Public ReadOnly Property ValueOnScreen As Date?
+        ' The text of the date shown (in DateTimeFormat), or Nothing when blank.
+        Public ReadOnly Property ValueOnScreen As String
             Get
                 If _Blank Then Return Nothing
-                Return Value
+                Return Value.ToString(If(DateTimeFormat = TELTANORDateTimeFormat.UseCustomFormat, CustomFormat, {"MM/dd/yyyy", "yyyyMMdd", "dd/MM/yyyy"}(DateTimeFormat)), Globalization.CultureInfo.InvariantCulture)
             End Get
         End Property
     End Class

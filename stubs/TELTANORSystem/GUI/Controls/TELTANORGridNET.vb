@@ -225,6 +225,58 @@ Namespace TELTANORSystem.GUI.Controls
             If IsCurrentCellDirty Then RaiseEvent Dirty("CellChanged")
         End Sub
 
+        ' Mono never calls OnCurrentCellDirtyStateChanged: a cell the user edits raises Dirty when the edit
+        ' changes what it shows (values the program sets are no edit). Mono's drop-down cell commits the
+        ' picked item's display text: the cell takes the item's key (ValueMember) instead.
+        Private _EditText As String
+        Private _Keying As Boolean
+
+        Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
+            MyBase.OnCellBeginEdit(e)
+            _EditText = Convert.ToString(Item(e.ColumnIndex, e.RowIndex).FormattedValue)
+        End Sub
+
+        Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
+            If _Keying Then Return
+            Dim cell As DataGridViewCell = CurrentCell
+            If cell IsNot Nothing AndAlso cell.IsInEditMode AndAlso cell.RowIndex = e.RowIndex AndAlso cell.ColumnIndex = e.ColumnIndex Then
+                Dim combo As ComboBox = TryCast(EditingControl, ComboBox)
+                If combo IsNot Nothing AndAlso combo.ValueMember <> "" AndAlso combo.SelectedIndex >= 0 Then
+                    _Keying = True
+                    cell.Value = combo.SelectedValue
+                    _Keying = False
+                End If
+                Dim text As String = Convert.ToString(cell.FormattedValue)
+                If combo IsNot Nothing AndAlso text = _EditText Then Return
+                If text <> _EditText Then
+                    _EditText = text
+                    RaiseEvent Dirty("CellChanged")
+                End If
+            End If
+            MyBase.OnCellValueChanged(e)
+        End Sub
+
+        ' A drop-down cell shows the display text of the item whose key it holds, and its list opens on that item.
+        Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
+            MyBase.OnCellFormatting(e)
+            Dim cell As DataGridViewComboBoxCell = If(e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0, TryCast(Item(e.ColumnIndex, e.RowIndex), DataGridViewComboBoxCell), Nothing)
+            If e.FormattingApplied OrElse cell Is Nothing OrElse cell.DataSource Is Nothing OrElse cell.ValueMember = "" Then Return
+            Dim props As System.ComponentModel.PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(cell.DataSource)
+            For Each listItem As Object In ListBindingHelper.GetList(cell.DataSource)
+                If Equals(props(cell.ValueMember).GetValue(listItem), e.Value) Then
+                    e.Value = props(If(cell.DisplayMember = "", cell.ValueMember, cell.DisplayMember)).GetValue(listItem)
+                    e.FormattingApplied = True
+                    Return
+                End If
+            Next
+        End Sub
+
+        Protected Overrides Sub OnEditingControlShowing(e As DataGridViewEditingControlShowingEventArgs)
+            Dim combo As ComboBox = TryCast(e.Control, ComboBox)
+            If combo IsNot Nothing AndAlso combo.DataSource IsNot Nothing Then combo.SelectedIndex = combo.FindStringExact(Convert.ToString(CurrentCell.FormattedValue))
+            MyBase.OnEditingControlShowing(e)
+        End Sub
+
         ' The forms call EndEdit inside CellValidating; a grid validates a cell once, not again from there.
         Private _Validating As Boolean
 
