@@ -52,6 +52,7 @@ Partial Friend Class FrmSTRSData
         qlRTStatus.Text = ""
         SetUpStatusStrips()
         SetupMenuIcons()
+        SetupGender()
         SetGridColumnWidths()
         SetupPresetDate(False)
         _IsLoaded = True
@@ -90,6 +91,12 @@ Partial Friend Class FrmSTRSData
         SetupMenuAndButton(tsmPrevious, tsbPrevious, "icoPREVIOUS24", Nothing)
         SetupMenuAndButton(tsmNext, tsbNext, "icoNEXT24", Nothing)
         SetupMenuAndButton(tsmLast, tsbLast, "icoLAST24", Nothing)
+    End Sub
+
+    ''' <summary>Each item shows the gender description and carries the code that DisplayData selects by.</summary>
+    Private Sub SetupGender()
+        qcboGender.Items.Clear()
+        Array.ForEach(UserSecurityManager.USERSEC_HRGENDER.ValidEntries.ToArray(), Sub(s As String) qcboGender.AddItem(GetGenderDescription(s), s))
     End Sub
 #End Region
 
@@ -162,6 +169,7 @@ Partial Friend Class FrmSTRSData
         lblSSNCaption.Text = FormatSSN(_CurrentEmployee.SSN)
         qtxtDistrict.Text = _CurrentEmployee.District
         qtxtEmpType.Text = _CurrentEmployee.EmpType
+        SelectByListItemTag(qcboGender, GenderInfoToString(_CurrentEmployee.Gender))
         qtxtRetireName.Text = ""
         If _CurrentEmployee.SSN Is Nothing Then Exit Sub
         Dim p As RetMaster.RetMasterSearchParms = _RetMaster.SearchParms
@@ -457,6 +465,30 @@ Partial Friend Class FrmSTRSData
     Private Sub mnuQlipboard_Click(sender As Object, e As EventArgs) Handles mnuQlipboard.Click
         Dim frm As New frmSTRSQlipboard(_CurrentEmployee)
         frm.Show()
+    End Sub
+
+    Private Sub tsmShowThis_Click(sender As Object, e As EventArgs) Handles tsmShowThis.Click
+        EmployeeLoader.ShowAllDataFormsForEmployee(Employee.FromStructure(CurrentEmployee))
+    End Sub
+
+    Private Sub tsmShowOthers_Click(sender As Object, e As EventArgs) Handles tsmShowOthers.Click
+        EmployeeLoader.ShowAllDataFormsForOtherEmployees(Employee.FromStructure(CurrentEmployee))
+    End Sub
+
+    Private Sub tsmCloseEmpThis_Click(sender As Object, e As EventArgs) Handles tsmCloseEmpThis.Click
+        EmployeeLoader.CloseAllDataFormsForEmployee(Employee.FromStructure(CurrentEmployee))
+    End Sub
+
+    Private Sub tsmCloseEmpOthers_Click(sender As Object, e As EventArgs) Handles tsmCloseEmpOthers.Click
+        EmployeeLoader.CloseAllDataFormsForOtherEmployees(Employee.FromStructure(CurrentEmployee))
+    End Sub
+
+    Private Sub tsmMinimizeThis_Click(sender As Object, e As EventArgs) Handles tsmMinimizeThis.Click
+        EmployeeLoader.MinimizeAllDataFormsForEmployee(Employee.FromStructure(CurrentEmployee))
+    End Sub
+
+    Private Sub tsmMinimizeOthers_Click(sender As Object, e As EventArgs) Handles tsmMinimizeOthers.Click
+        EmployeeLoader.MinimizeAllDataFormsForOtherEmployees(Employee.FromStructure(CurrentEmployee))
     End Sub
 
     Private Sub RearrangeAllScreensToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RearrangeAllScreensToolStripMenuItem.Click

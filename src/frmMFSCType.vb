@@ -771,7 +771,7 @@ Public Class frmMFSCType
                                     Return False
                                 Else
                                     If tempTypeActual.Trim <> "" Then
-                                        If mDataRow("TypeActual", DataRowVersion.Current).ToString = mDataRow2("Type", DataRowVersion.Current).ToString.Trim Then
+                                        If mDataRow("TypeActual", DataRowVersion.Current).ToString.Trim = mDataRow2("Type", DataRowVersion.Current).ToString.Trim Then
                                             TypeFound = True
                                         End If
                                     Else

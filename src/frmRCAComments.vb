@@ -412,6 +412,17 @@ Friend Class frmRCAComments
         PrintForm()
     End Sub
 
+    Private Sub tsmGridOutput_Click(sender As System.Object, e As System.EventArgs) Handles tsmGridOutput.Click, tsbGridOutput.Click
+        If Cursor = Cursors.WaitCursor Then Exit Sub
+        Try
+            Cursor = Cursors.WaitCursor
+            qgComments.OutputGrid()
+        Catch ex As Exception
+        Finally
+            Cursor = Cursors.Default
+        End Try
+    End Sub
+
     Private Sub tsmSave_Click(sender As System.Object, e As System.EventArgs) Handles tsbSave.Click, tsmSave.Click
         Dim Success As Boolean
         Success = SaveData()

@@ -64,7 +64,8 @@ Public MustInherit Class frmRCAHost
 #End Region
 
     Public Sub New()
-        Dim tls As New ToolStrip(New ToolStripItem() {tlStrpBttnSubmit, tlStrpBttnClear, tlStrpBttnPrtScreen, tlStrpBttnClose})
+        Dim tls As New ToolStrip
+        tls.Items.AddRange(New ToolStripItem() {tlStrpBttnSubmit, tlStrpBttnClear, tlStrpBttnPrtScreen, tlStrpBttnClose})
         FileToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {tsmRecentJobs, ViewJobScriptToolStripMenuItem})
         Dim mnu As New MenuStrip
         mnu.Items.Add(FileToolStripMenuItem)

@@ -241,4 +241,20 @@ Public Class PartETests
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub RCACommentsGridOutputFromMenuAndToolbar()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmRCAComments = CType(Open("RCACOMM"), frmRCAComments)
+                             Dim folder As String = Path.GetFullPath(ConfigurationManager.AppSettings("PrintOutputFolder"))
+                             For Each item As ToolStripItem In {f.tsmGridOutput, f.tsbGridOutput}
+                                 Dim before As Date = Now.AddSeconds(-1)
+                                 item.PerformClick()
+                                 Dim written As String = Directory.GetFiles(folder, "qgComments_*.txt").Single(Function(p) File.GetLastWriteTime(p) >= before)
+                                 Assert.Contains("Retirement estimate requested", File.ReadAllText(written))
+                                 File.Delete(written)
+                             Next
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class

@@ -109,6 +109,30 @@ Public Class PartHTests
     End Sub
 
     <Fact>
+    Public Sub StrsDataShowsTheEmployeesGender()
+        PartGTests.Run(Sub()
+                           ProgramHost.SelectEmployee("123456789")
+                           Dim frm As FrmSTRSData = CType(ProgramHost.OpenNode("STRSDATA"), FrmSTRSData)
+                           Assert.Equal("F - Female", frm.qcboGender.Text)
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StrsDataWindowMenuClosesTheScreensOfOtherEmployeesThenOfThisOne()
+        PartGTests.Run(Sub()
+                           ProgramHost.SelectEmployee("123456789")
+                           Dim frm As FrmSTRSData = CType(ProgramHost.OpenNode("STRSDATA"), FrmSTRSData)
+                           Dim id As Form = ProgramHost.OpenNode("STRSID")
+                           ProgramHost.SelectEmployee("987654321")
+                           Dim other As Form = ProgramHost.OpenNode("STRSID")
+                           PartGTests.Click(frm.tsmCloseEmpOthers)
+                           Assert.Equal({False, False, True}, {frm.IsDisposed, id.IsDisposed, other.IsDisposed})
+                           PartGTests.Click(frm.tsmCloseEmpThis)
+                           Assert.True(frm.IsDisposed AndAlso id.IsDisposed)
+                       End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StrsIdIsChangedRefusedWhenInUseAndDeleted()
         PartGTests.Run(Sub()
                            ProgramHost.SelectEmployee("123456789")

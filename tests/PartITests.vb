@@ -188,6 +188,21 @@ Public Class PartITests
     End Sub
 
     <Fact>
+    Public Sub RCAHostToolbarDrawsItsButtonsAndClosesFromIt()
+        WithReport(Of frmRCA730)("RCA730", Sub(f)
+                                               Dim strip As ToolStrip = f.Controls.OfType(Of ToolStrip)().Single(Function(s) s.GetType() Is GetType(ToolStrip))
+                                               Dim shown As New Drawing.Bitmap(strip.Width, strip.Height)
+                                               strip.DrawToBitmap(shown, strip.ClientRectangle)
+                                               For Each b As ToolStripItem In {f.tlStrpBttnSubmit, f.tlStrpBttnClear, f.tlStrpBttnPrtScreen, f.tlStrpBttnClose}
+                                                   Dim r As Drawing.Rectangle = b.Bounds
+                                                   Assert.True(Enumerable.Range(r.X, r.Width).SelectMany(Function(x) Enumerable.Range(r.Y, r.Height).Select(Function(y) shown.GetPixel(x, y))).Any(Function(c) c.GetBrightness() < 0.5), b.Text & " is not drawn")
+                                               Next
+                                               strip.GetItemAt(f.tlStrpBttnClose.Bounds.X + 5, f.tlStrpBttnClose.Bounds.Y + 5).PerformClick()
+                                               Assert.True(f.IsDisposed)
+                                           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RCA730_HostNeedsTheDateRange()
         WithReport(Of frmRCA730)("RCA730", Sub(f)
                                                AssertRefused(f, "You must enter the date range.")

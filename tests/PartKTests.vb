@@ -97,6 +97,26 @@ Public Class PartKTests
     End Sub
 
     <Fact>
+    Public Sub SCTypeSavesAgainAfterAThreeLetterActualType()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As frmMFSCType = CType(ProgramHost.OpenNode("MFSCTYPE"), frmMFSCType)
+                             frm.tsbAddLine.PerformClick()
+                             TypeInCell(frm.grdMain, 3, "Type", "PRTL")
+                             TypeInCell(frm.grdMain, 3, "Description", "PARTIAL SERVICE")
+                             TypeInCell(frm.grdMain, 3, "TypeActual", "AIR")
+                             frm.tsbSave.PerformClick()
+                             TypeInCell(frm.grdMain, 0, "Description", "REGULAR SERVICE CREDIT")
+                             frm.tsbSave.PerformClick()
+                             Assert.Empty(ProgramHost.DialogTexts)
+                             Assert.Contains(Rows("M_PERS_SC_TYPE"), Function(r) r.StartsWith("PRTLPARTIAL SERVICE") AndAlso r.Substring(84, 4) = "AIR ")
+                             Assert.Contains(Rows("M_PERS_SC_TYPE"), Function(r) r.StartsWith("REG REGULAR SERVICE CREDIT"))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SCUseTypeListsAddsChangesAndDeletes()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
