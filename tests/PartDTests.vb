@@ -101,8 +101,9 @@ Public Class PartDTests
                              f.grdMain.CurrentCell = f.grdMain.Rows(0).Cells(1)
                              f.tsbDeleteRow.PerformClick()
                              f.tsbAddRow.PerformClick()
-                             f.grdMain.Rows(1).Cells(1).Value = "11/02/2025"
-                             f.grdMain.Rows(1).Cells(2).Value = "7.25"
+                             ProgramHost.TypeInCell(f.grdMain, 1, "Date", "11/02/2025")
+                             ProgramHost.TypeInCell(f.grdMain, 1, "Units", "7.25")
+                             Assert.Equal("11/02/2025", f.grdMain.Rows(1).Cells(1).FormattedValue)
                              f.tsbSave.PerformClick()
                              Dim mine As List(Of String) = Rows("D_RCA_ACCUM").Where(Function(r) r.StartsWith("001")).ToList()
                              Assert.Equal(2, mine.Count)
@@ -167,7 +168,7 @@ Public Class PartDTests
                              m.tsbReported.PerformClick()
                              Assert.Equal("0042", m.grdMain.Rows(0).Cells("Batch").Value.ToString.Trim)
                              m.tsbReported.PerformClick()
-                             m.grdMain.Rows(0).Cells("LastName").Value = "GARCIA-LEE"
+                             ProgramHost.TypeInCell(m.grdMain, 0, "LastName", "GARCIA-LEE")
                              m.tsbSaveAndStay.PerformClick()
                              Assert.Contains("GARCIA-LEE", Rows("D_MR87_TRANS").Single(Function(r) Mid(r, 58, 1) <> "R"))
                              Finish()
@@ -235,9 +236,8 @@ Public Class PartDTests
     <Fact>
     Public Sub ReadOnlyNodeOpensTheScreenForViewingOnly()
         ProgramHost.OnUI(Sub()
-                             ProgramHost.StartProgram()
+                             ProgramHost.StartProgram(user:="HRVIEW")
                              ProgramHost.SelectEmployee("123456789")
-                             EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "CARTCTL").SecurityFlag = "R"
                              Dim c As frmCARTCTL = CType(ProgramHost.OpenNode("CARTCTL"), frmCARTCTL)
                              Assert.False(c.tsbSave.Enabled)
                              Assert.False(c.tsbAddRow.Enabled)

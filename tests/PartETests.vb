@@ -215,9 +215,10 @@ Public Class PartETests
                              f.tsbSave.PerformClick()
                              Assert.Equal("No changes to save", Status(f))
                              Assert.Equal(2, Table("D_RET_MASTER").Count)
-                             f.Close()
+                             ProgramHost.CloseProgram()
 
-                             EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "RETMAST").SecurityFlag = "R"
+                             ProgramHost.StartProgram(user:="HRVIEW")
+                             ProgramHost.SelectEmployee("123456789")
                              f = CType(ProgramHost.OpenNode("RETMAST"), frmRetMaster)
                              Assert.False(f.tsbSave.Enabled)
                              Assert.False(f.qtxtActLName.Editable)

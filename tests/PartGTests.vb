@@ -24,11 +24,11 @@ Public Class PartGTests
     End Sub
 
     ''' <summary>Runs body on the UI thread between the program's start (with no jobs of an earlier start) and its close, even when it fails.</summary>
-    Friend Shared Sub Run(ByVal body As Action)
+    Friend Shared Sub Run(ByVal body As Action, Optional ByVal user As String = Nothing)
         ProgramHost.OnUI(Sub()
                              Try
                                  EntryPoint._JobHistory.Clear()
-                                 ProgramHost.StartProgram()
+                                 ProgramHost.StartProgram(user:=user)
                                  body()
                              Finally
                                  ProgramHost.CloseProgram()

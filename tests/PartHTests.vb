@@ -34,7 +34,7 @@ Public Class PartHTests
                            Assert.Equal("Open", frm.qlRTStatus.Text)
                            Assert.Equal(2, Rows(frm).Count)
                            Assert.Equal("00001234", Rows(frm)(0).Cells("colWrNo").Value)
-                           Rows(frm)(0).Cells("colRetGross").Value = "4600.00"
+                           ProgramHost.TypeInCell(frm.qgRetTrans, Rows(frm)(0).Index, "colRetGross", "4600.00")
                            frm.qgRetTrans.CurrentCell = Rows(frm)(1).Cells("colStatus")
                            PartGTests.Click(frm.tsbCopyRow)
                            ProgramHost.AnswerDialogs(DialogResult.OK)
@@ -63,8 +63,8 @@ Public Class PartHTests
     Public Sub StrsDataRefusesARowWithoutAWarrantAndSavesNothing()
         PartGTests.Run(Sub()
                            Dim frm As FrmSTRSData = OpenStrsData()
-                           Rows(frm)(0).Cells("colWrNo").Value = ""
-                           Rows(frm)(0).Cells("colRetGross").Value = "1.00"
+                           ProgramHost.TypeInCell(frm.qgRetTrans, Rows(frm)(0).Index, "colWrNo", "")
+                           ProgramHost.TypeInCell(frm.qgRetTrans, Rows(frm)(0).Index, "colRetGross", "1.00")
                            Dim before As List(Of String) = Table("D_STRS_TRANS").ToList()
                            ProgramHost.AnswerDialogs(DialogResult.OK)
                            PartGTests.Click(frm.tsbSaveClose)
@@ -98,13 +98,12 @@ Public Class PartHTests
     <Fact>
     Public Sub StrsDataIsReadOnlyForAViewOnlyUser()
         PartGTests.Run(Sub()
-                           EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "STRSDATA").SecurityFlag = "R"
                            Dim frm As FrmSTRSData = OpenStrsData()
                            Assert.Equal(2, Rows(frm).Count)
                            Assert.False(frm.tsbSave.Enabled)
                            Assert.False(frm.tsbImportData.Enabled)
                            Assert.True(frm.qgRetTrans.ReadOnly)
-                       End Sub)
+                       End Sub, "HRVIEW")
     End Sub
 
     <Fact>

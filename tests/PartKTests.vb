@@ -3,22 +3,6 @@ Imports TELTANORSystem.GUI.Controls
 
 Public Class PartKTests
 
-    ''' <summary>
-    ''' Types value into a grid cell as a user does: select it, edit, end the edit; in a drop-down it
-    ''' picks the first item whose text starts with value.
-    ''' </summary>
-    Friend Shared Sub TypeInCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As String)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
-        grid.BeginEdit(True)
-        Dim combo As ComboBox = TryCast(grid.EditingControl, ComboBox)
-        If combo IsNot Nothing Then
-            combo.SelectedIndex = combo.FindString(value)
-        Else
-            grid.EditingControl.Text = value
-        End If
-        grid.EndEdit()
-    End Sub
-
     Private Shared Function Rows(ByVal table As String) As List(Of String)
         Return EntryPoint._HRServer.Table(table)
     End Function
@@ -43,9 +27,9 @@ Public Class PartKTests
                              Assert.Equal(3, g.RowCount)
                              Assert.Equal("ELIGIBLE SERVICE", g.Rows(0).Cells("Description").Value.ToString.Trim)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(g, 3, "Category", "MILI")
-                             TypeInCell(g, 3, "Description", "MILITARY SERVICE")
-                             TypeInCell(g, 1, "Abbrev", "PURCH")
+                             ProgramHost.TypeInCell(g, 3, "Category", "MILI")
+                             ProgramHost.TypeInCell(g, 3, "Description", "MILITARY SERVICE")
+                             ProgramHost.TypeInCell(g, 1, "Abbrev", "PURCH")
                              g.CurrentCell = g.Rows(2).Cells("Description")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbDeleteLine.PerformClick()
@@ -64,8 +48,8 @@ Public Class PartKTests
                              ProgramHost.StartProgram()
                              Dim frm As frmMFSCCat = CType(ProgramHost.OpenNode("MFSCCAT"), frmMFSCCat)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(frm.grdMain, 3, "Category", "ELIG")
-                             TypeInCell(frm.grdMain, 3, "Description", "AGAIN")
+                             ProgramHost.TypeInCell(frm.grdMain, 3, "Category", "ELIG")
+                             ProgramHost.TypeInCell(frm.grdMain, 3, "Description", "AGAIN")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbSave.PerformClick()
                              Assert.Equal("You cannot have multiple categories that are the same.", ProgramHost.DialogTexts.Last())
@@ -83,11 +67,11 @@ Public Class PartKTests
                              Dim g As TELTANORGridNET = frm.grdMain
                              Assert.Equal(3, g.RowCount)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(g, 3, "Type", "MILI")
-                             TypeInCell(g, 3, "Description", "MILITARY SERVICE")
-                             TypeInCell(g, 3, "Category", "PURC")
-                             TypeInCell(g, 3, "UseFlag", "C")
-                             TypeInCell(g, 0, "Description", "REGULAR SERVICE CREDIT")
+                             ProgramHost.TypeInCell(g, 3, "Type", "MILI")
+                             ProgramHost.TypeInCell(g, 3, "Description", "MILITARY SERVICE")
+                             ProgramHost.TypeInCell(g, 3, "Category", "PURC")
+                             ProgramHost.TypeInCell(g, 3, "UseFlag", "C")
+                             ProgramHost.TypeInCell(g, 0, "Description", "REGULAR SERVICE CREDIT")
                              g.CurrentCell = g.Rows(1).Cells("Description")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbDeleteLine.PerformClick()
@@ -106,11 +90,11 @@ Public Class PartKTests
                              ProgramHost.AnswerDialogs()
                              Dim frm As frmMFSCType = CType(ProgramHost.OpenNode("MFSCTYPE"), frmMFSCType)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(frm.grdMain, 3, "Type", "PRTL")
-                             TypeInCell(frm.grdMain, 3, "Description", "PARTIAL SERVICE")
-                             TypeInCell(frm.grdMain, 3, "TypeActual", "AIR")
+                             ProgramHost.TypeInCell(frm.grdMain, 3, "Type", "PRTL")
+                             ProgramHost.TypeInCell(frm.grdMain, 3, "Description", "PARTIAL SERVICE")
+                             ProgramHost.TypeInCell(frm.grdMain, 3, "TypeActual", "AIR")
                              frm.tsbSave.PerformClick()
-                             TypeInCell(frm.grdMain, 0, "Description", "REGULAR SERVICE CREDIT")
+                             ProgramHost.TypeInCell(frm.grdMain, 0, "Description", "REGULAR SERVICE CREDIT")
                              frm.tsbSave.PerformClick()
                              Assert.Empty(ProgramHost.DialogTexts)
                              Assert.Contains(Rows("M_PERS_SC_TYPE"), Function(r) r.StartsWith("PRTLPARTIAL SERVICE") AndAlso r.Substring(84, 4) = "AIR ")
@@ -127,9 +111,9 @@ Public Class PartKTests
                              Dim g As TELTANORGridNET = frm.grdMain
                              Assert.Equal(2, g.RowCount)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(g, 2, "Type", "SICK")
-                             TypeInCell(g, 2, "AccessFlag", "X")
-                             TypeInCell(g, 0, "AccessFlag", "X")
+                             ProgramHost.TypeInCell(g, 2, "Type", "SICK")
+                             ProgramHost.TypeInCell(g, 2, "AccessFlag", "X")
+                             ProgramHost.TypeInCell(g, 0, "AccessFlag", "X")
                              g.CurrentCell = g.Rows(1).Cells("AccessFlag")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbDeleteLine.PerformClick()
@@ -148,8 +132,8 @@ Public Class PartKTests
                              ProgramHost.StartProgram()
                              Dim frm As frmMFUseType = CType(ProgramHost.OpenNode("MFUSETY"), frmMFUseType)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(frm.grdMain, 2, "Type", "AIR")
-                             TypeInCell(frm.grdMain, 2, "AccessFlag", "I")
+                             ProgramHost.TypeInCell(frm.grdMain, 2, "Type", "AIR")
+                             ProgramHost.TypeInCell(frm.grdMain, 2, "AccessFlag", "I")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbSave.PerformClick()
                              Assert.Equal("You cannot have multiple types that are the same.", ProgramHost.DialogTexts.Last())
@@ -167,10 +151,10 @@ Public Class PartKTests
                              Dim g As TELTANORGridNET = frm.grdMain
                              Assert.Equal(2, g.RowCount)
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(g, 2, "MapType", "BC")
-                             TypeInCell(g, 2, "BonusCode", "MASTER")
-                             TypeInCell(g, 2, "RepType", "SICK")
-                             TypeInCell(g, 0, "RepType", "AIR ")
+                             ProgramHost.TypeInCell(g, 2, "MapType", "BC")
+                             ProgramHost.TypeInCell(g, 2, "BonusCode", "MASTER")
+                             ProgramHost.TypeInCell(g, 2, "RepType", "SICK")
+                             ProgramHost.TypeInCell(g, 0, "RepType", "AIR ")
                              g.CurrentCell = g.Rows(1).Cells("RepType")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbDeleteLine.PerformClick()
@@ -190,8 +174,8 @@ Public Class PartKTests
                              Dim frm As frmMFSCMap = CType(ProgramHost.OpenNode("MFSCMAP"), frmMFSCMap)
                              Assert.Contains("Inspect", StatusTexts(frm))
                              frm.tsbAddLine.PerformClick()
-                             TypeInCell(frm.grdMain, 2, "MapType", "PT")
-                             TypeInCell(frm.grdMain, 2, "RepType", "SICK")
+                             ProgramHost.TypeInCell(frm.grdMain, 2, "MapType", "PT")
+                             ProgramHost.TypeInCell(frm.grdMain, 2, "RepType", "SICK")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbSave.PerformClick()
                              Assert.Equal("You must enter a Pay Type when the Map Type is PT.", ProgramHost.DialogTexts.Last())

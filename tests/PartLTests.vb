@@ -31,9 +31,9 @@ Public Class PartLTests
                              Assert.Equal(2, g.RowCount)
                              frm.tsbAddLine.PerformClick()
                              For Each cell In {"RptPayroll|03", "RptYear|26", "PayrollGross|3600.00", "EmpeRetAmt|432.00", "EmprRetAmt|432.00", "RTW|D", "PayType|01", "EmpType|10"}
-                                 PartKTests.TypeInCell(g, 2, cell.Split("|"c)(0), cell.Split("|"c)(1))
+                                 ProgramHost.TypeInCell(g, 2, cell.Split("|"c)(0), cell.Split("|"c)(1))
                              Next
-                             PartKTests.TypeInCell(g, 0, "PayrollGross", "3550.00")
+                             ProgramHost.TypeInCell(g, 0, "PayrollGross", "3550.00")
                              g.CurrentCell = g.Rows(1).Cells("RptYear")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbDeleteLine.PerformClick()
@@ -101,7 +101,7 @@ Public Class PartLTests
                              ProgramHost.AnswerDialogs(DialogResult.OK, DialogResult.OK)
                              frm.tsbSave.PerformClick()
                              frm.txtLastName.Text = "GARCIA"
-                             PartKTests.TypeInCell(frm.grdMain, 0, "PayType", "12")
+                             ProgramHost.TypeInCell(frm.grdMain, 0, "PayType", "12")
                              frm.tsbSave.PerformClick()
                              Assert.Equal({"The Last Name field cannot be space.", "Row 1: Valid Pay Types are '01' - '09'"}, ProgramHost.DialogTexts.Skip(ProgramHost.DialogTexts.Count - 2))
                              Assert.StartsWith("0011234567892601", Rows("D_RET_AZ_DETAIL")(0))
@@ -139,9 +139,9 @@ Public Class PartLTests
                              frm.txtMiddleInit.Text = "R"
                              frm.tsbAddLine.PerformClick()
                              For Each cell In {"RptMonth|03", "RptYear|26", "RS|11", "AC|01", "CC|01", "PaylineRetGross|4300.00", "HourlyRate|26.8750", "PayrollGross|4300.00", "PayrollTaxableGross|4100.00"}
-                                 PartKTests.TypeInCell(g, 2, cell.Split("|"c)(0), cell.Split("|"c)(1))
+                                 ProgramHost.TypeInCell(g, 2, cell.Split("|"c)(0), cell.Split("|"c)(1))
                              Next
-                             PartKTests.TypeInCell(g, 0, "PayrollGross", "4250.00")
+                             ProgramHost.TypeInCell(g, 0, "PayrollGross", "4250.00")
                              g.CurrentCell = g.Rows(1).Cells("RptMonth")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbDeleteLine.PerformClick()
@@ -165,7 +165,7 @@ Public Class PartLTests
     Public Sub UtahRefusesALineWithoutItsHourlyRate()
         ProgramHost.OnUI(Sub()
                              Dim frm As frmUTOP01 = CType(Open("UTOP01"), frmUTOP01)
-                             PartKTests.TypeInCell(frm.grdMain, 0, "HourlyRate", "")
+                             ProgramHost.TypeInCell(frm.grdMain, 0, "HourlyRate", "")
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbSave.PerformClick()
                              Assert.Equal("Row 1: The Hourly Rate field cannot be space.", ProgramHost.DialogTexts.Last())

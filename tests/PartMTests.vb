@@ -5,16 +5,15 @@ Imports TELTANORSystem.TELTANORNetBase
 Public Class PartMTests
 
     ''' <summary>Starts the program on a fresh copy of the web API's seed records and opens the XPIR node for GARCIA.</summary>
-    Private Function OpenXPIR(Optional ByVal flag As String = "W") As frmXPIR00
+    Private Function OpenXPIR(Optional ByVal user As String = Nothing) As frmXPIR00
         Dim folder As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"), "WebApiData")
         Directory.CreateDirectory(folder)
         For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServerSeed"), "XPIR*.json")
             File.Copy(f, Path.Combine(folder, Path.GetFileName(f)))
         Next
         StandIn.WebApi.DataFolder = folder
-        ProgramHost.StartProgram()
+        ProgramHost.StartProgram(user:=user)
         ProgramHost.SelectEmployee("123456789")
-        EntryPoint._mainForm.LinkNodes.First(Function(n) n.MasterFileID = "XPIR").SecurityFlag = flag
         Return CType(ProgramHost.OpenNode("XPIR"), frmXPIR00)
     End Function
 
@@ -143,7 +142,7 @@ Public Class PartMTests
     <Fact>
     Public Sub AReadOnlyUserCannotSaveARecord()
         ProgramHost.OnUI(Sub()
-                             Dim frm As frmXPIR00 = OpenXPIR("R")
+                             Dim frm As frmXPIR00 = OpenXPIR("HRVIEW")
                              Search(frm, #11/1/2026#, #11/30/2026#)
                              Dim saveEnabled As New List(Of Boolean)
                              EditRow(Of frmXPIREditA)(frm, "A", Sub(d) saveEnabled.Add(d.tsbSave.Enabled))

@@ -10,6 +10,7 @@ Imports TELTANORSystem.TELTANORNetBase
 Public Module ProgramHost
     Private _UIThread As Thread
     Private _Queue As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly _ConfigUser As String = TELTANORClass.UserName
 
     ''' <summary>Runs body on the UI thread and waits for it; its exception is thrown here.</summary>
     Public Sub OnUI(ByVal body As Action)
@@ -40,9 +41,11 @@ Public Module ProgramHost
 
     ''' <summary>
     ''' Starts the program as Sub Main does, short of Application.Run, and shows the main window; the
-    ''' user's folder is a new one unless given (a second start of the same user).
+    ''' user's folder is a new one unless given (a second start of the same user); user signs in
+    ''' another user than App.config's (its security comes from the server's data).
     ''' </summary>
-    Public Sub StartProgram(Optional ByVal userFolder As String = Nothing)
+    Public Sub StartProgram(Optional ByVal userFolder As String = Nothing, Optional ByVal user As String = Nothing)
+        TELTANORClass.UserName = If(user, _ConfigUser)
         Dim root As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
         SolteZa.EntryPoint._ServerDataFolder = Path.Combine(root, "ServerData")
         TELTANORGlobal.TELTANORPathDataQCCUser = If(userFolder, Path.Combine(root, "QCCUser"))
@@ -107,6 +110,22 @@ Public Module ProgramHost
             .txtSearch.Text = value
             .btnSearch.PerformClick()
         End With
+    End Sub
+
+    ''' <summary>
+    ''' Types value into a grid cell as a user does: select it, edit, end the edit; in a drop-down it
+    ''' picks the first item whose text starts with value.
+    ''' </summary>
+    Public Sub TypeInCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(True)
+        Dim combo As ComboBox = TryCast(grid.EditingControl, ComboBox)
+        If combo IsNot Nothing Then
+            combo.SelectedIndex = combo.FindString(value)
+        Else
+            grid.EditingControl.Text = value
+        End If
+        grid.EndEdit()
     End Sub
 
     ''' <summary>Finds the employee of this SSN with the main window's search and selects it.</summary>

@@ -37,10 +37,8 @@ Public Class StartTests
     <Fact>
     Public Sub TreeNodesFollowTheUsersSecurity()
         ProgramHost.OnUI(Sub()
-                             Dim user As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName
-                             TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName = "HRVIEW"
                              Try
-                                 ProgramHost.StartProgram()
+                                 ProgramHost.StartProgram(user:="HRVIEW")
                                  Dim all As LinkNode() = EntryPoint._mainForm.LinkNodes
                                  Dim shown = EntryPoint._mainForm.treeMain.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)().Concat({n})).ToList()
                                  Dim hidden As LinkNode = all.First(Function(n) n.MasterFileID = "PERSDEV")
@@ -52,7 +50,6 @@ Public Class StartTests
                                  Assert.Equal("R", ctl.MyLinkNode.SecurityFlag)
                                  Assert.False(ctl.tsbSave.Enabled)
                              Finally
-                                 TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName = user
                                  ProgramHost.CloseProgram()
                              End Try
                          End Sub)
