@@ -150,6 +150,10 @@ Public Class PartKTests
                              Dim frm As frmMFSCMap = CType(ProgramHost.OpenNode("MFSCMAP"), frmMFSCMap)
                              Dim g As TELTANORGridNET = frm.grdMain
                              Assert.Equal(2, g.RowCount)
+                             Assert.Equal("BC   - Bonus Code", g.Rows(1).Cells("MapType").FormattedValue)
+                             g.CurrentCell = g.Rows(0).Cells("MapType")
+                             g.BeginEdit(True)
+                             g.EndEdit()
                              frm.tsbAddLine.PerformClick()
                              ProgramHost.TypeInCell(g, 2, "MapType", "BC")
                              ProgramHost.TypeInCell(g, 2, "BonusCode", "MASTER")

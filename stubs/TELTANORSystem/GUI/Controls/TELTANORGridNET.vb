@@ -256,14 +256,16 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnCellValueChanged(e)
         End Sub
 
-        ' A drop-down cell shows the display text of the item whose key it holds, and its list opens on that item.
+        ' A drop-down cell shows the display text of the item whose key it holds (a fixed-width record's trailing
+        ' blanks aside), and its list opens on that item.
         Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
             MyBase.OnCellFormatting(e)
             Dim cell As DataGridViewComboBoxCell = If(e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0, TryCast(Item(e.ColumnIndex, e.RowIndex), DataGridViewComboBoxCell), Nothing)
             If e.FormattingApplied OrElse cell Is Nothing OrElse cell.DataSource Is Nothing OrElse cell.ValueMember = "" Then Return
             Dim props As System.ComponentModel.PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(cell.DataSource)
             For Each listItem As Object In ListBindingHelper.GetList(cell.DataSource)
-                If Equals(props(cell.ValueMember).GetValue(listItem), e.Value) Then
+                Dim key As Object = props(cell.ValueMember).GetValue(listItem)
+                If Equals(key, e.Value) OrElse (TypeOf e.Value Is String AndAlso TypeOf key Is String AndAlso CStr(key).TrimEnd() = CStr(e.Value).TrimEnd()) Then
                     e.Value = props(If(cell.DisplayMember = "", cell.ValueMember, cell.DisplayMember)).GetValue(listItem)
                     e.FormattingApplied = True
                     Return
