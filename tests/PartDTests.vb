@@ -195,7 +195,7 @@ Public Class PartDTests
                              ProgramHost.StartProgram()
                              ProgramHost.Search("External Ref", "1002")
                              ProgramHost.AnswerDialogs()
-                             Dim printed As Integer = Directory.GetFiles(Path.GetFullPath("Print")).Length
+                             Dim printed As Integer = Directory.CreateDirectory(Path.GetFullPath("Print")).GetFiles().Length
                              For Each node As String In {"CARTCTL", "CARTACC", "CARTAI", "CARTSUB", "CARTPI", "CARTMR87", "CALSTRSRM"}
                                  Dim f As Form = ProgramHost.OpenNode(node)
                                  Dim Click = Sub(names As String()) CType(names.Select(Function(n) f.GetType().GetField("_" & n, BindingFlags.NonPublic Or BindingFlags.Instance)).First(Function(x) x IsNot Nothing).GetValue(f), ToolStripItem).PerformClick()

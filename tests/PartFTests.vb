@@ -58,7 +58,7 @@ Public Class PartFTests
                              Assert.Equal(3, EntryPoint._HRServer.Table("D_PERS_TRANS").Where(Function(r) Mid(r, 4, 9) = "123456789" AndAlso Mid(r, 14, 4) = "2611").Count)
                              frm = OpenPersData()
                              g = frm.qgRetTrans
-                             Dim printed As Integer = Directory.GetFiles(Path.GetFullPath("Print")).Length
+                             Dim printed As Integer = Directory.CreateDirectory(Path.GetFullPath("Print")).GetFiles().Length
                              PartGTests.Click(frm.tsbPrintForm)
                              Assert.Equal(printed + 1, Directory.GetFiles(Path.GetFullPath("Print")).Length)
                              PartGTests.Click(frm.tsbOutputGrid)
