@@ -20,9 +20,8 @@ Partial Module modGlobal
     Private _CallerID As String = ""
 #End Region
     ''' <summary>
-    ''' Logging and sending have separate Try blocks so a logging failure never stops the command
-    ''' from being sent. Errors from the send itself are swallowed, so the caller gets no exception.
-    ''' The entry is written by LogServerCall, which the socket proxy calls for the command under this CallerID.
+    ''' Errors from the send are swallowed, so the caller gets no exception. The entry is written by
+    ''' LogServerCall (in a Try block of its own), which the socket proxy calls for the command under this CallerID.
     ''' </summary>
     Friend Sub SendCommand(CallerID As String, ByRef SearchSocket As TELTANORSocketProxy, TI As TELTANORDataStructures.ServerTaskInfo, CI As TELTANORDataStructures.ServerCommandInfo)
         _CallerID = CallerID

@@ -264,8 +264,7 @@ Namespace TELTANORSystem.GUI.Controls
             If e.FormattingApplied OrElse cell Is Nothing OrElse cell.DataSource Is Nothing OrElse cell.ValueMember = "" Then Return
             Dim props As System.ComponentModel.PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(cell.DataSource)
             For Each listItem As Object In ListBindingHelper.GetList(cell.DataSource)
-                Dim key As Object = props(cell.ValueMember).GetValue(listItem)
-                If Equals(key, e.Value) OrElse (TypeOf e.Value Is String AndAlso TypeOf key Is String AndAlso CStr(key).TrimEnd() = CStr(e.Value).TrimEnd()) Then
+                If Convert.ToString(props(cell.ValueMember).GetValue(listItem)).TrimEnd() = Convert.ToString(e.Value).TrimEnd() Then
                     e.Value = props(If(cell.DisplayMember = "", cell.ValueMember, cell.DisplayMember)).GetValue(listItem)
                     e.FormattingApplied = True
                     Return

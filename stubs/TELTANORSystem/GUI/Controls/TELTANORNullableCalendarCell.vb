@@ -20,7 +20,7 @@ Namespace TELTANORSystem.GUI.Controls
             If s = "" Then Return ""
             If Not Date.TryParse(s, d) Then Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
             Dim bound As DataRowView = TryCast(OwningRow.DataBoundItem, DataRowView)
-            If bound IsNot Nothing AndAlso bound.Row.Table.Columns.Contains(OwningColumn.DataPropertyName) AndAlso bound.Row.Table.Columns(OwningColumn.DataPropertyName).DataType Is GetType(String) Then
+            If bound?.Row.Table.Columns(OwningColumn.DataPropertyName)?.DataType Is GetType(String) Then
                 Return d.ToString(If(String.IsNullOrEmpty(cellStyle.Format), "MM/dd/yyyy", cellStyle.Format))
             End If
             Return d.Date
