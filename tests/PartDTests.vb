@@ -113,6 +113,25 @@ Public Class PartDTests
     End Sub
 
     <Fact>
+    Public Sub AppointmentsCloseUntouchedWithoutAskingAndShowATypedRateFormatted()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.AnswerDialogs()
+                             Dim f As frmCARTAI = Open(Of frmCARTAI)("CARTAI")
+                             f.Close()
+                             Application.DoEvents()
+                             Assert.True(f.IsDisposed)
+                             Assert.Empty(ProgramHost.DialogTexts)
+                             f = CType(ProgramHost.OpenNode("CARTAI"), frmCARTAI)
+                             f.qmbRate1.Focus()
+                             f.qmbRate1.Text = "1234.5"
+                             f.qtbCovCode1.Focus()
+                             Assert.Equal("1,234.50", f.qmbRate1.Text)
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AppointmentsAddRemoveDeleteAllAndSave()
         ProgramHost.OnUI(Sub()
                              Dim f As frmCARTAI = Open(Of frmCARTAI)("CARTAI")

@@ -37,6 +37,18 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub OpeningPersTransactionsKeepsTheProgramRunning()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             Dim frm As Form = ProgramHost.OpenNode("PERSDATA")
+                             Assert.False(EntryPoint._mainForm.IsDisposed)
+                             Assert.True(frm.Visible)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PersDataCopiesClearsSavesAndClosesThenPrintsOutputsAndWalksTheEmployees()
         ProgramHost.OnUI(Sub()
                              ProgramHost.AnswerDialogs(DialogResult.OK)

@@ -94,13 +94,17 @@ Public Module ProgramHost
         Next
     End Sub
 
-    ''' <summary>Opens the node of this MasterFileID that the tree shows as a double-click does and returns its form.</summary>
+    ''' <summary>Opens the node of this MasterFileID that the tree shows as a double-click does and returns its form, the main window still there.</summary>
     Public Function OpenNode(ByVal masterFileID As String) As Form
         Dim shown As Func(Of TreeNodeCollection, IEnumerable(Of TreeNode)) = Nothing
         shown = Function(nodes) nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(shown(n.Nodes)))
         Dim ln As SolteZa.LinkNode = shown(SolteZa.EntryPoint._mainForm.treeMain.Nodes).OfType(Of SolteZa.LinkNode)().FirstOrDefault(Function(n) n.MasterFileID = masterFileID)
         If ln Is Nothing Then Throw New InvalidOperationException("The tree shows no node " & masterFileID)
-        Return SolteZa.EntryPoint._mainForm.OpenLinkNode(ln)
+        Dim f As Form = SolteZa.EntryPoint._mainForm.OpenLinkNode(ln)
+        Application.DoEvents()
+        ' Mono ends the program when an exception escapes a handler: the main window must still be there.
+        If SolteZa.EntryPoint._mainForm.IsDisposed Then Throw New InvalidOperationException("Opening " & masterFileID & " closed the main window")
+        Return f
     End Function
 
     ''' <summary>Searches with the main window's search (by "Last Name", "SSN", "External Ref" ...); the first row found is selected.</summary>

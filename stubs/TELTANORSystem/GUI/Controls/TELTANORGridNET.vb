@@ -291,7 +291,21 @@ Namespace TELTANORSystem.GUI.Controls
             End Try
         End Sub
 
+        ' Mono moves the current cell onto an empty grid's new row when the grid's window is made, and takes
+        ' that for a row the user added; only a user starts a new row.
+        Private _CreatingHandle As Boolean
+
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            _CreatingHandle = True
+            Try
+                MyBase.OnHandleCreated(e)
+            Finally
+                _CreatingHandle = False
+            End Try
+        End Sub
+
         Protected Overrides Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
+            If _CreatingHandle Then Return
             MyBase.OnUserAddedRow(e)
             RaiseEvent Dirty("RowAdded")
         End Sub

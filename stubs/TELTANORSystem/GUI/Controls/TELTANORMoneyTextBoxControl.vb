@@ -116,8 +116,20 @@ Namespace TELTANORSystem.GUI.Controls
             MyBase.OnValidating(e)
         End Sub
 
+        ' The amount is formatted when the user leaves the box after typing in it, not when a closing form
+        ' validates a box the user never entered.
+        Private _Typed As Boolean
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If Focused Then _Typed = True
+            MyBase.OnTextChanged(e)
+        End Sub
+
         Protected Overrides Sub OnValidated(e As EventArgs)
-            Text = FormattedValue
+            If _Typed Then
+                _Typed = False
+                Text = FormattedValue
+            End If
             MyBase.OnValidated(e)
         End Sub
 
