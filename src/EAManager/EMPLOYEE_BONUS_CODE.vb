@@ -53,8 +53,7 @@ Namespace EAManager
         End Sub
 
         ''' <summary>
-        ''' Does not call Initialize. If parsing stops partway, the fields after the failure stay
-        ''' Nothing rather than "".
+        ''' Does not call Initialize. FromString sets every field, so none stays Nothing.
         ''' </summary>
         Public Sub New(ByVal stringData As String)
             Me.FromString(stringData)
@@ -65,12 +64,12 @@ Namespace EAManager
         ''' <summary>
         ''' Offsets: code 0, type 6, rule 10, four 1-character flags 14–17, RFU 18, pay bonus code
         ''' 24, level 30, percent 34, amount 42, payroll amount 54, projection 66. Each value is
-        ''' trimmed. Input shorter than 78 characters, or Nothing, throws inside the Try and is
-        ''' swallowed. Fields read before the failure keep their new values, and the rest keep their
-        ''' previous ones.
+        ''' trimmed. Input shorter than 78 characters is padded with spaces and Nothing is read as an
+        ''' empty record, so every field is set and missing ones become "".
         ''' </summary>
         Public Sub FromString(ByVal stringData As String)
             Try
+                stringData = ("" & stringData).PadRight(BUFFERSIZE)
                 _BonusCode = stringData.Substring(0, 6).Trim
                 _BonusType = stringData.Substring(6, 4).Trim
                 _Rule = stringData.Substring(10, 4).Trim
