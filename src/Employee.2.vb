@@ -71,7 +71,9 @@ Partial Public Class Employee
     ''' Equality looks only at the SSN. All other fields are ignored.
     ''' </summary>
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
-        Dim b As Boolean = (CType(obj, Employee).SSN = SSN)
+        Dim other As Employee = TryCast(obj, Employee)
+        If other Is Nothing Then Return False
+        Dim b As Boolean = (other.SSN = SSN)
 
         Return b
     End Function
@@ -165,6 +167,7 @@ Partial Public Class Employee
                                     _mainForm.DisplayStatus("No perpay records found")
                                     If Not SuppressProgressForEmpData Then
                                     End If
+                                    _PerPay = New PER_PAY(Nothing)
                                     _WaitingForPPEX = True
                                     _WaitingForPerPay = False
                                     ' The extended-data request is sent whether or not pay data
@@ -188,6 +191,7 @@ Partial Public Class Employee
                                 _mainForm.DisplayStatus("No perpay records found")
                                 If Not SuppressProgressForEmpData Then
                                 End If
+                                _PerPay = New PER_PAY(Nothing)
                                 _WaitingForPPEX = True
                                 _WaitingForPerPay = False
                                 _SearchSocket.SendCommand(New ServerCommandInfo(_SearchSocket.TaskInfo, "04", "03", "00", "N", _SearchSocket.CommandInfo.Message))
@@ -463,9 +467,9 @@ Partial Public Class Employee
                 .DOB = _PerPay.BirthDate
                 .LongBaseDate = _PerPay.LongBaseDate
                 .AnnBaseDate = _PerPay.AnnBaseDate
-                Dim idx As Integer = 0
+                Dim idx As Integer = -1
                 ' This finds the first immunization code containing "TB" in any letter case, and
-                ' its date becomes TBExDate. If no code matches, index 0 is used.
+                ' its date becomes TBExDate. If no code matches, TBExDate is left at its default.
                 For q As Integer = LBound(_PEmerData.ImmunizeCodes) To UBound(_PEmerData.ImmunizeCodes)
                     ' Nothing entries are skipped so UCase and Contains are never run on them.
                     If _PEmerData.ImmunizeCodes(q) Is Nothing Then Continue For
@@ -481,7 +485,7 @@ Partial Public Class Employee
                 .ElligibleForRehire = _PerPay.EligibleForRehire
                 .SEIDFlag = _PerPay.SeidFlag
                 .SEID = _PerPay.Seid
-                .TBExDate = _PEmerData.ImmuDates(idx)
+                .TBExDate = If(idx < 0, Nothing, _PEmerData.ImmuDates(idx))
                 .EVDueDate = _PerPay.EvalDueDate
                 .FingerPrintDate = _PerPay.FingerprintDate
                 .FingerPrintFlag = _PerPay.FingerprintFlag
