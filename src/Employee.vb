@@ -288,14 +288,15 @@ Partial Public Class Employee
 
         Dim hasNameHistorySingler As Boolean = False
 
+        Dim perPayLoaded As Boolean = False
+
         Select Case MH.strCmd
             Case "04"
                 Select Case MH.strOption
                     Case "01"
                         Select Case MH.strStatus
                             ' _PerPay is loaded only on status 03 with records present. Any other
-                            ' reply leaves _PerPay at its previous value, which is still copied
-                            ' below.
+                            ' reply leaves _GetEmployeeResult as the fresh, unfilled Employee.
                             Case "03"
                                 Records = _SCB.Records
 
@@ -308,6 +309,7 @@ Partial Public Class Employee
 
                                 ' Only the first record of the reply is used.
                                 _PerPay = _PerPay.FromString(Records(0), _MySocketProxy.ServerDataType)
+                                perPayLoaded = True
 
 
                             Case "04"
@@ -317,6 +319,11 @@ Partial Public Class Employee
                         End Select
                 End Select
         End Select
+
+        If Not perPayLoaded Then
+            _IsProcessing = False
+            Return
+        End If
 
         Application.DoEvents()
         _mainForm.DisplayStatus("Records received. Starting processing..")
