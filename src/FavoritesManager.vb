@@ -70,12 +70,12 @@ Public Class FavoritesManager
         Catch ex As Exception
             Return False
         Finally
+            FS.Close()
             Try
                 File.Encrypt(SavePath)
             Catch ex As Exception
                 'just do it, not worried if it fails
             End Try
-            FS.Close()
         End Try
         Return True
     End Function
@@ -224,7 +224,7 @@ Public Class FavoritesManager
 
                                     fn.Nodes.Add(newLinknode)
 
-                                    If CStr(newLinknode.Tag).Contains("M") Then
+                                    If newLinknode.Tag IsNot Nothing AndAlso CStr(newLinknode.Tag).Contains("M") Then
                                         CType(newLinknode, MacroNode).ShowLinks()
                                     End If
 
@@ -281,7 +281,7 @@ Public Class FavoritesManager
 
                                     fn.Nodes.Add(newLinknode)
 
-                                    If CStr(newLinknode.Tag).Contains("M") Then
+                                    If newLinknode.Tag IsNot Nothing AndAlso CStr(newLinknode.Tag).Contains("M") Then
                                         CType(newLinknode, MacroNode).ShowLinks()
                                     End If
 
@@ -300,8 +300,8 @@ Public Class FavoritesManager
                 End If
             End With
 
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message, 48 + 0, "Favorites")
         End Try
     End Sub
 
