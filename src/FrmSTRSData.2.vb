@@ -54,6 +54,9 @@ Partial Class FrmSTRSData
             ' reported, and DataCell is left pointing at the cell to focus.
             For Each R As DataGridViewRow In .Rows
 
+                'the blank entry row carries no record and has nothing to save
+                If R.Tag Is Nothing Then Continue For
+
                 'find empty cell and assign value
                 For Each c As DataGridViewCell In R.Cells
 
