@@ -341,7 +341,7 @@ Partial Friend Class FrmSTRSData
                                 bestRepMonth = dc.Value.MtcRepMonth
                                 ' An actual month above 6 counts as the year before the search
                                 ' year, so search year Y with month 9 gives Y-1.
-                                If bestMonth > 6 AndAlso bestMonth < 12 Then
+                                If bestMonth > 6 AndAlso bestMonth < 13 Then
                                     BestYear = CInt(MTransCtl.SearchMultipleParms.Year) - 1
                                 Else
                                     BestYear = MTransCtl.SearchMultipleParms.Year
@@ -395,7 +395,7 @@ Partial Friend Class FrmSTRSData
                 End If
             End If
         Catch ex As Exception
-
+            Exit Sub
         Finally
             _LoadingDefaults = False
         End Try
