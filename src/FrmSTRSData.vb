@@ -127,12 +127,12 @@ Partial Friend Class FrmSTRSData
                 Exit Sub
             End If
         Catch ex As System.Exception
-            'do nothing
-
+            DisplayStatus("Reporting period could not be validated: " & ex.Message)
+            Exit Sub
         End Try
 
-        ' If ValidateMonthYear throws, the exception is swallowed above and the search below still
-        ' runs.
+        ' If ValidateMonthYear throws, the error is shown above and the search below does not
+        ' run.
         Try
 
             DisplayStatus("searching ...")
@@ -154,10 +154,14 @@ Partial Friend Class FrmSTRSData
             Call LoadStrsTransFields()
 
         Catch ex As Exception
-            'do nothing
+            ReDim _STRSTransData(0)
+            Call LoadStrsTransFields()
+            Call CloseProgress(True)
+            DisplayStatus("Search failed: " & ex.Message)
+            Exit Sub
         End Try
-        ' Closes the progress bar after both a completed search and a swallowed exception; the
-        ' early return above never started it.
+        ' Closes the progress bar after a completed search; the catch above closes it itself, and
+        ' the early return above never started it.
         Call CloseProgress(True)
         DisplayStatus("")
     End Sub
@@ -302,13 +306,19 @@ Partial Friend Class FrmSTRSData
                     If sTmp <> "A" AndAlso sTmp <> "I" AndAlso sTmp <> "X1" AndAlso sTmp <> "X2" AndAlso sTmp <> "X3" Then
                         Cell.Value = ""
                     Else
-                        Cell.Value = Cell.Value.ToString.ToUpper
+                        Cell.Value = sTmp
                     End If
                 Case "colWrNo"      ' pad to 8 long
                     If Not IsNumeric(Cell.Value) Then
                         Cell.Value = ""
                     Else
-                        Dim ITmp As Integer = CInt(Cell.Value.ToString)
+                        Dim ITmp As Integer
+                        Try
+                            ITmp = CInt(Cell.Value.ToString)
+                        Catch ex As OverflowException
+                            Cell.Value = ""
+                            Exit Select
+                        End Try
                         ' Work request numbers are zero-padded to 8, e.g. 1234 becomes "00001234".
                         Cell.Value = CoreRoutines.GetFixedLengthString(ITmp.ToString, 8, "0"c, False)
                     End If
@@ -451,7 +461,13 @@ Partial Friend Class FrmSTRSData
                     If Not IsNumeric(Cell.Value) Then
                         Cell.Value = ""
                     Else
-                        Dim ITmp As Integer = CInt(Cell.Value.ToString)
+                        Dim ITmp As Integer
+                        Try
+                            ITmp = CInt(Cell.Value.ToString)
+                        Catch ex As OverflowException
+                            Cell.Value = ""
+                            Exit Select
+                        End Try
                         ' PadLeft only pads and never truncates, e.g. 5 becomes "05" but 123 stays
                         ' "123".
                         Cell.Value = ITmp.ToString.PadLeft(2, "0"c)
