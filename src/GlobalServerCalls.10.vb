@@ -15,16 +15,16 @@ Partial Public NotInheritable Class GlobalServerCalls
     Friend Shared Function UpdateUseTypeMasterfile(ByRef holdData As UseTypeData) As Boolean
         Dim GoodVersion As Boolean
 
-        _holdUseTypeData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
         ' Waits for any call already in flight, while keeping the UI responsive with DoEvents.
         ' Setting the flag right after makes later callers wait behind this one.
         While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         End While
         _IsProcessing = True
+        _holdUseTypeData = holdData
+        _holdDBError = ""
+        _hadDBError = False
+
         ' This handler reads only the header status and strInfo, never _SCB.Records. The rates
         ' calls use CACHE_RECORDS because their handlers read _SCB.Records.
         _SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
@@ -114,13 +114,13 @@ Partial Public NotInheritable Class GlobalServerCalls
     Friend Shared Function DeleteUseTypeMasterfile(ByRef holdData As UseTypeData) As Boolean
         Dim GoodVersion As Boolean
 
-        _holdUseTypeData = holdData
-        _holdDBError = ""
-        _hadDBError = False
         While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         End While
         _IsProcessing = True
+        _holdUseTypeData = holdData
+        _holdDBError = ""
+        _hadDBError = False
         _SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
         _SCB.ResetRecords()
         _SCB.SuppressStatus = True
@@ -200,6 +200,10 @@ Partial Public NotInheritable Class GlobalServerCalls
         Dim GoodVersion As Boolean
         Dim dcol As System.Data.DataColumn
 
+        While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        End While
+        _IsProcessing = True
         _holdSTRSRatesData = holdData
         _holdDBError = ""
         _hadDBError = False
@@ -292,10 +296,6 @@ Partial Public NotInheritable Class GlobalServerCalls
         End Try
 
         _numOfRecsReturned = -1
-        While _IsProcessing
-            System.Windows.Forms.Application.DoEvents()
-        End While
-        _IsProcessing = True
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
         _SCB.SuppressStatus = True
@@ -431,7 +431,8 @@ Partial Public NotInheritable Class GlobalServerCalls
 
                 End Select
             Catch ex As Exception
-
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
             ' Cleared after the Try, so the caller's wait ends even if parsing threw.
             _IsProcessing = False
@@ -448,6 +449,10 @@ Partial Public NotInheritable Class GlobalServerCalls
         Dim GoodVersion As Boolean
         Dim dcol As System.Data.DataColumn
 
+        While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        End While
+        _IsProcessing = True
         _holdPERSRatesData = holdData
         _holdDBError = ""
         _hadDBError = False
@@ -520,10 +525,6 @@ Partial Public NotInheritable Class GlobalServerCalls
         End Try
 
         _numOfRecsReturned = -1
-        While _IsProcessing
-            System.Windows.Forms.Application.DoEvents()
-        End While
-        _IsProcessing = True
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
         _SCB.SuppressStatus = True
@@ -642,7 +643,8 @@ Partial Public NotInheritable Class GlobalServerCalls
 
                 End Select
             Catch ex As Exception
-
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
             ' Cleared regardless of status or exceptions, so the caller's wait ends.
             _IsProcessing = False
