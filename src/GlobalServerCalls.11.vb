@@ -19,10 +19,16 @@ Partial Public NotInheritable Class GlobalServerCalls
 #Region "Map Master File Maintenance"
     ''' <summary>
     ''' Rebuilds MasterfileData and fills it from a command "03", option "22" request. Returns True
-    ''' unless the server replied with a non-success status, in which case holdData.DBError carries
-    ''' the server text.
+    ''' unless the server replied with a non-success status or a record could not be loaded, in
+    ''' which case holdData.DBError carries the server text or the error message.
     ''' </summary>
     Friend Shared Function GetMapDataMasterfile(ByRef holdData As SCMapData) As Boolean
+        ' All state is shared, so only one request runs at a time. This loop lets an earlier
+        ' request finish while still pumping messages.
+        Do While _IsProcessing
+            Application.DoEvents()
+        Loop
+        _IsProcessing = True
         _holdSCMapData = holdData
         _holdDBError = ""
         _hadDBError = False
@@ -107,12 +113,6 @@ Partial Public NotInheritable Class GlobalServerCalls
         End Try
 
         _numOfRecsReturned = -1
-        ' All state is shared, so only one request runs at a time. This loop lets an earlier
-        ' request finish while still pumping messages.
-        Do While _IsProcessing
-            Application.DoEvents()
-        Loop
-        _IsProcessing = True
         ' The load reads its rows from the cached records, so caching is on here. Update and
         ' delete only need the status and turn it off.
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -232,7 +232,8 @@ Partial Public NotInheritable Class GlobalServerCalls
                         _holdDBError = strInfo
                 End Select
             Catch ex As Exception
-
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
             _IsProcessing = False
         End If
@@ -242,13 +243,13 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' False with DBError set on any status other than Updated.
     ''' </summary>
     Friend Shared Function UpdateMapDataMasterfile(ByRef holdData As SCMapData) As Boolean
-        _holdSCMapData = holdData
-        _holdDBError = ""
-        _hadDBError = False
         Do While _IsProcessing
             Application.DoEvents()
         Loop
         _IsProcessing = True
+        _holdSCMapData = holdData
+        _holdDBError = ""
+        _hadDBError = False
         _SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
         _SCB.ResetRecords()
         _SCB.SuppressStatus = True
@@ -313,13 +314,13 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' same way as UpdateMapDataMasterfile.
     ''' </summary>
     Friend Shared Function DeleteMapDataMasterfile(ByRef holdData As SCMapData) As Boolean
-        _holdSCMapData = holdData
-        _holdDBError = ""
-        _hadDBError = False
         Do While _IsProcessing
             Application.DoEvents()
         Loop
         _IsProcessing = True
+        _holdSCMapData = holdData
+        _holdDBError = ""
+        _hadDBError = False
         _SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
         _SCB.ResetRecords()
         _SCB.SuppressStatus = True
