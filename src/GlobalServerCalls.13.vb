@@ -736,7 +736,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         ''' declaration order.
         ''' </summary>
         Private RECORDLENGTH As Integer = D_RCA_SUBS.GetSize(EntryPoint._MySocketProxy.ServerDataType)
-        Public LENGTH As Integer = 35 + RECORDLENGTH
+        Public LENGTH As Integer = 35 + 100 * RECORDLENGTH
 
         Private Const _C_DINO_LEN As Integer = 3
         Private Const _C_SSN_LEN As Integer = 9
