@@ -568,12 +568,13 @@ Partial Public NotInheritable Class GlobalServerCalls
             For Each row In Rows
 
                 If row.CurrEIDCodeValue Is Nothing Then
-                    Return
+                    Continue For
                 End If
 
                 ' After UpdateEIDCodeValues, rows hold the value table's own EIDCodeValue objects,
-                ' not copies, so clearing here also blanks the codes inside the previously
-                ' assigned ValueTable.
+                ' not copies, so each row takes its own copy before its code is cleared, leaving
+                ' the previously assigned ValueTable intact.
+                row.CurrEIDCodeValue = row.CurrEIDCodeValue.Clone()
                 row.CurrEIDCodeValue.EIDCode = Nothing
             Next
         End Sub
