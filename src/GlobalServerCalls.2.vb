@@ -93,7 +93,8 @@ Partial Public NotInheritable Class GlobalServerCalls
         ReDim _Positions(0)
         'Setup the switch
         SearchData = ""
-        ' Layout is 8 characters: district in columns 1-3 and year in 4-7. For example, district
+        ' Layout is 8 characters, or 13 with a position in columns 8-13: district in columns 1-3
+        ' and year in 4-7. For example, district
         ' "7" becomes "007", followed by the four year characters. The Mid statement writes no
         ' more than its length argument, so a district longer than 3 characters is cut to its
         ' first 3.
@@ -103,7 +104,10 @@ Partial Public NotInheritable Class GlobalServerCalls
 
             Mid(SearchData, 4, 4) = Year
 
-            If Position.Trim <> "" Then Mid(SearchData, 8, 6) = Position
+            If Position.Trim <> "" Then
+                SearchData = SearchData.PadRight(13, " ")
+                Mid(SearchData, 8, 6) = Position
+            End If
 
         Catch ex As Exception
 
