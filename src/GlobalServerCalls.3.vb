@@ -561,7 +561,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                                           ByVal strInfo As String,
                                           ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
 
-        If MH.strCmd = "12" Or MH.strOption = "15" Then
+        If MH.strCmd = "12" AndAlso MH.strOption = "15" Then
             Try
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetPayCodes
                 RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
@@ -595,7 +595,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
-
+                _GetPayCodeResults = Nothing
             Finally
                 _IsProcessing = False
             End Try
