@@ -17,7 +17,7 @@ Partial Public NotInheritable Class GlobalServerCalls
            If _getRetirementStateInfo Is Nothing Then
                ' Waits for any request already in flight rather than refusing, because the
                ' callback object and the flags are shared.
-               Do While _IsProcessing
+               Do While _IsProcessing Or _IsSearching
                    System.Windows.Forms.Application.DoEvents()
                Loop
 
@@ -159,7 +159,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
        Private Shared Sub ProcessGetDMasterPERS(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
 
-           If MH.strCmd <> "03" And MH.strOption <> "08" Then Exit Sub
+           If MH.strCmd <> "03" Or MH.strOption <> "08" Then Exit Sub
 
            Try
                _IsProcessing = True
@@ -191,7 +191,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                End Select
 
            Catch ex As Exception
-
+               _GetDMasterPERSResultErrorMsg = ex.Message
            Finally
                _IsProcessing = False
            End Try
@@ -199,7 +199,7 @@ Partial Public NotInheritable Class GlobalServerCalls
        End Sub
 
        ''' <summary>
-       ''' Sends DMasterPERS updates for ssn9. More than maxrecs records are split across two
+       ''' Sends DMasterPERS updates for ssn9. More than maxrecs records are split across several
        ''' commands. Returns True only when no error text came back.
        ''' </summary>
        Public Shared Function UpdateDMasterPERSs(ByRef SearchSocket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy, ByVal ssn9 As String, ByVal reccount As Integer, ByVal updaterecs() As DMasterPERS) As Boolean
@@ -232,17 +232,22 @@ Partial Public NotInheritable Class GlobalServerCalls
 
            If reccount > maxrecs Then
                ' Break it up into several commands
+               Do While reccount - i > maxrecs
                sb = New StringBuilder(32 + (maxrecs * lrec))
                ' The header is ssn9, a three-digit record count (5 becomes "005") and 20 spaces.
                ' With a 9-character ssn9 this is the 32 characters reserved in the capacity.
                sb.Append(ssn9 & Format(maxrecs, "000") & Space(20))
-               For i = 0 To maxrecs - 1
+               For i = i To i + maxrecs - 1
                    sb.Append(updaterecs(i).UpdateType & updaterecs(i).Value.AsString(_MySocketProxy.ServerDataType))
                Next
                strSendInfo = sb.ToString
                update_cmd = New ServerCommandInfo(task, "04", "04", "00", "N", strSendInfo)
                _IsProcessing = False
                _IsSearching = True
+               RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateDMasterPERS
+               AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateDMasterPERS
+               RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+               AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                SearchSocket.SendCommand(task, update_cmd)
                Do While _IsSearching
                    Windows.Forms.Application.DoEvents()
@@ -252,23 +257,28 @@ Partial Public NotInheritable Class GlobalServerCalls
                    Windows.Forms.Application.DoEvents()
                Loop
 
-               ' If the first batch reports an error, the second batch is never sent.
+               ' If a batch reports an error, the later batches are never sent.
                If _UpdateDMasterPERSResultErrorMsg <> "" Then
                    Return False
                End If
+               Loop
 
                ' The capacity is only a starting size. The StringBuilder grows if the records are
                ' longer.
-               sb = New StringBuilder(32 + ((updaterecs.Length - maxrecs) * lrec))
-               sb.Append(ssn9 & Format(updaterecs.Length - maxrecs, "000") & Space(20))
-               ' After the first loop i equals maxrecs, so this loop picks up at the first record
-               ' the first command did not send.
-               For i = i To updaterecs.Length - 1
+               sb = New StringBuilder(32 + ((reccount - i) * lrec))
+               sb.Append(ssn9 & Format(reccount - i, "000") & Space(20))
+               ' After the loop above i is the first record no earlier command sent, so this loop
+               ' picks up there.
+               For i = i To reccount - 1
                    sb.Append(updaterecs(i).UpdateType & updaterecs(i).Value.AsString(_MySocketProxy.ServerDataType))
                Next i
                strSendInfo = sb.ToString
                update_cmd = New ServerCommandInfo(task, "04", "04", "00", "N", strSendInfo)
                _IsSearching = True
+               RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateDMasterPERS
+               AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateDMasterPERS
+               RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+               AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
                SearchSocket.SendCommand(task, update_cmd)
            Else
                sb = New StringBuilder(32 + reccount * lrec)
@@ -299,7 +309,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
 
        Private Shared Sub ProcessUpdateDMasterPERS(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-           If MH.strCmd = "04" Or MH.strOption = "04" Then
+           If MH.strCmd = "04" And MH.strOption = "04" Then
                Try
                    _IsProcessing = True
                    _IsSearching = False
@@ -361,7 +371,7 @@ Partial Public NotInheritable Class GlobalServerCalls
        End Function
 
        Private Shared Sub ProcessGetDPERSIDXREF(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-           If MH.strCmd = "03" Or MH.strOption = "09" Then
+           If MH.strCmd = "03" And MH.strOption = "09" Then
                Try
                    _IsProcessing = True
                    _IsSearching = False
@@ -372,14 +382,15 @@ Partial Public NotInheritable Class GlobalServerCalls
                        Case STR_03
                            _GetDPERSIDXREFResult = New DPERSIDXREF()
                            Dim d_worker As New D_PERS_ID_XREF("")
-                           ' Only the first cached record is parsed. Any exception is swallowed,
-                           ' and the result stays the blank object set before sending.
+                           ' Only the first cached record is parsed. An exception leaves its message as the
+                           ' error text, and the result stays the blank object set before sending.
                            _GetDPERSIDXREFResult.Value = d_worker.FromString(recs(0), _MySocketProxy.ServerDataType)
                        Case STR_04
                            _GetDPERSIDXREFResultErrorMsg = Trim(strInfo)
                    End Select
 
                Catch ex As Exception
+                   _GetDPERSIDXREFResultErrorMsg = ex.Message
 
                Finally
                    _IsProcessing = False
@@ -431,7 +442,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
 
        Private Shared Sub ProcessUpdateDPERSIDXREF(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-           If MH.strCmd = "04" Or MH.strOption = "05" Then
+           If MH.strCmd = "04" And MH.strOption = "05" Then
                Try
                    _IsProcessing = True
                    _IsSearching = False
@@ -492,7 +503,7 @@ Partial Public NotInheritable Class GlobalServerCalls
        End Function
 
        Private Shared Sub ProcessGetDPERSIDXREF_BY_XREF(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-           If MH.strCmd = "03" Or MH.strOption = "11" Then
+           If MH.strCmd = "03" And MH.strOption = "11" Then
                Try
                    _IsProcessing = True
                    _IsSearching = False
@@ -511,6 +522,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                    End Select
 
                Catch ex As Exception
+                   _GetDPERSIDXREFResultByXrefErrorMsg = ex.Message
 
                Finally
                    _IsProcessing = False
