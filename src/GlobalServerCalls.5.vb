@@ -11,9 +11,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' Parses a status 03 reply into one DSTRSIDXREF or keeps the status 04 text.
     ''' </summary>
     Private Shared Sub ProcessGetDSTRSIDXREF(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        ' Or accepts the reply when either the command or the option matches. Self-removal below
+        ' The reply is taken only when both the command and the option match. Self-removal below
         ' keeps a later reply for another request from reaching this parser.
-        If MH.strCmd = STR_03 Or MH.strOption = "24" Then
+        If MH.strCmd = STR_03 And MH.strOption = "24" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -33,10 +33,11 @@ Partial Public NotInheritable Class GlobalServerCalls
                     Case Else
                 End Select
             Catch ex As Exception
+                _GetDSTRSIDXREFResultErrorMsg = ex.Message
             Finally
                 ' Clearing here in Finally lets the caller's wait loop end even when parsing
-                ' throws. The exception is discarded, so the caller sees only what was set before
-                ' it.
+                ' throws. The exception message is kept as the error text, so the caller can tell
+                ' it from a valid result.
                 _IsProcessing = False
             End Try
         End If
@@ -105,7 +106,7 @@ Partial Public NotInheritable Class GlobalServerCalls
     End Function
 
     Private Shared Sub ProcessUpdateDSTRSIDXREF(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        If MH.strCmd = STR_04 Or MH.strOption = "23" Then
+        If MH.strCmd = STR_04 And MH.strOption = "23" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -160,7 +161,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetDSTRSIDXREFResultByXref
     End Function
     Private Shared Sub ProcessGetDSTRSIDXREF_BY_XREF(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        If MH.strCmd = STR_03 Or MH.strOption = "25" Then
+        If MH.strCmd = STR_03 And MH.strOption = "25" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -179,6 +180,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                     Case Else
                 End Select
             Catch ex As Exception
+                _GetDSTRSIDXREFResultByXrefErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
@@ -225,7 +227,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetDPERSAPPTResults
     End Function
     Private Shared Sub ProcessGetDPERSAPPT(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        If MH.strCmd = "03" Or MH.strOption = "10" Then
+        If MH.strCmd = "03" And MH.strOption = "10" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -251,6 +253,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                     Case Else
                 End Select
             Catch ex As Exception
+                _GetDPERSAPPTResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
@@ -323,7 +326,7 @@ Partial Public NotInheritable Class GlobalServerCalls
     End Function
 
     Private Shared Sub ProcessUpdateDPERSAPPT(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        If MH.strCmd = STR_04 Or MH.strOption = "06" Then
+        If MH.strCmd = STR_04 And MH.strOption = "06" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -379,7 +382,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetPERSXMLResults
     End Function
     Private Shared Sub ProcessGetPERSXML(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        If MH.strCmd = "07" Or MH.strOption = "05" Then
+        If MH.strCmd = "07" And MH.strOption = "05" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -405,6 +408,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                     Case Else
                 End Select
             Catch ex As Exception
+                _GetPERSXMLResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
@@ -446,7 +450,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetPERSXMLDownloadResult
     End Function
     Private Shared Sub ProcessGetPERSXMLDownload(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        If MH.strCmd = "07" Or MH.strOption = "06" Then
+        If MH.strCmd = "07" And MH.strOption = "06" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
