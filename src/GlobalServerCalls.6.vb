@@ -50,9 +50,8 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetPPERSCAPDLXMLResults
     End Function
     Private Shared Sub ProcessGetPPERSCAPDLXML(ByVal sender As System.Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
-        ' A match on either the command or the option is enough for this handler to take the
-        ' reply.
-        If MH.strCmd = "07" Or MH.strOption = "05" Then
+        ' Both the command and the option must match for this handler to take the reply.
+        If MH.strCmd = "07" And MH.strOption = "05" Then
             Try
                 ' Processing is raised before searching is cleared, so the caller never sees both
                 ' flags false while parsing is still under way.
@@ -80,11 +79,11 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
-
+                _GetPPERSCAPDLXMLResultErrorMsg = ex.Message
             Finally
                 ' Finally clears the flag even when parsing throws, so the caller's wait still
                 ' ends. A failure part-way leaves the entries filled so far and Nothing in the
-                ' rest.
+                ' rest, with the exception message as the error text.
                 _IsProcessing = False
             End Try
         End If
@@ -131,7 +130,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetPPERSCAPDLXMLDownloadResult
     End Function
     Private Shared Sub ProcessGetPPERSCAPDLXMLDownload(ByVal sender As System.Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
-        If MH.strCmd = "07" Or MH.strOption = "06" Then
+        If MH.strCmd = "07" And MH.strOption = "06" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -331,7 +330,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetCommentTypeResults
     End Function
     Private Shared Sub ProcessGetCommentTypes(ByVal sender As System.Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
-        If MH.strCmd = STR_03 Or MH.strOption = "06" Then
+        If MH.strCmd = STR_03 And MH.strOption = "06" Then
             Try
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetCommentTypes
                 RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
@@ -358,7 +357,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
-
+                _GetCommentTypeResults = Nothing
             Finally
                 _IsProcessing = False
             End Try
@@ -386,6 +385,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         _IsProcessing = False
         _IsSearching = True
 
+        _GetRetACResults = New RetAC() {}
         _GetRetACResult = New RetAC
         _GetRetACResultErrorMsg = ""
 
@@ -404,7 +404,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return _GetRetACResults
     End Function
     Private Shared Sub ProcessGetRetAC(ByVal sender As System.Object, ByRef MH As MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As ServerRequestStatus)
-        If MH.strCmd = STR_03 Or MH.strOption = "07" Then
+        If MH.strCmd = STR_03 And MH.strOption = "07" Then
             Try
                 _IsProcessing = True
                 _IsSearching = False
@@ -429,7 +429,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
-
+                _GetRetACResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
@@ -474,7 +474,8 @@ Partial Public NotInheritable Class GlobalServerCalls
             End While
 
         Catch ex As Exception
-
+            _IsSearching = False
+            _IsProcessing = False
         End Try
 
         Return _GetRCAControlResult
@@ -518,7 +519,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
-
+                _GetRCAControlResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
