@@ -161,6 +161,12 @@ Partial Public NotInheritable Class GlobalServerCalls
    Public Shared Function DeleteRetireRecs(ByRef holdData As DelRecData, _
       ByVal District As String, ByVal EmpSSN As String) As Boolean
 
+      'only allowing one message of this type to be sent at a time.  
+      'wait if another one is being sent
+      While _IsProcessing
+         Application.DoEvents()
+      End While
+      _IsProcessing = True
       ' These fields are shared by all calls, so they are reset before each request.
       _holdDBError = ""
       _hadDBError = False
@@ -187,12 +193,6 @@ Partial Public NotInheritable Class GlobalServerCalls
       Dim strRecv As String
       Dim MyTELTANORInfo As ServerCommandInfo
 
-      'only allowing one message of this type to be sent at a time.  
-      'wait if another one is being sent
-      While _IsProcessing
-         Application.DoEvents()
-      End While
-      _IsProcessing = True
       EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
       EntryPoint._SCB.ResetRecords()
       EntryPoint._SCB.SuppressStatus = True
@@ -303,6 +303,12 @@ Partial Public NotInheritable Class GlobalServerCalls
    Public Shared Function PERSSCTypeRecs(ByRef holdData As PERSSCTypeData, _
       ByVal District As String) As Boolean
 
+      'only allowing one message of this type to be sent at a time.  
+      'wait if another one is being sent
+      While _IsProcessing
+         Application.DoEvents()
+      End While
+      _IsProcessing = True
       _holdDBError = ""
       _hadDBError = False
       _holdPERSSCTypeData = holdData
@@ -320,12 +326,6 @@ Partial Public NotInheritable Class GlobalServerCalls
       Dim strRecv As String
       Dim MyTELTANORInfo As ServerCommandInfo
 
-      'only allowing one message of this type to be sent at a time.  
-      'wait if another one is being sent
-      While _IsProcessing
-         Application.DoEvents()
-      End While
-      _IsProcessing = True
       EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
       EntryPoint._SCB.ResetRecords()
       EntryPoint._SCB.SuppressStatus = True
@@ -367,7 +367,7 @@ Partial Public NotInheritable Class GlobalServerCalls
       If Not _hadDBError Then
          Return True
       Else
-         _holdDelRecData.DBError = _holdDBError
+         holdData.DBError = _holdDBError
          Return False
       End If
    End Function
@@ -433,6 +433,13 @@ Partial Public NotInheritable Class GlobalServerCalls
    ''' <param name="holdData">Object of type SCTypeData.</param>
    ''' <returns>Boolean indicating success (True) or failure (False).</returns>
    Friend Shared Function GetSCTypeMasterfile(ByRef holdData As SCTypeData) As Boolean
+
+      'only allowing one message of this type to be sent at a time.  
+      'wait if another one is being sent
+      While _IsProcessing
+         Application.DoEvents()
+      End While
+      _IsProcessing = True
 
       ' Save for use by socket callback method
       _holdSCTypeData = holdData
@@ -519,14 +526,6 @@ Partial Public NotInheritable Class GlobalServerCalls
       ' Number of records returned
       '  Set to -1 so we can test a 0 record return value
       _numOfRecsReturned = -1
-
-      'only allowing one message of this type to be sent at a time.  
-      'wait if another one is being sent
-
-      While _IsProcessing
-         Application.DoEvents()
-      End While
-      _IsProcessing = True
 
       EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
       EntryPoint._SCB.ResetRecords()
@@ -686,7 +685,8 @@ Partial Public NotInheritable Class GlobalServerCalls
          End Select
 
       Catch ex As Exception
-
+         _hadDBError = True
+         _holdDBError = ex.Message
       End Try
 
       ' Cleared after the Try, so every status, and any exception while building rows, ends the
@@ -700,6 +700,13 @@ Partial Public NotInheritable Class GlobalServerCalls
 
    Friend Shared Function UpdateSCTypeMasterfile(ByRef holdData As SCTypeData) As Boolean
 
+      'only allowing one message of this type to be sent at a time.  
+      'wait if another one is being sent
+      While _IsProcessing
+         Application.DoEvents()
+      End While
+      _IsProcessing = True
+
       ' Save for use by socket callback method
       _holdSCTypeData = holdData
 
@@ -707,14 +714,6 @@ Partial Public NotInheritable Class GlobalServerCalls
       _hadDBError = False
 
       Dim MyTELTANORInfo As ServerCommandInfo
-
-      'only allowing one message of this type to be sent at a time.  
-      'wait if another one is being sent
-
-      While _IsProcessing
-         Application.DoEvents()
-      End While
-      _IsProcessing = True
 
       EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
       EntryPoint._SCB.ResetRecords()
