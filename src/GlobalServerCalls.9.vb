@@ -9,17 +9,17 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' </summary>
     Friend Shared Function DeleteSCTypeMasterfile(ByRef holdData As SCTypeData) As Boolean
 
-        _holdSCTypeData = holdData
-
-        _holdDBError = ""
-        _hadDBError = False
-
         ' Waits for any earlier request, including one started from an event pumped by DoEvents,
         ' before claiming the gate.
         Do While _IsProcessing
             System.Windows.Forms.Application.DoEvents()
         Loop
         _IsProcessing = True
+
+        _holdSCTypeData = holdData
+
+        _holdDBError = ""
+        _hadDBError = False
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
         EntryPoint._SCB.ResetRecords()
         EntryPoint._SCB.SuppressStatus = True
@@ -102,6 +102,10 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' </summary>
     Friend Shared Function GetSCCatMasterfile(ByRef holdData As SCCatData) As Boolean
 
+        Do While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        Loop
+        _IsProcessing = True
         _holdSCCatData = holdData
 
         _holdDBError = ""
@@ -158,10 +162,6 @@ Partial Public NotInheritable Class GlobalServerCalls
 
         _numOfRecsReturned = -1
 
-        Do While _IsProcessing
-            System.Windows.Forms.Application.DoEvents()
-        Loop
-        _IsProcessing = True
         ' Loads cache records and listen on NotifyReceiveComplete. Update and delete calls use
         ' NO_CACHING and NotifyProcessCommand, because they only need a status.
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -273,10 +273,12 @@ Partial Public NotInheritable Class GlobalServerCalls
                         _holdDBError = strInfo
                 End Select
             Catch ex As Exception
-
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
             ' This is cleared after the Try so the caller's wait ends even when parsing throws.
-            ' Rows added before the exception stay in the table, and no error is recorded.
+            ' Rows added before the exception stay in the table, and its message is recorded as the
+            ' error.
             _IsProcessing = False
         End If
 
@@ -289,15 +291,15 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' </summary>
     Friend Shared Function UpdateSCCatMasterfile(ByRef holdData As SCCatData) As Boolean
 
+        Do While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        Loop
+        _IsProcessing = True
         _holdSCCatData = holdData
 
         _holdDBError = ""
         _hadDBError = False
 
-        Do While _IsProcessing
-            System.Windows.Forms.Application.DoEvents()
-        Loop
-        _IsProcessing = True
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
         EntryPoint._SCB.ResetRecords()
         EntryPoint._SCB.SuppressStatus = True
@@ -367,15 +369,15 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' </summary>
     Friend Shared Function DeleteSCCatMasterfile(ByRef holdData As SCCatData) As Boolean
 
+        Do While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        Loop
+        _IsProcessing = True
         _holdSCCatData = holdData
 
         _holdDBError = ""
         _hadDBError = False
 
-        Do While _IsProcessing
-            System.Windows.Forms.Application.DoEvents()
-        Loop
-        _IsProcessing = True
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
         EntryPoint._SCB.ResetRecords()
         EntryPoint._SCB.SuppressStatus = True
@@ -446,6 +448,10 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' </summary>
     Friend Shared Function GetUseTypeMasterfile(ByRef holdData As UseTypeData) As Boolean
 
+        Do While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        Loop
+        _IsProcessing = True
         _holdUseTypeData = holdData
 
         _holdDBError = ""
@@ -499,10 +505,6 @@ Partial Public NotInheritable Class GlobalServerCalls
 
         _numOfRecsReturned = -1
 
-        Do While _IsProcessing
-            System.Windows.Forms.Application.DoEvents()
-        Loop
-        _IsProcessing = True
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         EntryPoint._SCB.ResetRecords()
         EntryPoint._SCB.SuppressStatus = True
@@ -601,7 +603,8 @@ Partial Public NotInheritable Class GlobalServerCalls
                         _holdDBError = strInfo
                 End Select
             Catch ex As Exception
-
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
             ' This is cleared after the Try so the caller's wait ends even when parsing throws.
             _IsProcessing = False
