@@ -127,7 +127,7 @@ Imports TELTANORSystem.TELTANORNetBase
             For Each theKey As Keys In ValidKeys
                 'Assumption: no key is defined by Ctrl, Alt or Shift key
                 If theKey <> Keys.Alt And theKey <> Keys.Shift And theKey <> Keys.Control And theKey <> Keys.None Then
-                    If Array.IndexOf(_ValidKeys, theKey) >= 0 Then
+                    If (KeyValue And Keys.KeyCode) = theKey Then
                         OtherKey = theKey
                     End If
                 End If
@@ -310,7 +310,7 @@ Imports TELTANORSystem.TELTANORNetBase
 
         Dim wOtherKey As String
 
-        wOtherKey = OtherKey.ToString
+        wOtherKey = If(OtherKey = Keys.None, String.Empty, OtherKey.ToString)
         If wOtherKey.Length = 2 AndAlso wOtherKey.Substring(0, 1) = "D" Then wOtherKey = wOtherKey.Substring(1, 1)
 
         If wOtherKey IsNot Nothing Then
