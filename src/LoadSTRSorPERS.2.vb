@@ -67,8 +67,8 @@ Partial Public Class LoadSTRSorPERS
         End Function
 
         ''' <summary>
-        ''' Both branches write a 73-character header before the file names. Any exception ends the
-        ''' build, and the property returns whatever was appended so far.
+        ''' Both branches write a 73-character header before the file names. An exception in either
+        ''' build is passed on to the caller, so no partial header is returned.
         ''' </summary>
         Public ReadOnly Property SubmitInfo() As String
             Get
@@ -117,6 +117,7 @@ Partial Public Class LoadSTRSorPERS
                             End If
                         Next
                     Catch ex As Exception
+                        Throw
                     End Try
                 Else
                     Try
@@ -154,6 +155,7 @@ Partial Public Class LoadSTRSorPERS
                             End If
                         Next
                     Catch ex As Exception
+                        Throw
                     End Try
                 End If
 
