@@ -17,6 +17,8 @@ Partial Public Class LoadSTRSorPERS
     Private _LoggingErrorInfo As String = ""
     Private _IsCheckingLog As Boolean = False
     Private _CheckLogFilesFound As Boolean = False
+    Private _CheckLogReplied As Boolean = False
+    Private _SubmitOK As Boolean = False
 
     Private WithEvents _frmPERSorSTRSLoadVerifyFiles As frmPERSorSTRSLoadVerifyFiles
 
@@ -138,6 +140,21 @@ Partial Public Class LoadSTRSorPERS
                 End If
             End If
 
+            ' Without a 03 or 04 reply to the logged-files check, nothing is submitted.
+            If Not _CheckLogReplied Then
+                _FilesOK = False
+                Exit Sub
+            End If
+
+            ' A header that cannot be built (for example an unset stream file) is not sent.
+            Dim SubmitHeader As String
+            Try
+                SubmitHeader = _CheckPayrollFileParms.SubmitInfo
+            Catch ex As Exception
+                _FilesOK = False
+                Exit Sub
+            End Try
+
             _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
             _SCB.ResetRecords()
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessSubmit
@@ -148,12 +165,13 @@ Partial Public Class LoadSTRSorPERS
             AddHandler _SCB.NotifyErrorInfo, AddressOf HandleError
             'set our app running flag
             _IsSubmitting = True
+            _SubmitOK = False
             __LastJobTime = Now
             With GetSocket
                 'set application id
                 .TaskInfo = New ServerTaskInfo("HRE", "HRCART", "GENERAL")
                 'send command
-                .SendCommand(New ServerCommandInfo(GetSocket.TaskInfo, "02", "01", "00", "N", _CheckPayrollFileParms.SubmitInfo))
+                .SendCommand(New ServerCommandInfo(GetSocket.TaskInfo, "02", "01", "00", "N", SubmitHeader))
             End With
             While _IsSubmitting
                 Application.DoEvents()
@@ -163,7 +181,7 @@ Partial Public Class LoadSTRSorPERS
 
             ' LogInfo is built after refused files were blanked, so only the files sent in the
             ' submit are recorded.
-            LogJob(GetSocket)
+            If _SubmitOK Then LogJob(GetSocket)
         End If
 
     End Sub
@@ -217,6 +235,7 @@ Partial Public Class LoadSTRSorPERS
         ' These resets make a timeout, an error or a 04 reply report no logged files. ReDim(0)
         ' leaves one blank entry that the name checks skip.
         _CheckLogFilesFound = False
+        _CheckLogReplied = False
         ReDim _CheckLogFilesLogged(0)
         With GetSocket
             'set application id
@@ -314,6 +333,7 @@ Partial Public Class LoadSTRSorPERS
             ' Each cached record is cut into lines of MH.strRec_Size characters to form the
             ' job script.
             Dim Records() As String = SplitRecords(strRecord, L)
+            If Records Is Nothing Then Records = New String() {}
             Dim MPE = __MPE
 
             If MH.strStatus <> "03" Then
@@ -324,6 +344,7 @@ Partial Public Class LoadSTRSorPERS
                 __LastStreamFile = Split(_CheckPayrollFileParms.StreamFile, ".!")(0)
                 booServerResponse = True
                 MsgBox("Job Number:" & strInfo)
+                _SubmitOK = True
                 JobScriptForm.RichText = ""
                 ' Allows L+2 characters per line for the CR/LF that AppendLine adds. For
                 ' example, L=80 with 12 lines gives 984.
@@ -358,7 +379,9 @@ Partial Public Class LoadSTRSorPERS
             Dim L As Integer = MH.strRec_Size
             If MH.strStatus = "03" Then
                 Dim Records() As String = SplitRecords(strRecord, L)
+                If Records Is Nothing Then Records = New String() {}
                 _CheckLogFilesFound = True
+                _CheckLogReplied = True
                 ' One LoggedFiles entry per L-character record.
                 ReDim _CheckLogFilesLogged(UBound(Records))
                 Dim LF As LoggedFiles
@@ -368,6 +391,7 @@ Partial Public Class LoadSTRSorPERS
                 Next
             ElseIf MH.strStatus = "04" Then
                 _CheckLogFilesFound = False
+                _CheckLogReplied = True
             End If
             _IsCheckingLog = False
             ' NotifySubmitDone is raised on this reply too, before the job is submitted.
@@ -413,10 +437,10 @@ Partial Public Class LoadSTRSorPERS
             Dim K As Integer
             For I As Integer = LBound(A) To UBound(A)
                 K = 1
-                ' CInt rounds the quotient to even, so a trailing partial piece is kept only
-                ' when the count rounds up. For example, 120/80 = 1.5 gives 2 pieces (80+40),
-                ' but 200/80 = 2.5 gives 2 pieces and the last 40 characters are dropped.
-                For J As Integer = 0 To CInt(A(I).Length / L) - 1
+                ' The count is rounded up, so a trailing partial piece is kept. For example,
+                ' 120/80 = 1.5 gives 2 pieces (80+40), and 200/80 = 2.5 gives 3 pieces
+                ' (80+80+40).
+                For J As Integer = 0 To CInt(Math.Ceiling(A(I).Length / L)) - 1
                     C += 1
                     ReDim Preserve B(C - 1)
                     Dim G As String = Mid(A(I), K, L)
