@@ -222,6 +222,7 @@ Public Class PrelistFinalSTRSorPERS
         Else
             RecSize = CInt(MH.strRec_Size)
             SplitRecs = SplitRecords(Recs, RecSize)
+            If SplitRecs Is Nothing Then SplitRecs = New String() {}
             With modGlobal.__MPE
                 ' Status "03" means the job was launched, and strInfo then holds the job number.
                 ' _OK is set True only on this path.
@@ -253,7 +254,7 @@ Public Class PrelistFinalSTRSorPERS
             Dim Pos As Integer = 1
             ' Each cached record is cut into L-sized pieces, with Mid counting from 1. For
             ' example, a record of length 160 with L of 80 gives two lines.
-            For p As Integer = 0 To CInt(A(n).Length / L) - 1
+            For p As Integer = 0 To (A(n).Length + L - 1) \ L - 1
                 Count += 1
                 ReDim Preserve Result(Count - 1)
                 Result(Count - 1) = Mid(A(n), Pos, L)
