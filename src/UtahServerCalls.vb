@@ -26,12 +26,6 @@ Public NotInheritable Class UtahServerCalls
     ' Thus, fire them off one at a time.
 
     Friend Shared Function GetRetSystemRecord(ByRef holdData As RetSystemData) As Boolean
-        _holdRetSystemData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
-        _numOfRecsReturned = -1
-
         ' wait for calls to complete and release control
         While _IsProcessing
             ' DoEvents keeps the message loop running, so the socket callback that clears
@@ -39,6 +33,16 @@ Public NotInheritable Class UtahServerCalls
             ' This first loop holds off until any earlier call has finished.
             Application.DoEvents()
         End While
+
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetSystemData = holdData
+        _holdDBError = ""
+        _hadDBError = False
+
+        _numOfRecsReturned = -1
 
         _IsProcessing = True
 
@@ -73,11 +77,12 @@ Public NotInheritable Class UtahServerCalls
         Try : RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout : Catch e As Exception : End Try
 
         ' return what we got
-        holdData = _holdRetSystemData
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        ' The error text stays in _holdDBError. Unlike the other calls, it is not copied into the
-        ' returned object's DBError.
-        Return Not _hadDBError
+        ' Unlike the other calls, the error text is not copied into the returned object's DBError.
+        Return result
     End Function
 
     Private Shared Sub ProcessGetRetSystemRecord(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
@@ -126,16 +131,20 @@ Public NotInheritable Class UtahServerCalls
     End Sub
 
     Friend Shared Function GetRetMasterRecord(ByRef holdData As RetMasterData) As Boolean
+        ' wait for calls to complete and release control
+        While _IsProcessing
+            Application.DoEvents()
+        End While
+
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
         _holdRetMasterData = holdData
         _holdDBError = ""
         _hadDBError = False
 
         _numOfRecsReturned = -1
-
-        ' wait for calls to complete and release control
-        While _IsProcessing
-            Application.DoEvents()
-        End While
 
         _IsProcessing = True
 
@@ -164,12 +173,14 @@ Public NotInheritable Class UtahServerCalls
         Try : RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout : Catch e As Exception : End Try
 
         ' return what we got
-        holdData = _holdRetMasterData
         ' holdData is the same instance the callback filled. DBError is set only when the call
         ' failed.
         If _hadDBError Then holdData.DBError = _holdDBError
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return Not _hadDBError
+        Return result
     End Function
 
     Private Shared Sub ProcessGetRetMasterRecord(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
@@ -214,14 +225,18 @@ Public NotInheritable Class UtahServerCalls
     End Sub
 
     Friend Shared Function UpdateRetMasterRecord(ByRef holdData As RetMasterData) As Boolean
-        _holdRetMasterData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
         ' wait for calls to complete and release control
         While _IsProcessing
             Application.DoEvents()
         End While
+
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetMasterData = holdData
+        _holdDBError = ""
+        _hadDBError = False
 
         _IsProcessing = True
 
@@ -253,10 +268,12 @@ Public NotInheritable Class UtahServerCalls
         Try : RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout : Catch e As Exception : End Try
 
         ' return what we got
-        holdData = _holdRetMasterData
         If _hadDBError Then holdData.DBError = _holdDBError
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return Not _hadDBError
+        Return result
     End Function
 
     Private Shared Sub ProcessUpdateRetMasterRecord(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
@@ -289,15 +306,11 @@ Public NotInheritable Class UtahServerCalls
     End Sub
 
     Friend Shared Function GetRetDetailRecord(ByRef holdData As RetDetailData) As Boolean
-        _holdRetDetailData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
         Try
 
             ' The table is rebuilt on every read, so rows from an earlier load never carry over.
             ' All columns are strings and hold the text shown to the user.
-            With _holdRetDetailData
+            With holdData
                 .RetDetailTable = Nothing
                 .RetDetailTable = New System.Data.DataTable("RetDetailTable")
                 Dim _rDetailColumn As DataColumn
@@ -406,13 +419,21 @@ Public NotInheritable Class UtahServerCalls
         Catch ex As Exception
         End Try
 
-        ' Reset before each request.
-        _numOfRecsReturned = -1
-
         ' wait for calls to complete and release control
         While _IsProcessing
             Application.DoEvents()
         End While
+
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetDetailData = holdData
+        _holdDBError = ""
+        _hadDBError = False
+
+        ' Reset before each request.
+        _numOfRecsReturned = -1
 
         _IsProcessing = True
 
@@ -441,10 +462,12 @@ Public NotInheritable Class UtahServerCalls
         Try : RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout : Catch e As Exception : End Try
 
         ' return what we got
-        holdData = _holdRetDetailData
         If _hadDBError Then holdData.DBError = _holdDBError
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return Not _hadDBError
+        Return result
     End Function
 
 
@@ -557,17 +580,21 @@ Public NotInheritable Class UtahServerCalls
     End Sub
 
     Friend Shared Function UpdateRetDetailRecord(ByRef holdData As RetDetailData) As Boolean
+        ' wait for calls to complete and release control
+        While _IsProcessing
+            Application.DoEvents()
+        End While
+
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
         ' This assignment must come before holdData.UpdateData is called below. UpdateData walks
         ' _holdRetDetailData.RetDetailTable rather than its own table, so the batch is built from
         ' whatever object is held here.
         _holdRetDetailData = holdData
         _holdDBError = ""
         _hadDBError = False
-
-        ' wait for calls to complete and release control
-        While _IsProcessing
-            Application.DoEvents()
-        End While
 
         _IsProcessing = True
 
@@ -596,10 +623,12 @@ Public NotInheritable Class UtahServerCalls
         Try : RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout : Catch e As Exception : End Try
 
         ' return what we got
-        holdData = _holdRetDetailData
         If _hadDBError Then holdData.DBError = _holdDBError
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return Not _hadDBError
+        Return result
     End Function
 
     Private Shared Sub ProcessUpdateRetDetailRecord(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
@@ -631,8 +660,7 @@ Public NotInheritable Class UtahServerCalls
 
     ''' <summary>
     ''' This handler is shared by all five calls, so it removes every handler whichever call is
-    ''' waiting. It clears only the wait flag and does not change _hadDBError, so the caller returns
-    ''' the result from the flag's earlier state.
+    ''' waiting. It clears the wait flag and sets _hadDBError, so the caller reports a failure.
     ''' </summary>
     Private Shared Sub HandleTimeout(ByVal sender As Object)
         ' remove delegates
@@ -643,6 +671,9 @@ Public NotInheritable Class UtahServerCalls
         Try : RemoveHandler _SCB.NotifyProcessCommand, AddressOf ProcessUpdateRetDetailRecord : Catch e As Exception : End Try
         Try : RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetRetDetailRecord : Catch e As Exception : End Try
         Try : RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout : Catch e As Exception : End Try
+
+        _hadDBError = True
+        _holdDBError = "The server did not respond."
 
         ' cause code to drop through in calling procedures
         _IsProcessing = False
