@@ -148,9 +148,9 @@ Partial Public Class dlgEmployeeListEditor
                             If theDRA_Collections IsNot Nothing AndAlso theDRA_Collections.Length > 0 Then
                                 For Each theDR As DataRow In theDRA_Collections
 
-                                    Dim nodeId As String = CStr(theDR("nodeid"))
+                                    Dim nodeId As String = theDR("nodeid").ToString()
                                     If String.IsNullOrEmpty(nodeId) = False Then
-                                        Dim collectionName As String = CStr(theDR("name"))
+                                        Dim collectionName As String = theDR("name").ToString()
                                         If String.IsNullOrEmpty(collectionName) = True Then
                                             collectionName = "Unnamed"
                                         End If
@@ -496,7 +496,7 @@ Partial Public Class dlgEmployeeListEditor
 
         Catch ex As System.Exception
             IsInvokeEmployeeListSearchActive = False
-
+            DisplayStatus("Unable to display list: " & ex.Message)
         End Try
 
         ' Runs after both the normal and the failed path, clearing the main form status.
@@ -617,6 +617,7 @@ Partial Public Class dlgEmployeeListEditor
 
         Catch ex As System.Exception
             IsInvokeEmployeeListSearchActive = False
+            DisplayStatus("Unable to display list: " & ex.Message)
         End Try
 
         EntryPoint._mainForm.DisplayStatus(String.Empty)
