@@ -89,7 +89,7 @@ Partial Public Class dlgEmployeeListEditor
     Private Sub UpdateRemoveEmployeesFromGridDropdown(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Dim numRows As Integer = CInt(_mainForm.grdResults.Rows.Count)
-            If sender Is Me.tsbImportEmployees Then
+            If sender Is Me.tsbRemoveEmployee Then
                 Me.tsmRemoveInGrid.Enabled = (numRows > 0)
             End If
             Me.UpdateRemoveEmployeesFromListListDropdown(sender, e)
@@ -220,6 +220,11 @@ Partial Public Class dlgEmployeeListEditor
                 End Try
             End If
         Catch ex As Exception
+            Try
+                TELTANORGlobal.CloseProgress()
+            Catch
+            End Try
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             bBusy = False
         End Try
         ' Reached after normal completion and after a caught exception, but not after the early
@@ -508,11 +513,11 @@ Partial Public Class dlgEmployeeListEditor
                 End Try
             End If
         Catch ex As Exception
+            Me.DisplayStatus(String.Empty)
             bBusy = False
         End Try
-        ' Clears both this dialog's status and the main form's, on normal completion and after a
-        ' caught exception.
-        Me.DisplayStatus(String.Empty)
+        ' Clears the main form's status on normal completion and after a caught exception; this
+        ' dialog's status is cleared only after a caught exception.
         _mainForm.DisplayStatus(String.Empty)
         bBusy = False
     End Sub
