@@ -479,7 +479,8 @@ Partial Public Class dlgEmployeeListEditor
             _mainForm.DisplayImportedEmployees(sender, e, result, addInGrid)
 
         Catch ex As Exception
-
+            DisplayStatus("There was a problem exporting selected employee(s)")
+            Exit Sub
         Finally
             Try
                 TELTANORGlobal.CloseProgress()
@@ -702,11 +703,16 @@ Partial Public Class dlgEmployeeListEditor
             With treeEmp
                 ' The intermediate font carries the new size, and the style is applied to it in a
                 ' second step.
-                Dim fr As New Font(.Font.FontFamily, fSize)
-                If bold = True Then
-                    .Font = New Font(fr, FontStyle.Bold)
-                Else
-                    .Font = New Font(fr, FontStyle.Regular)
+                Dim oldFont As Font = .Font
+                Using fr As New Font(.Font.FontFamily, fSize)
+                    If bold = True Then
+                        .Font = New Font(fr, FontStyle.Bold)
+                    Else
+                        .Font = New Font(fr, FontStyle.Regular)
+                    End If
+                End Using
+                If oldFont IsNot Control.DefaultFont AndAlso (.Parent Is Nothing OrElse oldFont IsNot .Parent.Font) Then
+                    oldFont.Dispose()
                 End If
             End With
         Catch ex As Exception
