@@ -343,8 +343,17 @@ Partial Public Class dlgEmployeeListEditor
                 For Each listID As String In listIDsToDelete
                     Dim updReq = New EmployeeListUpdateRequestParms(EmployeeListUpdateMode.D, listID, String.Empty)
 
-                    ' Each deletion is sent once, and its result does not affect the return value.
+                    ' Each deletion is sent once. Returns False on the first failed deletion.
                     Dim updRes As EmployeeListUpdateResult = AddUpdateDeleteEmployeeList(_mySocketProxy, updReq)
+
+                    If updRes.Successful = False Then
+                        If String.IsNullOrEmpty(updRes.ErrorMessage) Then
+                            DisplayStatus("Error deleting list. No specific info from server")
+                        Else
+                            DisplayStatus(Trim(updRes.ErrorMessage))
+                        End If
+                        Exit Function
+                    End If
                 Next
             End If
 
