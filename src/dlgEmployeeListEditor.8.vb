@@ -370,7 +370,7 @@ Partial Public Class dlgEmployeeListEditor
             End If
 
         Catch ex As Exception
-
+            DisplayStatus("Unable to display list: " & ex.Message)
         End Try
 
     End Sub
