@@ -177,9 +177,10 @@ Friend Class frmAZMaster
         Try
             Me.Cursor = Cursors.WaitCursor
             ' The result is not used here. SaveData shows its own messages, and any exception is
-            ' dropped while the cursor is still restored.
+            ' shown while the cursor is still restored.
             SaveData(False)
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -193,6 +194,7 @@ Friend Class frmAZMaster
             ' again.
             If SaveData(True) Then Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -309,6 +311,7 @@ Friend Class frmAZMaster
 
         ' The form is about to close, so the record is not read back. Clearing _IsDirty keeps
         ' FormClosing from asking again.
+        Dim wasAddMode As Boolean = (Mode = TELTANOREnumerations.DATA_FORM_MODE.AddMode)
         If SaveAndClose Then
             _IsDirty = False
         Else
@@ -320,7 +323,7 @@ Friend Class frmAZMaster
             _IsDirty = False
         End If
 
-        If Mode = TELTANOREnumerations.DATA_FORM_MODE.AddMode Then
+        If wasAddMode Then
             SetFormDisplayStatus(Me, "Add Successful")
             Return True
         Else
