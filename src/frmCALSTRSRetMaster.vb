@@ -152,6 +152,10 @@ Public Class frmCALSTRSRetMaster
                 qtxtMiddleInit.Text = .MidInit
                 dtpBirthDate.Value = .BirthDate
             End With
+            If Mode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.VIEWMODE Then
+                Mode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADDMODE
+                _MyID = _CurrentEmployee.SSN & Mode.ToString
+            End If
         Else
             MsgBox("This employee does not have ret_ca_master_strs data ", MsgBoxStyle.Critical, TELTANORSystem.TELTANORNetBase.TELTANORGlobal.ApplicationFriendlyName)
             ' Drops to view mode when the record is missing.
@@ -480,14 +484,20 @@ Public Class frmCALSTRSRetMaster
                 ' DiNo is sent as the fixed value "000". The employee's District is not used.
                 .DiNo = "000"
                 ' A 9-digit SSN is at most 999,999,999, which fits Int32 (max 2,147,483,647). A
-                ' non-numeric SSN throws here, and the Catch skips the remaining assignments, so
-                ' the birth date and names go out unset.
+                ' non-numeric SSN throws here, and the Catch restores the save items and returns
+                ' False without sending the update.
                 .Ssn = Convert.ToInt32(_CurrentEmployee.SSN)
                 .BirthDate = dtpBirthDate.DateOnScreen
                 .LastName = qtxtLastName.Text
                 .FirstName = qtxtFirstName.Text
                 .MidInit = qtxtMiddleInit.Text
             Catch ex As Exception
+                tsbSave.Enabled = True
+                tsbSaveClose.Enabled = True
+                tsmSave.Enabled = True
+                tsmSaveClose.Enabled = True
+                MessageBox.Show("Update failed: " & ex.Message, _DEFAULTDESC, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft, ImageLayout.Center)
+                Return False
             End Try
         End With
         Dim ClarionUpdateRequest As New GlobalServerCalls.UpdateRetCAMasterSTRSRequest(_CurrentEmployee.SSN, Ret_CA_Master_STRS)
@@ -715,6 +725,8 @@ Public Class frmCALSTRSRetMaster
                 Application.DoEvents()
             End While
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
+            ReDim _RetMasters(-1)
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -735,6 +747,7 @@ Public Class frmCALSTRSRetMaster
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            _RetMasterRecs = New Collection
         End Try
         Dim Retrcd As TELTANORSystem.Databases.RETSYS.D_RET_MASTER
         Dim idx As Integer = 0
