@@ -241,6 +241,8 @@ Partial Friend Class frmCARTACC
 
         End Try
 
+        gfx.Dispose()
+
         ' CInt rounds to the nearest whole pixel instead of truncating.
         Return CInt(nLongestItem)
 
