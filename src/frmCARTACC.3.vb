@@ -332,6 +332,7 @@ Partial Friend Class frmCARTACC
         Catch ex As Exception
             'Ignore exceptions this is handled in save data
         Finally
+            _SaveClose = False
             Cursor = Cursors.Default
         End Try
 
@@ -441,7 +442,7 @@ Partial Friend Class frmCARTACC
 
                 ' Blank, non-numeric, zero and negative units all give the same message. For
                 ' example "", "abc", "0" and "-2" fail, and "1.50" passes.
-                Y = DirectCast(DR.Item("Units"), String)
+                Y = If(TryCast(DR.Item("Units"), String), "")
                 If Y.Trim = "" Then
                     MsgBox("Line " & Ln.ToString.Trim & " does not have the units entered.")
                     Return False
@@ -986,6 +987,8 @@ Partial Friend Class frmCARTACC
             Loop
 
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
+            ReDim _RetMasters(-1)
             _IsSearching = False
             _IsProcessing = False
             Exit Try
