@@ -16,12 +16,13 @@ Partial Friend Class frmCARTACC
         _IsProcessing = True
         _IsSearching = False
 
-        ' If the fetch throws, _RetMasterRecs keeps whatever it held before, and that is what gets
-        ' parsed below.
+        ' If the fetch throws, no retirement record is kept and processing ends here.
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
-
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
 
         Dim strRetMastRec As String
