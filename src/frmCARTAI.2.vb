@@ -116,7 +116,6 @@ Partial Public Class frmCARTAI
         SetUpStatusStrips()
         SetupIcons()
         SetupGender()
-        GetRequiredFields()
         GetSettings()
         'Does the user want Social Security buttons shown?
         btnSSN.Enabled = EnableSSNBtn()
@@ -149,6 +148,8 @@ Partial Public Class frmCARTAI
     End Sub
 
     Private Sub frmCARTAI_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+        ' Registered once the form is shown, so child controls report their real visibility.
+        GetRequiredFields()
         Me.BringToFront()
     End Sub
 
@@ -378,7 +379,9 @@ Partial Public Class frmCARTAI
 
         Catch ex As Exception
             ' Both flags are cleared so the wait loop is not entered and later refreshes are not
-            ' blocked by the guard.
+            ' blocked by the guard. The handler is detached because no completion will arrive.
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
+            ReDim _RetMasters(-1)
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -412,6 +415,9 @@ Partial Public Class frmCARTAI
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch myException As Exception
             Msg = myException.Message
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
 
 
