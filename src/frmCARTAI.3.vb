@@ -394,9 +394,9 @@ Partial Public Class frmCARTAI
             If _CurrentPAs Is Nothing OrElse _CurrentPAs.Length = 0 Then
                 ReDim _CurrentPAs(0)
             Else
-                ' When the first slot is Nothing, the array is not grown and the new record takes
-                ' the last slot. After DeleteAll, that is the only slot.
-                If _CurrentPAs(0) IsNot Nothing Then
+                ' When the array is a single Nothing slot, as DeleteAll leaves it, the array is not
+                ' grown and the new record takes that slot.
+                If _CurrentPAs(0) IsNot Nothing OrElse _CurrentPAs.Length > 1 Then
                     ReDim Preserve _CurrentPAs(_CurrentPAs.Length)
                 End If
             End If
@@ -412,6 +412,16 @@ Partial Public Class frmCARTAI
         End Try
         CheckEnabled(False)
     End Sub
+    Private Function PAIndexOfGridRow(ByVal rowIndex As Integer) As Integer
+        Dim n As Integer = -1
+        For idx As Integer = 0 To _CurrentPAs.Length - 1
+            If _CurrentPAs(idx) IsNot Nothing AndAlso _CurrentPAs(idx).Value.RpaSsn IsNot Nothing Then
+                n += 1
+                If n = rowIndex Then Return idx
+            End If
+        Next
+        Return -1
+    End Function
     Private Sub RemoveRow()
         DisplayStatus("")
         Try
@@ -426,12 +436,14 @@ Partial Public Class frmCARTAI
                                                        "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore",
                                                        0, Nothing, ContentAlignment.TopLeft, ImageLayout.Center)
             If resp = DialogResult.No Then Exit Sub
-            ' The grid row index is used as the array index. Deleting the only record gives a
+            ' The grid row is mapped to its array slot. Deleting the only record gives a
             ' zero-length array (upper bound -1), which SaveData sends as zero records.
+            Dim PAIndex As Integer = PAIndexOfGridRow(KeepRowIndex)
+            If PAIndex < 0 Then Exit Sub
             Dim newPAs(_CurrentPAs.Length - 2) As DPERSAPPT
             Dim i As Integer
             For r As Integer = 0 To _CurrentPAs.Length - 1
-                If r <> KeepRowIndex Then
+                If r <> PAIndex Then
                     newPAs(i) = _CurrentPAs(r)
                     i += 1
                 End If
@@ -452,11 +464,13 @@ Partial Public Class frmCARTAI
             If KeepRowIndex < 0 Then Exit Sub
             Dim PA As DPERSAPPT = GetItemData()
             If PA Is Nothing Then Exit Sub
+            Dim PAIndex As Integer = PAIndexOfGridRow(KeepRowIndex)
+            If PAIndex < 0 Then Exit Sub
             ' Only the effective date feeds the sort key, so a record whose date is unchanged
             ' keeps its position and is replaced in place.
             Dim MustSort As Boolean =
-                _CurrentPAs(KeepRowIndex).Value.RpaApptEffDate <> PA.Value.RpaApptEffDate
-            _CurrentPAs(KeepRowIndex) = PA
+                _CurrentPAs(PAIndex).Value.RpaApptEffDate <> PA.Value.RpaApptEffDate
+            _CurrentPAs(PAIndex) = PA
             If MustSort Then SortDetails()
             LoadGrid()
             GotoRow(PA)
