@@ -748,7 +748,7 @@ Partial Public Class frmCARTAI
 
   Public Sub test(done As Boolean)
     If Not done Then
-      test(done)
+      test(True)
     End If
   End Sub
 
@@ -758,13 +758,12 @@ Partial Public Class frmCARTAI
 
   Sub EditCurrentRow()
 
-    ' Grid rows are matched to _CurrentPAs by index, so both must stay in the same order and
-    ' count.
+    ' The grid row is mapped to its _CurrentPAs slot, skipping empty slots.
     If qgDetails.CurrentRow Is Nothing Then Exit Sub
     Dim idx As Integer = qgDetails.CurrentRow.Index
     If idx < 0 Then Exit Sub 'from header
 
-    SetItemData(_CurrentPAs(idx), idx)
+    SetItemData(_CurrentPAs(PAIndexOfGridRow(idx)), idx)
     Exit Sub
 
   End Sub
