@@ -421,7 +421,8 @@ Partial Friend Class frmCARTCTL
             ' When no record is found, the form stays cleared.
             If _ControlRec Is Nothing Then Exit Sub
             DisplayData()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Description(), MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             _IsLoaded = False
             ' Dirty is cleared after DisplayData, so change events raised while the fields are
@@ -485,6 +486,8 @@ Partial Friend Class frmCARTCTL
                 Application.DoEvents()
             End While
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
+            ReDim _RetMasters(-1)
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -510,6 +513,9 @@ Partial Friend Class frmCARTCTL
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
         Dim i As Integer = 0
         ' A count of 0 gives ReDim(-1), which is an empty array.
