@@ -21,7 +21,11 @@ Partial Friend Class frmCARTCTL
         Dim idx As Integer = -1
         'first ask
         If Me.Dirty Then
-            If Not ConfirmClose("", "Confirm Navigation ") Then Exit Sub
+            If Not ConfirmClose("", "Confirm Navigation ") Then
+                mnuMain.Enabled = True
+                ToolStrip1.Enabled = True
+                Exit Sub
+            End If
         End If
         ' The user has agreed to leave, so the pending edits are dropped and the flag starts clean
         ' for the next record.
@@ -65,7 +69,11 @@ Partial Friend Class frmCARTCTL
         Dim idx As Integer = -1
         'first ask
         If Me.Dirty Then
-            If Not ConfirmClose("", "Confirm Navigation ") Then Exit Sub
+            If Not ConfirmClose("", "Confirm Navigation ") Then
+                mnuMain.Enabled = True
+                ToolStrip1.Enabled = True
+                Exit Sub
+            End If
         End If
         Me.Dirty = False
 
@@ -105,7 +113,11 @@ Partial Friend Class frmCARTCTL
         Dim idx As Integer = -1
         'first ask
         If Me.Dirty Then
-            If Not ConfirmClose("", "Confirm Navigation ") Then Exit Sub
+            If Not ConfirmClose("", "Confirm Navigation ") Then
+                mnuMain.Enabled = True
+                ToolStrip1.Enabled = True
+                Exit Sub
+            End If
         End If
         Me.Dirty = False
 
@@ -145,7 +157,11 @@ Partial Friend Class frmCARTCTL
         Dim idx As Integer = -1
         'first ask
         If Me.Dirty Then
-            If Not ConfirmClose("", "Confirm Navigation ") Then Exit Sub
+            If Not ConfirmClose("", "Confirm Navigation ") Then
+                mnuMain.Enabled = True
+                ToolStrip1.Enabled = True
+                Exit Sub
+            End If
         End If
         Me.Dirty = False
 
