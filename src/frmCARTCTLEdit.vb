@@ -51,9 +51,9 @@ Public Class frmCARTCTLEdit
             End If
             LoadPseudocodes()
 
-            ' Only SeqNo 0 to 19 is loaded. Outside mode 2, SeqNo 0 maps to index -1 and loads
+            ' Only SeqNo 0 to 20 is loaded. Outside mode 2, SeqNo 0 maps to index -1 and loads
             ' nothing. In mode 2 the index is an empty slot, so the fields stay cleared.
-            If _SeqNo >= 0 AndAlso _SeqNo <= 19 Then
+            If _SeqNo >= 0 AndAlso _SeqNo <= 20 Then
                 Dim SeqIndex As Integer = GetSeqIndex(_SeqNo)
                 If SeqIndex >= 0 Then
                     _CodeEntry = _ControlRec.RCACONTROLPRLCodeTable(SeqIndex)
@@ -338,6 +338,11 @@ Public Class frmCARTCTLEdit
                 _ControlRec.RCACONTROLPRLCodeTable(SeqIndex) = _CodeEntry
                 _ControlRec.RCACONTROLPRLCodeTable.PseudoCodeEntry(SeqIndex) = GetPayTypesForPseudo()
                 RaiseEvent Commit(CodeEntry, CodeEntry.PtSeqNo)
+                If _mode = 2 Then
+                    _SeqNo = .PtSeqNo
+                    _mode = CType(1, TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
+                    DisplayMode(_mode)
+                End If
 
             End With
 
