@@ -530,7 +530,7 @@ Partial Class frmCARTMR87
         'tsmDeleteRow
         '
         Me.tsmDeleteRow.Name = "tsmDeleteRow"
-        Me.tsmDeleteRow.ShortcutKeys = System.Windows.Forms.Keys.F5
+        Me.tsmDeleteRow.ShortcutKeys = System.Windows.Forms.Keys.F7
         Me.tsmDeleteRow.Size = New System.Drawing.Size(202, 22)
         Me.tsmDeleteRow.Text = "Delete Row"
         '
