@@ -447,12 +447,11 @@ Public Class frmCARTMR87
 
             Try
                 Dim intI As Integer = 0
-                ' The grid's current row index is used as a position in the table's Rows
-                ' collection, so this relies on the grid showing rows in table order. Delete
-                ' removes an added row at once; a loaded row is only marked deleted and drops out
-                ' at the AcceptChanges in SaveData.
+                ' The table row bound to the grid's current row is the one deleted, whatever the
+                ' grid's sort order. Delete removes an added row at once; a loaded row is only
+                ' marked deleted and drops out at the AcceptChanges in SaveData.
                 For Each drRec As DataRow In _PendingData_DataTable.Rows
-                    If intI = grdMain.GetCurrentRow Then
+                    If drRec Is CType(grdMain.Rows(grdMain.GetCurrentRow).DataBoundItem, DataRowView).Row Then
                         drRec.Delete()
                         Exit For
                     End If
@@ -1720,8 +1719,13 @@ Public Class frmCARTMR87
             ' at 60 rows, well inside four digits.
             Mid(strParms, 1, 4) = intRecCount.ToString.PadLeft(4, "0")
 
-            ' A server error returns False here, and the reply text stays in _DBErrorMessage.
-            If Not (SaveDMRRecords(strParms)) Then Return False
+            ' A server error returns False here, after the reply text in _DBErrorMessage is shown.
+            If Not (SaveDMRRecords(strParms)) Then
+                MsgBox("The save failed. " & _DBErrorMessage, MsgBoxStyle.OkOnly, "Save Error")
+                Return False
+            End If
+
+            _IsDirty = False
 
             ' Save and Stay reloads from the server, which rebuilds both tables and clears
             ' _IsDirty. Save and Return skips the reload because the form is about to close.
@@ -1731,7 +1735,8 @@ Public Class frmCARTMR87
             End If
 
             Return True
-        Catch
+        Catch ex As Exception
+            MsgBox("The save failed. " & ex.Message, MsgBoxStyle.OkOnly, "Save Error")
             Return False
         Finally
             Me.Enabled = True
@@ -2047,6 +2052,8 @@ Public Class frmCARTMR87
                 Application.DoEvents()
             Loop
         Catch
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
+            ReDim _RetMasters(-1)
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -2065,7 +2072,9 @@ Public Class frmCARTMR87
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch
-
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
 
         Dim intI As Integer = 0
