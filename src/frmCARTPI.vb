@@ -314,8 +314,10 @@ Public Class frmCARTPI
         Catch ex As Exception
             ' Clearing both flags here lets the wait loop end when GetRecords throws before any
             ' callback arrives.
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
             _IsSearching = False
             _IsProcessing = False
+            _RetMasters = New D_RET_MASTER() {}
         Finally
             CloseProgress(True)
         End Try
@@ -336,19 +338,19 @@ Public Class frmCARTPI
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
 
+            ' An empty collection gives ReDim (-1), a zero-length array, so LoadEmpFields finds no
+            ' retirement name. If reading or parsing the records throws, _RetMasters is left
+            ' empty.
+            ReDim _RetMasters(_RetMasterRecs.Count - 1)
+            For Each rec In _RetMasterRecs
+                rm = New D_RET_MASTER()
+                rm = rm.FromString(rec, EntryPoint._MySocketProxy.ServerDataType)
+                _RetMasters(Ctr) = rm
+                Ctr += 1
+            Next
         Catch
+            _RetMasters = New D_RET_MASTER() {}
         End Try
-
-        ' An empty collection gives ReDim (-1), a zero-length array, so LoadEmpFields finds no
-        ' retirement name. If the Requested_RetMaster read above throws, the previous collection
-        ' is reused.
-        ReDim _RetMasters(_RetMasterRecs.Count - 1)
-        For Each rec In _RetMasterRecs
-            rm = New D_RET_MASTER()
-            rm = rm.FromString(rec, EntryPoint._MySocketProxy.ServerDataType)
-            _RetMasters(Ctr) = rm
-            Ctr += 1
-        Next
 
         _IsProcessing = False
         'no code executed after this completes!
@@ -526,10 +528,10 @@ Public Class frmCARTPI
             Return False
         End If
 
-        qtbId.Text.Trim()
-        ' Requires IsNumeric text of exactly 10 characters. For example, "0012345678" passes and
+        qtbId.Text = qtbId.Text.Trim()
+        ' Requires exactly 10 digits 0-9. For example, "0012345678" passes and
         ' "12345" fails.
-        If (Not IsNumeric(qtbId.Text)) OrElse qtbId.Text.Length <> 10 Then
+        If Not System.Text.RegularExpressions.Regex.IsMatch(qtbId.Text, "^[0-9]{10}\z") Then
             DisplayStatus("You must enter all 10 digits of the PERS ID")
             Return False
         End If
@@ -1220,7 +1222,7 @@ Public Class frmCARTPI
         rec.Delete = True 'logically delete the record
         Dim ok = GlobalServerCalls.UpdateDPERSIDXREF(EntryPoint._MySocketProxy, CurrentEmployee.SSN, rec)
         If ok Then
-            ClearField()
+            Search()
             DisplayStatus("Record deleted")
         Else
             DisplayStatus("Deletion failed - " & GlobalServerCalls._UpdateDPERSIDXREFResultErrorMsg)
