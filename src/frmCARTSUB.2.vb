@@ -238,6 +238,8 @@ Partial Friend Class frmCARTSUB
             Next
         Catch ex As Exception
             'do nothing.
+        Finally
+            g.Dispose()
         End Try
         ' Pixel width as a whole number; an empty table gives 0.
         GetLongestItem = CInt(longest)
