@@ -174,7 +174,7 @@ Partial Friend Class frmCARTSUB
 
             ' There are always 100 blank slots. Only rows with data are packed into them, in grid
             ' order, so empty grid rows are dropped. A 101st data row fails on streams(100); the
-            ' outer Catch then returns M with totals and comments set but Records never assigned.
+            ' outer Catch then returns Nothing, so ValidateData fails and nothing is sent.
             Dim streams(99) As D_RCA_SUBS
             For K As Integer = 0 To 99
                 streams(K) = New D_RCA_SUBS("")
@@ -280,6 +280,7 @@ Partial Friend Class frmCARTSUB
             M.Records = sb.ToString
 
         Catch ex As Exception
+            Return Nothing
         End Try
 
         Return M
@@ -514,6 +515,8 @@ Partial Friend Class frmCARTSUB
             Catch ex As Exception
                 ' Both flags are cleared so the wait loop is not left running after a failed
                 ' request.
+                RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
+                ReDim _RetMasters(-1)
                 _IsSearching = False
                 _IsProcessing = False
             Finally
@@ -536,6 +539,9 @@ Partial Friend Class frmCARTSUB
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
 
         'Load the results into the array.
