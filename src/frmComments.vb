@@ -41,7 +41,8 @@ Public Class frmComments
     Private _UpdateMode As String = Nothing
     Private _RecordUpdated As Boolean = False
     ''' <summary>
-    ''' Set only by btnSelect_Click. It stays empty until then, which keeps Add and Change disabled.
+    ''' Set by btnSelect_Click and cleared by LoadData. While empty, it keeps Add and Change
+    ''' disabled.
     ''' </summary>
     Private _CurrentCommentType As String = ""
 
@@ -563,9 +564,12 @@ tsmClose.Click
             ClearGrids()
             GetRetMaster()
             LoadEmpFields()
-            ' The combo is cleared for the new employee, but _CurrentCommentType keeps the last
-            ' selected type until Select is pressed again.
+            ' The combo, the selected type and the loaded comment slots are cleared for the new
+            ' employee until Select is pressed again.
             cboCommentType.SelectedValue = ""
+            _CurrentCommentType = ""
+            _RCAComments = Nothing
+            Call EnableDisableButtons()
 
         Catch ex As Exception
 #If DEBUG Then
@@ -720,7 +724,7 @@ tsmClose.Click
         ' Each date group becomes one row. The row index equals lngIndex because the grid was
         ' cleared just above. RowHeight is set before each AddRow: 22 for one line plus 14 per
         ' extra line, so 3 lines give 50.
-        For lngIndex = 0 To UBound(larrComments.Comment)
+        For lngIndex = 0 To If(larrComments.Comment Is Nothing, -1, UBound(larrComments.Comment))
             'RowHeight=14 for every linecount for the current comment
             grdComments.RowHeight = (CType(larrComments.CommentSize(lngIndex), Integer) - 1) * 14 + 22
             grdComments.AddRow()
@@ -863,7 +867,7 @@ tsmClose.Click
                 qtxtGender.Text = GetGenderDescription(GenderInfoToString(_CurrentEmployee.Gender))
                 strRetirementName = ""
 
-                For Each tmpRetMaster As D_RET_MASTER In _RetMasters
+                For Each tmpRetMaster As D_RET_MASTER In If(_RetMasters, New D_RET_MASTER() {})
                     ' The first record with status "A" wins, and with none the name stays blank.
                     ' The parts are joined with single spaces, so a blank middle initial leaves
                     ' two spaces.
@@ -1511,6 +1515,7 @@ tsmClose.Click
 
 
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
             _IsSearching = False
             _IsProcessing = False
 #If DEBUG Then
@@ -1543,6 +1548,7 @@ tsmClose.Click
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            _RetMasterRecs = New Collection
         End Try
 
         Dim aDrmRecord As D_RET_MASTER
