@@ -196,7 +196,7 @@ Public Class frmCommentsEdit
         ' quota.
         If Not _InitialLoad Then
             If _BlankLines - (1 + UBound(_strHoldArray)) < 0 Then
-                ' Over quota, the text goes back to what it was at the last KeyPress. Setting Text
+                ' Over quota, the text goes back to the last text accepted within quota. Setting Text
                 ' raises TextChanged again, which recounts lines against the restored text.
                 txtComments.Text = _HoldtxtComments
                 MessageBox.Show("You have exceeded the maximum available comment lines.", "Edit Comment", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
@@ -204,6 +204,7 @@ Public Class frmCommentsEdit
             End If
             _IsDirty = True
         End If
+        _HoldtxtComments = txtComments.Text
 
     End Sub
     '
@@ -656,12 +657,13 @@ Public Class frmCommentsEdit
         If DeleteComments = False Then
             If Trim(txtComments.Text) = "" Then
                 MessageBox.Show("Comment can only be updated if they have an entry.", "Edit Comment", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+                _ErrorOnSave = True
                 Exit Sub
             End If
         End If
 
-        ' Reset only after the blank-text check, so an empty comment leaves _ErrorOnSave as it
-        ' was.
+        ' Reset only after the blank-text check, which sets _ErrorOnSave itself for an empty
+        ' comment.
         _ErrorOnSave = False
 
         If DeleteComments = True Then
@@ -672,7 +674,7 @@ Public Class frmCommentsEdit
 
 
         ' A date of 12/31/1899 on screen is treated as no date entered.
-        If dtpCommentDate.DateOnScreen = CDate("12/31/1899") Then
+        If dtpCommentDate.DateOnScreen = #12/31/1899# Then
 
             MessageBox.Show("A date must be entered.", "Edit Comment", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
             _ErrorOnSave = True
@@ -713,10 +715,10 @@ Public Class frmCommentsEdit
                             comments.Item(commentCount) = oRCAComment
                         End If
                     Else
-                        ' Change or delete: every existing line dated the same as the date now on
-                        ' screen is dropped. In a change, the edited text is added back under that
-                        ' date below; in a delete, nothing replaces it.
-                        If currentRCAComments.Item(intRowCount).CommentDate <> getCCYYMMDDStringFromDate(Me.dtpCommentDate.DateOnScreen) Then
+                        ' Change or delete: every existing line dated the same as the selected
+                        ' comment's original date is dropped. In a change, the edited text is added
+                        ' back under the date on screen below; in a delete, nothing replaces it.
+                        If currentRCAComments.Item(intRowCount).CommentDate <> getCCYYMMDDStringFromDate(CType(Me.Owner, SolteZa.frmComments).SelectedCommentDate) Then
                             If currentRCAComments.Item(intRowCount).Comment.Trim <> "" Then
                                 '
                                 commentCount += 1
