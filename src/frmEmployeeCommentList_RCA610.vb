@@ -420,7 +420,7 @@ Public Class frmEmployeeCommentList_RCA610
                             _StatusMessage = "Error launching Job!"
                             '*** testing and end of job
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -464,7 +464,7 @@ Public Class frmEmployeeCommentList_RCA610
                                 intJobScriptEntries += CInt(intJobScriptLines)
                             Case "01"
                             Case "03"
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                         End Select
@@ -474,7 +474,7 @@ Public Class frmEmployeeCommentList_RCA610
 
     Private Function getJobScriptLine(ByVal s1 As String) As String
         ' Handels Pact Lines (for MPE,NT and AIX where appropriate)
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             getJobScriptLine = " !" & s1.Trim
         Else
             getJobScriptLine = " " & s1.Trim & Environment.NewLine
