@@ -199,6 +199,7 @@ Public Class frmEmployeeControlList_RCA620
         Dim cInfo As String = ""
 
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
 
         frmJobScript.RichTextBox1.Clear()
 
@@ -410,7 +411,7 @@ Public Class frmEmployeeControlList_RCA620
                         If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -433,7 +434,7 @@ Public Class frmEmployeeControlList_RCA620
                                 ' The script arrives as fixed-width records, 72 characters each
                                 ' for an MPE server and 128 otherwise. The last record may be
                                 ' shorter. For example, 256 characters at 128 give two lines.
-                                intJobScriptLines = strInfo.Length / intLength
+                                intJobScriptLines = strInfo.Length \ intLength
                                 If strInfo.Length Mod intLength <> 0 Then
                                     intJobScriptLines += 1
                                 End If
@@ -451,7 +452,7 @@ Public Class frmEmployeeControlList_RCA620
                                 intJobScriptEntries = intJobScriptEntries + CInt(intJobScriptLines)
 
                             Case Else
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
 
@@ -462,10 +463,10 @@ Public Class frmEmployeeControlList_RCA620
 
     Private Function getJobScriptLine(ByVal s1 As String) As String
         getJobScriptLine = ""
-        ' The comparison is against the untrimmed chunk, so only a chunk of exactly those four
+        ' The comparison is against the trimmed chunk, so only a chunk of those four
         ' characters takes this branch. That line gets " !" and no line break. Every other line is
         ' trimmed and gets a leading space and a newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             getJobScriptLine = getJobScriptLine & " !" & s1.Trim
         Else
             getJobScriptLine = getJobScriptLine & " " & s1.Trim & Environment.NewLine
@@ -500,10 +501,10 @@ Public Class frmEmployeeControlList_RCA620
         Dim dataLine(100) As String
         With RCA620
             dataLine(0) = CoreRoutines.GetFixedLengthString(Trim(.qtxtReportName.Text), 30, " "c, True)
-            ' Substring(0, 1) needs text in both combo boxes, because it throws on an empty
-            ' string.
-            dataLine(1) = .qcboSortBy.Text.Substring(0, 1)
-            dataLine(2) = .qcbCommentsOption.Text.Substring(0, 1)
+            ' Left takes the first character, and gives an empty code when a combo box has no
+            ' text.
+            dataLine(1) = Strings.Left(.qcboSortBy.Text, 1)
+            dataLine(2) = Strings.Left(.qcbCommentsOption.Text, 1)
             dataLine(3) = .qcbDistricts.Text
             ' GetRetSysValues must return at least five values for this copy.
             Array.Copy(.GetRetSysValues, 0, dataLine, 4, 5)
