@@ -552,7 +552,8 @@ Public Class frmMFSCCat
                 Next
 
             Catch ex As Exception
-                'do Nothing
+                MsgBox(ex.Message)
+                Return False
             End Try
             'Now refresh screen
             If _SaveClose = False Then
