@@ -253,6 +253,7 @@ Public Class frmMFSCMap
             'Are we initializing
             If _InitialLoad Then Exit Sub
             _InitialLoad = True
+            LoadDistrictDropDowns()
             DisplayData()
             _InitialLoad = False
         Catch ex As Exception
@@ -646,7 +647,8 @@ Public Class frmMFSCMap
                     End Select
                 Next
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                Return False
             End Try
 
 
@@ -1082,7 +1084,9 @@ Public Class frmMFSCMap
         _holdSCMapData = New GlobalServerCalls.SCMapData
         _CurrentDistrict = qcboDistricts.Text
         _holdSCMapData.Distict = _CurrentDistrict
-        If GetMapDataMasterfile(_holdSCMapData) Then
+        ' The new table is bound even when the load fails, so the grid never shows the rows of
+        ' the district left.
+        If GetMapDataMasterfile(_holdSCMapData) OrElse _holdSCMapData.MasterfileData IsNot Nothing Then
             Dim bs As New BindingSource
             bs = New BindingSource()
             bs.DataSource = _holdSCMapData.MasterfileData
