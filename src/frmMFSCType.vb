@@ -712,7 +712,8 @@ Public Class frmMFSCType
             Next
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Return False
         End Try
 
         ' Reloading resets every RowState to Unchanged and clears the dirty flag. The reload is
