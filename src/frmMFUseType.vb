@@ -832,6 +832,8 @@ Public Class frmMFUseType
                 Next
 
             Catch ex As Exception
+                MsgBox(ex.Message)
+                Return False
             End Try
 
             ' On Save and Close the form is about to close, so the reload is skipped. Otherwise
@@ -1105,7 +1107,9 @@ Public Class frmMFUseType
         _CurrentDistrict = qcboDistricts.Text
         _holdUseTypeData.Distict = _CurrentDistrict
 
-        If GlobalServerCalls.GetUseTypeMasterfile(_holdUseTypeData) Then
+        ' The new table is bound even when the load fails (a district with no use types answers
+        ' "No data found"), so the grid never shows the rows of the district left.
+        If GlobalServerCalls.GetUseTypeMasterfile(_holdUseTypeData) OrElse _holdUseTypeData.MasterfileData IsNot Nothing Then
             Dim BindSource As New BindingSource
 
             'clear out grid
