@@ -21,13 +21,13 @@ Partial Public Class frmMasterFileSelectOrig
                 Me.Text = "Pay Code Selection"
             Case "pay schedule", "pay schedule2"
                 Me.Text = "Pay Schedule Selection"
-            Case "Sta Ded", "Sta Ded2"
+            Case "sta ded", "sta ded2"
                 Me.Text = "Sta Ded Selection"
             Case "field"
                 Me.Text = "Field Selection"
             Case "bargaining unit"
                 Me.Text = "Bargaining Unit Selection"
-            Case "Emp Type"
+            Case "emp type"
                 Me.Text = "Employee Type Selection"
             Case "control group"
                 Me.Text = "Control Group Selection"
@@ -103,14 +103,14 @@ Partial Public Class frmMasterFileSelectOrig
                 PopulatePayCode()
             Case "pay schedule", "pay schedule2"
                 PopulatePaySched()
-            Case "Sta Ded", "Sta Ded2"
+            Case "sta ded", "sta ded2"
                 PopulateStaDed()
             ' "sort" uses the same field list as "field".
             Case "field", "sort"
                 PopulateField()
             Case "bargaining unit"
                 PopulateBargainingUnit()
-            Case "Emp Type"
+            Case "emp type"
                 PopulateEmpType()
             Case "control group"
                 PopulateCtrlGp()
