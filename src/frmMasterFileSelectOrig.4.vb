@@ -204,7 +204,7 @@ Partial Public Class frmMasterFileSelectOrig
         Dim vsRetAcct As String
         Dim vnRetAcct As Integer
         Dim vnRetAcct2 As Integer
-        Dim vsRetSystemCodes As String = ""
+        Dim vsRetSystemCodes As String = RetSysCodes
         Dim vasRetAccts() As String
         Dim i As Integer
 
@@ -266,7 +266,7 @@ Partial Public Class frmMasterFileSelectOrig
                         Integer.TryParse(arrayEntryValue(i), vnRetAcct2)
                         ' The numeric comparison ignores leading zeros: account "0012" matches
                         ' entry "12".
-                        If vnRetAcct2 = vnRetAcct Then
+                        If IsNumeric(vsRetAcct) AndAlso vnRetAcct2 = vnRetAcct Then
                             arrayEntryFound(i) = True
                             vasRetAccts(i) = vsRetAcct & " - " & kvpRetAcct.Value.RetStatDedDescription.TrimEnd
                             Exit For
