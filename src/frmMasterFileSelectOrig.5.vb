@@ -121,34 +121,34 @@ Partial Public Class frmMasterFileSelectOrig
         ElseIf qlstbx9.SelectedItem IsNot Nothing Then
             qlstbx9.Items.Remove(qlstbx9.Items.Item(0))
             qlstbx9.Items.Add(fromCode)
-        ElseIf qlstbx0.Items(0).ToString() = " " Then
+        ElseIf qlstbx0.Items.Count > 0 AndAlso qlstbx0.Items(0).ToString() = " " Then
             qlstbx0.Items.Remove(qlstbx0.Items.Item(0))
             qlstbx0.Items.Add(fromCode)
-        ElseIf qlstbx1.Items(0).ToString() = " " Then
+        ElseIf qlstbx1.Items.Count > 0 AndAlso qlstbx1.Items(0).ToString() = " " Then
             qlstbx1.Items.Remove(qlstbx1.Items.Item(0))
             qlstbx1.Items.Add(fromCode)
-        ElseIf qlstbx2.Items(0).ToString() = " " Then
+        ElseIf qlstbx2.Items.Count > 0 AndAlso qlstbx2.Items(0).ToString() = " " Then
             qlstbx2.Items.Remove(qlstbx2.Items.Item(0))
             qlstbx2.Items.Add(fromCode)
-        ElseIf qlstbx3.Items(0).ToString() = " " Then
+        ElseIf qlstbx3.Items.Count > 0 AndAlso qlstbx3.Items(0).ToString() = " " Then
             qlstbx3.Items.Remove(qlstbx3.Items.Item(0))
             qlstbx3.Items.Add(fromCode)
-        ElseIf qlstbx4.Items(0).ToString() = " " Then
+        ElseIf qlstbx4.Items.Count > 0 AndAlso qlstbx4.Items(0).ToString() = " " Then
             qlstbx4.Items.Remove(qlstbx4.Items.Item(0))
             qlstbx4.Items.Add(fromCode)
-        ElseIf qlstbx5.Items(0).ToString() = " " Then
+        ElseIf qlstbx5.Items.Count > 0 AndAlso qlstbx5.Items(0).ToString() = " " Then
             qlstbx5.Items.Remove(qlstbx5.Items.Item(0))
             qlstbx5.Items.Add(fromCode)
-        ElseIf qlstbx6.Items(0).ToString() = " " Then
+        ElseIf qlstbx6.Items.Count > 0 AndAlso qlstbx6.Items(0).ToString() = " " Then
             qlstbx6.Items.Remove(qlstbx6.Items.Item(0))
             qlstbx6.Items.Add(fromCode)
-        ElseIf qlstbx7.Items(0).ToString() = " " Then
+        ElseIf qlstbx7.Items.Count > 0 AndAlso qlstbx7.Items(0).ToString() = " " Then
             qlstbx7.Items.Remove(qlstbx7.Items.Item(0))
             qlstbx7.Items.Add(fromCode)
-        ElseIf qlstbx8.Items(0).ToString() = " " Then
+        ElseIf qlstbx8.Items.Count > 0 AndAlso qlstbx8.Items(0).ToString() = " " Then
             qlstbx8.Items.Remove(qlstbx8.Items.Item(0))
             qlstbx8.Items.Add(fromCode)
-        ElseIf qlstbx9.Items(0).ToString() = " " Then
+        ElseIf qlstbx9.Items.Count > 0 AndAlso qlstbx9.Items(0).ToString() = " " Then
             qlstbx9.Items.Remove(qlstbx9.Items.Item(0))
             qlstbx9.Items.Add(fromCode)
         End If
