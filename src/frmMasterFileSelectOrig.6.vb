@@ -542,9 +542,9 @@ Partial Public Class frmMasterFileSelectOrig
         For c = 0 To cnt
             If tmpCode(c) IsNot Nothing Then
                 qlstBxFrom.Items.Add(tmpCode(c))
-                ' Pending messages are handled after each add so the screen repaints while the
-                ' list refills. Other event handlers can run before the loop finishes.
-                Application.DoEvents()
+                ' The list is repainted after each add so the screen updates while the list
+                ' refills.
+                qlstBxFrom.Refresh()
             End If
         Next c
 
