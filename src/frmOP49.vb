@@ -504,8 +504,9 @@ Public Class frmOP49
                 Return False
             End If
 
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return False
         End Try
 
         Return True
