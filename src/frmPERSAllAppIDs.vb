@@ -158,11 +158,13 @@ Public Class frmPERSAllAppIDs
             End With
         Catch ex As Exception
         End Try
+        Dim rowsSkipped As Integer = 0
         Try
             If Not IsNothing(APPIDs) Then
-                ' An exception on any row ends the loop, but rows already added stay in the table
-                ' and are still bound.
+                ' A row that raises an exception is skipped and counted; the other rows are still
+                ' added and bound.
                 For Each rows In APPIDs
+                    Try
                     Dim APPID As TELTANORSystem.Databases.RETSYS.D_PERS_APPT = rows.Value
                     Dim dtBegin As String = Trim(APPID.RpaEffYyB)
                     Dim dtEnd As String = Trim(APPID.RpaEffYyE)
@@ -198,10 +200,16 @@ Public Class frmPERSAllAppIDs
                     newRow.Item("RateType") = APPID.RpaMiscFlag(0)
                     Me._dtAPPIDs.Rows.Add(newRow)
                     APPID = Nothing
+                    Catch ex As Exception
+                        rowsSkipped += 1
+                    End Try
                 Next
             End If
         Catch ex As Exception
         End Try
+        If rowsSkipped > 0 Then
+            MessageBox.Show(rowsSkipped.ToString & " appointment record(s) could not be displayed.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
         ' Marks the new rows as unchanged before they are bound.
         Me._dtAPPIDs.AcceptChanges()
 
