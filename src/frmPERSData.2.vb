@@ -252,6 +252,7 @@ Partial Friend Class frmPERSData
         Catch ex As Exception
             _IsSearching = False
             _IsProcessing = False
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
             CloseProgress(False)
         End Try
         CloseProgress(True)
@@ -272,6 +273,9 @@ Partial Friend Class frmPERSData
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch
             ' No Data Returned
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
 
         ' With zero records this is ReDim (-1), an empty array, so LoadEmpFields finds no active
@@ -349,6 +353,7 @@ Partial Friend Class frmPERSData
             Catch ex As Exception
                 _IsSearching = False
                 _IsProcessing = False
+                RemoveHandler _MTransCtl.NotifyGetRecordsDone, AddressOf MTransCtlDataRcvd
                 ToggleCancelButton(False)
                 CloseProgress(False)
                 Return False
