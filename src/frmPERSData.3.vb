@@ -279,13 +279,16 @@ DoIt:           Me._CurrentEmployee = value
 #Region "Event handlers"
     Private Sub mnuImportData_Click(sender As Object, e As EventArgs) Handles mnuImportData.Click, tsbImportData.Click
         ' The wait cursor doubles as a busy flag, so a second click during an import is ignored.
-        ' Import errors are swallowed, and Finally always restores the cursor.
+        ' Import errors are shown to the user, and Finally always restores the cursor.
         If Me.Cursor = Cursors.WaitCursor Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
             Call BulkImport()
         Catch ex As Exception
-            'Intentionally do nothing
+            MessageBox.Show("The import did not complete and may be partial." & vbNewLine & ex.Message, _
+                            "Import Data", _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
         End Try
