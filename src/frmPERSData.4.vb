@@ -30,7 +30,12 @@ Partial Friend Class frmPERSData
             Select Case dcCell.OwningColumn.Name
                 Case "colRetContCode"
                     If IsNumeric(dcCell.Value) Then
-                        Dim ValCont As Integer = CInt(dcCell.Value)
+                        Dim ValCont As Integer
+                        Try
+                            ValCont = CInt(dcCell.Value)
+                        Catch ex As OverflowException
+                            ValCont = -1
+                        End Try
                         ' A negative code clears the cell and exits before the linked code is
                         ' derived.
                         If ValCont < 0 Then
@@ -363,7 +368,12 @@ Partial Friend Class frmPERSData
         End If
 
         If Not IsNumeric(Me.qgRetTrans.Rows(e.RowIndex).Cells("colBoContCode").Value) Then
-            Dim ValCont As Integer = CType(dcTmpCont.Value, Integer)
+            Dim ValCont As Integer
+            Try
+                ValCont = CType(dcTmpCont.Value, Integer)
+            Catch ex As OverflowException
+                Exit Sub
+            End Try
             ValCont += 10
             Me.qgRetTrans.Rows(e.RowIndex).Cells("colBoContCode").Value = ValCont.ToString
         End If
