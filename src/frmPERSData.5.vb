@@ -306,7 +306,7 @@ CleanUpAndExit:
 
         If dpt.DptRetRate < 0 Or dpt.DptRetRate >= 100 Then
             MsgOut &= "Contributions Rate is out of range.  "
-            If FieldName = "" Then FieldName = "DstRetRate"
+            If FieldName = "" Then FieldName = "DptRetRate"
         End If
 
         If IsNumeric(dpt.DptRetContCode) = False Then
