@@ -564,8 +564,8 @@ enablemenus:
             Me.LoadPersTransFields()
             Exit Sub
         End If
-        ' Each failure from here to the catch is silent, so an empty grid can mean an error as
-        ' well as no records.
+        ' A failed transaction fetch is shown in the status bar and leaves an empty grid; other
+        ' failures from here to the catch are silent.
         Try
             'allow user to cancel searches
             StartProgress()
@@ -590,7 +590,12 @@ enablemenus:
             EntryPoint._PERSData.SearchParms = searchParms
 
 
-            Me._PERSTransData = EntryPoint._PERSData.GetPERSTransRecord(EntryPoint._MySocketProxy)
+            Try
+                Me._PERSTransData = EntryPoint._PERSData.GetPERSTransRecord(EntryPoint._MySocketProxy)
+            Catch ex As Exception
+                ReDim _PERSTransData(0)
+                DisplayStatus("Unable to retrieve transaction records: " & ex.Message)
+            End Try
             'load the dataxxx fields
             Me.LoadPersTransFields()
 
@@ -616,7 +621,7 @@ enablemenus:
         End Try
 
         ' This runs outside the Try, so the progress display closes even when the search throws.
-        ' Every search exception is swallowed.
+        ' Other search exceptions are swallowed.
         Me.CloseProgress(True)
     End Sub
 
