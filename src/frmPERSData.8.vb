@@ -156,6 +156,7 @@ Partial Class frmPERSData
     Private Sub SetupPresetDate(Optional StartFromUserEntry As Boolean = False)
         Dim presetMonth As Integer = 0
         Dim presetYear As Integer = 0
+        Dim presetFailed As Boolean = False
 
         Try
             ' This stays set while the defaults are written into the controls. Finally clears it
@@ -242,6 +243,8 @@ Partial Class frmPERSData
                 End If
             End If
         Catch ex As Exception
+            presetFailed = True
+            DisplayStatus(ex.Message)
         Finally
             _LoadingDefaults = False
         End Try
@@ -252,7 +255,7 @@ Partial Class frmPERSData
             GetMTRANSCTL()
             ShowMTRANSCTLStatus()
             If Not IsNothing(_MTransCtlRec.MtcStatus) Then
-                If _MTransCtlRec.MtcStatus = "O" OrElse _MTransCtlRec.MtcStatus = "R" Then
+                If Not presetFailed AndAlso (_MTransCtlRec.MtcStatus = "O" OrElse _MTransCtlRec.MtcStatus = "R") Then
                     ' The preset is the first of the month, e.g. 2024 and 3 give 1 March 2024.
                     modGlobal._PERSPresetDate = DateSerial(presetYear, presetMonth, 1)
                 End If
