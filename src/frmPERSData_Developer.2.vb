@@ -183,6 +183,7 @@ Partial Friend Class frmPERSData_Developer
                 'stop the searching
                 _IsSearching = False
                 _IsProcessing = False
+                RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
                 CloseProgress(False)
             End Try
             CloseProgress(True)
@@ -202,6 +203,9 @@ Partial Friend Class frmPERSData_Developer
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            ReDim _RetMasters(-1)
+            _IsProcessing = False
+            Exit Sub
         End Try
 
         n = 0
@@ -250,6 +254,12 @@ Partial Friend Class frmPERSData_Developer
             Return True
         End If
 
+        ' While another request is still running, this returns False and does not start a second
+        ' search.
+        If _IsSearching Or _IsProcessing Then
+            Return False
+        End If
+
         'update the current search year, month control
         _LastSearchYear = strYear
         _LastSearchMonth = Month()
@@ -269,12 +279,6 @@ Partial Friend Class frmPERSData_Developer
             .Month = _LastSearchMonth
             .RetirementSystem = MTransCtl.eRetirementSystem.PERS
         End With
-
-        ' While another request is still running, this returns False and does not start a second
-        ' search.
-        If _IsSearching Or _IsProcessing Then
-            Return False
-        End If
 
         _MTransCtl.SearchParms = wkParam
         Try
@@ -296,6 +300,7 @@ Partial Friend Class frmPERSData_Developer
             'stop the searching
             _IsSearching = False
             _IsProcessing = False
+            RemoveHandler _MTransCtl.NotifyGetRecordsDone, AddressOf MTransCtlDataRcvd
             ToggleCancelButton(False)
             CloseProgress(False)
             Return False
