@@ -458,7 +458,7 @@ Partial Friend Class frmPERSData_Developer
 		'clear the content from the row in the grid
 		'all to be cleared will have the tag as New
 		With qgRetTrans
-			If .CurrentRow Is Nothing Then
+			If .CurrentRow Is Nothing OrElse .CurrentRow.Tag Is Nothing Then
 			Else
 				Dim vRow As Integer = .CurrentRow.Index
 				Dim vTrans As D_PERS_TRANS = .CurrentRow.Tag
