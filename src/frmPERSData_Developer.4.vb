@@ -44,7 +44,7 @@ Partial Friend Class frmPERSData_Developer
         'DptServYear, DptServMonth, DptWrNo 
 
 
-        If String.IsNullOrEmpty(dpt.DptStatus) OrElse CoreRoutines.BlankStringValue(dpt.DptStatus) OrElse "AInew".Contains(dpt.DptStatus) = False Then
+        If String.IsNullOrEmpty(dpt.DptStatus) OrElse CoreRoutines.BlankStringValue(dpt.DptStatus) OrElse (dpt.DptStatus <> "A" AndAlso dpt.DptStatus <> "I" AndAlso dpt.DptStatus <> "new") Then
             MsgOut &= "Status must be A or I.  "
             FieldName = "DptStatus"
         End If
@@ -80,7 +80,7 @@ Partial Friend Class frmPERSData_Developer
         ' The rate must be at least 0 and below 10.
         If dpt.DptRetRate < 0 OrElse dpt.DptRetRate >= 10 Then
             MsgOut &= "Contributions Rate is out of range.  "
-            If FieldName = "" Then FieldName = "DstRetRate"
+            If FieldName = "" Then FieldName = "DptRetRate"
         End If
 
         If IsNumeric(dpt.DptRetContCode) = False Then
@@ -816,7 +816,12 @@ Partial Friend Class frmPERSData_Developer
 
             'populate the array
 
-            _PERSTransData = EntryPoint._PERSData.GetPERSTransRecord(EntryPoint._MySocketProxy)
+            Try
+                _PERSTransData = EntryPoint._PERSData.GetPERSTransRecord(EntryPoint._MySocketProxy)
+            Catch ex As Exception
+                ReDim _PERSTransData(0)
+                DisplayStatus("Search Failed: " & ex.Message)
+            End Try
 
             'populate the Grid
 
@@ -824,11 +829,11 @@ Partial Friend Class frmPERSData_Developer
 
 
         Catch ex As Exception
-
+            DisplayStatus("Search Failed: " & ex.Message)
         End Try
 
-        ' Runs even when the search throws. In that case _PERSTransData keeps whatever it held
-        ' before.
+        ' Runs even when the search throws. A failed fetch leaves one empty record, so the grid is
+        ' cleared rather than showing the earlier data.
         CloseProgress(True)
     End Sub
 
