@@ -213,8 +213,8 @@ Partial Class frmPERSData_Developer
               End If
             End If
             ' A blank or non-numeric entry becomes 0. For example, 5 gives "05", 0 gives "00" and
-            ' 12 gives "012".
-            dptNew.DptRetContCode = "0" & x.ToString
+            ' 12 gives "12".
+            dptNew.DptRetContCode = x.ToString.PadLeft(2, "0"c)
             'colRetContAmt 
             xD = 0
             cel = row.Cells("colRetContAmt")
