@@ -172,7 +172,7 @@ Partial Class frmPERSData_Developer
                 Do While _IsSearching Or _IsProcessing
                     Application.DoEvents()
                 Loop
-                GetMTRANSCTLX(yr, mo)
+                If Not GetMTRANSCTLX(yr, mo) Then Continue For
                 ' The row below reads Requested_MTransCtl, so it must wait until the lookup for
                 ' this year and month has finished.
                 Do While _IsSearching Or _IsProcessing
@@ -251,8 +251,10 @@ Partial Class frmPERSData_Developer
             ' Both flags are cleared on failure so that the wait loops in the caller and here can
             ' end.
             _IsSearching = False : _IsProcessing = False
+            RemoveHandler _MTransCtl.NotifyGetRecordsDone, AddressOf MTransCtlDataRcvd
             ToggleCancelButton(False)
             CloseProgress(False)
+            Me.DisplayStatus(ex.Message)
             Return False
         End Try
         ToggleCancelButton(False)
