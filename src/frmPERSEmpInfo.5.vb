@@ -251,6 +251,7 @@ Partial Public Class frmPERSEmpInfo
             dist = qcbRetMastDist.Text
             namesForm = New frmPrevNames(DATA_FORM_MODE.ModifyExistingRecord, _CurrentEmployee, dist)
             namesForm.ShowDialog()
+            namesForm.Dispose()
         Catch ex As Exception
 
         Finally
@@ -265,6 +266,7 @@ Partial Public Class frmPERSEmpInfo
             Cursor = Cursors.WaitCursor
             namesForm = New frmPERSAllNames(DATA_FORM_MODE.ModifyExistingRecord, _CurrentEmployee)
             namesForm.ShowDialog()
+            namesForm.Dispose()
         Catch ex As Exception
 
         Finally
@@ -279,6 +281,7 @@ Partial Public Class frmPERSEmpInfo
             Cursor = Cursors.WaitCursor
             namesForm = New frmPERSAllAppIDs(DATA_FORM_MODE.ModifyExistingRecord, _CurrentEmployee)
             namesForm.ShowDialog()
+            namesForm.Dispose()
         Catch ex As Exception
 
         Finally
@@ -405,8 +408,8 @@ Partial Public Class frmPERSEmpInfo
     End Sub
 
     ''' <summary>
-    ''' Rebuilds _CurrentPAs from every appointment row. It has the same empty-table and error
-    ''' behaviour as LoadDetailsTable.
+    ''' Rebuilds _CurrentPAs from every appointment row. It has the same empty-table behaviour as
+    ''' LoadDetailsTable, but any error is passed on to the caller.
     ''' </summary>
     Private Sub LoadAppointmentTable()
         Dim tblCount As Integer
@@ -473,6 +476,7 @@ Partial Public Class frmPERSEmpInfo
             End Try
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 #End Region
