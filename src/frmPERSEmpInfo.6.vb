@@ -126,9 +126,8 @@ Partial Public Class frmPERSEmpInfo
         End If
 
         If PERSIDDirty() Then
-            ' The length check uses the untrimmed text, while the duplicate lookup below uses the
-            ' trimmed text.
-            If Not IsNumeric(qtbId.Text) OrElse qtbId.Text.Length <> 10 Then
+            ' The length check and the duplicate lookup below both use the trimmed text.
+            If Not IsNumeric(qtbId.Text.Trim) OrElse qtbId.Text.Trim.Length <> 10 Then
                 MsgBox("You must enter all 10 digits of the PERS ID", MsgBoxStyle.Exclamation)
                 Return False
             End If
@@ -377,7 +376,12 @@ Partial Public Class frmPERSEmpInfo
         End If
 
         If AppointmentIDDirty() Then
-            LoadAppointmentTable()
+            Try
+                LoadAppointmentTable()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                Return False
+            End Try
             If Not _CurrentPAs Is Nothing Then
                 Dim detail As DPERSAPPT
 
@@ -398,6 +402,7 @@ Partial Public Class frmPERSEmpInfo
                     "Save", _
                     MessageBoxButtons.OK, _
                     MessageBoxIcon.Error)
+                Return False
             End If
         End If
 
@@ -485,8 +490,8 @@ Partial Public Class frmPERSEmpInfo
         Try
             Dim ssn As String = _CurrentEmployee.SSN
             grdRetMaster.ClearGrid()
-            ' State is reset before the fetch. If the fetch or table setup throws, the exception
-            ' is swallowed and the grid stays cleared.
+            ' State is reset before the fetch. If the fetch or table setup throws, the error
+            ' message is shown and the grid stays cleared.
             _RetMasterDirty = False
             _Details = Nothing
 
@@ -502,7 +507,7 @@ Partial Public Class frmPERSEmpInfo
 
             grdRetMaster.DataSource = _RetMasterBindingSource
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -540,15 +545,6 @@ Partial Public Class frmPERSEmpInfo
             If Not ctl.Tag Is Nothing AndAlso Not ctl.GetType() Is GetType(TELTANORSystem.GUI.Controls.TELTANORLabel) AndAlso ctl.Visible = True Then
                 ' A control qualifies only if it is visible, is not a label, and has a String tag
                 ' equal to "R" after trimming.
-                If ctl.Tag.GetType Is GetType(String) AndAlso Trim(CStr(ctl.Tag)) = "R" Then
-                    ReDim Preserve ctls(idx)
-                    ctls(idx) = ctl
-                    idx += 1
-                End If
-            End If
-        Next
-        For Each ctl As Control In GroupBox1.Controls
-            If Not ctl.Tag Is Nothing AndAlso Not ctl.GetType() Is GetType(TELTANORSystem.GUI.Controls.TELTANORLabel) AndAlso ctl.Visible = True Then
                 If ctl.Tag.GetType Is GetType(String) AndAlso Trim(CStr(ctl.Tag)) = "R" Then
                     ReDim Preserve ctls(idx)
                     ctls(idx) = ctl
