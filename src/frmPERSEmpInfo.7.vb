@@ -395,7 +395,7 @@ Partial Public Class frmPERSEmpInfo
 
         Try
 
-            tsbAvailableNames.DropDownItems.Clear()
+            tsbDistrict.DropDownItems.Clear()
 
             ' Users without multi-district rights see only their own district; others see each
             ' district that IsDistrictAllowed accepts.
@@ -521,6 +521,7 @@ Partial Public Class frmPERSEmpInfo
             Loop
 
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd2
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -544,19 +545,24 @@ Partial Public Class frmPERSEmpInfo
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            _RetMasterRecs = Nothing
 
         End Try
 
         i = 0
         ' The array is sized to the record count; zero records gives an empty array, which
         ' GetRetirementNames treats as no active name.
-        ReDim _RetMasters(_RetMasterRecs.Count - 1)
-        For Each recString In _RetMasterRecs
-            Rec = New D_RET_MASTER("")
-            Rec = Rec.FromString(recString, EntryPoint._MySocketProxy.ServerDataType)
-            _RetMasters(i) = Rec
-            i += 1
-        Next
+        If Not _RetMasterRecs Is Nothing Then
+            ReDim _RetMasters(_RetMasterRecs.Count - 1)
+            For Each recString In _RetMasterRecs
+                Rec = New D_RET_MASTER("")
+                Rec = Rec.FromString(recString, EntryPoint._MySocketProxy.ServerDataType)
+                _RetMasters(i) = Rec
+                i += 1
+            Next
+        Else
+            _RetMasters = Nothing
+        End If
 
         ' Dropping this flag is what ends the wait loop in GetRetMaster.
         _IsProcessing = False
@@ -671,6 +677,7 @@ Partial Public Class frmPERSEmpInfo
 
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            _RetMasterRecs = Nothing
 
         End Try
 
