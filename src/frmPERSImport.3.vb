@@ -41,9 +41,9 @@ Partial Public Class frmPERSImport
         Try
             ''''Update report labels with values from database
             If IsNothing(_FTRecords) Then
-                ' With no format records loaded, the rest of the load is skipped: the menu state,
-                ' the temp path default and the default month are not set here.
-                Exit Sub
+                ' With no format records loaded, the format labels are left as they are and the
+                ' rest of the load still runs.
+                Exit Try
             End If
 
             ' Each description is copied to every control that names its format. Only format 001
@@ -652,6 +652,7 @@ Partial Public Class frmPERSImport
         ' The form is disabled for the whole save so no grid edits or clicks reach it while
         ' batches go to the server.
         Dim BooHoldValue As Boolean = False
+        Dim tBooServerError As Boolean = False
 
         Me.Enabled = False
 
@@ -661,22 +662,24 @@ Partial Public Class frmPERSImport
         Select Case _FormMode
             Case ImportMode.Format001Mode
                 ''' Save_Format001
-                Call SaveFormat001()
+                tBooServerError = SaveFormat001()
 
             Case ImportMode.Format002Mode
                 ''' Save_Format002
-                Call SaveFormat002()
+                tBooServerError = SaveFormat002()
 
             Case ImportMode.Format003Mode
                 ''' Save_Format003
-                Call SaveFormat003()
+                tBooServerError = SaveFormat003()
         End Select
 
-        ' Once the save runs, the data counts as saved and no longer verified, so the close prompt
+        ' Once the save succeeds, the data counts as saved and no longer verified, so the close prompt
         ' stays away until the next verification.
-        _booDataVerified = False
-        _booDataSaved = True
-        BooHoldValue = True
+        If tBooServerError = False Then
+            _booDataVerified = False
+            _booDataSaved = True
+            BooHoldValue = True
+        End If
 
         ''' Enable Form
         Me.Enabled = True
