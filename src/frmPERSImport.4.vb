@@ -110,6 +110,7 @@ Partial Public Class frmPERSImport
         Dim sFieldID As String
         Dim sDataType As String
         Dim grd_rowHeader As Integer
+        Dim colTypes() As String = Nothing
 
         ' Without any field layouts there are no columns to define, so nothing is imported.
         If IsNothing(_FFRecords) Then Exit Sub
@@ -156,6 +157,8 @@ Partial Public Class frmPERSImport
                     iColNum = iColNum + 1
                     sFieldID = "Column" + iColNum.ToString
                     grdMain.ImportColumnDataName(iColNum) = sFieldID
+                    ReDim Preserve colTypes(iColNum)
+                    colTypes(iColNum) = _FFRecords(ii).DataType.Trim
                     ' For D (other than DT), S and Z, the fourth character of DataType is the
                     ' number of implied decimals, so a type whose fourth character is 2 gets 2
                     ' decimals. A non-digit there makes CInt throw.
@@ -236,7 +239,7 @@ Partial Public Class frmPERSImport
 
                     For col = 0 To .ImportColumns - 1
                         Dim fld As String = "Column" + col.ToString
-                        Dim typeField As String = _FFRecords(col + 1).DataType.Trim
+                        Dim typeField As String = colTypes(col)
 
                         Select Case typeField
                             Case "DT"
@@ -276,6 +279,7 @@ Partial Public Class frmPERSImport
         Dim sFieldID As String
         Dim sDataType As String
         Dim grd_rowHeader As Integer
+        Dim colTypes() As String = Nothing
 
         If IsNothing(_FFRecords) Then Exit Sub
 
@@ -320,6 +324,8 @@ Partial Public Class frmPERSImport
                     iColNum = iColNum + 1
                     sFieldID = "Column" + iColNum.ToString
                     grdMain.ImportColumnDataName(iColNum) = sFieldID
+                    ReDim Preserve colTypes(iColNum)
+                    colTypes(iColNum) = _FFRecords(ii).DataType.Trim
                     If _FFRecords(ii).FieldID.Trim = "RECID" Then
                         grdMain.ImportFixedLengthFileFilterCol = iColNum
                     End If
@@ -393,7 +399,7 @@ Partial Public Class frmPERSImport
 
                     For col = 0 To .ImportColumns - 1
                         Dim fld As String = "Column" + col.ToString
-                        Dim typeField As String = _FFRecords(col + 1).DataType.Trim
+                        Dim typeField As String = colTypes(col)
 
                         Select Case typeField
                             Case "DT"
