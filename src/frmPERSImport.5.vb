@@ -44,6 +44,7 @@ Partial Public Class frmPERSImport
             'set the column import to be that count
 
             Dim lngCount As Integer = -1
+            Dim lstrColumnTypes(lngColumnCount - 1) As String
 
             With grdMain
                 .ImportMaximumRows = 999999
@@ -61,6 +62,7 @@ Partial Public Class frmPERSImport
                             Dim lstrColumnName As String = "Column" + lngCount.ToString
                             'set the import type
                             .ImportColumnDataName(lngCount) = lstrColumnName
+                            lstrColumnTypes(lngCount) = _FFRecords(cnt).DataType.Trim
                             ' The filter column index points at the RECID field's position among
                             ' the imported columns.
                             If _FFRecords(cnt).FieldID.Trim = "RECID" Then
@@ -147,7 +149,7 @@ Partial Public Class frmPERSImport
                         For cCol As Integer = 0 To .ImportColumns - 1
                             'get the columnname
                             Dim lstrColumnName As String = "Column" + cCol.ToString
-                            Dim lstrTypeCheck As String = _FFRecords(cCol + 1).DataType.Trim
+                            Dim lstrTypeCheck As String = lstrColumnTypes(cCol)
                             If lstrTypeCheck = "DT" Then
                                 'this is done so we can handle dates in proper format
                                 If .ImportDataTable.Columns.Contains("FilterRecordColumn") = True Then
@@ -235,26 +237,25 @@ Partial Public Class frmPERSImport
                         lngColumnCount += 1
                         'set the import column name
                         Dim lstrColumnName As String = "Column" + lngColumnCount.ToString
-                        Dim lvarValue As Object = grdMain.ImportGetCellData(lngRow, lstrColumnName)
+                        Dim lvarValue As Object = Convert.ToString(grdMain.ImportGetCellData(lngRow, lstrColumnName))
                         Dim lstrType As String = Mid(_FFRecords(cnt).DataType, 1, 1)
                         Select Case lstrType
                             Case "A"
-                                ' A null or non-string cell makes this line throw, which lands in
-                                ' the outer Catch. Alphanumeric fields are right-padded with
+                                ' The cell value arrives as text, empty for an empty cell.
+                                ' Alphanumeric fields are right-padded with
                                 ' spaces, e.g. "AB" in width 4 becomes "AB  ".
                                 Mid$(lstrOutput, _FFRecords(cnt).StartCol, _FFRecords(cnt).ColWidth) = TryCast(lvarValue, String).ToString.PadRight(CInt(_FFRecords(cnt).ColWidth), " "c)
                             Case "D"
                                 If (Mid(_FFRecords(cnt).DataType, 2, 1)) = "T" Then
-                                    ' A value that is not a string or does not parse leaves
-                                    ' Date.MinValue, and that is what gets written in CCYYMMDD
-                                    ' form.
+                                    ' A value that does not parse leaves the field as spaces.
                                     Dim ldteValue As Date = Date.MinValue
+                                    Dim lblnParsed As Boolean = False
                                     Try
-                                        Date.TryParse(DirectCast(lvarValue, String), ldteValue)
+                                        lblnParsed = Date.TryParse(DirectCast(lvarValue, String), ldteValue)
                                     Catch ex As Exception
 
                                     End Try
-                                    If IsNothing(ldteValue) = True Then
+                                    If lblnParsed = False Then
                                         Dim lstrStr As String = ""
                                         Mid$(lstrOutput, _FFRecords(cnt).StartCol, _FFRecords(cnt).ColWidth) = lstrStr.PadRight(CInt(_FFRecords(cnt).ColWidth), " "c)
                                     Else
