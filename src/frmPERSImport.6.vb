@@ -147,7 +147,7 @@ Partial Public Class frmPERSImport
 
                 ' If no template entry has file ID "001", row_idx stays 0 and the first entry's
                 ' layout is used. The 002 and 003 searches below fall back the same way.
-                For i As Integer = 0 To UBound(_FFRecords)
+                For i As Integer = 0 To UBound(_FTRecords)
                     If FormMode = ImportMode.Format001Mode Then
                         If _FTRecords(i).FileID = "001" Then
                             row_idx = i 'get the index of 001 file in the template
@@ -194,7 +194,7 @@ Partial Public Class frmPERSImport
 
                 Dim row_idx As Integer = 0
 
-                For i As Integer = 0 To UBound(_FFRecords)
+                For i As Integer = 0 To UBound(_FTRecords)
                     If FormMode = ImportMode.Format002Mode Then
                         If _FTRecords(i).FileID = "002" Then
                             row_idx = i 'get index of file 002 in the template
@@ -236,7 +236,7 @@ Partial Public Class frmPERSImport
 
                 Dim row_idx As Integer = 0
 
-                For i As Integer = 0 To UBound(_FFRecords)
+                For i As Integer = 0 To UBound(_FTRecords)
                     If FormMode = ImportMode.Format003Mode Then
                         If _FTRecords(i).FileID = "003" Then
                             row_idx = i 'get index of file 003 in the template
@@ -552,8 +552,7 @@ Partial Public Class frmPERSImport
                 System.Windows.Forms.Application.DoEvents()
             Loop
             ' _OriginalDic is read as the search result. If it has records but none with status O
-            ' or R, maxActualMonth stays 0 and "00" is preset for both combos, and the month-1
-            ' default below is never reached.
+            ' or R, maxActualMonth stays 0 and the month-1 default below is used.
             If _OriginalDic.Count > 0 Then 'get the max month from the mtctl
                 Dim maxActualMonth As Integer = 0
                 Dim maxStringMonth As Integer = 0
@@ -565,8 +564,7 @@ Partial Public Class frmPERSImport
                     End If
 
                     ' The first O or R record seeds both values. A later record replaces them only
-                    ' when its actual month is at least the current one and its raw report month
-                    ' is strictly greater, so both orderings must agree for a record to win.
+                    ' when its actual month is greater, or equal with a greater raw report month.
                     If maxActualMonth = 0 Then
                         ' PadLeft turns a month such as 7 into "07", the two-character form also
                         ' passed to the combos below.
@@ -575,25 +573,28 @@ Partial Public Class frmPERSImport
                         ' through the catch.
                         maxStringMonth = CInt(kvp.Value.MtcRepMonth)
                     Else
-                        If GetPERSActualMonth(kvp.Value.MtcRepMonth.ToString.PadLeft(2, "0"c)) >= maxActualMonth _
-                            AndAlso CInt(kvp.Value.MtcRepMonth) > maxStringMonth Then
+                        If GetPERSActualMonth(kvp.Value.MtcRepMonth.ToString.PadLeft(2, "0"c)) > maxActualMonth _
+                            OrElse (GetPERSActualMonth(kvp.Value.MtcRepMonth.ToString.PadLeft(2, "0"c)) = maxActualMonth _
+                            AndAlso CInt(kvp.Value.MtcRepMonth) > maxStringMonth) Then
                             maxActualMonth = GetPERSActualMonth(kvp.Value.MtcRepMonth.ToString.PadLeft(2, "0"c))
                             maxStringMonth = CInt(kvp.Value.MtcRepMonth)
                         End If
                     End If
                 Next
 
-                ' This is the year that was searched: the typed year when valid, otherwise the
-                ' current calendar year.
-                userEnterYear = CInt(oMTransCtlParms.Year)
-                monthMTransCtl = maxActualMonth
+                If maxActualMonth > 0 Then
+                    ' This is the year that was searched: the typed year when valid, otherwise the
+                    ' current calendar year.
+                    userEnterYear = CInt(oMTransCtlParms.Year)
+                    monthMTransCtl = maxActualMonth
 
-                'set up year and month
-                qtxtYear.Text = userEnterYear.ToString
-                ModGlobal.SetPERSActualMonth(qcboMonth, maxActualMonth.ToString.PadLeft(2, "0"c))
-                ModGlobal.SelectItemByString(qcboMonthID, maxStringMonth.ToString.PadLeft(2, "0"c), 2)
+                    'set up year and month
+                    qtxtYear.Text = userEnterYear.ToString
+                    ModGlobal.SetPERSActualMonth(qcboMonth, maxActualMonth.ToString.PadLeft(2, "0"c))
+                    ModGlobal.SelectItemByString(qcboMonthID, maxStringMonth.ToString.PadLeft(2, "0"c), 2)
 
-                Exit Sub
+                    Exit Sub
+                End If
             End If
 
             'If users enter preset year
