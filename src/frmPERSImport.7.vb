@@ -273,6 +273,8 @@ Partial Public Class frmPERSImport
             Next
 
         Catch ex As Exception
+            _BooServerError = True
+            Return False
 
         End Try
 
@@ -324,7 +326,7 @@ Partial Public Class frmPERSImport
 
                     Try
                         If _BooServerVerify Then
-                            Dim lines As Integer = -1
+                            Dim lines As Integer = If(_ValidatedRecords Is Nothing, -1, UBound(_ValidatedRecords))
                             If NumRecs > 0 Then
                                 Dim ctr As Integer = 1
 
