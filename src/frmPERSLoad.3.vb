@@ -105,7 +105,7 @@ Partial Friend Class frmPERSLoad
 
             If RTrim(qtArrYear.Text).Length < 1 Then
                 DisplayStatus("Please enter a arrears year")
-                MsgBox("")
+                MsgBox("Please enter a arrears year")
                 Exit Sub
             End If
             hld.ArrearsYear = qtArrYear.Text
@@ -156,7 +156,9 @@ Partial Friend Class frmPERSLoad
 
 
         Catch ex As Exception
-
+            DisplayStatus(ex.Message)
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         DisplayStatus("Submitting job ...")
         ' Lets the status strip repaint "Submitting job ..." before the submit call starts.
@@ -564,7 +566,7 @@ Partial Friend Class frmPERSLoad
         Dim MCRMonth As Integer
         Dim MCRYear As Integer
 
-        If Trim(qtxtYear.Text) <> "" And Trim(qcboMonth.Text) <> "" Then
+        If IsNumeric(Trim(qtxtYear.Text)) And Trim(qcboMonth.Text) <> "" Then
             ' SelectedIndex 0 maps to month 1. For example, index 3 gives earnings "04" and
             ' arrears "03" of the same year, and index 0 gives earnings "01" and arrears "12" of
             ' the prior year.
