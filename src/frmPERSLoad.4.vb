@@ -152,7 +152,7 @@ Partial Class frmPERSLoad
         Try
             EntryPoint.JobScriptForm.Show()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
