@@ -642,7 +642,9 @@ End Sub
             _PrelistFinalSTRSorPERS.FileParms = PSSP
 
         Catch ex As Exception
-
+            DisplayStatus(ex.Message)
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         __LastLinkNodeText = Description()
@@ -1010,7 +1012,7 @@ PostMove:
                 ' that numbering. August of year Y gives month 1 of Y+1, January of Y gives month
                 ' 6 (December) of Y, and June of Y gives month 11 (May) of Y.
                 If ThisMonth >= 7 Then ThisYear += 1
-                If ThisMonth > 6 Then
+                If ThisMonth > 7 Then
                     ThisMonth -= 7
                 Else
                     ThisMonth += 5
