@@ -460,6 +460,7 @@ Public Class frmQuickPeeksGridView
         ' spaces.
         theEntry = Space(2) & theEntry & Space(2)
         size = graphic.MeasureString(theEntry, Me.grdQuickPeek.DefaultCellStyle.Font).ToSize
+        graphic.Dispose()
         Return size.Width
     End Function
 
@@ -485,7 +486,7 @@ Public Class frmQuickPeeksGridView
     Private Function GetDateStringFromCCYYMMDD(ByVal theString As String) As String
         Dim pDateValue As Date
         Dim pDateString As String
-        If theString Is Nothing Then Return Date.Today.ToShortDateString
+        If theString Is Nothing Then Return Nothing
         Try
             pDateValue = Date.ParseExact(theString, "yyyyMMdd", System.Globalization.DateTimeFormatInfo.InvariantInfo)
             pDateString = pDateValue.ToShortDateString
