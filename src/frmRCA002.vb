@@ -372,8 +372,8 @@ Public Class frmRCA002
             _RetMaster.SearchParms = searchParms
             Try
 
-                ' The handler is added for each request and removed again in RetMasterDataRcvd, so
-                ' it fires once per fetch and never accumulates.
+                ' The handler is added for each request and removed again in RetMasterDataRcvd or
+                ' on failure, so it fires once per fetch and never accumulates.
                 AddHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
 
                 ' Set the flags before GetRecords so the wait loop below does not exit at once.
@@ -393,6 +393,7 @@ Public Class frmRCA002
                     Application.DoEvents()
                 End While
             Catch ex As Exception
+                RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
                 ' On failure, reset both flags so later fetches are not blocked; _RetMasters keeps
                 ' whatever the previous fetch left in it.
                 _IsSearching = False
@@ -422,6 +423,7 @@ Public Class frmRCA002
 
         Catch
             'Continue ...
+            _RetMasterRecs = New Collection
         End Try
 
         'Put each d_ret_master record into an array of d_ret_master structs
@@ -851,7 +853,7 @@ Public Class frmRCA002
         ' Only the first record with status "A" is shown. For example, "JANE", "Q", "DOE" gives
         ' "JANE Q DOE". With no such record, the field stays empty.
         Dim strRetireeName As String = ""
-        For Each mst As D_RET_MASTER In _RetMasters
+        For Each mst As D_RET_MASTER In If(_RetMasters, New D_RET_MASTER() {})
             If mst.DrmStatus = "A" Then
                 strRetireeName = mst.DrmFirstName & " " & mst.DrmMidInit & " " & mst.DrmLastName
                 Exit For
@@ -900,7 +902,7 @@ Public Class frmRCA002
             If idx >= 0 AndAlso idx <> 0 Then
                 match = 0
                 If Not Me.Mode = DATA_FORM_MODE.Inquire Then
-                    If _IsDirty Then
+                    If _IsDirty OrElse RCA002.IsDirty Then
                         Dim answer As DialogResult = MessageBox.Show("You have unsaved changes in this form. Do you want to save them before closing?", "Save Dialog", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1,
                                                                      "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing,
                                                                      ContentAlignment.TopLeft, ImageLayout.Center)
@@ -951,7 +953,7 @@ LeaveMe:
                 ' For example, idx 3 moves to index 2.
                 match = idx - 1  'Yes, show the previous one
                 If Not Me.Mode = DATA_FORM_MODE.Inquire Then
-                    If _IsDirty Then
+                    If _IsDirty OrElse RCA002.IsDirty Then
                         Dim answer As DialogResult = MessageBox.Show("You have unsaved changes in this form. Do you want to save them before closing?", "Save Dialog", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1,
                                                                      "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing,
                                                                      ContentAlignment.TopLeft, ImageLayout.Center)
@@ -996,7 +998,7 @@ LeaveMe:
             If idx >= 0 AndAlso idx < EmployeeLoader.EmployeePoolArray.Length - 1 Then
                 match = EmployeeLoader.EmployeePoolArray.Length - 1
                 If Not Me.Mode = DATA_FORM_MODE.Inquire Then
-                    If _IsDirty Then
+                    If _IsDirty OrElse RCA002.IsDirty Then
                         Dim answer As DialogResult = MessageBox.Show("You have unsaved changes in this form. Do you want to save them before closing?", "Save Dialog", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1,
                                                                      "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing,
                                                                      ContentAlignment.TopLeft, ImageLayout.Center)
@@ -1044,7 +1046,7 @@ LeaveMe:
                 ' For example, idx 3 moves to index 4, provided the pool holds at least 5 entries.
                 match = idx + 1  'Yes, show the next one
                 If Not Me.Mode = DATA_FORM_MODE.Inquire Then
-                    If _IsDirty Then
+                    If _IsDirty OrElse RCA002.IsDirty Then
                         Dim answer As DialogResult = MessageBox.Show("You have unsaved changes in this form. Do you want to save them before closing?", "Save Dialog", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1,
                                                                      "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing,
                                                                      ContentAlignment.TopLeft, ImageLayout.Center)
