@@ -47,6 +47,8 @@ Friend Class frmRCA340
     ''' </summary>
     Public Shared holdJobScript(1) As String
     Private _TransCtlRec As M_TRANS_CTL
+    Private _TransCtlKey As String = ""
+    Private _PendingTransCtlKey As String = ""
     Private _MyLinkNode As LinkNode
     Private _DEFAULTDESC As String = "PERS Create my|CalPERS XML from PERS Data File (CARTXX)"
     Private _ReportMessage As String
@@ -259,6 +261,14 @@ Friend Class frmRCA340
                 Exit Sub
 
             End If
+            If _TransCtlKey <> year & Strings.Left(qcboMonthID.Text, 2) Then
+                GetMTRANSData()
+                strMsg = "Reporting Period status is being checked. Please submit again when it is shown."
+                DisplayStatus(strMsg)
+                MsgBox(strMsg)
+                Exit Sub
+
+            End If
             ' _TransCtlRec comes from the most recent lookup in TransCtlDataRcvd. Only a period
             ' with status "C" (closed) may be submitted.
             If Me._TransCtlRec.MtcStatus <> "C" Then
@@ -270,6 +280,9 @@ Friend Class frmRCA340
             End If
 
         Catch ex As Exception
+            DisplayStatus(ex.Message)
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         __LastLinkNodeText = Description()
@@ -287,6 +300,7 @@ Friend Class frmRCA340
             .ResetRecords()
             _IsSearching = True
             _ReportMessage = ""
+            ReDim holdJobScript(0)
             _StatusMessage = ""
             __LastJobTime = Now
             __LastLinkNodeText = Description()
@@ -392,7 +406,7 @@ Friend Class frmRCA340
                         Else
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         End If
@@ -439,13 +453,13 @@ Friend Class frmRCA340
                             ' Status "03" ends the script and releases the wait in SubmitData.
                             Case "03"  'end config file write
 
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                                 Exit Sub
                             Case Else
 
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                                 Exit Sub
@@ -458,9 +472,9 @@ Friend Class frmRCA340
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim myLine As String = ""
 
-        ' The slice is compared before trimming. Only a slice that is exactly "PACT" gets the " !"
+        ' The slice is compared after trimming. Only a slice that is "PACT" gets the " !"
         ' prefix and no line break.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             myLine &= " !" & s1.Trim
 
         Else
@@ -527,6 +541,7 @@ Friend Class frmRCA340
             ' zero-padded month number instead.
             .Month = Strings.Left(qcboMonthID.Text, 2)
             .Year = getFullYear(qtxtYear.Text)
+            _PendingTransCtlKey = .Year & .Month
 
             _MTransCtl.SearchParms = parms
 
@@ -612,6 +627,7 @@ Friend Class frmRCA340
 
             ' Kept for SubmitData's closed-period check and for CheckSubmitEnable.
             _TransCtlRec = _MTransCtl.Requested_MTransCtl
+            _TransCtlKey = _PendingTransCtlKey
 
             lblStatus.Text = "Reporting Period Status:"
 
@@ -685,7 +701,9 @@ Friend Class frmRCA340
                 Exit Sub
             End If
 
-            qtxtYear.Text = getFullYear(qtxtYear.Text)
+            Dim fullYear As String = getFullYear(qtxtYear.Text)
+            If fullYear = qtxtYear.Text Then Exit Sub
+            qtxtYear.Text = fullYear
         Loop
     End Sub
 
