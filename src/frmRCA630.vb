@@ -183,6 +183,7 @@ Public Class frmRCA630
 
         ' Starting from index 0 makes a new submit overwrite the previous job's script lines.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
 
         'Clear JobScript holding variable
         frmJobScript.RichTextBox1.Clear()
@@ -360,7 +361,7 @@ Public Class frmRCA630
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
 
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -390,7 +391,7 @@ Public Class frmRCA630
                                 ' Script text arrives as fixed-width lines: 72 characters when the
                                 ' server type is "MPE", 128 otherwise. For example, 256 characters
                                 ' at width 128 gives 2 lines.
-                                intLines = strInfo.Length / intLineLength
+                                intLines = strInfo.Length \ intLineLength
                                 If strInfo.Length Mod intLineLength <> 0 Then
                                     intLines += 1
                                 End If
@@ -410,7 +411,7 @@ Public Class frmRCA630
 
                             Case Else
                                 'time out
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                                 Exit Sub
@@ -427,9 +428,9 @@ Public Class frmRCA630
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim s2 As String = ""
 
-        ' The test runs before trimming, so only a chunk that is exactly "PACT" becomes " !PACT",
+        ' The test runs after trimming, so only a chunk that is "PACT" becomes " !PACT",
         ' with no line break. Every other chunk gets a leading space and a trailing newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             s2 += " !" + s1.Trim()
         Else
             s2 += " " + s1.Trim + Environment.NewLine
