@@ -251,6 +251,7 @@ Public Class frmRCA650
         ' The job script is rebuilt from the first line for every submit, so the entry count
         ' starts at zero again.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Select Case ReportSelection
@@ -420,7 +421,7 @@ Public Class frmRCA650
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
                             ' Garbage collection
-                            RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
 
@@ -441,14 +442,14 @@ Public Class frmRCA650
 
                                 ' Script lines are fixed width: 72 characters from an "MPE" server
                                 ' and 128 from any other. For example, 300 characters at 128 gives
-                                ' 2.34, the remainder of 44 raises it to 3.34, and three lines are
+                                ' 2, the remainder of 44 raises it to 3, and three lines are
                                 ' read: 128, 128 and 44 characters.
                                 If CType(sender, QSSSocketProxy).ServerDataType = "MPE" Then
                                     intLineLength = 72
                                 Else
                                     intLineLength = 128
                                 End If
-                                dblScriptLineCounts = strInfo.Length() / intLineLength
+                                dblScriptLineCounts = strInfo.Length() \ intLineLength
                                 'Add 1 to the counts if there is any left over characters in the job script line
                                 If strInfo.Length() Mod intLineLength <> 0 Then
                                     dblScriptLineCounts += 1
@@ -470,7 +471,7 @@ Public Class frmRCA650
                                 intJobScriptEntries += CInt(dblScriptLineCounts)
 
                             Case Else ' STATUS: Error message
-                                RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
 
@@ -483,12 +484,12 @@ Public Class frmRCA650
     End Sub
 
     ''' <summary>
-    ''' A chunk that is exactly "PACT" becomes " !PACT" with no line break. Every other chunk is
+    ''' A chunk that is "PACT" once trimmed becomes " !PACT" with no line break. Every other chunk is
     ''' trimmed, prefixed with a space and ends with a newline.
     ''' </summary>
     Private Function getJobScriptLine(ByVal s1 As String) As String
         getJobScriptLine = ""
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             getJobScriptLine = getJobScriptLine + " !" + s1.Trim
         Else
             getJobScriptLine = getJobScriptLine + " " + s1.Trim + Environment.NewLine
@@ -524,7 +525,7 @@ Public Class frmRCA650
         Dim dataRCA650(100) As String
         With RCA650
             dataRCA650(0) = .qtxtReportName.Text
-            dataRCA650(1) = .qcboSortBy.Text.Substring(0, 1)
+            dataRCA650(1) = Strings.Left(.qcboSortBy.Text, 1)
             dataRCA650(2) = .qcbDistricts.Text
             Array.Copy(.GetRetSysValues(), 0, dataRCA650, 3, 5)
             Array.Copy(.GetRetACValues(), 0, dataRCA650, 8, 10)
