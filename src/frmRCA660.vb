@@ -180,6 +180,7 @@ Public Class frmRCA660
         ' ProcessReport appends job script lines at intJobScriptEntries, so the count is reset
         ' before each new job.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Select Case ReportSelection
@@ -452,7 +453,7 @@ Public Class frmRCA660
                         If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
 
@@ -487,7 +488,7 @@ Public Class frmRCA660
                                 ' The line count is the length divided by lineLength, plus one
                                 ' when a partial line is left. For example, 144 characters of MPE
                                 ' data give 72 + 72, which is 2 lines.
-                                totalGroups = strInfo.Length / lineLength
+                                totalGroups = strInfo.Length \ lineLength
                                 If strInfo.Length Mod lineLength <> 0 Then totalGroups = totalGroups + 1
 
                                 ' ReDim Preserve keeps the lines already stored from earlier job
@@ -508,7 +509,7 @@ Public Class frmRCA660
                                 ' Fix problem with screen not being restored to last RunLoginScreen
                                 ' if user interrupted search and tries to start app again
 
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                                 Exit Sub
@@ -523,10 +524,10 @@ Public Class frmRCA660
 
     Private Function getJobScriptLine(s1 As String) As String
         getJobScriptLine = ""
-        ' The chunk must be exactly "PACT", untrimmed. It gets a " !" prefix and no newline, so
+        ' The chunk must be "PACT" once trimmed. It gets a " !" prefix and no newline, so
         ' the next line continues on the same row. Every other line starts with a space and ends
         ' with a newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             getJobScriptLine = getJobScriptLine + " !" + s1.Trim
         Else
             getJobScriptLine = getJobScriptLine + " " + s1.Trim + Environment.NewLine
@@ -570,13 +571,13 @@ Public Class frmRCA660
         Dim s(numberOfItems) As String
         With RCA660
             s(0) = Trim(.qtxtReportName.Text)
-            ' Only the first character of the sort and status text is stored. These combos must
-            ' hold text, since Substring(0, 1) throws on an empty string.
-            s(1) = .qcboSortBy.Text.Substring(0, 1)
+            ' Only the first character of the sort and status text is stored. An empty combo
+            ' stores an empty value.
+            s(1) = Strings.Left(.qcboSortBy.Text, 1)
             s(2) = .qcbDistricts.Text
             s(3) = Trim(.qtbReportingPeriodFrom.Text)
             s(4) = Trim(.qtbReportingPeriodTo.Text)
-            s(5) = .qcbStatus.Text.Substring(0, 1)
+            s(5) = Strings.Left(.qcbStatus.Text, 1)
             s(6) = Trim(.qtbSTRSMembershipCode1.Text)
             s(7) = Trim(.qtbSTRSMembershipCode2.Text)
             s(8) = Trim(.qtbSTRSMembershipCode3.Text)
