@@ -181,6 +181,7 @@ Public Class frmRCA670
 
         ' Each submit starts a new job script, so the line count and the viewer text are reset.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Select Case ReportSelection
@@ -431,7 +432,7 @@ exitHere:
                         If TELTANORSystem.TELTANORNetBase.CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -459,7 +460,7 @@ exitHere:
                                 ' Each reply holds whole fixed-length records, and a remainder
                                 ' adds one more line. Example: 144 characters of MPE data at 72
                                 ' per record gives 2 lines.
-                                numEntriesUsed = strInfo.Length / origRecLength
+                                numEntriesUsed = strInfo.Length \ origRecLength
                                 If strInfo.Length Mod origRecLength <> 0 Then
                                     numEntriesUsed += 1
                                 End If
@@ -482,7 +483,7 @@ exitHere:
                             Case Else
 
                                 'Screen recieve complete. Last mapper to send.
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
 
@@ -494,9 +495,9 @@ exitHere:
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim sb_templine As String = "" 'setting this so the object value I return is distinct from the one I populate.
 
-        ' A record equal to "PACT" gets a " !" prefix and no line break. Every other record gets a
+        ' A record equal to "PACT" once trimmed gets a " !" prefix and no line break. Every other record gets a
         ' leading space and its own newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             sb_templine = sb_templine & " !" & s1.Trim
         Else
             sb_templine = sb_templine & " " & s1.Trim & Environment.NewLine
@@ -537,15 +538,15 @@ exitHere:
 
         With RCA670
             s(0) = Trim(.qtxtReportName.Text)
-            ' Only the first character of the sort choice is saved. Substring(0, 1) needs
-            ' non-empty text, or it throws ArgumentOutOfRangeException.
-            s(1) = .qcboSortBy.Text.Substring(0, 1)
+            ' Only the first character of the sort choice is saved. Empty text saves an
+            ' empty value.
+            s(1) = Strings.Left(.qcboSortBy.Text, 1)
             s(2) = .qcbDistricts.Text
             s(3) = Trim(.qtbReportingPeriodFrom.Text)
             s(4) = Trim(.qtbReportingPeriodTo.Text)
-            ' As with the sort choice, the status combo must have text, and only its first
-            ' character is kept.
-            s(5) = .qcbStatus.Text.Substring(0, 1)
+            ' As with the sort choice, only the first character of the status combo is
+            ' kept.
+            s(5) = Strings.Left(.qcbStatus.Text, 1)
             s(6) = Trim(.qcbPERSCoverageCode.Text)
             s(7) = Trim(.qcbPERSWorkSchedule.Text)
             s(8) = Trim(.mskSSN1.Text)
