@@ -175,9 +175,10 @@ Public Class frmRCA710
         Dim stringList As String
         stringList = ""
 
-        ' The script buffer count and the viewer are reset so that a new submit never shows the
+        ' The script buffer, its count and the viewer are reset so that a new submit never shows the
         ' previous job's script.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Dim rLvl As String
@@ -330,7 +331,7 @@ Public Class frmRCA710
                         If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -351,11 +352,11 @@ Public Class frmRCA710
                                     intCharPerLine = 128
                                 End If
 
-                                ' This is floating-point division, and the next line adds one when
+                                ' This is whole-number division, and the next line adds one when
                                 ' there is a remainder. For an exact multiple, such as 144
-                                ' characters at 72 per line, the count is 2.0 and no extra line is
+                                ' characters at 72 per line, the count is 2 and no extra line is
                                 ' added.
-                                dblscriptLineCount = strInfo.Length / intCharPerLine
+                                dblscriptLineCount = strInfo.Length \ intCharPerLine
                                 If (strInfo.Length Mod intCharPerLine) <> 0 Then dblscriptLineCount += 1
 
                                 ' This grows the shared script buffer to hold the new lines after
@@ -372,7 +373,7 @@ Public Class frmRCA710
 
                                 intJobScriptEntries += CInt(dblscriptLineCount)
                             Case Else
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                                 Exit Sub
@@ -385,9 +386,9 @@ Public Class frmRCA710
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim strText As String
         strText = ""
-        ' A chunk equal to "PACT" gets " !PACT" with no line break. Every other chunk is trimmed,
+        ' A chunk equal to "PACT" once trimmed gets " !PACT" with no line break. Every other chunk is trimmed,
         ' given a leading space and ends with a newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             strText = strText & " !" & s1.Trim
         Else
             strText = strText & " " & s1.Trim & Environment.NewLine
