@@ -182,6 +182,7 @@ Public Class frmRCA720
 
         ' Resetting the count makes each submission's script lines start again at index 0.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         '--- Use The Form's Usercontrol To Build Send Buffer
@@ -247,8 +248,14 @@ Public Class frmRCA720
 
         ' ProcessReport sets _IsProcessing when the first reply arrives. This loop holds the
         ' messages below until a final segment, an error or a timeout clears it.
+        tranTime = Now
         While _IsProcessing = True
             Application.DoEvents()
+            elapsedTime = Now - tranTime
+            If elapsedTime.TotalSeconds >= 120 Then '--- More Than 2 Minutes
+                HandleTimeout(Nothing)
+                DisplayMsg("Request timed out after 2 minutes.  Request cancelled.")
+            End If
         End While
         If _ReportMessage <> "" Then
             DisplayMsg(_StatusMessage)
@@ -330,7 +337,7 @@ Public Class frmRCA720
                         If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -353,7 +360,7 @@ Public Class frmRCA720
                                 ' The reply is cut into fixed-width records, 72 characters for an
                                 ' MPE server and 128 otherwise, and each record becomes one script
                                 ' line. For example, 256 characters at width 128 give two lines.
-                                TotalIterations = strInfo.Length / myDataLen
+                                TotalIterations = strInfo.Length \ myDataLen
                                 If strInfo.Length Mod myDataLen <> 0 Then TotalIterations += 1
                                 ' Grows the array so the new lines go after the
                                 ' intJobScriptEntries already held from earlier segments of the
@@ -366,7 +373,7 @@ Public Class frmRCA720
                                 intJobScriptEntries = intJobScriptEntries + CInt(TotalIterations)
                             Case Else
                                 'LAST DATA SEGMENT 
-                                RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                         End Select
@@ -377,9 +384,9 @@ Public Class frmRCA720
 
     Private Function getJobScriptLine(ByVal s1 As String) As String
         getJobScriptLine = ""
-        ' Only a record exactly equal to PACT, before trimming, gets the " !" prefix, and it gets
+        ' Only a record equal to PACT, after trimming, gets the " !" prefix, and it gets
         ' no line break. Every other record is trimmed, led by one space and ended with a newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             'COMMENT OUT PACT LINES REGARDLESS
             getJobScriptLine = getJobScriptLine & " !" & s1.Trim
         Else
