@@ -172,6 +172,7 @@ Public Class frmRCA740
 
 
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
 
         ' Cleared before validation, so a failed check also leaves an empty script view.
         frmJobScript.RichTextBox1.Clear()
@@ -348,7 +349,7 @@ Public Class frmRCA740
                         If CoreRoutines.BlankStringValue(Strings.Left(strInfo, 4)) Then  ' no job #
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -372,10 +373,10 @@ Public Class frmRCA740
                                     count = 128
                                 End If
                                 ' Splits the chunk into fixed-width lines of 72 (MPE) or 128
-                                ' characters. For example, 300 characters at 128 gives 2.34375,
-                                ' plus 1 for the remainder is 3.34375, and CInt makes 3 lines
+                                ' characters. For example, 300 characters at 128 gives 2,
+                                ' plus 1 for the remainder is 3, which makes 3 lines
                                 ' starting at 1, 129 and 257, the last one 44 characters long.
-                                x = strInfo.Length / count
+                                x = strInfo.Length \ count
 
                                 If strInfo.Length Mod count <> 0 Then
                                     x = x + 1
@@ -394,7 +395,7 @@ Public Class frmRCA740
                             Case Else
                                 ' Any status other than "01" or "02" ends the script transfer and
                                 ' releases the wait in Submit.
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                         End Select
@@ -407,9 +408,9 @@ Public Class frmRCA740
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim total As String = ""
 
-        ' A chunk that is exactly "PACT" becomes " !PACT" with no line break. Every other chunk is
+        ' A chunk that is "PACT" once trimmed becomes " !PACT" with no line break. Every other chunk is
         ' trimmed, given a leading space and ends with a line break.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             total &= " " & "!" & s1.Trim
         Else
             total &= " " & s1.Trim & Environment.NewLine
@@ -457,9 +458,9 @@ Public Class frmRCA740
             dataArray(5) = values(2)
             dataArray(6) = values(3)
             dataArray(7) = values(4)
-            ' An empty combo text makes Substring(0, 1) throw ArgumentOutOfRangeException.
-            dataArray(8) = .qcbRetirementBase.Text.Substring(0, 1)
-            dataArray(9) = .qcbMaximumEarnings.Text.Substring(0, 1)
+            ' An empty combo text gives an empty string.
+            dataArray(8) = Strings.Left(.qcbRetirementBase.Text, 1)
+            dataArray(9) = Strings.Left(.qcbMaximumEarnings.Text, 1)
 
         End With
 
