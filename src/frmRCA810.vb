@@ -213,6 +213,7 @@ Public Class frmRCA810
         ' Restarts the row count so the rows of this job are written from index 0 of
         ' holdJobScript.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Dim bOK As Boolean = True
@@ -402,7 +403,7 @@ Public Class frmRCA810
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
                             ' remove handlers
-                            RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -445,7 +446,7 @@ Public Class frmRCA810
                                 intJobScriptEntries += CInt(chunks)
                             Case Else
                                 ' remove handlers
-                                RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                         End Select
@@ -458,9 +459,9 @@ Public Class frmRCA810
     End Sub
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim js1 As String = ""
-        ' The row is compared before trimming, so only an exact 4-character "PACT" row is written
+        ' The row is compared after trimming, so only a "PACT" row is written
         ' as " !PACT" with no line break; every other row is trimmed and ends with a new line.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             js1 &= " !" & s1.Trim
         Else
             js1 &= " " & s1.Trim & Environment.NewLine
@@ -672,10 +673,10 @@ Public Class frmRCA810
         Dim x(100) As String
         With RCA810
             x(0) = Trim(.qtbReportTitle.Text)
-            ' Only the first character of each combo text is stored; Substring(0, 1) throws if the
-            ' combo text is empty.
-            x(1) = CType(.qcbSortOption, ComboBox).Text.Substring(0, 1)
-            x(2) = CType(.qcbComments, ComboBox).Text.Substring(0, 1)
+            ' Only the first character of each combo text is stored; an empty combo text stores an
+            ' empty value.
+            x(1) = Strings.Left(CType(.qcbSortOption, ComboBox).Text, 1)
+            x(2) = Strings.Left(CType(.qcbComments, ComboBox).Text, 1)
             x(3) = Trim(.qtbErrorCodes1.Text)
             x(4) = Trim(.qtbErrorCodes2.Text)
             x(5) = Trim(.qtbErrorCodes3.Text)
