@@ -190,6 +190,7 @@ Public Class frmRCA820 : Inherits System.Windows.Forms.Form
         ' The script count and the viewer are reset before each submit, so ProcessReport starts
         ' filling holdJobScript at index 0.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Select Case ReportSelection
@@ -379,7 +380,7 @@ Public Class frmRCA820 : Inherits System.Windows.Forms.Form
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
                             '--------------------------------------------------------[SCBJobMenu.vb]
-                            RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         End If
@@ -404,7 +405,7 @@ Public Class frmRCA820 : Inherits System.Windows.Forms.Form
                                 ' The job script arrives as one string of fixed-width lines, 72
                                 ' characters wide from an MPE server and 128 otherwise. A partial
                                 ' last line still counts as a line.
-                                Dim d = CDbl(strInfo.Length / intSysMax)
+                                Dim d = CDbl(strInfo.Length \ intSysMax)
                                 If strInfo.Length Mod intSysMax <> 0 Then
                                     d = d + 1
                                 End If
@@ -421,7 +422,7 @@ Public Class frmRCA820 : Inherits System.Windows.Forms.Form
                                 Next
                                 intJobScriptEntries += CInt(d)
                             Case Else
-                                RemoveHandler EntryPoint._SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler EntryPoint._SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                         End Select
@@ -431,8 +432,8 @@ Public Class frmRCA820 : Inherits System.Windows.Forms.Form
 
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim returnString As String = ""
-        ' Only a chunk that is exactly "PACT" gets the " !" prefix, and it gets no line break.
-        If s1 = "PACT" Then
+        ' Only a chunk that is "PACT" once trimmed gets the " !" prefix, and it gets no line break.
+        If s1.Trim = "PACT" Then
             returnString += " !" & s1.Trim
         Else
             returnString += " " & s1.Trim & Environment.NewLine
