@@ -158,6 +158,7 @@ Public Class frmRCA825
         Dim queryTransactionCode As String
         Dim queryTransactionNumber As String
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Select Case ReportSelection
@@ -321,7 +322,7 @@ Public Class frmRCA825
                         If TELTANORSystem.TELTANORNetBase.CoreRoutines.BlankStringValue(Microsoft.VisualBasic.Left(strInfo, 4)) Then
                             _StatusMessage = "Error launching Job!"
                             _ReportMessage = _StatusMessage
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                             _IsProcessing = False
                         Else
@@ -346,7 +347,7 @@ Public Class frmRCA825
                                 End If
 
                                 'determine how many entries are in job script (number of characters in strInfo / length of 72)
-                                lastPosition = strInfo.Length / lineLength
+                                lastPosition = strInfo.Length \ lineLength
                                 'Count the trunculated portion.  If we have a trunculated entry, then increment by 1.
                                 If strInfo.Length Mod lineLength Then
                                     lastPosition += 1
@@ -365,7 +366,7 @@ Public Class frmRCA825
                                 intJobScriptEntries += lastPosition
 
                             Case Else
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
                                 _IsProcessing = False
                                 Exit Sub
@@ -380,9 +381,9 @@ Public Class frmRCA825
         'This function takes the output of the lines of information in strInfo and returns a line 
         'of jobscript starting with the passed in information, s1.
         getJobScriptLine = ""
-        ' Only a slice exactly equal to "PACT" gets the " !" prefix. It also gets no line break,
+        ' Only a slice equal to "PACT" once trimmed gets the " !" prefix. It also gets no line break,
         ' so the next line follows it directly.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             getJobScriptLine = getJobScriptLine & " !" & s1.Trim
         Else
             getJobScriptLine = getJobScriptLine & " " & s1.Trim & Environment.NewLine
