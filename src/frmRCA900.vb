@@ -219,6 +219,7 @@ Public Class frmRCA900
         ' Resetting the entry count makes the next job script overwrite the previous one instead
         ' of being appended to it.
         intJobScriptEntries = 0
+        ReDim holdJobScript(1)
         frmJobScript.RichTextBox1.Clear()
 
         Select Case ReportSelection 'ReportSelection to get report name(from tree mennu) to submit to send in strCmdDetail of DB Query see modMainTree..BuildTree..LinkNode
@@ -279,8 +280,13 @@ Public Class frmRCA900
         End While
 
         'Wait until the report has been parsed
+        t0 = Now
         While _IsProcessing
             Application.DoEvents()
+            ts = Now - t0
+            If ts.TotalSeconds >= 120 Then
+                HandleTimeout(Nothing)
+            End If
         End While
 
         'Display report status message
@@ -463,7 +469,7 @@ Public Class frmRCA900
                             _ReportMessage = _StatusMessage
 
                             'Remove notifier upont submitting is completed
-                            RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                            RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                             RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
 
                             _IsProcessing = False
@@ -493,7 +499,7 @@ Public Class frmRCA900
                                     intLineLength = 128
                                 End If
 
-                                dblLineCount = strInfo.Length / intLineLength
+                                dblLineCount = strInfo.Length \ intLineLength
                                 If strInfo.Length Mod intLineLength <> 0 Then
                                     dblLineCount += 1
                                 End If
@@ -510,7 +516,7 @@ Public Class frmRCA900
 
                             Case Else
                                 'Remove notifier upont submitting is completed
-                                RemoveHandler _SCBJobMenu.NotifyReceiveComplete, AddressOf ProcessReport
+                                RemoveHandler _SCBJobMenu.NotifyProcessCommand, AddressOf ProcessReport
                                 RemoveHandler _SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
 
                                 _IsProcessing = False
@@ -523,9 +529,9 @@ Public Class frmRCA900
 
     Private Function getJobScriptLine(ByVal s1 As String) As String
         Dim strLine As String = ""
-        ' Only a chunk that is exactly "PACT", untrimmed, gets the " !" prefix and no line break.
+        ' Only a chunk that is "PACT" once trimmed gets the " !" prefix and no line break.
         ' Every other chunk is trimmed and ends with a newline.
-        If s1 = "PACT" Then
+        If s1.Trim = "PACT" Then
             strLine = strLine & " !" & s1.Trim
         Else
             strLine = strLine & " " & s1.Trim & Environment.NewLine
@@ -559,9 +565,9 @@ Public Class frmRCA900
         With RCA900
             presetData(0) = .optDIName.Checked.ToString
             presetData(1) = .optDIErrorCode.Checked.ToString
-            ' Only the first two characters of the district text are kept. Text shorter than two
-            ' characters makes Substring throw.
-            presetData(2) = .qcbDistricts.Text.Substring(0, 2)
+            ' Only the first two characters of the district text are kept. Shorter text is kept
+            ' as it is.
+            presetData(2) = Strings.Left(.qcbDistricts.Text, 2)
             presetData(3) = BooleanToHPYesNo(.qchkReportZeroUnits.Checked)
             presetData(4) = BooleanToHPYesNo(.qchkCreateRetControlRecords.Checked)
             presetData(5) = Trim(.qtbStartingPayrollsBefore.Text)
