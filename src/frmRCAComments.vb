@@ -201,7 +201,7 @@ Friend Class frmRCAComments
 
         ' The first record with status "A" supplies the retirement name. If none has that status,
         ' the name is blank.
-        For Each rm As D_RET_MASTER In _RetMasters
+        For Each rm As D_RET_MASTER In If(_RetMasters, New D_RET_MASTER() {})
             If rm.DrmStatus = "A" Then
                 sRetName = rm.DrmFirstName & " " & rm.DrmMidInit & " " & rm.DrmLastName
                 Exit For
@@ -847,8 +847,8 @@ Friend Class frmRCAComments
                     If IsDate(r.Cells("colDate").Value) Then
                         If Not isZeroDate(r.Cells("colDate").Value) Then
                             .CommentDate = getCCYYMMDDStringFromDate(r.Cells("colDate").Value)
-                            .CommentType = r.Cells("colType").Value.ToString
-                            .Comment = r.Cells("colComment").Value.ToString
+                            .CommentType = Convert.ToString(r.Cells("colType").Value)
+                            .Comment = Convert.ToString(r.Cells("colComment").Value)
                             ' SeqNo is renumbered 1..n in grid order, so skipped rows leave no
                             ' gaps. For example, dated, blank, dated rows become SeqNo 1 and 2.
                             .SeqNo = (n + 1).ToString
@@ -1080,6 +1080,7 @@ Friend Class frmRCAComments
             End While
 
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -1103,6 +1104,7 @@ Friend Class frmRCAComments
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
+            _RetMasterRecs = New Collection
         End Try
         Dim D As D_RET_MASTER
         Dim n As Integer = 0
@@ -1239,6 +1241,7 @@ Friend Class frmRCAComments
                     Exit Sub
                 End If
                 .RemoveRow(.CurrentRow)
+                Me.Dirty = True
             End With
         Catch ex As Exception
         End Try
@@ -1248,6 +1251,7 @@ Friend Class frmRCAComments
         With Me.qgComments
             .Rows.Clear()
         End With
+        Me.Dirty = True
     End Sub
 
     Private Sub tsmClearGrid_Click(sender As Object, e As EventArgs)
