@@ -112,7 +112,9 @@ Public Class frmRateHistory
         FormatMainGrid()
         ' The PERS group tab is not loaded here; it waits for a group code.
         DisplayAllSTRSData()
+        If cboSTRSDistrict.SelectedValue IsNot Nothing AndAlso cboSTRSDistrict.SelectedValue.ToString <> "ALL" Then DisplayResolvedSTRSData()
         DisplayAllPERSData()
+        If cboPERSDistrict.SelectedValue IsNot Nothing AndAlso cboPERSDistrict.SelectedValue.ToString <> "ALL" Then DisplayResolvedPERSData()
     End Sub
 
     ''' <summary>
@@ -206,14 +208,17 @@ Public Class frmRateHistory
             Me.Cursor = Cursors.WaitCursor
             Select Case TabControl1.SelectedTab.Name
                 Case "STRS"
-                    Dim vr As New frmRateVerify(frmRateVerify.CallingMode.STRS, _holdSTRSRateData.STRSData, cboSTRSDistrict.SelectedValue.ToString, "")
-                    vr.ShowDialog()
+                    Using vr As New frmRateVerify(frmRateVerify.CallingMode.STRS, _holdSTRSRateData.STRSData, cboSTRSDistrict.SelectedValue.ToString, "")
+                        vr.ShowDialog()
+                    End Using
                 Case "PERS"
-                    Dim vr As New frmRateVerify(frmRateVerify.CallingMode.PERS, _holdPERSRateData.PERSData, cboPERSDistrict.SelectedValue.ToString, "")
-                    vr.ShowDialog()
+                    Using vr As New frmRateVerify(frmRateVerify.CallingMode.PERS, _holdPERSRateData.PERSData, cboPERSDistrict.SelectedValue.ToString, "")
+                        vr.ShowDialog()
+                    End Using
                 Case "PERSGroup"
-                    Dim vr As New frmRateVerify(frmRateVerify.CallingMode.PERSGroup, _holdPERSGroupRateData.PERSData, cboPERSGroupDistrict.SelectedValue.ToString, cboPERSGroup.SelectedValue.ToString)
-                    vr.ShowDialog()
+                    Using vr As New frmRateVerify(frmRateVerify.CallingMode.PERSGroup, _holdPERSGroupRateData.PERSData, cboPERSGroupDistrict.SelectedValue.ToString, cboPERSGroup.SelectedValue.ToString)
+                        vr.ShowDialog()
+                    End Using
             End Select
         Catch ex As Exception
         Finally
@@ -925,9 +930,7 @@ Public Class frmRateHistory
                 dvConst = "District= '" + currentselecteditem.ToString + "'"
                 Dim dvRates As New DataView(dt, dvConst, "District", DataViewRowState.CurrentRows)
                 For Each drv As System.Data.DataRowView In dvRates
-                    ' The district row's codes are trimmed, but the 000 row's values are compared
-                    ' as stored. A base row matches only when its stored codes equal the trimmed
-                    ' values exactly.
+                    ' Both rows' codes are compared trimmed, so padding does not keep a base row.
                     Dim parent As String = drv.Item("RateIDCode").ToString.Trim
                     Dim parenttype As String = drv.Item("RateIDType").ToString.Trim
                     For Each datarow1 As System.Data.DataRow In dt.Rows
@@ -937,7 +940,7 @@ Public Class frmRateHistory
                             ' Current version cannot be read.
                             If datarow1.RowState <> DataRowState.Deleted Then
                                 Dim test = datarow1("District", DataRowVersion.Current).ToString
-                                If datarow1("District", DataRowVersion.Current).ToString = "000" AndAlso datarow1("RateIDCode", DataRowVersion.Current).ToString = parent AndAlso datarow1("RateIDType", DataRowVersion.Current).ToString = parenttype Then
+                                If datarow1("District", DataRowVersion.Current).ToString = "000" AndAlso datarow1("RateIDCode", DataRowVersion.Current).ToString.Trim = parent AndAlso datarow1("RateIDType", DataRowVersion.Current).ToString.Trim = parenttype Then
                                     datarow1.Delete()
                                     ' Only the first matching base row is removed for each
                                     ' district row.
@@ -1035,7 +1038,7 @@ Public Class frmRateHistory
                         Try
                             If datarow1.RowState <> DataRowState.Deleted Then
                                 Dim test = datarow1("District", DataRowVersion.Current).ToString
-                                If datarow1("District", DataRowVersion.Current).ToString = "000" AndAlso datarow1("RateIDCode", DataRowVersion.Current).ToString = parent AndAlso datarow1("RateIDType", DataRowVersion.Current).ToString = parenttype Then
+                                If datarow1("District", DataRowVersion.Current).ToString = "000" AndAlso datarow1("RateIDCode", DataRowVersion.Current).ToString.Trim = parent AndAlso datarow1("RateIDType", DataRowVersion.Current).ToString.Trim = parenttype Then
                                     datarow1.Delete()
                                     Exit For
                                 End If
@@ -1084,6 +1087,7 @@ Public Class frmRateHistory
             ' _CurrentlyLoadedGroup starts empty and the blank entry exits above, so the first
             ' real group always triggers a fetch.
             If _CurrentlyLoadedGroup <> cboPERSGroup.SelectedValue.ToString Then
+                _CurrentlyLoadedGroup = ""
                 _holdPERSGroupRateData = New GlobalServerCalls.PERSRatesData
                 With _holdPERSGroupRateData
                     .FromDistrict = "000"
@@ -1093,10 +1097,11 @@ Public Class frmRateHistory
                     .ToGroupCode = cboPERSGroup.SelectedValue.ToString()
                 End With
 
-                GlobalServerCalls.GetPERSRates(_holdPERSGroupRateData)
-                ' This is recorded whether or not GetPERSRates returns True, so picking the same
-                ' group again does not repeat the request.
-                _CurrentlyLoadedGroup = cboPERSGroup.SelectedValue.ToString
+                ' This is recorded only when GetPERSRates returns True, so picking the same group
+                ' again repeats only a request that did not succeed.
+                If GlobalServerCalls.GetPERSRates(_holdPERSGroupRateData) Then
+                    _CurrentlyLoadedGroup = cboPERSGroup.SelectedValue.ToString
+                End If
             End If
         Catch ex As Exception
 
@@ -1140,7 +1145,7 @@ Public Class frmRateHistory
                                 Try
                                     If datarow1.RowState <> DataRowState.Deleted Then
                                         Dim test = datarow1("District", DataRowVersion.Current).ToString
-                                        If datarow1("District", DataRowVersion.Current).ToString = "000" AndAlso datarow1("RateIDCode", DataRowVersion.Current).ToString = parent AndAlso datarow1("RateIDType", DataRowVersion.Current).ToString = parenttype Then
+                                        If datarow1("District", DataRowVersion.Current).ToString = "000" AndAlso datarow1("RateIDCode", DataRowVersion.Current).ToString.Trim = parent AndAlso datarow1("RateIDType", DataRowVersion.Current).ToString.Trim = parenttype Then
                                             datarow1.Delete()
                                             Exit For
                                         End If
