@@ -310,7 +310,7 @@ Public Class frmRateVerify
                             If foundRow.RowState <> DataRowState.Deleted Then
                                 Dim checkDistrict As String = foundRow.Item("District", DataRowVersion.Current).ToString
 
-                                If foundRow.Item("District", DataRowVersion.Current).ToString = "000" AndAlso foundRow.Item("RateIDCode", DataRowVersion.Current).ToString = strPrevRateIDCode AndAlso foundRow.Item("RateIDType", DataRowVersion.Current).ToString = strPrevRateIDType Then
+                                If foundRow.Item("District", DataRowVersion.Current).ToString = "000" AndAlso foundRow.Item("RateIDCode", DataRowVersion.Current).ToString.Trim = strPrevRateIDCode AndAlso foundRow.Item("RateIDType", DataRowVersion.Current).ToString.Trim = strPrevRateIDType Then
                                     ' Exit For leaves straight after Delete. This limits each
                                     ' district row to one removal and stops enumerating Rows once
                                     ' the collection may have changed.
