@@ -256,7 +256,7 @@ Friend Class frmRetMaster
         Set(ByVal Value As QSSEnumerations.DATA_FORM_MODE)
 
             ' enforce user sec, this user can only be in view mode
-            If Value <> DATA_FORM_MODE.View AndAlso (_MyLinkNode.SecurityFlag <> "W") Then
+            If Value <> DATA_FORM_MODE.View AndAlso (_MyLinkNode Is Nothing OrElse _MyLinkNode.SecurityFlag <> "W") Then
                 Value = DATA_FORM_MODE.View
             End If
 
@@ -310,10 +310,6 @@ Friend Class frmRetMaster
             _SaveClose = False
             Exit Sub
         End If
-
-        MessageBox.Show("Save succeeded", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft, ImageLayout.Center)
-
-        Me.Close()
 
     End Sub
 
@@ -634,6 +630,7 @@ Friend Class frmRetMaster
         ' leaves the fields, the dirty flag and the saved flag unchanged.
         If UpdateStatus <> "03" Then
             DisplayStatus(msg)
+            _SaveClose = False
             Exit Sub
         End If
 
@@ -645,6 +642,7 @@ Friend Class frmRetMaster
             ' The flag is reset before closing so a later save on a reused instance does not close
             ' unexpectedly.
             _SaveClose = False
+            MessageBox.Show("Save succeeded", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft, ImageLayout.Center)
             CloseForm(Nothing)
 
         Else
