@@ -21,7 +21,7 @@ Public Class frmRetMasterInfo
     End Sub
 
     Private Sub frmRetMasterInfo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
+        SetupIcons()
     End Sub
 
     Private Sub SetupIcons()
