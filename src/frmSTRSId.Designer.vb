@@ -729,7 +729,7 @@ Partial Class frmSTRSId
         Me.qtbId.BackColorOnFocus = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.qtbId.BackColorOnUnEditable = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(250, Byte), Integer), CType(CType(205, Byte), Integer))
         Me.qtbId.ChangeBackColorOnFocus = True
-        Me.qtbId.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.Time
+        Me.qtbId.ContentSpec = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.TELTANORTextSpec.Numbers
         Me.qtbId.Editable = True
         Me.qtbId.EnforceLowerCase = False
         Me.qtbId.EnforceNormalCase = False
