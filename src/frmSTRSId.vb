@@ -293,6 +293,7 @@ Public Class frmSTRSId
                 Application.DoEvents()
             End While
         Catch ex As Exception
+            RemoveHandler _RetMaster.NotifyGetRecordsDone, AddressOf RetMasterDataRcvd
             _IsSearching = False
             _IsProcessing = False
         Finally
@@ -311,7 +312,8 @@ Public Class frmSTRSId
         Try
             _RetMasterRecs = _RetMaster.Requested_RetMaster
         Catch ex As Exception
-
+            _RetMasterRecs = New Collection
+            DisplayStatus(ex.Message)
         End Try
 
         Dim myRec As D_RET_MASTER
@@ -1208,7 +1210,9 @@ Public Class frmSTRSId
 
         myStrsIdXRef.Delete = True
         If GlobalServerCalls.UpdateDSTRSIDXREF(_MySocketProxy, CurrentEmployee.SSN, myStrsIdXRef) Then
+            _CurrentSXRF = Nothing
             ClearField()
+            EnableSaveAndDelete()
             _IsDirty = False
             DisplayStatus("Record deleted")
         Else
