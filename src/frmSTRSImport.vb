@@ -468,6 +468,7 @@ Public Class frmSTRSImport
                 .ErrorMessage = holdRecordSet.LinesToUpdate(iRec).ErrorMessage
             End With
         Next
+        _JobNumber = ""
         ' The continuation flag tells the server where a chunk sits in the set: "X" for a set that
         ' fits in one chunk, "F" for the first, "C" for the middle ones and "L" for the last. For
         ' the 130-line example the flags are F, C, L.
@@ -486,6 +487,7 @@ Public Class frmSTRSImport
             End If
         Next
         'Load the server data back in the the grid.
+        If _BooServerError Then Return
         For iUpdset As Integer = 0 To UBound(strUpdateSets)
             For iRow As Integer = 0 To UBound(strUpdateSets(iUpdset).LinesToUpdate)
                 ' Each row is stamped with the job number held after the last chunk of the set.
@@ -613,9 +615,11 @@ Public Class frmSTRSImport
                 CallServerForRecords(strUpdateSets(iUpdset), False, "C")
             End If
             'Load the server data back in the the grid.
-            For iVal As Integer = 0 To UBound(_ValidatedRecords)
-                strUpdateSets(iUpdset).LinesToUpdate(iVal).ErrorMessage = _ValidatedRecords(iVal).ErrorMessage
-            Next
+            If Not IsNothing(_ValidatedRecords) Then
+                For iVal As Integer = 0 To UBound(_ValidatedRecords)
+                    strUpdateSets(iUpdset).LinesToUpdate(iVal).ErrorMessage = _ValidatedRecords(iVal).ErrorMessage
+                Next
+            End If
         Next
 
         For iUpdset As Integer = 0 To UBound(strUpdateSets)
@@ -671,6 +675,7 @@ Public Class frmSTRSImport
             End If
         Next 'iTelCounter
         Dim iPosCount As Integer = -1
+        Dim strColDataTypes(iColumnCounter) As String
         With grdMain
             .ImportAllowFixedLengthFile = True
             .ImportColumns = iColumnCounter
@@ -679,6 +684,7 @@ Public Class frmSTRSImport
                 If _FTRecords(iParentRow).FileID = _FFRecords(iTelCounter).FileID Then
                     If _FFRecords(iTelCounter).FieldID.Trim <> "FILLER" AndAlso _FFRecords(iTelCounter).FieldID.Trim <> "FILLER2" Then
                         iPosCount += 1
+                        strColDataTypes(iPosCount) = _FFRecords(iTelCounter).DataType
                         ' The RECTYPE field doubles as a row filter, so only records whose RECTYPE
                         ' is "L" are imported.
                         If _FFRecords(iTelCounter).FieldID.Trim = "RECTYPE" Then
@@ -756,7 +762,7 @@ Public Class frmSTRSImport
                 End If
                 For iColTelCounter As Integer = 0 To grdMain.ImportColumns - 1
                     Dim strColHeader As String = "Column" & iColTelCounter.ToString
-                    Select Case _FFRecords(iColTelCounter + 1).DataType.Trim
+                    Select Case strColDataTypes(iColTelCounter).Trim
                         Case "DT"
                             If grdMain.ImportDataTable.Columns.Contains("FilterRecordColumn") Then
                                 Dim d As String = grdMain.ImportGetCellData(iTelCounter, strColHeader).ToString
@@ -772,10 +778,10 @@ Public Class frmSTRSImport
                                 grdMain.SetCellValue((iColTelCounter + 5 + 1), (iTelCounter + iRowStart), sDate)
                             Else
                                 Dim dt As DateTime = Nothing
-                                ' When the parse fails, dt stays at DateTime.MinValue, and that
-                                ' date is what the cell shows.
-                                DateTime.TryParse(grdMain.ImportGetCellData(iTelCounter, strColHeader).ToString, dt)
-                                grdMain.SetCellValue((iColTelCounter + 5 + 1), (iTelCounter + iRowStart), dt.ToShortDateString)
+                                ' When the parse fails, the cell is left blank.
+                                If DateTime.TryParse(grdMain.ImportGetCellData(iTelCounter, strColHeader).ToString, dt) Then
+                                    grdMain.SetCellValue((iColTelCounter + 5 + 1), (iTelCounter + iRowStart), dt.ToShortDateString)
+                                End If
                             End If
                         Case Else
                             grdMain.SetCellValue((iColTelCounter + 5 + 1), (iTelCounter + iRowStart), grdMain.ImportGetCellData(iTelCounter, strColHeader))
@@ -823,11 +829,12 @@ Public Class frmSTRSImport
                             Case "D"
                                 If Mid(_FFRecords(iTelCounter).DataType, 2, 1) = "T" Then
                                     Dim d As DateTime = Nothing
+                                    Dim booParsed As Boolean = False
                                     Try
-                                        DateTime.TryParse(DirectCast(vntDataGridValue, String), d)
+                                        booParsed = DateTime.TryParse(DirectCast(vntDataGridValue, String), d)
                                     Catch ex As Exception
                                     End Try
-                                    If IsNothing(d) Then
+                                    If Not booParsed Then
                                         Dim strTemp = ""
                                         Mid(strHolder, CInt(_FFRecords(iTelCounter).StartCol), CInt(_FFRecords(iTelCounter).ColWidth)) = strTemp.PadRight(CInt(_FFRecords(iTelCounter).ColWidth), " ")
                                     Else
@@ -1028,7 +1035,7 @@ Public Class frmSTRSImport
                 If IsNothing(_FFRecords) Then Return
                 'Find the row for the current file type from the File Filer
                 Dim iParentRow As Integer = 0
-                For iTelCounter As Integer = 0 To UBound(_FFRecords)
+                For iTelCounter As Integer = 0 To UBound(_FTRecords)
                     If FormMode = ImportMode.Format001Mode Then
                         If _FTRecords(iTelCounter).FileID = "001" Then
                             iParentRow = iTelCounter
@@ -1590,6 +1597,7 @@ Public Class frmSTRSImport
         End Try
         ' Clearing the flag here is what releases the wait loop in LoadMetadata or
         ' CallServerForRecords after a timeout.
+        _BooServerError = True
         _IsProcessing = False
         Try
             QSSGlobal.CloseProgress()
