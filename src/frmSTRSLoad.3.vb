@@ -223,25 +223,25 @@ Partial Friend Class frmSTRSLoad
             tempDate = CDate(dtpEarningsFrom.DateOnScreen)
             ' A date equal to 12/31/1899 is sent as six spaces, the same width as the MMddyy form.
             ' For example, month 3, day 5 of a year ending 24 gives "030524".
-            If tempDate.CompareTo(CDate("12/31/1899")) = 0 Then
+            If tempDate.CompareTo(#12/31/1899#) = 0 Then
                 newParms.EarningsDateFrom = Space(6)
             Else : newParms.EarningsDateFrom = tempDate.ToString("MMddyy")
             End If
 
             tempDate = CDate(dtpEarningsTo.DateOnScreen)
-            If tempDate.CompareTo(CDate("12/31/1899")) = 0 Then
+            If tempDate.CompareTo(#12/31/1899#) = 0 Then
                 newParms.EarningsDateTo = Space(6)
             Else : newParms.EarningsDateTo = tempDate.ToString("MMddyy")
             End If
 
             tempDate = CDate(dtpArrearsFrom.DateOnScreen)
-            If tempDate.CompareTo(CDate("12/31/1899")) = 0 Then
+            If tempDate.CompareTo(#12/31/1899#) = 0 Then
                 newParms.ArrearsDateFrom = Space(6)
             Else : newParms.ArrearsDateFrom = tempDate.ToString("MMddyy")
             End If
 
             tempDate = CDate(dtpArrearsTo.DateOnScreen)
-            If tempDate.CompareTo(CDate("12/31/1899")) = 0 Then
+            If tempDate.CompareTo(#12/31/1899#) = 0 Then
                 newParms.ArrearsDateTo = Space(6)
             Else : newParms.ArrearsDateTo = tempDate.ToString("MMddyy")
             End If
@@ -273,6 +273,9 @@ Partial Friend Class frmSTRSLoad
             ' Only reached when every check above passed.
             EntryPoint._LoadSTRSorPERS.FileParms = newParms
         Catch ex As Exception
+            DisplayStatus(ex.Message)
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         DisplayStatus("Submitting Job ...")
@@ -563,13 +566,13 @@ Partial Friend Class frmSTRSLoad
         Dim TestYear As Integer
 
         ' Worked example: in October, 10 - 1 = 9, which becomes month 3 of next year. In March, 2
-        ' becomes 8 of this year. In January, 0 becomes 12 of this year. The result is always 1 to
+        ' becomes 8 of this year. In January, 0 becomes 6 of this year. The result is always 1 to
         ' 12.
         TestMonth = Now.Month - 1             'First make sure Month is minus(-) from the current month.
         TestYear = Now.Year
         Select Case TestMonth
             Case 0
-                TestMonth = 12              'This code handles strictly January.
+                TestMonth = 6               'This code handles strictly January.
             Case 1 To 6
                 TestMonth = TestMonth + 6   'February thru July add 6 to the month and do NOT change the year.
             Case 7 To 12
