@@ -118,7 +118,7 @@ Partial Friend Class frmSTRSLoad
     ''' </summary>
     Private Function GetLastDayInMonth(ByVal dDate As Date) As Date
       dDate = DateAdd(DateInterval.Month, 1, dDate)
-      dDate = CDate(Month(dDate).ToString & "/1/" & Year(dDate).ToString)
+      dDate = DateSerial(Year(dDate), Month(dDate), 1)
       dDate = DateAdd(DateInterval.Day, -1, dDate)
       Return dDate
     End Function
