@@ -110,6 +110,7 @@ Public Class frmSTRSQlipboard
                 grdMain.OutputGrid()
 
             Catch ex As Exception
+                MessageBox.Show("The grid could not be output: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Finally
                 Me.Cursor = Cursors.Default
@@ -128,6 +129,7 @@ Public Class frmSTRSQlipboard
                 TELTANORFormPrinter.PrintForm(Me, True, True)
 
             Catch ex As Exception
+                MessageBox.Show("The form could not be printed: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Finally
                 Me.Cursor = Cursors.Default
@@ -251,6 +253,7 @@ Public Class frmSTRSQlipboard
 
                 End If
             Catch ex As Exception
+                MessageBox.Show("Some appointments could not be loaded, so the list may be incomplete: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             End Try
 
