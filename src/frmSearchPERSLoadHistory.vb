@@ -276,9 +276,13 @@ Public Class frmSearchPERSLoadHistory
                 Dim sYYYYMMDD As String = ""
                 Dim sJulian As String = ""
                 Dim LoopPoint As Integer = .Rows.Count
-                ' After ClearGrid this adds one row for each array element. Nothing entries are
-                ' skipped below, and subtotal counts only the filled rows.
-                .AddRow(_LoadHistoryRecords.Length - LoopPoint)
+                ' After ClearGrid this adds one row for each filled array element. Nothing entries
+                ' are skipped below, and subtotal counts only the filled rows.
+                Dim found As Integer = 0
+                For Each aHistoryIDorFolder In _LoadHistoryRecords
+                    If Not aHistoryIDorFolder Is Nothing Then found += 1
+                Next
+                .AddRow(found - LoopPoint)
                 For Each aHistoryIDorFolder In _LoadHistoryRecords
                     If Not aHistoryIDorFolder Is Nothing Then
                         '** NOTE: JULIAN FileID's MUST BE DISPLAYED YYMMDD...
@@ -305,8 +309,8 @@ Public Class frmSearchPERSLoadHistory
                     End If
                 End If
                 Dim s As String = "s"
-                If _LoadHistoryRecords.Length = 1 Then s = ""
-                Call DisplayStatus(_LoadHistoryRecords.Length.ToString & " record" & s & " found")
+                If found = 1 Then s = ""
+                Call DisplayStatus(found.ToString & " record" & s & " found")
 
             End If
         End With
