@@ -142,7 +142,7 @@ Public Class frmSearchSTRSLoadHistory
         Catch ex As Exception
             Try
                 SetupFormCaption(Me, "Search for Files", _
-                                     CType(_DistrictsDictionary.Item(UserDiNo), DISTRICT).Name & " - " & UserDiName, "TELTANOR/OASIS")
+                                     UserDiNo & " - " & UserDiName, "TELTANOR/OASIS")
             Catch ex1 As Exception
                 SetupFormCaption(Me, "Search for Files", _
                                      UserDiNo & " - " & "NO NAME", "TELTANOR/OASIS")
@@ -294,16 +294,20 @@ Public Class frmSearchSTRSLoadHistory
         With qgRecs
 
             .ClearGrid()
-            If _LoadHistoryRecords.Length = 0 OrElse (_LoadHistoryRecords.Length = 1 AndAlso _LoadHistoryRecords(0) Is Nothing) Then
+            Dim recCount As Integer = 0
+            For Each entry As String In _LoadHistoryRecords
+                If entry IsNot Nothing Then recCount += 1
+            Next
+            If _LoadHistoryRecords.Length = 0 OrElse (_LoadHistoryRecords.Length = 1 AndAlso _LoadHistoryRecords(0) Is Nothing) OrElse recCount = 0 Then
                 DisplayStatus("no records found")
                 Exit Sub
             End If
             Dim sort As String = ""
             Dim jsort As String = ""
             Dim CurrentRows As Integer = .Rows.Count
-            ' Rows are sized to the full array length. Nothing entries are skipped without
+            ' Rows are sized to the entries that are not Nothing. Nothing entries are skipped without
             ' advancing i, so filled rows stay together from row 0.
-            .AddRow(_LoadHistoryRecords.Length - CurrentRows)
+            .AddRow(recCount - CurrentRows)
 
             For Each entry As String In _LoadHistoryRecords
                 If entry Is Nothing Then Continue For
@@ -330,8 +334,8 @@ Public Class frmSearchSTRSLoadHistory
 
             End If
             Dim f As String = "s"
-            If _LoadHistoryRecords.Length = 1 Then f = ""
-            DisplayStatus(_LoadHistoryRecords.Length.ToString & " record" & f & " found")
+            If recCount = 1 Then f = ""
+            DisplayStatus(recCount.ToString & " record" & f & " found")
 
         End With
     End Sub
