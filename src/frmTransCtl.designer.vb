@@ -140,7 +140,7 @@ Partial Friend Class frmTransCtl
         Me.tsbSave.Name = "tsbSave"
         Me.tsbSave.Size = New System.Drawing.Size(59, 28)
         Me.tsbSave.Text = "Save"
-        Me.tsbSave.ToolTipText = "Close this Form"
+        Me.tsbSave.ToolTipText = "Save this Form"
         '
         'tsbSaveClose
         '
