@@ -135,6 +135,7 @@ Friend Class frmTransCtl
 
     Private Sub tsbSave_Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles tsbSave.Click, tsmSave.Click
+        _SaveClose = False
         SaveData(Nothing)
     End Sub
 
@@ -224,8 +225,8 @@ Friend Class frmTransCtl
 
     Public Function ValidateData() As Boolean
         ValidateData = True
-        ' The year must be at least four characters long and numeric. Month index 0 counts as no
-        ' month selected.
+        ' The year must be at least four characters long and numeric. A month index below 0
+        ' counts as no month selected.
         If Len(qtxtYear.Text) < 4 Or Not IsNumeric(qtxtYear.Text) Then
             DisplayStatus("You must enter a valid Year before saving.")
             Try
@@ -233,7 +234,7 @@ Friend Class frmTransCtl
             Catch ex As Exception
             End Try
             Return False
-        ElseIf qcboMonth.SelectedIndex < 1 Then
+        ElseIf qcboMonth.SelectedIndex < 0 Then
             DisplayStatus("You must select a Month before saving.")
             Try
                 qcboMonth.Focus()
@@ -607,8 +608,8 @@ FinishLoading:
 
     Private Sub qtxtYear_Leave(sender As Object, e As EventArgs) Handles qtxtYear.Leave
         DisplayStatus("")
-        ' A lookup runs only when a year is entered and a month past index 0 is chosen.
-        If Trim(qtxtYear.Text) <> "" And qcboMonth.SelectedIndex > 0 Then
+        ' A lookup runs only when a year is entered and a month is chosen.
+        If Trim(qtxtYear.Text) <> "" And qcboMonth.SelectedIndex >= 0 Then
             GetData()
         End If
     End Sub
@@ -624,7 +625,7 @@ FinishLoading:
 
         ' With no usable year or month, the loaded status is cleared so that a save cannot act on
         ' a stale period.
-        If IsNumeric(qtxtYear.Text) And qcboMonth.SelectedIndex > 0 Then
+        If IsNumeric(qtxtYear.Text) And qcboMonth.SelectedIndex >= 0 Then
             GetData()
         Else
             _OrigStatus = ""
