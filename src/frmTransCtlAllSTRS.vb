@@ -277,6 +277,7 @@ Friend Class frmTransCtlAllSTRS
     Private Sub tsbSaveClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbSaveClose.Click
         _SaveClose = True
         SaveData(Nothing)
+        _SaveClose = False
 
     End Sub
     Private Sub tsbSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbSave.Click
