@@ -738,7 +738,7 @@ Friend Class frmUTOP01
     Private Sub SetUpStatusStrips()
         _SSManager = New QSSSystem.QSSNetBase.QSSStatusStripManager(Me)
         ' Set up the standard status bars and the Progress Bar.
-        _SSManager.SetUpStatusStrips(True, True, True, True, True, True, True, True, True, QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSStatusStripMode.smEMPTY, QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE.CHANGE_MODE)
+        _SSManager.SetUpStatusStrips(True, True, True, True, True, True, True, True, True, QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSStatusStripMode.smEMPTY, Me.Mode)
         Try
             ' Upper Status Bar
             Dim m As ToolStripItem = _SSManager.MessagePanel
@@ -764,7 +764,7 @@ Friend Class frmUTOP01
 
         End Try
         ' i.e. the WinPCS is currently in
-        _SSManager.DataAccessModePanel.Text = "Change"
+        If Me.Mode <> QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE.VIEW_ONLY_MODE Then _SSManager.DataAccessModePanel.Text = "Change"
         _tspProgress = _SSManager.ProgressbarPanel
         With _tspProgress
             .Visible = False
