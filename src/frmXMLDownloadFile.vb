@@ -393,6 +393,7 @@ Public Class frmXMLDownloadFile
     Private Sub GetDownloadFolder()
 
         Dim i As Integer = tcbDownloadFolders.SelectedIndex
+        Dim previousFolder As String = DestinationFolder
 
         DestinationFolder = ""
 
@@ -401,8 +402,8 @@ Public Class frmXMLDownloadFile
         _LoadingFolders = False
 
         With FolderBrowserDialog1
-            If _DestinationFolder <> "" Then
-                .SelectedPath = _DestinationFolder
+            If previousFolder <> "" Then
+                .SelectedPath = previousFolder
             End If
 
             If .ShowDialog <> Windows.Forms.DialogResult.OK Then
@@ -440,6 +441,11 @@ Public Class frmXMLDownloadFile
             qtbFilename.Text = f
         End If
 
+        If Trim(_DestinationFolder) = "" Then
+            DisplayStatus("Please select a Destination Folder")
+            Exit Sub
+        End If
+
         With My.Computer.FileSystem
 
             If Not .DirectoryExists(DestinationFolder) Then
@@ -473,11 +479,6 @@ Public Class frmXMLDownloadFile
             End If
 
         End With
-
-        If Trim(_DestinationFolder) = "" Then
-            DisplayStatus("Please select a Destination Folder")
-            Exit Sub
-        End If
 
         If DownloadFile(f) Then
             ' Re-reads the file so the label shows the saved date and size.
@@ -559,6 +560,7 @@ Public Class frmXMLDownloadFile
         If tcbDownloadFolders.SelectedItem.ToString = "<choose download folder ...>" Then
             _GetDownloadFolderCalledFromDropDownClosed = True
             GetDownloadFolder()
+            _GetDownloadFolderCalledFromDropDownClosed = False
         Else
             DestinationFolder = tcbDownloadFolders.SelectedItem.ToString
         End If
@@ -680,7 +682,9 @@ Public Class frmXMLDownloadFile
             End If
 
             Dim size As New SizeF
-            size = Me.CreateGraphics().MeasureString(folder, tcbDownloadFolders.Font)
+            Using g As Graphics = Me.CreateGraphics()
+                size = g.MeasureString(folder, tcbDownloadFolders.Font)
+            End Using
             ' The combo width follows the widest folder text seen, plus 20 pixels, and never
             ' shrinks.
             If (size.ToSize.Width > _TextWidest) Then _TextWidest = size.ToSize.Width
