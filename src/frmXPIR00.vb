@@ -211,7 +211,8 @@ Public Class frmXPIR00
                 Try
                     Search()
                 Catch ex As Exception
-
+                    _dtDisplay.Rows.Clear()
+                    MessageBox.Show(ex.Message, Me.Text)
                 End Try
 
                 Try
@@ -330,12 +331,24 @@ Public Class frmXPIR00
                 If hdr.ProcessedDate IsNot Nothing Then
                     dr("colDateProcessed") = hdr.ProcessedDate
                 End If
+                Dim strDateStart As String = ""
+                Dim strDateEnd As String = ""
+                If isZeroDate(returndata.DatePerStart) Then
+                    strDateStart = "        "
+                Else
+                    strDateStart = CDate(returndata.DatePerStart).ToString("MM/dd/yy")
+                End If
+                If isZeroDate(returndata.DatePerEnd) Then
+                    strDateEnd = "        "
+                Else
+                    strDateEnd = CDate(returndata.DatePerEnd).ToString("MM/dd/yy")
+                End If
                 ' The fields are padded to fixed widths and shown in Courier New so that rows line
                 ' up. For example, a 5-character name padded to 30 leaves 25 trailing spaces.
                 dr("colData") = "Name:" & returndata.Name.PadRight(30, " ") &
                                 " Gender:" & returndata.Sex.TrimEnd &
                                 " Trans code:" & returndata.TransCode.PadRight(2, " ") &
-                                " Date:" & CDate(returndata.DatePerStart).ToString("MM/dd/yy") & " - " & CDate(returndata.DatePerEnd).ToString("MM/dd/yy")
+                                " Date:" & strDateStart & " - " & strDateEnd
 
                 ' The type letter and the stored DTO in colRecord are what LaunchEditForm and
                 ' UpdateLine use to pick the dialog and the cast.
@@ -773,7 +786,7 @@ Public Class frmXPIR00
 
         Dim SearchParams = New TELTANORNetRestClients.DTO.HRSPay.Talrabex.GetXPIRARecsDTO
         ' SSN and district are converted with CInt, so a non-numeric value throws here. When the
-        ' search is called from the CurrentEmployee setter, that exception is swallowed.
+        ' search is called from the CurrentEmployee setter, the grid is cleared and the error shown.
         SearchParams.Ssn = CInt(_CurrentEmployee.SSN)
         SearchParams.DiNo = CInt(_CurrentEmployee.District)
         ' With no From date, the search covers the user's year for both bounds. With a From date
