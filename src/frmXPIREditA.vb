@@ -200,6 +200,8 @@ Public Class frmXPIREditA
                                  ImageLayout.Center) <> DialogResult.Cancel)) Then
                 _CurrentEmployee = value
                 DisplayData()
+                If _IsLoaded Then LoadEmpFields()
+                _IsDirty = False
             End If
         End Set
 
@@ -463,8 +465,8 @@ Public Class frmXPIREditA
 
         End Try
 
-        ' Set directly after setup. Later assignments to Mode replace it through DisplayMode.
-        _SSManager.DataAccessModePanel.Text = "Change"
+        ' Shows the current Mode after setup. Later assignments to Mode replace it through DisplayMode.
+        DisplayMode()
 
         ' The progress bar starts hidden as a marquee, so Minimum, Maximum and Value have no
         ' visible effect while that style is set.
