@@ -193,8 +193,9 @@ Public Class frmXPIREditB
 
                 ' Accept new employee
                 _CurrentEmployee = value
-                ' The new employee is shown without clearing the dirty flag.
                 DisplayData()
+                If _IsLoaded Then LoadEmpFields()
+                _IsDirty = False
             End If
         End Set
     End Property
@@ -289,18 +290,21 @@ Public Class frmXPIREditB
             If Not isZeroDate(Me.qdateDateFrom.DateOnScreen) Then
                 .DateStart = Me.qdateDateFrom.DateOnScreen
             End If
-            ' Each numeric field is converted on its own. Text that will not convert is skipped
-            ' without a message, and that property keeps the new DTO's value rather than the old
-            ' record's.
+            ' Each numeric field is converted on its own. Text that will not convert stops the
+            ' save with a message in the status strip, and nothing is sent.
             Try
 
                 .EarnAmount = CDec(Me.qtxtEarnRate.Text)
             Catch ex As Exception
+                DisplayStatus("Earn Amount is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
 
             Try
                 .EarningMonths = CDec(Me.qtxtEarnMonths.Text)
             Catch ex As Exception
+                DisplayStatus("Earning Months is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             .EarnTransCode = Me.qtxtTransCode.Text
             .EarnType = Me.qtxtEarnType.Text
@@ -310,20 +314,28 @@ Public Class frmXPIREditB
 
                 .PayRate = CDec(Me.qtxtPayRate.Text)
             Catch ex As Exception
+                DisplayStatus("Pay Rate is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             Try
                 .Percentage = CDec(Me.qtxtPercent.Text)
             Catch ex As Exception
+                DisplayStatus("Percentage is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             Try
                 .RetAnnualBase = CDec(Me.qtxtRetAnnualBase.Text)
             Catch ex As Exception
+                DisplayStatus("Ret Annual Base is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             Try
 
 
                 .RetEarnAmount = CDec(Me.qtxtRetEarnedAmt.Text)
             Catch ex As Exception
+                DisplayStatus("Ret Earned Amount is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             .RetPlanCode = Me.qtxtRetPlanCode.Text
             .RetSpecInd = Me.qtxtRetSpecInd.Text
@@ -335,6 +347,8 @@ Public Class frmXPIREditB
 
                 .Units = CDec(Me.qtxtUnits.Text)
             Catch ex As Exception
+                DisplayStatus("Units is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
 
 
@@ -531,9 +545,8 @@ Public Class frmXPIREditB
         Catch ex As Exception
         End Try
 
-        ' The panel starts at "Change" whatever the mode. DisplayMode replaces it when Mode is
-        ' assigned.
-        _SSManager.DataAccessModePanel.Text = "Change"
+        ' The panel shows the current Mode. DisplayMode replaces it when Mode is assigned.
+        DisplayMode()
         tspProgress = _SSManager.ProgressbarPanel
         With tspProgress
             .Visible = False
