@@ -167,12 +167,16 @@ Public Class frmXPIREditC
             If _CurrentEmployee.SSN Is Nothing OrElse _CurrentEmployee.SSN = Value.SSN Then
                 _CurrentEmployee = Value
                 DisplayData()
+                If _IsLoaded Then LoadEmpFields()
+                ResetDirtyFlag()
             ElseIf _IsLoaded Then
                 If Not (_IsDirty) OrElse MessageBox.Show("Changes have not been saved." & vbCrLf & _
                        "Change employee and lose changes?", "Confirm Lose Changes", MessageBoxButtons.OKCancel, _
                        MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Cancel Then
                     _CurrentEmployee = Value
                     DisplayData()
+                    LoadEmpFields()
+                    ResetDirtyFlag()
                 End If
             End If
 
@@ -266,11 +270,12 @@ Public Class frmXPIREditC
 
 
             Try
-                ' If the amount text does not convert to Decimal, the error is swallowed, Amount
-                ' is left unset on the sent record, and the save still goes ahead.
+                ' If the amount text does not convert to Decimal, the save is not sent and the
+                ' status strip reports the invalid amount.
                 .Amount = CDec(qtxtAmount.Text)
             Catch ex As Exception
-
+                DisplayStatus("Amount is not a valid number")
+                Exit Sub
             End Try
 
             .CurCode = qtxtCurrCode.Text
@@ -450,7 +455,7 @@ Public Class frmXPIREditC
         Catch
         End Try
 
-        _SSManager.DataAccessModePanel.Text = "Change"
+        DisplayMode()
         tspProgress = _SSManager.ProgressbarPanel
 
         With tspProgress
