@@ -56,7 +56,7 @@ Partial Module modGlobal
                                     found = True
                                     Exit For
                                 End If
-                            ElseIf nocase AndAlso InStr(s.ToLower, sTemp.ToLower) > 0 OrElse InStr(s, sTemp) > 0 Then
+                            ElseIf sTemp.Length > 0 AndAlso (nocase AndAlso InStr(s.ToLower, sTemp.ToLower) > 0 OrElse InStr(s, sTemp) > 0) Then
                                 found = True
                                 Exit For
                             End If
@@ -388,12 +388,18 @@ Partial Module modGlobal
     End Sub
 
     ''' <summary>
-    ''' The code is the first letter of the enum member's name, and UNKNOWN becomes a single space.
+    ''' The code is the one StringToGenderInfo reads back: MALE_TO_FEMALE is "X", FEMALE_TO_MALE is
+    ''' "N", BOTH is "B", NO_DISTINCTION is "G", others use the first letter of the enum member's
+    ''' name, and UNKNOWN becomes a single space.
     ''' </summary>
     Friend Function GenderInfoToString(GI As GENDERINFO) As String
         GenderInfoToString = Space(1)
         Select Case GI
             Case GENDERINFO.UNKNOWN : Return Space(1)
+            Case GENDERINFO.MALE_TO_FEMALE : Return "X"
+            Case GENDERINFO.FEMALE_TO_MALE : Return "N"
+            Case GENDERINFO.BOTH : Return "B"
+            Case GENDERINFO.NO_DISTINCTION : Return "G"
         End Select
         Return GI.ToString.Substring(0, 1)
     End Function
@@ -421,7 +427,7 @@ Partial Module modGlobal
     Friend Function getMMDDYYYYDateFromDate(theDate As Date) As String
         ' The sentinel date and the zero date both give ten spaces, the same width as
         ' "MM/dd/yyyy".
-        If theDate.CompareTo(CDate("12/31/1899")) = 0 Then
+        If theDate.CompareTo(#12/31/1899#) = 0 Then
             ' if the date has not been set ...
             Return Space(10)
         ElseIf isZeroDate(theDate) Then
@@ -433,7 +439,7 @@ Partial Module modGlobal
 
     Friend Function getMMDDYYYYFromDate(theDate As Date) As String
         ' Only the sentinel date gives blanks, and the eight spaces match the width of "MMddyyyy".
-        If theDate.CompareTo(CDate("12/31/1899")) = 0 Then
+        If theDate.CompareTo(#12/31/1899#) = 0 Then
             ' if the date has not been set ...
             Return Space(8)
         Else
