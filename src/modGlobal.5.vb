@@ -95,8 +95,14 @@ Partial Module modGlobal
 
         GenderInfoToHPSex = Space(1)
 
-        ' The code is the first letter of the member name, so MALE gives "M" and FEMALE gives "F".
-        If GI <> GENDERINFO.NOTPROVIDED Then
+        ' Each value gives the code HPSexToGenderInfo reads back, so MALE gives "M" and FEMALE gives "F".
+        If GI = GENDERINFO.NONBINARY Then
+            GenderInfoToHPSex = "X"
+        ElseIf GI = GENDERINFO.NOTSPECIFIEDREPORTASMALE Then
+            GenderInfoToHPSex = "B"
+        ElseIf GI = GENDERINFO.NOTSPECIFIEDREPORTASFEMALE Then
+            GenderInfoToHPSex = "G"
+        ElseIf GI <> GENDERINFO.NOTPROVIDED Then
             GenderInfoToHPSex = GI.ToString.Substring(0, 1)
         Else
             GenderInfoToHPSex = Space(1)
@@ -368,7 +374,7 @@ Partial Module modGlobal
             ' If we have a .NET formatted date, use that
             Return sDate
 
-        ElseIf sDate.Length = 6 Then
+        ElseIf sDate IsNot Nothing AndAlso sDate.Length = 6 Then
 
             ' A legacy date passed in, check it.
             Dim tDate As String = Format$(Val(sDate), "0#/0#/0#")
@@ -624,6 +630,7 @@ Partial Module modGlobal
                 MaxWidth = ItemSize.Width
             End If
         Next
+        g.Dispose()
 
         Return CInt(MaxWidth)
 
@@ -648,6 +655,7 @@ Partial Module modGlobal
                 MaxWidth = ItemSize.Width
             End If
         Next
+        g.Dispose()
 
         Return CInt(MaxWidth)
 
@@ -691,6 +699,8 @@ Partial Module modGlobal
 
         Catch ex As Exception
             Return 0
+        Finally
+            If g IsNot Nothing Then g.Dispose()
         End Try
 
         Return CInt(MaxWidth)
@@ -758,7 +768,7 @@ Partial Module modGlobal
                 UPD.AddBulkTagValue("tag" & i.ToString("000"), savedata(i), False)
             Next
             If masterfileid = "rtsmaf" Then
-                UP.SaveBulkTags(PresetSystem, masterfileid, "00", "0001")
+                Return UP.SaveBulkTags(PresetSystem, masterfileid, "00", "0001")
             Else
                 Return UPD.SaveBulkTags("UTL", masterfileid, "00", "0001")
             End If
