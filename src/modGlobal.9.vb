@@ -242,7 +242,7 @@ Partial Module modGlobal
         BasicColors = 1
     End Enum
     Friend Enum PlacementMode As Integer
-        Enhanced = 1
+        Enhanced = 2
         Standard = 1
     End Enum
     ''' <summary>
