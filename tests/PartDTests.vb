@@ -54,6 +54,9 @@ Public Class PartDTests
                              ' Add OVTIME in the edit dialog, remove REGPAY, save.
                              WhenShown(Of frmCARTCTLEdit)(Sub(d)
                                                               d.qcbPseudo.SelectedIndex = d.qcbPseudo.FindString("OVTIME")
+                                                              ' Save, edit, then Save & Return: the second save changes the added row.
+                                                              d.tsbSave.PerformClick()
+                                                              d.qtbUserNote.Text = "NIGHT"
                                                               d.tsbSaveClose.PerformClick()
                                                           End Sub)
                              f.tsbAddRow.PerformClick()
@@ -190,6 +193,11 @@ Public Class PartDTests
                              ProgramHost.TypeInCell(m.grdMain, 0, "LastName", "GARCIA-LEE")
                              m.tsbSaveAndStay.PerformClick()
                              Assert.Contains("GARCIA-LEE", Rows("D_MR87_TRANS").Single(Function(r) Mid(r, 58, 1) <> "R"))
+                             ' Save & Return closes without asking to save again.
+                             ProgramHost.TypeInCell(m.grdMain, 0, "LastName", "GARCIA")
+                             ProgramHost.AnswerDialogs()
+                             m.tsbSaveAndReturn.PerformClick()
+                             Assert.Empty(ProgramHost.DialogTexts)
                              Finish()
                          End Sub)
     End Sub
