@@ -183,6 +183,22 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub PersEmpInfoRefusesANineDigitPersIdFollowedByASpace()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             Dim frm As frmPERSEmpInfo = CType(ProgramHost.OpenNode("PERSEMP"), frmPERSEmpInfo)
+                             Application.DoEvents()
+                             Member(Of Control)(frm, "qtbId").Text = "801234567 "
+                             PartGTests.Click(Member(Of ToolStripButton)(frm, "tsbSave"))
+                             Assert.Contains("You must enter all 10 digits of the PERS ID", ProgramHost.DialogTexts)
+                             Assert.Equal({"8012345678"}, EntryPoint._HRServer.Table("D_PERS_ID_XREF").Select(Function(r) Mid(r, 11, 10)))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PersDeveloperVariantListsAllPeriodsAndLoadsTheOneClicked()
         ProgramHost.OnUI(Sub()
                              ProgramHost.StartProgram()
