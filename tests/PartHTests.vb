@@ -112,6 +112,12 @@ Public Class PartHTests
                            ProgramHost.SelectEmployee("123456789")
                            Dim frm As FrmSTRSData = CType(ProgramHost.OpenNode("STRSDATA"), FrmSTRSData)
                            Assert.Equal("F - Female", frm.qcboGender.Text)
+                           ' A non-binary employee keeps the code X, which its enum value shares with a second name.
+                           Dim rows As List(Of String) = Table("EMPSRCH")
+                           Dim i As Integer = rows.FindIndex(Function(r) r.Contains("987654321"))
+                           rows(i) = rows(i).Remove(241, 1).Insert(241, "X")
+                           ProgramHost.SelectEmployee("987654321")
+                           Assert.Equal("X - Non-Binary", CType(ProgramHost.OpenNode("STRSDATA"), FrmSTRSData).qcboGender.Text)
                        End Sub)
     End Sub
 
