@@ -63,6 +63,8 @@ Public Class PartHTests
     Public Sub StrsDataRefusesARowWithoutAWarrantAndSavesNothing()
         PartGTests.Run(Sub()
                            Dim frm As FrmSTRSData = OpenStrsData()
+                           ProgramHost.TypeInCell(frm.qgRetTrans, Rows(frm)(0).Index, "colRetSystem", "9999999999")
+                           Assert.Equal("", Rows(frm)(0).Cells("colRetSystem").Value)
                            ProgramHost.TypeInCell(frm.qgRetTrans, Rows(frm)(0).Index, "colWrNo", "")
                            ProgramHost.TypeInCell(frm.qgRetTrans, Rows(frm)(0).Index, "colRetGross", "1.00")
                            Dim before As List(Of String) = Table("D_STRS_TRANS").ToList()
@@ -227,6 +229,11 @@ Public Class PartHTests
                            Assert.Equal("Closed", frm.qlStatus.Text)
                            Assert.Equal("C", Mid(Period("01", "202705"), 9, 1))
                            Assert.Equal(Today.ToString("yyyyMMdd"), Mid(Period("01", "202705"), 18, 8))
+                           frm.qcboMonth.SelectedIndex = 0
+                           PartGTests.Pump(Function() frm.qlStatus.Text = "New")
+                           PartGTests.Click(frm.tsbSave)
+                           PartGTests.Pump(Function() frm.qlStatus.Text = "Open")
+                           Assert.Equal("O", Mid(Period("01", "202701"), 9, 1))
                        End Sub)
     End Sub
 
