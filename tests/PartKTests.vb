@@ -122,6 +122,13 @@ Public Class PartKTests
                              Assert.Equal(2, t.Count)
                              Assert.Contains(t, Function(r) r.StartsWith("001SICK") AndAlso r(14) = "X"c)
                              Assert.Contains(t, Function(r) r.StartsWith("001REG ") AndAlso r(14) = "X"c)
+                             frm.qcboDistricts.SelectedItem = "02"
+                             Assert.Equal(0, g.RowCount)
+                             frm.tsbAddLine.PerformClick()
+                             ProgramHost.TypeInCell(g, 0, "Type", "SICK")
+                             ProgramHost.TypeInCell(g, 0, "AccessFlag", "I")
+                             frm.tsbSave.PerformClick()
+                             Assert.Contains(Rows("D_PERS_SC_USE_TY"), Function(r) r.StartsWith("002SICK") AndAlso r(14) = "I"c)
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
