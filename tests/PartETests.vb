@@ -86,11 +86,13 @@ Public Class PartETests
                              Dim added = Function() f.grdComments.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) CStr(c.FormattedValue).Contains("Called member"))).Cells(0)
                              f.grdComments.CurrentCell = added()
                              OnDialog(Of frmCommentsEdit)(Sub(d)
+                                                              d.dtpCommentDate.Value = New Date(2025, 5, 2)
                                                               d.txtComments.Text = "Called member about estimate again"
                                                               d.tsbSave.PerformClick()
                                                           End Sub)
                              f.tsbChange.PerformClick()
                              Assert.Contains("Called member about estimate again", Table("RCA_COMMENTS").Single())
+                             Assert.DoesNotContain("20250501", Table("RCA_COMMENTS").Single())
                              f.grdComments.CurrentCell = added()
                              ProgramHost.AnswerDialogs(DialogResult.Yes)
                              OnDialog(Of frmCommentsEdit)(Sub(d) d.tsbDelete.PerformClick())

@@ -114,6 +114,7 @@ Public Class PartITests
                                                Click(f, "tlStrpBttnPrtScreen")
                                                Assert.Equal(printed + 1, PrintFiles("frmRCA650"))
                                                f.RCA650.qcboSortBy.SelectedIndex = -1
+                                               Click(f, "tlStrpBttnSave")
                                                AssertRefused(f, "You must select the Sort Option.")
                                                f.RCA650.qcboSortBy.SelectedIndex = 0
                                                AssertSubmitted(f, "RCA650ST", "SUBS", "123456789")
@@ -283,6 +284,11 @@ Public Class PartITests
                                                ChoosePeriod(f, "2025", 6)
                                                Assert.Equal("Reporting Period Status: Open", f.lblStatus.Text)
                                                Assert.False(f.tsbSubmit.Enabled)
+                                               ChoosePeriod(f, "2025", 5)
+                                               f.qtxtYear.Text = "2026"
+                                               ProgramHost.AnswerDialogs(DialogResult.OK)
+                                               Click(f, "tsbSubmit")
+                                               Assert.Empty(Jobs())
                                            End Sub)
     End Sub
 
