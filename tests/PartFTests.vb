@@ -220,6 +220,27 @@ Public Class PartFTests
     End Sub
 
     <Fact>
+    Public Sub PersDeveloperVariantSavesATwoDigitContributionCodeUnchanged()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim t As List(Of String) = EntryPoint._HRServer.Table("D_PERS_TRANS")
+                             Dim i As Integer = t.FindIndex(Function(r) Mid(r, 14, 8) = "26110001")
+                             ' A stored contribution code of 12 (columns 78-79) must be saved back as "12".
+                             t(i) = Left(t(i), 77) & "12" & Mid(t(i), 80)
+                             ProgramHost.SelectEmployee("123456789")
+                             ProgramHost.AnswerDialogs()
+                             Dim frm As frmPERSData_Developer = CType(ProgramHost.OpenNode("PERSDEV"), frmPERSData_Developer)
+                             ProgramHost.TypeInCell(frm.qgRetTrans, 0, "colUnits", "2.00")
+                             frm.tsbSave.PerformClick()
+                             Application.DoEvents()
+                             Assert.Contains("Update Succeeded", ProgramHost.DialogTexts)
+                             Assert.Equal("12", Mid(EntryPoint._HRServer.Table("D_PERS_TRANS").First(Function(r) Mid(r, 14, 8) = "26110001"), 78, 2))
+                             ProgramHost.CloseProgram()
+                             ProgramHost.DialogTexts.Clear()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub XmlDownloadListsLiveFilesAndWritesTheChosenOne()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
