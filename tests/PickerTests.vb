@@ -3,13 +3,14 @@ Imports SolteZa
 ''' <summary>Part K: the code pickers on the report panels open frmMasterFileSelectOrig and return its codes; the numbered grid.</summary>
 Public Class PickerTests
 
-    ''' <summary>Clicks the picker button and runs act on the code picker (modal) it opens; a failure in act closes it.</summary>
+    ''' <summary>Clicks the picker button and runs act on the code picker (modal) it opens, once it lists its codes; a failure in act closes it.</summary>
     Friend Shared Sub Pick(ByVal button As Button, ByVal act As Action(Of frmMasterFileSelectOrig))
         Dim failure As Exception = Nothing
+        Dim limit As Date = Now.AddSeconds(10)
         Dim t As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim f As frmMasterFileSelectOrig = Application.OpenForms.OfType(Of frmMasterFileSelectOrig)().FirstOrDefault(Function(x) x.Visible)
-                               If f Is Nothing Then Return
+                               If f Is Nothing OrElse (f.qlstBxFrom.Items.Count = 0 AndAlso Now < limit) Then Return
                                t.Stop()
                                Try
                                    act(f)
