@@ -117,10 +117,14 @@ Public Class PartFTests
                              Assert.Equal(2, Member(Of DataGridView)(frm, "grdRetMaster").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                              Dim shown As New List(Of String)
                              Dim t As New Timer With {.Interval = 100}
+                             Dim limit As Date = Now.AddSeconds(10)
                              AddHandler t.Tick, Sub()
                                                     For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
                                                         Dim g As DataGridView = d.Controls.OfType(Of DataGridView)().Concat(d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of DataGridView)())).First()
-                                                        shown.Add(d.GetType().Name & ":" & g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+                                                        ' A dialog is read once its rows have come from the server.
+                                                        Dim n As Integer = g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                                        If n = 0 AndAlso Now < limit Then Continue For
+                                                        shown.Add(d.GetType().Name & ":" & n)
                                                         d.Close()
                                                     Next
                                                 End Sub
