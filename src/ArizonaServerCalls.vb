@@ -342,20 +342,24 @@ Public NotInheritable Class ArizonaServerCalls
 #Region "Retirement Master Update"
     ''' <summary>
     ''' Fetches one master record by district and SSN with command 15 option 03. It returns True
-    ''' unless the server reported an error, in which case holdData.DBError holds the server's text.
+    ''' unless the server reported an error or did not respond, in which case holdData.DBError holds
+    ''' the error text.
     ''' </summary>
     Friend Shared Function GetRetMasterRecord(ByRef holdData As RetMasterData) As Boolean
-        _holdRetMasterData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-        _numOfRecsReturned = -1
-
         ' The wait loop blocks until any earlier call's reply or timeout clears the flag. DoEvents
         ' keeps messages pumping so that reply can be handled. There is no local time limit, so
         ' the loop relies on HandleTimeout when the server is silent.
         While _IsProcessing
             Application.DoEvents()
         End While
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetMasterData = holdData
+        _holdDBError = ""
+        _hadDBError = False
+        _numOfRecsReturned = -1
         _IsProcessing = True
 
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -386,14 +390,16 @@ Public NotInheritable Class ArizonaServerCalls
         Catch ex As Exception
         End Try
 
-        ' holdData and _holdRetMasterData are the same object, so the record set by the reply
-        ' handler comes back through holdData.
-        holdData = _holdRetMasterData
+        ' holdData is the object the reply handler filled through _holdRetMasterData, so the
+        ' record comes back through it.
         If _hadDBError Then
             holdData.DBError = _holdDBError
         End If
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return (Not _hadDBError)
+        Return result
     End Function
     ''' <summary>
     ''' This handler acts only on command 15 option 03. Status 03 loads the record, and any other
@@ -449,13 +455,16 @@ Public NotInheritable Class ArizonaServerCalls
     ''' Saves the master record with command 15 option 04, using Add or Change as set in UpdateType.
     ''' </summary>
     Friend Shared Function UpdateRetMasterRecord(ByRef holdData As RetMasterData) As Boolean
-        _holdRetMasterData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
         While _IsProcessing
             Application.DoEvents()
         End While
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetMasterData = holdData
+        _holdDBError = ""
+        _hadDBError = False
         _IsProcessing = True
 
         ' An update reply carries only a status, so no records are cached.
@@ -485,12 +494,14 @@ Public NotInheritable Class ArizonaServerCalls
         Catch ex As Exception
         End Try
 
-        holdData = _holdRetMasterData
         If _hadDBError Then
             holdData.DBError = _holdDBError
         End If
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return (Not (_hadDBError))
+        Return result
     End Function
     ''' <summary>
     ''' Statuses 01 and 02 keep the caller waiting. Status 03 ends it successfully, and anything
@@ -526,12 +537,8 @@ Public NotInheritable Class ArizonaServerCalls
     ''' before the request is sent.
     ''' </summary>
     Friend Shared Function GetRetDetailRecord(ByRef holdData As RetDetailData) As Boolean
-        _holdRetDetailData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
         Try
-            With _holdRetDetailData
+            With holdData
                 .RetDetailTable = Nothing
                 .RetDetailTable = New DataTable("RetDetailTable")
                 Dim col As System.Data.DataColumn
@@ -629,11 +636,17 @@ Public NotInheritable Class ArizonaServerCalls
 
         ' The detail request is sent only after the table exists, so returned rows always have the
         ' columns they are written into.
-        _numOfRecsReturned = -1
-
         While _IsProcessing
             Application.DoEvents()
         End While
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetDetailData = holdData
+        _holdDBError = ""
+        _hadDBError = False
+        _numOfRecsReturned = -1
         _IsProcessing = True
 
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -660,12 +673,14 @@ Public NotInheritable Class ArizonaServerCalls
         Catch ex As Exception
         End Try
 
-        holdData = _holdRetDetailData
         If _hadDBError Then
             holdData.DBError = _holdDBError
         End If
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return (Not (_hadDBError))
+        Return result
     End Function
     ''' <summary>
     ''' This handler acts only on command 15 option 01. On status 03 it turns each returned record
@@ -769,13 +784,16 @@ Public NotInheritable Class ArizonaServerCalls
     ''' save. Calling this again without reloading resends the same changes.
     ''' </summary>
     Friend Shared Function UpdateRetDetailRecord(ByRef holdData As RetDetailData) As Boolean
-        _holdRetDetailData = holdData
-        _holdDBError = ""
-        _hadDBError = False
-
         While _IsProcessing
             Application.DoEvents()
         End While
+        ' An earlier call may still be waiting further up the stack; its error state is kept
+        ' and put back before this call returns.
+        Dim prevDBError As String = _holdDBError
+        Dim prevHadDBError As Boolean = _hadDBError
+        _holdRetDetailData = holdData
+        _holdDBError = ""
+        _hadDBError = False
         _IsProcessing = True
 
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
@@ -804,12 +822,14 @@ Public NotInheritable Class ArizonaServerCalls
         Catch ex As Exception
         End Try
 
-        holdData = _holdRetDetailData
         If _hadDBError Then
             holdData.DBError = _holdDBError
         End If
+        Dim result As Boolean = Not _hadDBError
+        _holdDBError = prevDBError
+        _hadDBError = prevHadDBError
 
-        Return (Not (_hadDBError))
+        Return result
     End Function
     ''' <summary>
     ''' This handler follows the same status rules as ProcessUpdateRetMasterRecord, but for option
@@ -841,8 +861,8 @@ Public NotInheritable Class ArizonaServerCalls
 
     ''' <summary>
     ''' The timeout handler removes every reply handler because it cannot tell which call is
-    ''' waiting. Clearing the flag lets that call's wait loop end. A timeout sets no error flag, so
-    ''' the waiting call returns True with its data unchanged.
+    ''' waiting. Clearing the flag lets that call's wait loop end. It sets _hadDBError, so the
+    ''' waiting call reports a failure.
     ''' </summary>
     Private Shared Sub HandleTimeout(sender As Object)
         Try
@@ -866,6 +886,8 @@ Public NotInheritable Class ArizonaServerCalls
             RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
         Catch ex As Exception
         End Try
+        _hadDBError = True
+        _holdDBError = "The server did not respond."
         _IsProcessing = False
     End Sub
 
