@@ -190,16 +190,16 @@ Partial Public Class frmMasterFileSelectOrig
             Dim retVal As Integer
             Dim offset As Integer = 0
             ' strMFType is Shared, so every comparer follows the type set most recently on any
-            ' instance. Matching is case-sensitive ("Emp Type" and "Sta Ded" must arrive with that
-            ' casing), and a type not listed gets offset 0 and compares the whole string.
+            ' instance. The type is stored in lowercase, so the labels are lowercase, and a type not
+            ' listed gets offset 0 and compares the whole string.
             Select Case strMFType
                 Case "pay type", "control group", "pay location", "leave group", "plan code", "level code", "plan range", "package level code", "plan code from", "plan code new", "plan code add", "paf actions", "work calendar", "pay type2"
                     offset = 7
                 Case "field", "sort"
                     offset = 3
-                Case "pay code", "Emp Type", "bargaining unit", "ret system", "ret account", "comment type", "report code", "package code", "benefit status", "dependent code", "salary schedule", "pay line 1", "pay line 2", "pay line 3", "selections", "contract type"
+                Case "pay code", "emp type", "bargaining unit", "ret system", "ret account", "comment type", "report code", "package code", "benefit status", "dependent code", "salary schedule", "pay line 1", "pay line 2", "pay line 3", "selections", "contract type"
                     offset = 5
-                Case "pay schedule", "Sta Ded", "job code", "pay schedule2", "Sta Ded2"
+                Case "pay schedule", "sta ded", "job code", "pay schedule2", "sta ded2"
                     offset = 9
             End Select
             ' Sorting compares each item's text from position offset onward, so the leading code
