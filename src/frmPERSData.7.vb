@@ -89,10 +89,10 @@ Partial Class frmPERSData
                         iValue = 0
                         _curCell = ROW.Cells("colRetContCode")
                         If IsNumeric(_curCell.Value) Then Int32.TryParse(_curCell.Value.ToString, iValue)
-                        ' The code is the parsed integer with "0" put in front, not padded to a
-                        ' width: "5" gives "05", "12" gives "012", and a blank, non-numeric or
-                        ' non-integer value such as "3.5" gives "00".
-                        newDPT.DptRetContCode = "0" & iValue.ToString
+                        ' The code is the parsed integer padded to two digits: "5" gives "05",
+                        ' "12" gives "12", and a blank, non-numeric or non-integer value such as
+                        ' "3.5" gives "00".
+                        newDPT.DptRetContCode = iValue.ToString.PadLeft(2, "0"c)
 
                         _value = 0.0
                         _curCell = ROW.Cells("colRetContAmt")
