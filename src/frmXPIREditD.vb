@@ -216,6 +216,8 @@ Public Class frmXPIREditD
             If (_CurrentEmployee.SSN Is Nothing) OrElse (_CurrentEmployee.SSN = NewRec.SSN) Then
                 _CurrentEmployee = NewRec
                 Me.DisplayData()
+                If _IsLoaded Then Me.LoadEmpFields()
+                Me.ResetDirtyFlag()
             Else
                 'Here, we have a different employee being set
                 'from the passed value.
@@ -225,6 +227,8 @@ Public Class frmXPIREditD
                                                        <> Windows.Forms.DialogResult.Cancel) Then
                     _CurrentEmployee = NewRec
                     Me.DisplayData()
+                    Me.LoadEmpFields()
+                    Me.ResetDirtyFlag()
                 End If
             End If
         End Set
@@ -346,22 +350,25 @@ Public Class frmXPIREditD
             .JobStatus = qtxtJobStatus.Text
             .PayBasis = qtxtPayBasic.Text
 
-            ' Unlike JobClass, a blank or non-numeric pay rate, percent or annual base is left
-            ' unassigned on the DTO.
+            ' Unlike JobClass, a blank or non-numeric pay rate, percent or annual base stops the
+            ' save with a message in the status strip, and nothing is sent.
             Try
                 .PayRate = CDec(qtxtPayRate.Text)
             Catch ex As Exception
-
+                DisplayStatus("Pay Rate is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             Try
                 .Percentage = CDec(qtxtPercent.Text)
             Catch ex As Exception
-
+                DisplayStatus("Percentage is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             Try
                 .RetAnnualBase = CDec(qtxtRetAnnualBase.Text)
             Catch ex As Exception
-
+                DisplayStatus("Ret Annual Base is not a valid number. Nothing was saved.")
+                Exit Sub
             End Try
             If Not isZeroDate(qdateRetEffDate.DateOnScreen) Then
                 .RetEffDate = qdateRetEffDate.DateOnScreen
@@ -545,8 +552,8 @@ Public Class frmXPIREditD
         Catch ex As Exception
         End Try
 
-        ' The panel shows "Change" until DisplayMode writes the real mode.
-        _SSManager.DataAccessModePanel.Text = "Change"
+        ' The panel shows the current Mode. DisplayMode replaces it when Mode is assigned.
+        DisplayMode()
 
         ' This assigns the class field. The tspProgress declared inside the With block above is a
         ' separate local.
