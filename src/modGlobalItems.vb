@@ -426,7 +426,7 @@ Partial Module modGlobal
     Public Function ByteArrayToString(byteArray() As Byte) As String
         Try
 
-            Dim arraySize As Integer = byteArray.Length
+            Dim arraySize As Integer = If(byteArray Is Nothing, 0, byteArray.Length)
 
             If (byteArray Is Nothing) Then
 
@@ -477,7 +477,7 @@ Partial Module modGlobal
 
                 ' loop thru the record based on the defined length
 
-                For counter As Integer = 0 To CInt(RecordBuffers(RecordBuffer).Length / RecordLen) - 1
+                For counter As Integer = 0 To CInt(Math.Ceiling(RecordBuffers(RecordBuffer).Length / RecordLen)) - 1
 
                     ' determine if this is not a blank buffer
                     If RecordBuffers(RecordBuffer) IsNot Nothing AndAlso RecordBuffers(RecordBuffer).Trim <> "" Then
