@@ -209,6 +209,7 @@ Public Class ucCommentTypes
         _SelectorForm = New frmMasterFileSelectOrig("useevents", "comment type", False)
 
         _SelectorForm.ShowDialog()
+        _SelectorForm.Dispose()
     End Sub
 
     ''' <summary>
