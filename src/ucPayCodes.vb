@@ -273,7 +273,7 @@ Public Class ucPayCodes
 
         If padvalues = True Then
             For i As Integer = 0 To Count - 1
-                values(i).PadRight(2)
+                values(i) = values(i).PadRight(2)
             Next
         End If
         GetValues = values
@@ -326,7 +326,7 @@ Public Class ucPayCodes
         End If
 
         For i As Integer = 0 To Count - 1
-            values(i).PadRight(2)
+            values(i) = values(i).PadRight(2)
         Next
 
         ' The result has at least Count * 2 characters because PadRight never shortens. For
@@ -377,6 +377,7 @@ Public Class ucPayCodes
         ' ShowDialog blocks until the dialog closes, so SetupData and ReturnData run while this
         ' handler is still waiting.
         _SelectorForm.ShowDialog()
+        _SelectorForm.Dispose()
     End Sub
 
 
