@@ -184,6 +184,7 @@ Public Class ucPayScheduleOrig
         ' and must be in place before ShowDialog.
         _SelectorForm = New frmMasterFileSelectOrig("useevents", "pay schedule", True)
         _SelectorForm.ShowDialog()
+        _SelectorForm.Dispose()
     End Sub
 
     ''' <summary>
