@@ -134,6 +134,7 @@ Public Class ucPayType
         ' WithEvents rebinds the handlers below to each new dialog instance.
         _SelectorForm = New frmMasterFileSelectOrig("useevents", "pay type", True)
         _SelectorForm.ShowDialog()
+        _SelectorForm.Dispose()
 
     End Sub
 #End Region
