@@ -126,8 +126,8 @@ Partial Public Class ucRCA002
                     DisplayStatus("Retiree 2 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth2.Focus()
                     Return False
-                ElseIf IsNumeric(.RmpRetireeEffRp(1).Substring(2, 2)) Then
-                    Int32.TryParse(.RmpRetireeEffRp(1).Substring(2, 2), i)
+                ElseIf IsNumeric(Mid(.RmpRetireeEffRp(1), 3, 2)) Then
+                    Int32.TryParse(Mid(.RmpRetireeEffRp(1), 3, 2), i)
                     If i < 1 OrElse i > 12 Then
                         DisplayStatus("Retiree 2 Effective Month must be from 1 to 12")
                         qtbReportingMonth2.Focus()
@@ -139,8 +139,8 @@ Partial Public Class ucRCA002
                     DisplayStatus("Retiree 2 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth2.Focus()
                     Return False
-                ElseIf IsNumeric(.RmpRetireeEffRp(1).Substring(4, 2)) Then
-                    Int32.TryParse(.RmpRetireeEffRp(1).Substring(4, 2), i)
+                ElseIf IsNumeric(Mid(.RmpRetireeEffRp(1), 5, 2)) Then
+                    Int32.TryParse(Mid(.RmpRetireeEffRp(1), 5, 2), i)
                     If i < 1 OrElse i > 12 Then
                         DisplayStatus("Retiree 2 Effective Month must be from 1 to 12")
                         qtbReportingMonth2.Focus()
@@ -154,8 +154,8 @@ Partial Public Class ucRCA002
                     DisplayStatus("Retiree 3 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth3.Focus()
                     Return False
-                ElseIf IsNumeric(.RmpRetireeEffRp(2).Substring(2, 2)) Then
-                    Int32.TryParse(.RmpRetireeEffRp(2).Substring(2, 2), i)
+                ElseIf IsNumeric(Mid(.RmpRetireeEffRp(2), 3, 2)) Then
+                    Int32.TryParse(Mid(.RmpRetireeEffRp(2), 3, 2), i)
                     If i < 1 OrElse i > 12 Then
                         DisplayStatus("Retiree 3 Effective Month must be from 1 to 12")
                         qtbReportingMonth3.Focus()
@@ -167,8 +167,8 @@ Partial Public Class ucRCA002
                     DisplayStatus("Retiree 3 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth3.Focus()
                     Return False
-                ElseIf IsNumeric(.RmpRetireeEffRp(2).Substring(4, 2)) Then
-                    Int32.TryParse(.RmpRetireeEffRp(2).Substring(4, 2), i)
+                ElseIf IsNumeric(Mid(.RmpRetireeEffRp(2), 5, 2)) Then
+                    Int32.TryParse(Mid(.RmpRetireeEffRp(2), 5, 2), i)
                     If i < 1 OrElse i > 12 Then
                         DisplayStatus("Retiree 3 Effective Month must be from 1 to 12")
                         qtbReportingMonth3.Focus()
@@ -182,8 +182,8 @@ Partial Public Class ucRCA002
                     DisplayStatus("Retiree 4 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth4.Focus()
                     Return False
-                ElseIf IsNumeric(.RmpRetireeEffRp(3).Substring(2, 2)) Then
-                    Int32.TryParse(.RmpRetireeEffRp(3).Substring(2, 2), i)
+                ElseIf IsNumeric(Mid(.RmpRetireeEffRp(3), 3, 2)) Then
+                    Int32.TryParse(Mid(.RmpRetireeEffRp(3), 3, 2), i)
                     If i < 1 OrElse i > 12 Then
                         DisplayStatus("Retiree 4 Effective Month must be from 1 to 12")
                         qtbReportingMonth4.Focus()
@@ -195,8 +195,8 @@ Partial Public Class ucRCA002
                     DisplayStatus("Retiree 4 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth4.Focus()
                     Return False
-                ElseIf IsNumeric(.RmpRetireeEffRp(3).Substring(4, 2)) Then
-                    Int32.TryParse(.RmpRetireeEffRp(3).Substring(4, 2), i)
+                ElseIf IsNumeric(Mid(.RmpRetireeEffRp(3), 5, 2)) Then
+                    Int32.TryParse(Mid(.RmpRetireeEffRp(3), 5, 2), i)
                     If i < 1 OrElse i > 12 Then
                         DisplayStatus("Retiree 4 Effective Month must be from 1 to 12")
                         qtbReportingMonth4.Focus()
@@ -413,6 +413,7 @@ Partial Public Class ucRCA002
             RaiseEvent EnableSaveButton(True)
 
         Catch ex As Exception
+            DisplayStatus(ex.Message)
         End Try
     End Sub
 
