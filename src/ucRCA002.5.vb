@@ -80,6 +80,7 @@ Partial Public Class ucRCA002
         ' ReDim _Details(0) leaves a single Nothing slot, so LoadGrid shows no rows and IsDirty
         ' treats the list as emptied.
         ReDim _Details(0)
+        _Saved = False
         LoadGrid()
         DisplayUsersec(UNSAVED)
 
@@ -121,6 +122,7 @@ Partial Public Class ucRCA002
             End If
             qgDetails.ClearGrid()
             _OriginalDetails = Nothing
+            ReDim _Details(0)
             RaiseEvent StartProgression()
             _Details = GlobalServerCalls.GetDMasterPERSs(EntryPoint._MySocketProxy, ssn)
             ' _Saved is set before sorting and loading, so the freshly fetched rows do not count
@@ -135,7 +137,7 @@ Partial Public Class ucRCA002
             LoadGrid()
 
         Catch ex As Exception
-
+            DisplayStatus("Unable to retrieve details: " & ex.Message)
         End Try
         ' These steps run after the Try block, so the name list is rebuilt, progress is closed and
         ' search is re-enabled even when the fetch fails. The save button stays disabled in that
@@ -163,12 +165,11 @@ Partial Public Class ucRCA002
                 sortstring = getFullYear(d.Value.RmpRepYear) & d.Value.RmpRepMonth
                 If Not (details.ContainsKey(sortstring)) Then details.Add(sortstring, d)
             Next
-            Dim newdetails(_Details.Length - 1) As GlobalServerCalls.DMasterPERS
-            Dim index As Integer = _Details.Length - 1
+            Dim newdetails(details.Count - 1) As GlobalServerCalls.DMasterPERS
+            Dim index As Integer = details.Count - 1
             ' SortedList walks keys in ascending order while index counts down, so the newest
-            ' period ends up first. When entries were skipped, the leading slots stay Nothing: 5
-            ' entries with 3 kept fill slots 4, 3 and 2, newest at 2, and slots 0 and 1 stay
-            ' Nothing.
+            ' period ends up first. Skipped entries get no slot: 5 entries with 3 kept fill
+            ' slots 2, 1 and 0, newest at 0.
             For Each d In details
                 newdetails(index) = d.Value
                 index -= 1
