@@ -14,15 +14,15 @@ Public Class ucRCA740
 
     Public Sub ClearField()
         qcbDistricts.SelectedIndex = 0
-        ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so the district
-        ' name label is refreshed by hand.
-        qcbDistricts_SelectionChangeCommitted(Nothing, Nothing)
         qtbOldFY.Clear()
         qtbNewFY.Clear()
         qcbRetirementBase.SelectedIndex = 0
         qcbMaximumEarnings.SelectedIndex = 0
 
         SelectItemByString(qcbDistricts, TELTANORClass.UserDiNo, True, True, -1, -1)
+        ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so the district
+        ' name label is refreshed by hand.
+        qcbDistricts_SelectionChangeCommitted(Nothing, Nothing)
 
         ucRetSys1.ClearField()
 
