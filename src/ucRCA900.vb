@@ -17,8 +17,9 @@ Public Class ucRCA900
     Public Sub ClearField()
         Me.optDIErrorCode.Checked = False
         Me.optDIName.Checked = True
-        ' Throws if the district list is empty, and does not refresh qlDiName.
+        ' Throws if the district list is empty.
         Me.qcbDistricts.SelectedIndex = 0
+        qcbDistricts_SelectionChangeCommitted(Nothing, Nothing)
         Me.qchkReportZeroUnits.Checked = False
         Me.qchkCreateRetControlRecords.Checked = False
         Me.qtbStartingPayrollsBefore.Clear()
