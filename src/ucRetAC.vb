@@ -189,6 +189,7 @@ Public Class ucRetAC
         FormatNumericTextBox(qtbRetAC10)
         Me._SelectorForm = New frmMasterFileSelectOrig("useevents", "ret account", True)
         Me._SelectorForm.ShowDialog()
+        Me._SelectorForm.Dispose()
 
     End Sub
 
