@@ -91,6 +91,7 @@ Public Class ucRetSysOrig
 
         _SelectorForm = New frmMasterFileSelectOrig("useevents", "ret system", False)
         _SelectorForm.ShowDialog()
+        _SelectorForm.Dispose()
 
     End Sub
     ''' <summary>
