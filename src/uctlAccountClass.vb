@@ -42,7 +42,7 @@ Public Class uctlAccountClass
             mode = DATA_FORM_MODE.ViewMode
         End If
 
-        _mode = mode
+        Me.Mode = mode
     End Sub
 
     Public Property Editable() As Boolean
