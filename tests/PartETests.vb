@@ -61,6 +61,11 @@ Public Class PartETests
                              f.tsbPrintScreen.PerformClick()
                              Dim folder As String = If(ConfigurationManager.AppSettings("PrintOutputFolder"), IO.Path.Combine(Environment.CurrentDirectory, "Print"))
                              Assert.True(IO.Directory.GetFiles(folder, f.Name & "_*.png").Any(Function(p) IO.File.GetLastWriteTime(p) > Now.AddMinutes(-1)))
+                             ' Deleting all rows is an unsaved change: Refresh asks first, and No keeps the grid empty.
+                             ProgramHost.AnswerDialogs(DialogResult.Yes, DialogResult.No)
+                             f.tsbDeleteAll.PerformClick()
+                             f.tsbRefresh.PerformClick()
+                             Assert.Equal(0, g.RowCount)
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

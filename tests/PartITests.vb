@@ -216,6 +216,7 @@ Public Class PartITests
     <Fact>
     Public Sub RCA740_RolloverNeedsTheFiscalYears()
         WithReport(Of frmRCA740)("RCA740", Sub(f)
+                                               Assert.Equal(modGlobal.GetDistrictName(f.RCA740.qcbDistricts.Text.Trim), f.RCA740.qlDiName.Text)
                                                AssertRefused(f, "Old Fiscal year is required")
                                                f.RCA740.qtbOldFY.Text = "26"
                                                f.RCA740.qtbNewFY.Text = "27"
