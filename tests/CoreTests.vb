@@ -1,6 +1,6 @@
 Imports SolteZa
 
-''' <summary>Part B: the core jobs from the program's start.</summary>
+''' <summary>The core jobs from the program's start.</summary>
 Public Class CoreTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports SolteZa
 
-''' <summary>Part K: the code pickers on the report panels open frmMasterFileSelectOrig and return its codes; the numbered grid.</summary>
+''' <summary>The code pickers on the report panels open frmMasterFileSelectOrig and return its codes; the numbered grid.</summary>
 Public Class PickerTests
 
     ''' <summary>Clicks the picker button and runs act on the code picker (modal) it opens, once it lists its codes; a failure in act closes it.</summary>

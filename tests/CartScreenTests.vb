@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports SolteZa
 
-Public Class PartDTests
+Public Class CartScreenTests
 
     ''' <summary>Starts the program, selects GARCIA and opens the node's screen.</summary>
     Private Shared Function Open(Of T As Form)(ByVal node As String) As T

@@ -1,7 +1,7 @@
 Imports SolteZa
 
-''' <summary>Part J: the report panels in frmReport, opened from their tree nodes and submitted as jobs.</summary>
-Public Class PartJTests
+''' <summary>The report panels in frmReport, opened from their tree nodes and submitted as jobs.</summary>
+Public Class ReportPanelTests
 
     ''' <summary>
     ''' Opens the node's panel and clears it; submitting it then is refused with the message refusal (when

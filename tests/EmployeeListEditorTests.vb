@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports SolteZa
 
-Public Class PartCTests
+Public Class EmployeeListEditorTests
 
     ''' <summary>Starts the program (in this user folder when given) and opens the editor from the Employees menu.</summary>
     Private Shared Function OpenEditor(Optional ByVal userFolder As String = Nothing) As dlgEmployeeListEditor

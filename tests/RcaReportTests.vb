@@ -1,8 +1,8 @@
 Imports System.Reflection
 Imports SolteZa
 
-''' <summary>Part I: the RCA report requests, each opened from its tree node and submitted to the stand-in.</summary>
-Public Class PartITests
+''' <summary>The RCA report requests, each opened from its tree node and submitted to the stand-in.</summary>
+Public Class RcaReportTests
 
 #Region "Helpers"
     ''' <summary>Starts the program with no jobs in its history, opens the node and runs body on its form.</summary>

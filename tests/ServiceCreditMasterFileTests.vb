@@ -1,7 +1,7 @@
 Imports SolteZa
 Imports TELTANORSystem.GUI.Controls
 
-Public Class PartKTests
+Public Class ServiceCreditMasterFileTests
 
     Private Shared Function Rows(ByVal table As String) As List(Of String)
         Return EntryPoint._HRServer.Table(table)

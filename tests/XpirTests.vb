@@ -1,8 +1,8 @@
 Imports SolteZa
 Imports TELTANORSystem.TELTANORNetBase
 
-''' <summary>Part M: the XPIR records of the selected employee over the stand-in web API.</summary>
-Public Class PartMTests
+''' <summary>The XPIR records of the selected employee over the stand-in web API.</summary>
+Public Class XpirTests
 
     ''' <summary>Starts the program on a fresh copy of the web API's seed records and opens the XPIR node for GARCIA.</summary>
     Private Function OpenXPIR(Optional ByVal user As String = Nothing) As frmXPIR00

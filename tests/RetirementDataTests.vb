@@ -1,8 +1,8 @@
 Imports System.Configuration
 Imports SolteZa
 
-''' <summary>Part E: retirement data (RCA002), comments, retirement master and OP49, quick peeks, PYHDATE range, rates.</summary>
-Public Class PartETests
+''' <summary>Retirement data (RCA002), comments, retirement master and OP49, quick peeks, PYHDATE range, rates.</summary>
+Public Class RetirementDataTests
 
     ''' <summary>Opens a node for employee 123456789 of the program just started.</summary>
     Private Shared Function Open(ByVal id As String) As Form

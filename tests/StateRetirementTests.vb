@@ -1,6 +1,6 @@
 Imports SolteZa
 
-Public Class PartLTests
+Public Class StateRetirementTests
 
     Private Shared Function Rows(ByVal table As String) As List(Of String)
         Return EntryPoint._HRServer.Table(table)
@@ -42,7 +42,7 @@ Public Class PartLTests
                              Assert.Equal(2, t.Count)
                              Assert.Contains(t, Function(r) r.StartsWith("0011234567892601") AndAlso r.Substring(42, 11) = "00000355000")
                              Assert.Contains(t, Function(r) r.StartsWith("0011234567892603") AndAlso r.Substring(42, 11) = "00000360000")
-                             Assert.Equal("Update Successful", PartKTests.StatusTexts(frm).First(Function(s) s <> "" AndAlso Not s.Contains("GARCIA")))
+                             Assert.Equal("Update Successful", ServiceCreditMasterFileTests.StatusTexts(frm).First(Function(s) s <> "" AndAlso Not s.Contains("GARCIA")))
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
@@ -106,7 +106,7 @@ Public Class PartLTests
                              Assert.Equal({"The Last Name field cannot be space.", "Row 1: Valid Pay Types are '01' - '09'"}, ProgramHost.DialogTexts.Skip(ProgramHost.DialogTexts.Count - 2))
                              Assert.StartsWith("0011234567892601", Rows("D_RET_AZ_DETAIL")(0))
                              Assert.Equal("01", Rows("D_RET_AZ_DETAIL")(0).Substring(115, 2))
-                             PartKTests.CloseUnsaved(frm)
+                             ServiceCreditMasterFileTests.CloseUnsaved(frm)
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
@@ -169,7 +169,7 @@ Public Class PartLTests
                              ProgramHost.AnswerDialogs(DialogResult.OK)
                              frm.tsbSave.PerformClick()
                              Assert.Equal("Row 1: The Hourly Rate field cannot be space.", ProgramHost.DialogTexts.Last())
-                             PartKTests.CloseUnsaved(frm)
+                             ServiceCreditMasterFileTests.CloseUnsaved(frm)
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub

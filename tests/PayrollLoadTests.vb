@@ -1,7 +1,7 @@
 Imports SolteZa
 
-''' <summary>Part G: PERS and STRS payroll loads, load history, pre-list and final reports, recent jobs, printing.</summary>
-Public Class PartGTests
+''' <summary>PERS and STRS payroll loads, load history, pre-list and final reports, recent jobs, printing.</summary>
+Public Class PayrollLoadTests
 
     ''' <summary>Runs act on the next visible form of type T (a modal dialog included) once it has opened.</summary>
     Friend Shared Sub WhenOpen(Of T As Form)(ByVal act As Action(Of T), Optional ByVal which As Func(Of T, Boolean) = Nothing)
