@@ -73,9 +73,7 @@ Partial Public Class Employee
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
         Dim other As Employee = TryCast(obj, Employee)
         If other Is Nothing Then Return False
-        Dim b As Boolean = (other.SSN = SSN)
-
-        Return b
+        Return other.SSN = SSN
     End Function
 
     ''' <summary>
@@ -152,7 +150,7 @@ Partial Public Class Employee
                                           ByVal ServerReqStatus As ServerRequestStatus)
 
         Dim msgs() As String = Nothing
-        Dim bReadComplianceFlags As Boolean = False
+        Dim bHasNameHistory As Boolean = False
 
         Select Case MH.strCmd
             Case "04"
@@ -341,7 +339,7 @@ Partial Public Class Employee
                             Case "03"
                                 msgs = _SCB.Records
                                 If msgs(LBound(msgs)) Is Nothing Then
-                                    bReadComplianceFlags = False
+                                    bHasNameHistory = False
                                 Else
                                     Try
                                         ' The first four characters of the first record are read
@@ -350,18 +348,18 @@ Partial Public Class Employee
                                         ' throws and the count stays 0. Non-numeric text also
                                         ' leaves 0. The TryParse result is overwritten below by
                                         ' the count test.
-                                        bReadComplianceFlags = Integer.TryParse(msgs(0).Substring(0, 4), iNew)
+                                        bHasNameHistory = Integer.TryParse(msgs(0).Substring(0, 4), iNew)
                                     Catch ex As Exception
                                         iNew = 0
                                     End Try
-                                    bReadComplianceFlags = iNew > 0
+                                    bHasNameHistory = iNew > 0
                                 End If
                                 _WaitingForHasNameHistory = False
                                 ' Only the 12/01 reply sets this flag, so the record is assembled
                                 ' after the last stage and never earlier.
                                 _AllDataReceived = True
                             Case "04"
-                                bReadComplianceFlags = False
+                                bHasNameHistory = False
                                 _WaitingForHasNameHistory = False
                                 _AllDataReceived = True
                         End Select
@@ -518,7 +516,7 @@ Partial Public Class Employee
                 .Loyalty = HPYesNoToBoolean(_PerPay.LoyaltyOath)
 
                 ' This is true only when the 12/01 count was above zero.
-                .HasNameHistory = bReadComplianceFlags
+                .HasNameHistory = bHasNameHistory
 
                 .PPPerpayData = _PerPay
                 .PPEXData = _PPEX

@@ -269,7 +269,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Private Const _C_RFU_LEN = 50
         Public Property FileType As String
             Get
-                Return TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(Trim(_FileType), 1, " "c, True)
+                Return TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(Trim(_FileType), _C_FILETYPE_LEN, " "c, True)
             End Get
             Set
                 _FileType = Value
@@ -478,7 +478,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Private Const _C_RFU_LEN = 50
         Public Property FileType As String
             Get
-                Return TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(Trim(_FileType), 1, " "c, True)
+                Return TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(Trim(_FileType), _C_FILETYPE_LEN, " "c, True)
             End Get
             Set
                 _FileType = Value
@@ -674,7 +674,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         End Property
         Public Property Code As String
             Get
-                Return CoreRoutines.GetFixedLengthString(Trim(_Code), 2, " "c, True)
+                Return CoreRoutines.GetFixedLengthString(Trim(_Code), _C_CODE_LEN, " "c, True)
             End Get
             Set
                 _Code = Value

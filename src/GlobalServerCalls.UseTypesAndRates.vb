@@ -380,35 +380,35 @@ Partial Public NotInheritable Class GlobalServerCalls
                         For I As Integer = 0 To UBound(MyArray)
                             NewRow = _holdSTRSRatesData.STRSData.NewRow
 
-                            NewRow("District") = Mid(CStr(MyArray(I)), 1, 3)
-                            NewRow("RateIDCode") = Mid(CStr(MyArray(I)), 4, 4)
-                            NewRow("RateIDType") = Mid(CStr(MyArray(I)), 8, 2).Trim()
-                            NewRow("Version") = Mid(CStr(MyArray(I)), 10, 4)
+                            NewRow("District") = Mid(MyArray(I), 1, 3)
+                            NewRow("RateIDCode") = Mid(MyArray(I), 4, 4)
+                            NewRow("RateIDType") = Mid(MyArray(I), 8, 2).Trim()
+                            NewRow("Version") = Mid(MyArray(I), 10, 4)
 
 
 
                             ' When RateIDCode is "0000", both date columns show "Default" in place
                             ' of the date slices.
-                            If Mid(CStr(MyArray(I)), 4, 4) = "0000" Then
+                            If Mid(MyArray(I), 4, 4) = "0000" Then
                                 NewRow("RateBeginDate") = "Default"
                                 NewRow("RateEndDate") = "Default"
                             Else
-                                NewRow("RateBeginDate") = Mid(CStr(MyArray(I)), 14, 10)
-                                NewRow("RateEndDate") = Mid(CStr(MyArray(I)), 24, 10)
+                                NewRow("RateBeginDate") = Mid(MyArray(I), 14, 10)
+                                NewRow("RateEndDate") = Mid(MyArray(I), 24, 10)
                             End If
-                            NewRow("EmployeeRate") = Mid(CStr(MyArray(I)), 34, 8)
-                            NewRow("EmployerNormalRate") = Mid(CStr(MyArray(I)), 42, 8)
-                            NewRow("EmployerReducedWorkloadRate") = Mid(CStr(MyArray(I)), 50, 8)
-                            NewRow("EmployerEORate") = Mid(CStr(MyArray(I)), 58, 8)
-                            NewRow("NEWEmployeeRate") = Mid(CStr(MyArray(I)), 66, 8)
-                            NewRow("NEWEmployerNormalRate") = Mid(CStr(MyArray(I)), 74, 8)
-                            NewRow("NEWEmployerReducedWorkloadRate") = Mid(CStr(MyArray(I)), 82, 8)
-                            NewRow("NEWEmployerEORate") = Mid(CStr(MyArray(I)), 90, 8)
+                            NewRow("EmployeeRate") = Mid(MyArray(I), 34, 8)
+                            NewRow("EmployerNormalRate") = Mid(MyArray(I), 42, 8)
+                            NewRow("EmployerReducedWorkloadRate") = Mid(MyArray(I), 50, 8)
+                            NewRow("EmployerEORate") = Mid(MyArray(I), 58, 8)
+                            NewRow("NEWEmployeeRate") = Mid(MyArray(I), 66, 8)
+                            NewRow("NEWEmployerNormalRate") = Mid(MyArray(I), 74, 8)
+                            NewRow("NEWEmployerReducedWorkloadRate") = Mid(MyArray(I), 82, 8)
+                            NewRow("NEWEmployerEORate") = Mid(MyArray(I), 90, 8)
 
-                            NewRow("EmployeeDBSRate") = Mid(CStr(MyArray(I)), 98, 8)
-                            NewRow("NEWEmployeeDBSRate") = Mid(CStr(MyArray(I)), 106, 8)
-                            NewRow("EmployerDBSRate") = Mid(CStr(MyArray(I)), 114, 8)
-                            NewRow("NEWEmployerDBSRate") = Mid(CStr(MyArray(I)), 122, 8)
+                            NewRow("EmployeeDBSRate") = Mid(MyArray(I), 98, 8)
+                            NewRow("NEWEmployeeDBSRate") = Mid(MyArray(I), 106, 8)
+                            NewRow("EmployerDBSRate") = Mid(MyArray(I), 114, 8)
+                            NewRow("NEWEmployerDBSRate") = Mid(MyArray(I), 122, 8)
 
                             _holdSTRSRatesData.STRSData.Rows.Add(NewRow)
                             ' Accepting after each row leaves every row Unchanged, so the table
@@ -599,30 +599,30 @@ Partial Public NotInheritable Class GlobalServerCalls
                         For I As Integer = 0 To UBound(MyArray)
                             NewRow = _holdPERSRatesData.PERSData.NewRow
 
-                            NewRow("District") = Mid(CStr(MyArray(I)), 1, 3)
-                            NewRow("RateIDCode") = Mid(CStr(MyArray(I)), 4, 4)
-                            NewRow("RateIDType") = Mid(CStr(MyArray(I)), 8, 2).Trim()
-                            NewRow("Version") = Mid(CStr(MyArray(I)), 10, 4)
+                            NewRow("District") = Mid(MyArray(I), 1, 3)
+                            NewRow("RateIDCode") = Mid(MyArray(I), 4, 4)
+                            NewRow("RateIDType") = Mid(MyArray(I), 8, 2).Trim()
+                            NewRow("Version") = Mid(MyArray(I), 10, 4)
 
-                            NewRow("RateGroupCode") = Mid(CStr(MyArray(I)), 14, 2)
+                            NewRow("RateGroupCode") = Mid(MyArray(I), 14, 2)
                             ' The "0000" RateIDCode check is on the same slice as in the STRS
                             ' handler, and both dates show "Default".
-                            If Mid(CStr(MyArray(I)), 4, 4) = "0000" Then
+                            If Mid(MyArray(I), 4, 4) = "0000" Then
                                 NewRow("RateBeginDate") = "Default"
                                 NewRow("RateEndDate") = "Default"
                             Else
-                                NewRow("RateBeginDate") = Mid(CStr(MyArray(I)), 16, 10)
-                                NewRow("RateEndDate") = Mid(CStr(MyArray(I)), 26, 10)
+                                NewRow("RateBeginDate") = Mid(MyArray(I), 16, 10)
+                                NewRow("RateEndDate") = Mid(MyArray(I), 26, 10)
                             End If
-                            NewRow("EmployeeRate") = Mid(CStr(MyArray(I)), 36, 8)
+                            NewRow("EmployeeRate") = Mid(MyArray(I), 36, 8)
                             ' The assignment order here does not follow the offsets:
                             ' SurvivorBenefitRate (44) sits before EmployerRate (52) in the
                             ' record.
-                            NewRow("EmployerRate") = Mid(CStr(MyArray(I)), 52, 8)
-                            NewRow("SurvivorBenefitRate") = Mid(CStr(MyArray(I)), 44, 8)
-                            NewRow("NewEmployeeRate") = Mid(CStr(MyArray(I)), 60, 8)
-                            NewRow("NewEmployerRate") = Mid(CStr(MyArray(I)), 68, 8)
-                            NewRow("NewSurvivorBenefitRate") = Mid(CStr(MyArray(I)), 76, 8)
+                            NewRow("EmployerRate") = Mid(MyArray(I), 52, 8)
+                            NewRow("SurvivorBenefitRate") = Mid(MyArray(I), 44, 8)
+                            NewRow("NewEmployeeRate") = Mid(MyArray(I), 60, 8)
+                            NewRow("NewEmployerRate") = Mid(MyArray(I), 68, 8)
+                            NewRow("NewSurvivorBenefitRate") = Mid(MyArray(I), 76, 8)
 
                             _holdPERSRatesData.PERSData.Rows.Add(NewRow)
                             _holdPERSRatesData.PERSData.AcceptChanges()

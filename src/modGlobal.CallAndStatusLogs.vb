@@ -66,7 +66,7 @@ Partial Module modGlobal
                     ' The dash line is as long as the whole header string. That length includes
                     ' the CR, LF and tab characters, so it is slightly wider than the visible
                     ' text.
-                    _CALLLogWriter.WriteLine(New String(Chr(Asc("-")), header.Length))
+                    _CALLLogWriter.WriteLine(New String("-"c, header.Length))
                 End If
             End If
             Dim formattedNow As String = FormatTELTANORDateString(Now, True)
@@ -172,7 +172,7 @@ Partial Module modGlobal
                 _STATUSLogWriter = New StreamWriter(logFile, True)
                 If header <> "" Then
                     _STATUSLogWriter.WriteLine(header)
-                    _STATUSLogWriter.WriteLine(New String(Chr(Asc("-")), header.Length))
+                    _STATUSLogWriter.WriteLine(New String("-"c, header.Length))
                 End If
             End If
             Dim formattedNow As String = FormatTELTANORDateString(Now, True)

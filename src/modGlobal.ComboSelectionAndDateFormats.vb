@@ -546,13 +546,11 @@ Partial Module modGlobal
                     ' With skipIfUnEditable False every picker is cleared; with True only editable
                     ' ones are.
                     If Not skipIfUnEditable OrElse .Editable Then
-                        With CType(theControl, TELTANORDateTimePicker)
-                            If .Value = Date.Today Then
-                                Dim newDate As Date = DateAdd(DateInterval.Day, 1, Date.Today)
-                                .Value = newDate
-                            End If
-                            .ClearDate()
-                        End With
+                        If .Value = Date.Today Then
+                            Dim newDate As Date = DateAdd(DateInterval.Day, 1, Date.Today)
+                            .Value = newDate
+                        End If
+                        .ClearDate()
                     End If
                 End With
             End If

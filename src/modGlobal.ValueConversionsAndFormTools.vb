@@ -760,19 +760,17 @@ Partial Module modGlobal
 
         Try
             Dim UP As New QSSSystem.QSSNetBase.ProcessPreset
-            Dim UPD As QSSSystem.QSSNetBase.ProcessPreset = UP
             For i = 0 To savedata.GetUpperBound(0)
                 ' Saving stops at the first Nothing, so values after a gap are dropped. Tags are
                 ' named tag000, tag001 and so on by position.
                 If savedata(i) Is Nothing Then Exit For
-                UPD.AddBulkTagValue("tag" & i.ToString("000"), savedata(i), False)
+                UP.AddBulkTagValue("tag" & i.ToString("000"), savedata(i), False)
             Next
             If masterfileid = "rtsmaf" Then
                 Return UP.SaveBulkTags(PresetSystem, masterfileid, "00", "0001")
             Else
-                Return UPD.SaveBulkTags("UTL", masterfileid, "00", "0001")
+                Return UP.SaveBulkTags("UTL", masterfileid, "00", "0001")
             End If
-            UPD = Nothing
 
         Catch ex As Exception
 
@@ -805,16 +803,16 @@ Partial Module modGlobal
         'Figure font size
         Dim FontSize As Single = 8.25!
         Dim FontIncrement As Single = 1.5!
-        Dim WayfarerVar As Single = FontSize
+        Dim ActualFontSize As Single = FontSize
 
         'Note font weights of 0 indicate that the font has not yet been determined for a customized report.
         If fontWeight > 0 Then
             ' Weight 1 gives 8.25 and each step adds 1.5, so weight 3 gives 11.25. Zero or
             ' negative weights keep 8.25.
-            WayfarerVar = FontSize + ((fontWeight - 1) * FontIncrement)
+            ActualFontSize = FontSize + ((fontWeight - 1) * FontIncrement)
         End If
 
-        Return WayfarerVar
+        Return ActualFontSize
 
     End Function
 
