@@ -62,7 +62,7 @@ Partial Friend Class frmPERSData
         e.Cancel = False
 
         ' Make sure they really want to close the form
-        If Mode <> 0 Then
+        If Mode <> DATA_FORM_MODE.ViewOnlyMode Then
             If IsDirty Then
                 Me.BringToFront()
                 Me.Focus()
@@ -114,7 +114,7 @@ Partial Friend Class frmPERSData
     End Sub
     Private Sub DataForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         qgRetTrans.Columns("colRowNumber").Visible = False ' Debug only
-        qgRetTrans.Columns("colSeqNo").Visible = False '     13572
+        qgRetTrans.Columns("colSeqNo").Visible = False
         qgRetTrans.Columns("colSort").Visible = False
         qgRetTrans.Columns("colMiscFlags2").Visible = False
 
@@ -134,7 +134,7 @@ Partial Friend Class frmPERSData
             qgRetTrans.Columns("colMiscFlags").Visible = True
         Else
             If UserSecurityManager.USERSEC_DPTRECVH.Enabled Then
-                qgRetTrans.Columns("colExtValidFlag").Visible = True  ' Display extenstion column 13935
+                qgRetTrans.Columns("colExtValidFlag").Visible = True  ' Display extenstion column
                 qgRetTrans.Columns("colServBegDate").Visible = True
                 qgRetTrans.Columns("colServEndDate").Visible = True
                 qgRetTrans.Columns("colPuContAmt").Visible = True
@@ -180,7 +180,7 @@ Partial Friend Class frmPERSData
         ' Get preset date here, and use that
         Call SetupPresetDate(False)
 
-        ' Heres the loading of transaction type combobox.... 12938 
+        ' Heres the loading of transaction type combobox....
         Call LoadSCTypeCombo()
 
         _InstanceCount += 1
@@ -432,7 +432,7 @@ Partial Friend Class frmPERSData
             End If
         Next
         Me.qtxtRetireName.Text = Emp_Name
-        ' Add RECSYS info, 792
+        ' Add RECSYS info
         ' Primary and secondary system numbers
 
         PPMRequest = New W4Manager.PPM_REC_REQUEST_BUFFER(_CurrentEmployee.DI0SSNKey)

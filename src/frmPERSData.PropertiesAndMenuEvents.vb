@@ -91,8 +91,8 @@ DoIt:           Me._CurrentEmployee = value
         End Get
         Set(ByVal Value As DATA_FORM_MODE)
             'Dont let them set a mode they aren't allowed to see
-            If Value <> 0 AndAlso Not Me._MyLinkNode.SecurityFlag = "W" Then
-                Value = 0
+            If Value <> DATA_FORM_MODE.ViewOnlyMode AndAlso Not Me._MyLinkNode.SecurityFlag = "W" Then
+                Value = DATA_FORM_MODE.ViewOnlyMode
             End If
             'Set the screen mode
             _MyMode = Value

@@ -100,9 +100,9 @@ Partial Friend Class frmPERSData_Developer
         With qgRetTrans
             ' These columns stay hidden. They hold the sort key, sequence number and row index
             ' that LoadPersTransField writes.
-            CType(.Columns("colSeqNo"), System.Windows.Forms.DataGridViewColumn).Visible = False
-            CType(.Columns("colSort"), System.Windows.Forms.DataGridViewColumn).Visible = False
-            CType(.Columns("colRowNumber"), System.Windows.Forms.DataGridViewColumn).Visible = False
+            .Columns("colSeqNo").Visible = False
+            .Columns("colSort").Visible = False
+            .Columns("colRowNumber").Visible = False
         End With
 
         btnRegressPeriod.Visible = False

@@ -321,7 +321,7 @@ Partial Class frmPERSData_Developer
     ' Every collected record has a non-Nothing status, so a Nothing status in slot 0 means nothing
     ' was collected.
     If (arrDptRecord(0).DptStatus Is Nothing) Then
-      MessageBox.Show("" & "No changes to save" & "", "Preparing Data", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+      MessageBox.Show("No changes to save", "Preparing Data", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
       Return False
     Else
       _TempPERSTransData = arrDptRecord

@@ -457,10 +457,10 @@ Partial Public Class frmPERSEmpInfo
 
     Try
       'Mark dirty if not an error
-      Select Case CType(grdRetMaster, TELTANORGridNET).GetCurrentColumn
-        ' Only edits in columns 0 to 4 mark the master rows dirty; other columns, or a failure to
+      Select Case grdRetMaster.GetCurrentColumn
+        ' Only edits in columns CEFFMM to CMiddleName mark the master rows dirty; other columns, or a failure to
         ' read the column, leave the flag unchanged.
-        Case 0, 1, 2, 3, 4
+        Case CEFFMM To CMiddleName
           _RetMasterDirty = True
       End Select
     Catch ex As Exception
@@ -472,9 +472,9 @@ Partial Public Class frmPERSEmpInfo
 
     Try
       'Mark dirty if not an error
-      Select Case CType(grdDetails, TELTANORGridNET).GetCurrentColumn
-        ' Edits in columns 0 to 7 mark the detail rows dirty.
-        Case 0, 1, 2, 3, 4, 5, 6, 7
+      Select Case grdDetails.GetCurrentColumn
+        ' Edits in columns Cols.Inactive to Cols.RateType mark the detail rows dirty.
+        Case Cols.Inactive To Cols.RateType
           _AppIDDirty = True
       End Select
 
@@ -484,15 +484,15 @@ Partial Public Class frmPERSEmpInfo
 
   End Sub
   ''' <summary>
-  ''' Sets input limits on the editor for the rate column (6) and the text columns 4 and 5.
+  ''' Sets input limits on the editor for the rate column (Cols.Rate) and the text columns Cols.ApptID and Cols.CovCode.
   ''' </summary>
   Private Sub grdDetails_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles grdDetails.EditingControlShowing
 
     Try
-      Select Case CType(grdDetails, TELTANORGridNET).GetCurrentColumn
+      Select Case grdDetails.GetCurrentColumn
         ' The rate column takes no negatives and has two decimals. MaxLength 9 fits the largest
         ' amount, "999999.99", which is 9 characters.
-        Case 6
+        Case Cols.Rate
           With TryCast(e.Control, TELTANORMoneyTextBoxEditingControl)
             .AllowNegativeNumbers = False
             .DisplayZeroWhenEmpty = False
@@ -502,7 +502,7 @@ Partial Public Class frmPERSEmpInfo
             .MaxAmount = 999999.99
             .MaxLength = 9
           End With
-        Case 4
+        Case Cols.ApptID
           Dim objVT As TELTANORTextBox
           objVT = TryCast(e.Control, TELTANORTextBox)
           ' If the editor is not a TELTANORTextBox, its default settings are left as they are.
@@ -511,7 +511,7 @@ Partial Public Class frmPERSEmpInfo
             .ContentSpec = TELTANOREnumerations.TELTANORTextSpec.AlphaNumericsAndBasicPunctuation
             .MaxLength = 10 'effdt is 8 but this field is bigger 
           End With
-        Case 5
+        Case Cols.CovCode
           Dim objVT As TELTANORTextBox
           objVT = TryCast(e.Control, TELTANORTextBox)
           If IsNothing(objVT) = True Then Exit Sub
@@ -527,7 +527,7 @@ Partial Public Class frmPERSEmpInfo
   End Sub
 
   ''' <summary>
-  ''' Normalizes rate, date and column 1 values as a cell is left.
+  ''' Normalizes rate, date and Cols.EffPeriod values as a cell is left.
   ''' </summary>
   Private Sub grdDetails_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdDetails.CellValidating
 
@@ -542,14 +542,14 @@ Partial Public Class frmPERSEmpInfo
 
         Select Case e.ColumnIndex
 
-          Case 6 'rate
+          Case Cols.Rate 'rate
             With CType(CType(sender, TELTANORGridNET).EditingControl, TELTANORMoneyTextBoxEditingControl)
               grdDetails.SetCellValue(e.ColumnIndex, e.RowIndex, .FormattedValue)
             End With
 
           ' Date columns hold MM/DD/YYYY text. Text that cannot be converted, or that throws, is
           ' stored as blank. Empty cells are left untouched.
-          Case 2, 3
+          Case Cols.EffDate, Cols.LastDate
 
             Try
 
@@ -570,7 +570,7 @@ Partial Public Class frmPERSEmpInfo
 
           ' Pads each numeric two-character piece at positions 1, 4, 7 and 10 with a leading zero,
           ' e.g. " 1/ 2/ 3/ 4" becomes "01/02/03/04".
-          Case 1
+          Case Cols.EffPeriod
 
             Try
 

@@ -374,10 +374,10 @@ Partial Public Class frmPERSEmpInfo
 
             ' Tag must hold a Names object, as set in PopulateAvailableNames.
             tsName = CType(tsmi.Tag, Names)
-            ' Columns 2, 3 and 4 of the grid receive last, first and middle name, in that order.
-            grdRetMaster.SetCellValue(2, grdRetMaster.RowIndex, tsName.lname)
-            grdRetMaster.SetCellValue(3, grdRetMaster.RowIndex, tsName.fname)
-            grdRetMaster.SetCellValue(4, grdRetMaster.RowIndex, tsName.mname)
+            ' Columns CLastName, CFirstName and CMiddleName of the grid receive last, first and middle name, in that order.
+            grdRetMaster.SetCellValue(CLastName, grdRetMaster.RowIndex, tsName.lname)
+            grdRetMaster.SetCellValue(CFirstName, grdRetMaster.RowIndex, tsName.fname)
+            grdRetMaster.SetCellValue(CMiddleName, grdRetMaster.RowIndex, tsName.mname)
 
             tsName = Nothing
         Catch ex As Exception

@@ -100,7 +100,7 @@ Partial Public Class frmPERSEmpInfo
             ' Commits the edit first, so the padded value written below is not overwritten by the
             ' pending editor text.
             grdRetMaster.EndEdit()
-            If e.ColumnIndex = 0 OrElse e.ColumnIndex = 1 Then
+            If e.ColumnIndex = CEFFMM OrElse e.ColumnIndex = CEFFYY Then
                 editingControl = DirectCast(DirectCast(sender, TELTANORGridNET).EditingControl, TELTANORTextBoxEditingControl)
                 If editingControl.Text.Trim <> "" Then
                     ' The month and year columns are always stored as two digits, e.g. "7" becomes

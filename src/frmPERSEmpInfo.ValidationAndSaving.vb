@@ -580,9 +580,9 @@ Partial Public Class frmPERSEmpInfo
     Private Sub ShowFirstEmployee()
         Try
             Dim dx As DialogResult
-            ' Save is offered only outside mode 0 and only when there are unsaved changes. Cancel
+            ' Save is offered only outside READ_ONLY mode and only when there are unsaved changes. Cancel
             ' stops, a failed save stops, and No discards the changes.
-            If Mode <> 0 AndAlso (IsDirty()) Then
+            If Mode <> DATA_FORM_MODE.READ_ONLY AndAlso (IsDirty()) Then
                 dx = MessageBox.Show("You have unsaved changes on this item. Do you want to save them before closing?", _
                                      "Save Dialog", _
                                      MessageBoxButtons.YesNoCancel, _

@@ -133,7 +133,7 @@ Partial Public Class frmPERSImport
                         'add the new row to the grid for data entry
                         .AddRow()
                         'set the various other hidden columns
-                        .SetCellValue(1, i + liRowCount, CStr(_FileNumber.ToString.PadLeft(4, "0"c)))
+                        .SetCellValue(1, i + liRowCount, _FileNumber.ToString.PadLeft(4, "0"c))
                         .SetCellValue(2, i + liRowCount, District)
                         .SetCellValue(3, i + liRowCount, Year)
                         .SetCellValue(4, i + liRowCount, MonthID)
@@ -199,9 +199,9 @@ Partial Public Class frmPERSImport
         Dim lstrOutput As String
 
         For cnt = 0 To UBound(_FTRecords)
-            ' Mode 0 selects layout "001", Format002Mode selects "002" and Format003Mode selects
+            ' Format001Mode selects layout "001", Format002Mode selects "002" and Format003Mode selects
             ' "003". Any other mode leaves liRecordNum at 0.
-            If FormMode = 0 Then
+            If FormMode = ImportMode.Format001Mode Then
                 If _FTRecords(cnt).FileID = "001" Then
                     liRecordNum = cnt
                     Exit For

@@ -3,7 +3,7 @@ Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 Partial Friend Class frmPERSLoad
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents _MTransCtl As New MTransCtl    'PGS-21033 Event not firing, use WithEvents
+    Private WithEvents _MTransCtl As New MTransCtl    'Event not firing, use WithEvents
     Private WithEvents _RetMaster As New RetMaster
 
     Property MyLinkNode As LinkNode

@@ -129,10 +129,10 @@ Partial Friend Class frmSTRSLoad
     ''' </summary>
     Private Function GetFiscalYear(ByVal DateIn As Date) As Integer
       ' get fiscal year for calendar date
-      If DateIn < DateSerial(DateIn.Year, 7, 1) Then
-        GetFiscalYear = DateIn.Year - -1 - 1
+      If DateIn < DateSerial(DateIn.Year, FMonthStart, FDayStart) Then
+        GetFiscalYear = DateIn.Year - FYearOffset - 1
       Else
-        GetFiscalYear = DateIn.Year - -1
+        GetFiscalYear = DateIn.Year - FYearOffset
       End If
     End Function
 
@@ -142,8 +142,8 @@ Partial Friend Class frmSTRSLoad
     Private Function GetFiscalMonth(ByVal DateIn As Date) As Integer
       ' get fiscal month for calendar date
       Dim lCount As Integer
-      lCount = DateIn.Month - 7 + 1
-      If DateIn.Day < 1 Then lCount -= 1
+      lCount = DateIn.Month - FMonthStart + 1
+      If DateIn.Day < FDayStart Then lCount -= 1
       If lCount < 1 Then lCount += 12
       Return lCount
     End Function
@@ -154,7 +154,7 @@ Partial Friend Class frmSTRSLoad
     Private Function GetCalendarMonth(ByVal MonthIn As Integer) As Integer
       ' get calendar month for fiscal month
       Dim lCount As Integer
-      lCount = MonthIn + 7 - 1
+      lCount = MonthIn + FMonthStart - 1
       If lCount < 1 Then lCount += 12
       If lCount > 12 Then lCount -= 12
       Return lCount
@@ -302,7 +302,6 @@ Partial Friend Class frmSTRSLoad
       End Try
     End Sub
 
-    '#261
     Public Sub DisplayUsersec(ByVal us As String)
       ' Same guard as DisplayMode, for the usersec panel.
       If _SSManager Is Nothing OrElse _SSManager.UsersecPanel Is Nothing OrElse _SSManager.UsersecPanel.Visible = False Then Exit Sub
