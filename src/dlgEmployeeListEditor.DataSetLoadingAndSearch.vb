@@ -139,8 +139,8 @@ Partial Public Class dlgEmployeeListEditor
                         theDSNDRoot.Clear()
                         ' The root row "0" must exist before any list is loaded, because unmapped
                         ' lists are given nodeid "0" and rlnlists requires a matching parent.
-                        theDSNDRoot.Add("0", ROOTNODE_NAME, _
-                                 New EmployeeListCollection("0", ROOTNODE_NAME), True)
+                        theDSNDRoot.Add(ROOTNODE_ID, ROOTNODE_NAME, _
+                                 New EmployeeListCollection(ROOTNODE_ID, ROOTNODE_NAME), True)
 
                         Try
                             ' Select runs on a copy, so the mapping table itself is only read.
@@ -244,7 +244,7 @@ Partial Public Class dlgEmployeeListEditor
                                 ' "0".
                                 Dim nodeId As String = GetCollectionIDForNodeIDFromMappingInfo(fileName)
                                 If String.IsNullOrEmpty(nodeId) Then
-                                    nodeId = "0"
+                                    nodeId = ROOTNODE_ID
                                 End If
                                 Try
                                     ' Column order is nodeid, listid (the file name), name,

@@ -64,7 +64,7 @@ Partial Public Class dlgEmployeeListEditor
 
     Private Sub UpdateImportEmployeesFromGridDropdown(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim numRows As Integer = CInt(_mainForm.grdResults.Rows.Count)
+            Dim numRows As Integer = _mainForm.grdResults.Rows.Count
             Dim nrStr As String = String.Empty
             If (numRows > 0) Then
                 nrStr = " (" + numRows.ToString + ")"
@@ -88,7 +88,7 @@ Partial Public Class dlgEmployeeListEditor
 
     Private Sub UpdateRemoveEmployeesFromGridDropdown(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim numRows As Integer = CInt(_mainForm.grdResults.Rows.Count)
+            Dim numRows As Integer = _mainForm.grdResults.Rows.Count
             If sender Is Me.tsbRemoveEmployee Then
                 Me.tsmRemoveInGrid.Enabled = (numRows > 0)
             End If
@@ -193,9 +193,9 @@ Partial Public Class dlgEmployeeListEditor
                     ' found and 7 new the status reads "7 new record(s) found"; with all 10 new it
                     ' reads "10 record(s) found".
                     If searchCount - newEmployees.Length > 0 Then
-                        Me.DisplayStatus("Load complete. " + CInt(newEmployees.Length).ToString + " new record(s) found.")
+                        Me.DisplayStatus("Load complete. " + newEmployees.Length.ToString + " new record(s) found.")
                     Else
-                        Me.DisplayStatus("Load complete. " + CInt(newEmployees.Length).ToString + " record(s) found.")
+                        Me.DisplayStatus("Load complete. " + newEmployees.Length.ToString + " record(s) found.")
                     End If
                 Else
                     Me.DisplayStatus("Load complete. " + searchCount.ToString + " record(s) found.")
@@ -274,9 +274,8 @@ Partial Public Class dlgEmployeeListEditor
                         End If
                         ' Nothing came back, so every requested row was rejected. Requested is the
                         ' sum of invalid and inaccessible rows, and imported is zero.
-                        Dim totalimported As Integer = .InvalidDiSSNCount + .InAccessibleCount
                         .TotalImported = 0
-                        .TotalRequested = totalimported
+                        .TotalRequested = .InvalidDiSSNCount + .InAccessibleCount
                     End With
                     dlgImportErrors.DisplayData(Me, sttus)
                 Catch ex As Exception
@@ -331,12 +330,12 @@ Partial Public Class dlgEmployeeListEditor
                     If (newEmployees IsNot Nothing) Then
                         iNewLen = newEmployees.Length
                     End If
-                    Dim iTotalImported As Integer = iNumNotImported + iNewLen
+                    Dim iTotalRequested As Integer = iNumNotImported + iNewLen
                     ' Requested counts every incoming row, accepted or rejected; imported counts
                     ' only the new ones. With 2 duplicates, 1 invalid ID, 0 inaccessible and 5
                     ' new, the dialog shows 8 requested and 5 imported.
-                    .TotalRequested = iTotalImported
-                    .TotalImported = iTotalImported - iNumNotImported
+                    .TotalRequested = iTotalRequested
+                    .TotalImported = iTotalRequested - iNumNotImported
                 End With
                 dlgImportErrors.DisplayData(Me, sttus)
             Catch ex As Exception
@@ -382,9 +381,9 @@ Partial Public Class dlgEmployeeListEditor
                 Me.ShowSearchResults(Me.CurrEmployeeSet, False)
                 If _bSearchCheck Then
                     If searchCount - newEmployees.Length > 0 Then
-                        Me.DisplayStatus("Load complete. " + CInt(newEmployees.Length).ToString + " new record(s) found.")
+                        Me.DisplayStatus("Load complete. " + newEmployees.Length.ToString + " new record(s) found.")
                     Else
-                        Me.DisplayStatus("Load complete. " + CInt(newEmployees.Length).ToString + " record(s) found.")
+                        Me.DisplayStatus("Load complete. " + newEmployees.Length.ToString + " record(s) found.")
                     End If
                 Else
                     Me.DisplayStatus("Load complete. " + searchCount.ToString + " record(s) found.")
@@ -488,9 +487,9 @@ Partial Public Class dlgEmployeeListEditor
                 Me.ShowSearchResults(Me.CurrEmployeeSet, False)
                 If bSearchCheck Then
                     If searchCount - newEmployees.Length > 0 Then
-                        Me.DisplayStatus("Load complete. " + CInt(newEmployees.Length).ToString + " new record(s) found.")
+                        Me.DisplayStatus("Load complete. " + newEmployees.Length.ToString + " new record(s) found.")
                     Else
-                        Me.DisplayStatus("Load complete. " + CInt(newEmployees.Length).ToString + " record(s) found.")
+                        Me.DisplayStatus("Load complete. " + newEmployees.Length.ToString + " record(s) found.")
                     End If
                 Else
                     Me.DisplayStatus("Load complete. " + searchCount.ToString + " record(s) found.")

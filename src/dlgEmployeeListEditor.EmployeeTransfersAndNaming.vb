@@ -520,8 +520,8 @@ Partial Public Class dlgEmployeeListEditor
             _mainForm.DisplayImportedEmployees(sender, e, result, addInGrid)
 
             Dim empName As String
-            ' Column 2 holds the employee name and is read only for the status text.
-            empName = CStr(grdResults.GetCellValue(2, currRow))
+            ' The full-name column holds the employee name and is read only for the status text.
+            empName = CStr(grdResults.GetCellValue(GRDCOL.grdcolFullName, currRow))
             DisplayStatus("Exported " + empName + " to the employee search grid")
         Catch ex As Exception
 
@@ -650,9 +650,8 @@ Partial Public Class dlgEmployeeListEditor
 
 
             Dim response As dlgEmpListNameInput.EmplListNameInputResponse
-            Dim userName = Me.DEFAULT_COLLECTION_NAME
 
-            Dim request As New dlgEmpListNameInput.EmpListNameInputRequest(True, userName, False, String.Empty)
+            Dim request As New dlgEmpListNameInput.EmpListNameInputRequest(True, DEFAULT_COLLECTION_NAME, False, String.Empty)
             With dlgEmpListNameInput
                 .CurrInputRequest = request
                 .ShowDialog(Me)

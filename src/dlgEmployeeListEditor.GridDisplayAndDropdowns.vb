@@ -136,7 +136,7 @@ Partial Public Class dlgEmployeeListEditor
 
                 .Item(0, i).Value = True
                 .Item(1, i).Value = pE(i).District
-                .Item(2, i).Value = EntryPoint._mainForm.getDisplayNameForGrid(pE(i))
+                .Item(GRDCOL.grdcolFullName, i).Value = EntryPoint._mainForm.getDisplayNameForGrid(pE(i))
                 ' Only the gender's first letter is shown, and "U" is displayed as "-".
                 Dim sGender As String = pE(i).Gender.ToString.Substring(0, 1)
                 If sGender = "U" Then sGender = "-"

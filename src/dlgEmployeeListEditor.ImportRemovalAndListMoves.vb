@@ -196,15 +196,15 @@ Partial Public Class dlgEmployeeListEditor
             Return
         End If
 
-        Dim isEmpty As Integer = 0
+        Dim searchRowCount As Integer = 0
 
         ' If the search grid cannot be read, it is treated as empty and nothing is imported.
         Try
-            isEmpty = _mainForm.grdResults.Rows.Count
+            searchRowCount = _mainForm.grdResults.Rows.Count
         Catch ex As Exception
 
         End Try
-        If isEmpty > 0 Then
+        If searchRowCount > 0 Then
             Me.DisplayStatus("Loading employees from search grid. Please wait...")
             ' Lets the status text repaint before the import blocks the UI thread.
             Application.DoEvents()
@@ -296,7 +296,7 @@ Partial Public Class dlgEmployeeListEditor
             Dim emp As EMP_DATA = CType(gridRow.Tag, EMP_DATA)
             ' The display text is read before the row is removed, because afterwards currRow would
             ' point at a different row.
-            Dim empDisp As String = CStr(grdResults.GetCellValue(2, currRow))
+            Dim empDisp As String = CStr(grdResults.GetCellValue(GRDCOL.grdcolFullName, currRow))
             With grdResults
                 .Rows.Remove(gridRow)
                 .EndEdit()
@@ -318,15 +318,15 @@ Partial Public Class dlgEmployeeListEditor
     Private Sub HandleRemoveEmployeesInSearchGridFromGrid(sender As Object, e As EventArgs)
         Try
             Dim idx As Integer = 0
-            Dim isEmpty As Integer = 0
+            Dim searchRowCount As Integer = 0
 
             Try
 
-                isEmpty = _mainForm.grdResults.Rows.Count
+                searchRowCount = _mainForm.grdResults.Rows.Count
             Catch ex As Exception
 
             End Try
-            If isEmpty <= 0 Then
+            If searchRowCount <= 0 Then
                 Me.DisplayStatus("There are no employees in the search grid")
                 Return
             End If
@@ -453,7 +453,7 @@ Partial Public Class dlgEmployeeListEditor
             Try
                 If String.IsNullOrEmpty(toColID) Then
                     ' An empty target collection ID is stored as "0".
-                    toColID = "0"
+                    toColID = ROOTNODE_ID
                 End If
                 Dim fromNode As TreeNode = GetListNodeFromListID(fromColID, listID)
                 Dim nodeTag As Object = fromNode.Tag
@@ -566,7 +566,7 @@ Partial Public Class dlgEmployeeListEditor
         Try
             Try
                 If String.IsNullOrEmpty(toColID) Then
-                    toColID = "0"
+                    toColID = ROOTNODE_ID
                 End If
                 Dim fromNode As TreeNode = GetListNodeFromListID(fromColID, listID)
                 Dim nodeTag As Object = fromNode.Tag

@@ -29,7 +29,7 @@ Partial Public Class dlgEmployeeListEditor
         Public Name As String
         Public EmployeeLists() As EmployeeList
         Public Sub New()
-            Me.New("0", "New Collection")
+            Me.New(ROOTNODE_ID, DEFAULT_COLLECTION_NAME)
         End Sub
         Public Sub New(ByVal collectionID As String, ByVal name As String)
             Me.CollectionID = collectionID
@@ -46,10 +46,10 @@ Partial Public Class dlgEmployeeListEditor
         Public ListID As String
         Public ListEntry As Employee.EMPLOYEE_LIST
         Public Sub New()
-            Me.New("0", Guid.NewGuid().ToString(), New Employee.EMPLOYEE_LIST("New List"))
+            Me.New(ROOTNODE_ID, Guid.NewGuid().ToString(), New Employee.EMPLOYEE_LIST(DEFAULT_LIST_NAME))
         End Sub
         Public Sub New(ByVal listID As String, ByVal listName As String)
-            Me.New("0", listID, New Employee.EMPLOYEE_LIST(listName))
+            Me.New(ROOTNODE_ID, listID, New Employee.EMPLOYEE_LIST(listName))
         End Sub
         Public Sub New(ByVal collectionID As String, ByVal listID As String, ByVal listName As String)
             Me.New(collectionID, listID, New Employee.EMPLOYEE_LIST(listName))
@@ -295,7 +295,7 @@ Partial Public Class dlgEmployeeListEditor
             End If
 
             Dim EmpName As String = String.Empty
-            Try : EmpName = CStr(Me.grdResults.GetCellValue(2, CurrRow))
+            Try : EmpName = CStr(Me.grdResults.GetCellValue(GRDCOL.grdcolFullName, CurrRow))
             Catch ex As Exception
             End Try
 
@@ -388,7 +388,7 @@ Partial Public Class dlgEmployeeListEditor
             End If
 
             Dim EmpName As String = String.Empty
-            Try : EmpName = CStr(Me.grdResults.GetCellValue(2, CurrRow))
+            Try : EmpName = CStr(Me.grdResults.GetCellValue(GRDCOL.grdcolFullName, CurrRow))
             Catch ex As Exception
             End Try
 

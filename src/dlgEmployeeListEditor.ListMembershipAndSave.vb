@@ -40,7 +40,7 @@ Partial Public Class dlgEmployeeListEditor
 
     Private Function AddEmployeeToList(ByVal listID As String, ByVal empData As Employee.EMP_DATA) As Boolean
         ' Collection ID "0" is used when the caller has no collection.
-        Return AddEmployeeToList("0", listID, empData)
+        Return AddEmployeeToList(ROOTNODE_ID, listID, empData)
     End Function
 
     Private Function AddEmployeeToList(ByVal theListNode As TreeNode, ByVal empData As Employee.EMP_DATA) As Boolean
@@ -133,7 +133,7 @@ Partial Public Class dlgEmployeeListEditor
     End Function
 
     Private Function AddEmployeesToList(ByVal listID As String, ByVal empData() As Employee.EMP_DATA) As Boolean
-        Return AddEmployeesToList("0", listID, empData)
+        Return AddEmployeesToList(ROOTNODE_ID, listID, empData)
     End Function
 
     Private Function AddEmployeesToList(ByVal theListNode As TreeNode, ByVal empData() As Employee.EMP_DATA) As Boolean

@@ -31,16 +31,16 @@ Partial Public Class dlgEmployeeListEditor
 
             'Retrieve id of employee which app. users right clicked on. 
             Dim row As Integer = grdResults.GetCurrentRow()
-            Dim employeeCode As String = String.Empty
+            Dim employeeName As String = String.Empty
             If row >= 0 Then
-                ' Column 2 is read as the employee code. A negative row means there is no current
-                ' row, and the plain menu captions are kept.
-                employeeCode = grdResults.GetCellValue(2, row)
+                ' The full-name column is read as the employee name. A negative row means there is no
+                ' current row, and the plain menu captions are kept.
+                employeeName = grdResults.GetCellValue(GRDCOL.grdcolFullName, row)
             End If
 
-            If Not String.IsNullOrEmpty(employeeCode) Then
-                tsmExportEmployees.Text = "Export " & employeeCode
-                tsmRemoveEmployee.Text = "Remove " & employeeCode
+            If Not String.IsNullOrEmpty(employeeName) Then
+                tsmExportEmployees.Text = "Export " & employeeName
+                tsmRemoveEmployee.Text = "Remove " & employeeName
             Else
                 tsmExportEmployees.Text = "Export"
                 tsmRemoveEmployee.Text = "Remove"

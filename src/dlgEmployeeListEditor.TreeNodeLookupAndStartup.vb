@@ -195,22 +195,22 @@ Partial Public Class dlgEmployeeListEditor
     End Sub
 
     Private Function GetCollectionOrListNameForNode(ByVal theNode As TreeNode) As String
-        Dim collectionID As String = String.Empty
+        Dim nodeName As String = String.Empty
 
         Try
-            If theNode Is Nothing Then Return collectionID
+            If theNode Is Nothing Then Return nodeName
 
 
             Dim _data As DataRow = TryCast(theNode.Tag, DataRow)
             If _data Is Nothing Then Exit Try
             If _data.RowState = DataRowState.Detached Then Exit Try
             ' A DBNull name fails CStr and yields an empty string through the Catch.
-            collectionID = CStr(_data.Item("name"))
+            nodeName = CStr(_data.Item("name"))
         Catch ex As Exception
 
         End Try
 
-        Return collectionID
+        Return nodeName
     End Function
 
     Private Function GetCollectionIDForNode(ByVal theNode As TreeNode) As String

@@ -158,7 +158,7 @@ Partial Public Class frmMasterFileSelectOrig
                 Integer.TryParse(vsRetSys, vnRetSys)
                 'Fill the list box with the results Retirement System, Mrs_Code and Mrs_Name are retrieved from the 
                 ' M_RET_SYSTEM Dictionary.
-                .Items.Add(vsRetSys.ToString.PadRight(2, " "c) & " - " & CType(ms.Value, PERPAY.M_RET_SYSTEM).MrsName)
+                .Items.Add(vsRetSys.ToString.PadRight(2, " "c) & " - " & rmrs.MrsName)
 
                 For i = 0 To arrayEntryValue.Length - 1
                     ' A blank or non-numeric entry parses to 0, which the check below rejects.
@@ -169,7 +169,7 @@ Partial Public Class frmMasterFileSelectOrig
                             arrayEntryFound(i) = True
                             ' Stores the same text that was added to the list box, so the moved
                             ' entry reads like the listed one.
-                            capturedData(i) = vsRetSys.ToString.PadRight(2, " "c) & " - " & CType(ms.Value, PERPAY.M_RET_SYSTEM).MrsName
+                            capturedData(i) = vsRetSys.ToString.PadRight(2, " "c) & " - " & rmrs.MrsName
                             Exit For
                         End If
                     End If

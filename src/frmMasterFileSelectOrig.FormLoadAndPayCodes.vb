@@ -233,19 +233,18 @@ Partial Public Class frmMasterFileSelectOrig
             Dim arrayHoldCodeView(arrayEntryValue.Length - 1) As String
 
             For Each kvp As KeyValuePair(Of String, IMasterfileRetriever) In _PayCodesDictionary
-                Dim mf As IMasterfileRetriever = kvp.Value
-                Dim pc As M_PAY_CODE = DirectCast(mf, M_PAY_CODE)
+                Dim pc As M_PAY_CODE = DirectCast(kvp.Value, M_PAY_CODE)
                 strID = pc.No
                 ' Codes are padded to two characters, so code "7" named "Base" shows as "7  -
                 ' Base".
-                .Items.Add(strID.ToString.PadRight(2, " ") & " - " & DirectCast(kvp.Value, M_PAY_CODE).Name)
+                .Items.Add(strID.ToString.PadRight(2, " ") & " - " & pc.Name)
                 For ctr = 0 To arrayEntryValue.Length - 1
                     If Trim(arrayEntryValue(ctr)) <> "" Then
                         ' Codes are compared after trimming and with case. A code matches only its
                         ' first equal slot, so a duplicate slot stays unmatched.
                         If arrayEntryValue(ctr).ToString.Trim = strID.ToString.Trim Then
                             arrayEntryFound(ctr) = True
-                            arrayHoldCodeView(ctr) = strID.ToString.PadRight(2, " ") & " - " & DirectCast(kvp.Value, M_PAY_CODE).Name
+                            arrayHoldCodeView(ctr) = strID.ToString.PadRight(2, " ") & " - " & pc.Name
                             Exit For
                         End If
                     End If

@@ -14,7 +14,7 @@ Partial Public Class ucRCA002
     ''' </summary>
     Friend Function IsEditUncommitted() As Boolean
         Dim BlankVal As DMasterPERS
-        Dim OrigMasterPERS As DMasterPERS                                               '86993
+        Dim OrigMasterPERS As DMasterPERS
         Dim curAmendDetailTableIndex As Integer
 
         Try

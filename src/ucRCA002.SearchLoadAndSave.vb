@@ -49,8 +49,7 @@ Partial Public Class ucRCA002
             ' already carries a non-blank marker keeps it, so an earlier marker is not overwritten
             ' by an update.
             If (origdr Is Nothing) OrElse (origdr.UpdateType = " ") Then
-                Dim newupdateType As String = "U"
-                dr.UpdateType = newupdateType
+                dr.UpdateType = "U"
             Else
                 dr.UpdateType = origdr.UpdateType
             End If
