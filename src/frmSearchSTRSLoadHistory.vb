@@ -7,8 +7,6 @@ Imports TELTANORSystem.Databases.PERPAY
 
 Public Class frmSearchSTRSLoadHistory
 
-    ' PAY-32 9/1/2020
-
     ' This Form does not really work off a MasterFile.  It is searching for the names of the STRS Load History files.
     ' Also, there is no provision to store the LoadHistoryRecords for each open District Database in this form (like
     ' it was done in MasterView Form).  This form is actually handling what net one would call a "recordset".  The
@@ -451,12 +449,12 @@ Public Class frmSearchSTRSLoadHistory
         With qgRecs
             ' Focus is bounced through qtbFrom only when the grid already had it, so focus is not
             ' pulled to the grid otherwise.
-            Dim shift As Boolean = .Focused
+            Dim gridHadFocus As Boolean = .Focused
             For r As Integer = 0 To qgRecs.Rows.Count - 1
                 .SetCellValue(.Columns("colUseThisFile").Index, r, True)
             Next
             .EndEdit()
-            If shift Then
+            If gridHadFocus Then
                 qtbFrom.Focus()
                 .Focus()
             End If
@@ -465,12 +463,12 @@ Public Class frmSearchSTRSLoadHistory
 
     Private Sub tsbSelectNone_Click(sender As System.Object, e As System.EventArgs) Handles tsbSelectNone.Click, tsmSelectNone.Click
         With qgRecs
-            Dim shift As Boolean = .Focused
+            Dim gridHadFocus As Boolean = .Focused
             For r As Integer = 0 To qgRecs.Rows.Count - 1
                 .SetCellValue(.Columns("colUseThisFile").Index, r, False)
             Next
             .EndEdit()
-            If shift Then
+            If gridHadFocus Then
                 qtbFrom.Focus()
                 .Focus()
             End If
@@ -479,7 +477,7 @@ Public Class frmSearchSTRSLoadHistory
 
     Private Sub tsbSelectRange_Click(sender As System.Object, e As System.EventArgs) Handles tsbSelectRange.Click, tsmSelectRange.Click
         With qgRecs
-            Dim shift As Boolean = .Focused
+            Dim gridHadFocus As Boolean = .Focused
 
             For Each Ro As DataGridViewRow In .SelectedRows
                 ' SetValues fills cells from the first column, which is colUseThisFile, so each
@@ -489,7 +487,7 @@ Public Class frmSearchSTRSLoadHistory
             Next
 
             .EndEdit()
-            If shift Then
+            If gridHadFocus Then
                 qtbFrom.Focus()
                 .Focus()
             End If

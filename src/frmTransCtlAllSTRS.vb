@@ -777,7 +777,7 @@ Friend Class frmTransCtlAllSTRS
     Private Sub TransCtlDataRcvd()
         Dim reclist As M_TRANS_CTL()
         Dim movedCursor As Integer
-        Dim SearchForRepMonth As String
+        Dim SearchForRepYear As String
         Dim SearchForRYYYYMM As String = ""
 
         _OriginalDic = New Dictionary(Of String, M_TRANS_CTL)
@@ -806,9 +806,9 @@ Friend Class frmTransCtlAllSTRS
                 ' Records without a year or month cannot form a key or find a row, so they are
                 ' skipped.
                 If Trim(ctlrec.MtcRepYear) <> "" AndAlso Trim(ctlrec.MtcRepMonth) <> "" Then  'year must exist
-                    SearchForRepMonth = getFullYear(ctlrec.MtcRepYear)
+                    SearchForRepYear = getFullYear(ctlrec.MtcRepYear)
 
-                    SearchForRYYYYMM = SearchForRepMonth & ctlrec.MtcRepMonth
+                    SearchForRYYYYMM = SearchForRepYear & ctlrec.MtcRepMonth
                     ' Only the first record for a key is kept for saving. A later duplicate is not
                     ' stored, but it still writes its values into the grid row below.
                     If Not _OriginalDic.ContainsKey(SearchForRYYYYMM) Then

@@ -816,8 +816,8 @@ Friend Class frmUTOP01
             .Columns.Add(_RptMonthCol)
             ' Columns(n) is used right after each Add, so each index must equal the matching C
             ' constant.
-            .Columns(0).Name = "RptMonth"
-            .Columns(0).HeaderText = "Report Month"
+            .Columns(CRptMonth).Name = "RptMonth"
+            .Columns(CRptMonth).HeaderText = "Report Month"
             .Columns("RptMonth").Width = 55
             .Columns("RptMonth").ReadOnly = False
             .Columns("RptMonth").Visible = True
@@ -827,8 +827,8 @@ Friend Class frmUTOP01
             .Columns("RptMonth").DataPropertyName = "RptMonth"
 
             .Columns.Add(_RptYearCol)
-            .Columns(1).Name = "RptYear"
-            .Columns(1).HeaderText = "Report Year"
+            .Columns(CRptYear).Name = "RptYear"
+            .Columns(CRptYear).HeaderText = "Report Year"
             .Columns("RptYear").Width = 55
             .Columns("RptYear").ReadOnly = False
             .Columns("RptYear").Visible = True
@@ -838,8 +838,8 @@ Friend Class frmUTOP01
             .Columns("RptYear").DataPropertyName = "RptYear"
 
             .Columns.Add(_RSCol)
-            .Columns(2).Name = "RS"
-            .Columns(2).HeaderText = "RS"
+            .Columns(CRS).Name = "RS"
+            .Columns(CRS).HeaderText = "RS"
             .Columns("RS").Width = 30
             .Columns("RS").ReadOnly = False
             .Columns("RS").Visible = True
@@ -861,8 +861,8 @@ Friend Class frmUTOP01
             .Columns("Different").DataPropertyName = "Different"
 
             .Columns.Add(_ACCol)
-            .Columns(4).Name = "AC"
-            .Columns(4).HeaderText = "AC"
+            .Columns(CAC).Name = "AC"
+            .Columns(CAC).HeaderText = "AC"
             .Columns("AC").Width = 25
             .Columns("AC").ReadOnly = False
             .Columns("AC").Visible = True
@@ -872,8 +872,8 @@ Friend Class frmUTOP01
             .Columns("AC").DataPropertyName = "AC"
 
             .Columns.Add(_CCCol)
-            .Columns(5).Name = "CC"
-            .Columns(5).HeaderText = "CC"
+            .Columns(CCC).Name = "CC"
+            .Columns(CCC).HeaderText = "CC"
             .Columns("CC").Width = 25
             .Columns("CC").ReadOnly = False
             .Columns("CC").Visible = True
@@ -883,8 +883,8 @@ Friend Class frmUTOP01
             .Columns("CC").DataPropertyName = "CC"
 
             .Columns.Add(_PaylineRetGrossCol)
-            .Columns(6).Name = "PaylineRetGross"
-            .Columns(6).HeaderText = "Pay-line Ret Gross"
+            .Columns(CPaylineRetGross).Name = "PaylineRetGross"
+            .Columns(CPaylineRetGross).HeaderText = "Pay-line Ret Gross"
             .Columns("PaylineRetGross").Width = 100
             .Columns("PaylineRetGross").ReadOnly = False
             .Columns("PaylineRetGross").Visible = True
@@ -894,8 +894,8 @@ Friend Class frmUTOP01
             .Columns("PaylineRetGross").DataPropertyName = "PaylineRetGross"
 
             .Columns.Add(_EmployeeContributionCol)
-            .Columns(7).Name = "EmployeeContribution"
-            .Columns(7).HeaderText = "Employee Contribution"
+            .Columns(CEmployeeContribution).Name = "EmployeeContribution"
+            .Columns(CEmployeeContribution).HeaderText = "Employee Contribution"
             .Columns("EmployeeContribution").Width = 100
             .Columns("EmployeeContribution").ReadOnly = False
             .Columns("EmployeeContribution").Visible = True
@@ -905,8 +905,8 @@ Friend Class frmUTOP01
             .Columns("EmployeeContribution").DataPropertyName = "EmployeeContribution"
 
             .Columns.Add(_EmployerPaidContributionCol)
-            .Columns(8).Name = "EmployerPaidContribution"
-            .Columns(8).HeaderText = "Employer Paid Contribution"
+            .Columns(CEmployerPaidContribution).Name = "EmployerPaidContribution"
+            .Columns(CEmployerPaidContribution).HeaderText = "Employer Paid Contribution"
             .Columns("EmployerPaidContribution").Width = 100
             .Columns("EmployerPaidContribution").ReadOnly = False
             .Columns("EmployerPaidContribution").Visible = True
@@ -916,8 +916,8 @@ Friend Class frmUTOP01
             .Columns("EmployerPaidContribution").DataPropertyName = "EmployerPaidContribution"
 
             .Columns.Add(_HourlyRateCol)
-            .Columns(9).Name = "HourlyRate"
-            .Columns(9).HeaderText = "Hourly Rate"
+            .Columns(CHourlyRate).Name = "HourlyRate"
+            .Columns(CHourlyRate).HeaderText = "Hourly Rate"
             .Columns("HourlyRate").Width = 60
             .Columns("HourlyRate").ReadOnly = False
             .Columns("HourlyRate").Visible = True

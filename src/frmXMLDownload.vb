@@ -135,7 +135,7 @@ Partial Public Class frmXMLDownload
         ' A failure loading districts is swallowed so the form still opens. The handler is called
         ' directly to fill qlDiName for the initial selection, because SelectionChangeCommitted
         ' fires only on user changes.
-        Try 'Bug #46603: Just in case the secondary DB isn't connected, don't crash QSSAdmin.
+        Try 'Just in case the secondary DB isn't connected, don't crash QSSAdmin.
             LoadDistrictDropdown(qcbDistricts, False, False)
             qcbDistricts_SelectionChangeCommitted(Nothing, New System.EventArgs)
         Catch ex As Exception
@@ -335,8 +335,7 @@ Partial Public Class frmXMLDownload
         Dim result As String = ""
         DisplayStatus(result)
         If DownloadFile(result) Then
-            Dim msg As String = "Download was successful"
-            DisplayStatus(msg)
+            DisplayStatus("Download was successful")
         Else
             DisplayStatus(result)
         End If
@@ -446,7 +445,7 @@ Partial Public Class frmXMLDownload
             Select Case True
                 Case optLive.Checked, optTest.Checked
                     Try
-                        .Columns(0).HeaderText = "MM"
+                        .Columns(col.MM).HeaderText = "MM"
                         .Columns(col.D).HeaderText = "PERDyymm"
                         .Columns(col.S).HeaderText = "PERSyymm"
                         .Columns(col.S).Visible = True
@@ -536,7 +535,7 @@ Partial Public Class frmXMLDownload
                 ' one row per distinct value, in the order first met.
                 Case optPrePayroll.Checked
                     Try
-                        .Columns(0).HeaderText = "Code"
+                        .Columns(col.MM).HeaderText = "Code"
                         .Columns(col.D).HeaderText = "PPERDdix"
                         .Columns(col.S).HeaderText = "PPERSdix"
 
@@ -567,7 +566,7 @@ Partial Public Class frmXMLDownload
                                     gridIndex = .Rows.Count - 1
 
                                     'This is only done once
-                                    .SetCellValue(0, gridIndex, rec.FileMonth)
+                                    .SetCellValue(col.MM, gridIndex, rec.FileMonth)
 
                                 End If
                                 ' Records with the same FileMonth and FileID overwrite each other,
@@ -634,7 +633,7 @@ Partial Public Class frmXMLDownload
                 ' Appends unconditionally, so rowindex must equal the current row count for the
                 ' values below to land on this row.
                 .AddRow()
-                .SetCellValue(0, rowindex, Month & "-" & "00")
+                .SetCellValue(col.MM, rowindex, Month & "-" & "00")
 
                 ' Only records whose FileMonth equals the two-digit month are used here.
                 ' Adjustment records carry codes 13 and above and are left to
@@ -819,7 +818,7 @@ Partial Public Class frmXMLDownload
                         If AdjustmentCode = rec.FileMonth Then
                             If Not retData Then
                                 .AddRow()
-                                .SetCellValue(0, rowindex, Month & "-" & Adjustment & "(" & AdjustmentCode & ")")
+                                .SetCellValue(col.MM, rowindex, Month & "-" & Adjustment & "(" & AdjustmentCode & ")")
                                 retData = True
                             End If
 

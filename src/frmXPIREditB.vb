@@ -355,14 +355,14 @@ Public Class frmXPIREditB
         End With
 
 
-        Dim url As String = ""
+        Dim errMessage As String = ""
 
         Dim returnXPIRBdto As QSSNetRestClients.DTO.HRSPay.Talrabex.ReturnXPIRBRecsDTO = Nothing
 
         Dim wc As New QSSNetRestClients.WebApiSyncCalls(Of QSSNetRestClients.DTO.HRSPay.Talrabex.ReturnXPIRBRecsDTO)
-        ' On failure the service writes its error text into url. On success returnXPIRBdto holds
+        ' On failure the service writes its error text into errMessage. On success returnXPIRBdto holds
         ' the record as stored.
-        If wc.UpDateSingleRecord(Of QSSNetRestClients.DTO.HRSPay.Talrabex.SendXPIRBRecsDTO)("/XPIR/UpdateXPIRB/", returnXPIRBdto, url, sendXPIRBdto) = True Then
+        If wc.UpDateSingleRecord(Of QSSNetRestClients.DTO.HRSPay.Talrabex.SendXPIRBRecsDTO)("/XPIR/UpdateXPIRB/", returnXPIRBdto, errMessage, sendXPIRBdto) = True Then
             DisplayStatus("Update Successful")
 
             ' The returned record replaces the loaded one, so the next save sends the stored keys
@@ -385,12 +385,12 @@ Public Class frmXPIREditB
             Try
                 ' The error text has its double quotes stripped before it is shown. On this path
                 ' the dirty flag stays set, so a later close still asks for confirmation.
-                url = url.Replace("""", "")
+                errMessage = errMessage.Replace("""", "")
             Catch ex As Exception
 
             End Try
 
-            DisplayStatus(url)
+            DisplayStatus(errMessage)
         End If
 
 

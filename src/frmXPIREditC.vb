@@ -72,7 +72,7 @@ Public Class frmXPIREditC
         e.Cancel = False
 
         ' Ask for save if there are changes
-        If Me.Mode <> 0 AndAlso IsDirty Then
+        If Me.Mode <> DATA_FORM_MODE.NOEDIT AndAlso IsDirty Then
             Me.BringToFront()
             Me.Focus()
 

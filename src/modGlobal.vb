@@ -22,7 +22,7 @@ Partial Module modGlobal
     Friend __GlobalSecurityFlag As String
     Friend __MPE As Boolean
 #End Region
-    Friend _SalScheduleMode As PlacementMode       'MM-2569
+    Friend _SalScheduleMode As PlacementMode
     '********Global CoreHRAPI variables - to be shared among the forms...
     Friend _SoftwareDate As Date
     ''' <summary>
@@ -31,7 +31,7 @@ Partial Module modGlobal
     ''' </summary>
     Friend _SoftwareFYBeginDate As Date
     Friend _SoftwareFYEndDate As Date
-    Friend __GlobalRetirementStateInfo As GlobalServerCalls.RetirementStateInfo  '*******MC-108
+    Friend __GlobalRetirementStateInfo As GlobalServerCalls.RetirementStateInfo
     '******This is code from the ELE form into modGlobal
     Friend Const MAX_EMPLOYEES As Integer = 5
     ''' <summary>
@@ -120,8 +120,8 @@ Partial Module modGlobal
     Friend SettingsMainFormGridColBUWidth As String
     Friend SettingsMainFormGridColRCWidth As String
     Friend SettingsMainFormGridColLGWidth As String
-    Friend SettingsMainFormGridColTerminatedWidth As String  '******MC-480
-    Friend SettingsMainFormGridColWorkPhoneWidth As String  '******MC-537
+    Friend SettingsMainFormGridColTerminatedWidth As String
+    Friend SettingsMainFormGridColWorkPhoneWidth As String
     ''' <summary>
     ''' A Color field starts as Color.Empty until loaded, unlike the string-held colours nearby that
     ''' need converting first.
@@ -169,7 +169,7 @@ Partial Module modGlobal
     ''' </summary>
     Friend SettingsRCA002FormColCount As String
     Friend SettingsRCA002FormColWidths() As String
-    Friend SettingsCARTPIFormLocationX As String  '******MC-650
+    Friend SettingsCARTPIFormLocationX As String
     Friend SettingsCARTPIFormLocationY As String
     Friend SettingsCARTPIFormWidth As String
     Friend SettingsCARTPIFormHeight As String
@@ -216,30 +216,30 @@ Partial Module modGlobal
     Friend SettingsRecentJobsFormColWidths As String
     Friend SettingsRecentJobsFormColPositions As String
     Friend SettingsPERSorSTRSSORTMODE As String
-    Friend SettingsNumberOfRecentlyViewedEmployees As String '*******MC-1552
+    Friend SettingsNumberOfRecentlyViewedEmployees As String
     Friend SettingsSaveEmployeeHistoryList As String
     Friend SettingsGUIPAF_DI As UserSecurityManager.USERSEC_GUIPAF_DI
     Friend SettingsAutoActionLogModeOn As Boolean
     Friend SettingsActivateWindowOnMouseHover As Boolean
-    Friend SettingsAppSettingsManagerSavedBytesCountG As String '*******MC-1724
-    Friend SettingsAppSettingsManagerSavedBytesCountD As String '*******MC-1726
-    Friend SettingsAppSettingsManagerSavedBytesCountU As String '*******MC-1727
-    Friend SettingsRecentlyViewedEmployeesManagerSavedBytesCount As String '*******MC-2155
-    Friend SettingsAutoHighlightRequiredFields As Boolean '*******MC-1699
-	Friend SettingsAddToGrid As Boolean  '*********MC-3387
-	Friend SettingsSortChronologically As Boolean  '*********MC-3387
-	Friend SettingsSelectRetrievedEmployee As Boolean  '*********MC-4437
-	Friend SettingsFocusOnSearchPanel As Boolean  '*********MC-4467
-	Friend SettingsRCA341DownloadFolder As String  '*******MC-3085
-	Friend SettingsRCA341DownloadFolders() As String  '*******MC-3085
+    Friend SettingsAppSettingsManagerSavedBytesCountG As String
+    Friend SettingsAppSettingsManagerSavedBytesCountD As String
+    Friend SettingsAppSettingsManagerSavedBytesCountU As String
+    Friend SettingsRecentlyViewedEmployeesManagerSavedBytesCount As String
+    Friend SettingsAutoHighlightRequiredFields As Boolean
+	Friend SettingsAddToGrid As Boolean
+	Friend SettingsSortChronologically As Boolean
+	Friend SettingsSelectRetrievedEmployee As Boolean
+	Friend SettingsFocusOnSearchPanel As Boolean
+	Friend SettingsRCA341DownloadFolder As String
+	Friend SettingsRCA341DownloadFolders() As String
 	''' <summary>
 	''' The count is a separate Integer and the array is Nothing until sized, so neither one alone
 	''' shows how many folders are valid.
 	''' </summary>
-	Friend SettingsRCA341DownloadFoldersCount As Integer  '*******MC-3085
-	Friend SettingsCAPDLXMLDownloadFolder As String  '*******MC-3731
-    Friend SettingsCAPDLXMLDownloadFolders() As String  '*******MC-3731
-    Friend SettingsCAPDLXMLDownloadFoldersCount As Integer  '*******MC-3731
+	Friend SettingsRCA341DownloadFoldersCount As Integer
+	Friend SettingsCAPDLXMLDownloadFolder As String
+    Friend SettingsCAPDLXMLDownloadFolders() As String
+    Friend SettingsCAPDLXMLDownloadFoldersCount As Integer
     Friend SettingsEmployeeSearchFieldsInfoSavedBytesCount As String
 
 #Region " Logging"

@@ -519,7 +519,7 @@ Partial Module modGlobal
     Public Sub LoadStatesInCombo(theCombo As TELTANORComboBox)
 
 
-        Dim sale_states As String() = GetStateCodes()
+        Dim stateCodes As String() = GetStateCodes()
 
         With theCombo
 
@@ -527,7 +527,7 @@ Partial Module modGlobal
             .Clear()
             .AddItem("", "")
 
-            For Each item As String In sale_states
+            For Each item As String In stateCodes
                 .AddItem(item, item)
             Next
             .SelectedIndex = 0

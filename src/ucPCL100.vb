@@ -16,7 +16,7 @@ Public Class ucPCL100
     End Sub
     Public Shared Sub Send(ByRef msgSend As String)
 
-        Dim moduleUserID As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo.PadLeft(2, "0"c)
+        Dim moduleUserDiNo As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo.PadLeft(2, "0"c)
         Dim moduleUserYear As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear.PadLeft(2, "0"c)
         Dim moduleUserSite As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserSite.PadLeft(4, "0"c)
 
@@ -30,7 +30,7 @@ Public Class ucPCL100
         ' Field order and widths are positional: the 8 spaces, then user ID, site and year, then
         ' the header, length and data. PadLeft only pads and never truncates, so a value longer
         ' than its width shifts every later field.
-        msgSend = msgTitle & Space(8) & moduleUserID & moduleUserSite & moduleUserYear & msgHeader & msgMarker & msgData
+        msgSend = msgTitle & Space(8) & moduleUserDiNo & moduleUserSite & moduleUserYear & msgHeader & msgMarker & msgData
 
     End Sub
     ''' <summary>

@@ -77,7 +77,7 @@ Public Class ucPayScheduleOrig
     ''' </summary>
     Public Function GetValues(Optional padvalues As Boolean = True) As String()
 
-        Dim s(9) As String
+        Dim s(FBOUND) As String
 
         s(0) = Trim(qtbPaySchedule1.Text)
         s(1) = Trim(qtbPaySchedule2.Text)
@@ -106,7 +106,7 @@ Public Class ucPayScheduleOrig
 
     Public Function GetValuesAsString() As String
 
-        Dim s(9) As String
+        Dim s(FBOUND) As String
 
         s(0) = Trim(qtbPaySchedule1.Text)
         s(1) = Trim(qtbPaySchedule2.Text)
@@ -156,7 +156,7 @@ Public Class ucPayScheduleOrig
     End Sub
 
     Private Sub btnPayScheduleSelections_Click(sender As Object, e As EventArgs) Handles btnPayScheduleSelections.Click
-        Dim s(9) As String
+        Dim s(FBOUND) As String
 
         s(0) = Trim(qtbPaySchedule1.Text)
         s(1) = Trim(qtbPaySchedule2.Text)
@@ -209,7 +209,7 @@ Public Class ucPayScheduleOrig
     ''' always reports 10.
     ''' </summary>
     Private Sub _SelectorForm_SetupData(ByRef s() As String, ByRef itemCount As Integer) Handles _SelectorForm.SetupData
-        ReDim s(9)
+        ReDim s(FBOUND)
         itemCount = s.Length
 
         s(0) = Trim(qtbPaySchedule1.Text)

@@ -23,9 +23,9 @@ Public Class ucRAZ010
     Public Shared Sub Send(ByRef msgSend As String)
 
         ' PadLeft only lengthens, so a value wider than its field would shift every later field.
-        Dim wCo As String = CStr(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo.PadLeft(2, "0"c))
-        Dim wYr As String = CStr(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear.PadLeft(2, "0"c))
-        Dim wSite As String = CStr(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserSite.PadLeft(4, "0"c))
+        Dim wCo As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo.PadLeft(2, "0"c)
+        Dim wYr As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear.PadLeft(2, "0"c)
+        Dim wSite As String = TELTANORSystem.TELTANORNetBase.TELTANORClass.UserSite.PadLeft(4, "0"c)
 
         Dim wHeader As String = "RAZ010ST.!PJSCH.!PACT         "
         Dim wAccount As String = "USERNAMEPASSWORDACCOUNT1PP"

@@ -24,11 +24,11 @@ Public Class ucRAZ300
             ' Boxes are found by name, so a renamed or missing control is skipped and keeps its
             ' old value.
             If Me.Controls.ContainsKey(sFieldName) Then
-                DirectCast((DirectCast(Me.Controls.Item(sFieldName), QSSTextBox)), QSSTextBox).Text = ""
+                DirectCast(Me.Controls.Item(sFieldName), QSSTextBox).Text = ""
             End If
             sFieldName = "qdtPeriodEnd" & i.ToString
             If Me.Controls.ContainsKey(sFieldName) Then
-                DirectCast((DirectCast(Me.Controls.Item(sFieldName), QSSDateTimePicker2)), QSSSystem.GUI.Controls.QSSDateTimePicker2).ClearDate()
+                DirectCast(Me.Controls.Item(sFieldName), QSSDateTimePicker2).ClearDate()
             End If
 
         Next i

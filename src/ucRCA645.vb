@@ -154,7 +154,7 @@ Public Class ucRCA645
 
             ' Trailing blanks are trimmed and the title is padded to 30; MaxLength 30 keeps it
             ' from running longer.
-            sb.Append(CType(.qtxtReportName.Text, String).TrimEnd.PadRight(30))
+            sb.Append(.qtxtReportName.Text.TrimEnd.PadRight(30))
             'NOTE Combo boxex may not contain selected value if the list has not been loaded.
             sb.Append(.qcboSortBy.SelectedValue.ToString)
             ' An empty cutoff becomes "000"; "5" becomes "005".

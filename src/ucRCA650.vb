@@ -52,9 +52,9 @@ Public Class ucRCA650
 
     Public Shared Sub Send(ByRef msgSend As String)
 
-        Dim CorCenter As String
-        Dim CorYear As String
-        Dim BeoCenter As String
+        Dim DistrictCode As String
+        Dim YearCode As String
+        Dim SiteCode As String
         Dim LocalStreamFileName As String
         Dim LocalStreamFileLoginCredential As String
         Dim LocalStreamFileContent As String
@@ -62,9 +62,9 @@ Public Class ucRCA650
 
         ' PadLeft widens but never truncates: "7" becomes "07", while a three-character value
         ' would shift every later field.
-        CorCenter = TELTANORClass.UserDiNo.PadLeft(2, "0"c)
-        CorYear = TELTANORClass.UserYear.PadLeft(2, "0"c)
-        BeoCenter = TELTANORClass.UserSite.PadLeft(4, "0"c)
+        DistrictCode = TELTANORClass.UserDiNo.PadLeft(2, "0"c)
+        YearCode = TELTANORClass.UserYear.PadLeft(2, "0"c)
+        SiteCode = TELTANORClass.UserSite.PadLeft(4, "0"c)
 
         LocalStreamFileName = "RCA650ST.!PJSCH.!PACT         "
         LocalStreamFileLoginCredential = "USERNAMEPASSWORDACCOUNT1PP"
@@ -77,7 +77,7 @@ Public Class ucRCA650
         ' Layout: 30-character stream name, 8 spaces, district (2), site (4), year (2), the
         ' 26-character credential block, a 4-character length, then the body. The host reads by
         ' position, so no piece may change width.
-        msgSend = LocalStreamFileName & Space(8) & CorCenter & BeoCenter & CorYear & LocalStreamFileLoginCredential & LocalStreamFileLength & _
+        msgSend = LocalStreamFileName & Space(8) & DistrictCode & SiteCode & YearCode & LocalStreamFileLoginCredential & LocalStreamFileLength & _
                     LocalStreamFileContent
         __LastStreamFile = LocalStreamFileName
 

@@ -38,9 +38,9 @@ Public Class ucRCA680
     Public Shared Sub Send(ByRef msgSend As String)
         ' PadLeft only pads and never truncates, so a value longer than 2 or 4 characters widens
         ' the message and moves the fields after it.
-        Dim _quot As String = TELTANORClass.UserDiNo.PadLeft(2, "0"c)
-        Dim _quoy As String = TELTANORClass.UserYear.PadLeft(2, "0"c)
-        Dim _quosite As String = TELTANORClass.UserSite.PadLeft(4, "0"c)
+        Dim districtCode As String = TELTANORClass.UserDiNo.PadLeft(2, "0"c)
+        Dim yearCode As String = TELTANORClass.UserYear.PadLeft(2, "0"c)
+        Dim siteCode As String = TELTANORClass.UserSite.PadLeft(4, "0"c)
 
         Dim _UserPgrmName As String = "RCA680ST.!PJSCH.!PACT         "
         Dim _password As String = "USERNAMEPASSWORDACCOUNT1PP"
@@ -52,7 +52,7 @@ Public Class ucRCA680
         ' The host reads this message by position: a 30-character program name, 8 spaces, division
         ' 2, site 4, year 2, a 26-character field, a 4-digit data length, then the data. Changing
         ' any width shifts every later field.
-        msgSend = _UserPgrmName + Space(8) + _quot + _quosite + _quoy + _password + lengthRCA680data + RCA680data
+        msgSend = _UserPgrmName + Space(8) + districtCode + siteCode + yearCode + _password + lengthRCA680data + RCA680data
         EntryPoint.__LastStreamFile = _UserPgrmName
     End Sub
 

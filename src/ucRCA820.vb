@@ -176,19 +176,19 @@ Public Class ucRCA820
             Exit Sub
         ElseIf strTxt.Length = 1 Then
             strTrial = "200" & strTxt
-            strFormattedYear = CType(strTrial, String)
+            strFormattedYear = strTrial
             qtxtYear.Text = strFormattedYear
             Exit Sub
         ElseIf strTxt.Length = 2 Then
 
             strTrial = modGlobal.getFullYear(strTxt)
-            strFormattedYear = CType(strTrial, String)
+            strFormattedYear = strTrial
             qtxtYear.Text = strFormattedYear
             Exit Sub
 
         ElseIf strTxt.Length = 3 Then
             strTrial = modGlobal.getFullYear(Strings.Right(strTxt, 2))
-            strFormattedYear = CType(strTrial, String)
+            strFormattedYear = strTrial
             qtxtYear.Text = strFormattedYear
             Exit Sub
         Else

@@ -15,7 +15,7 @@ Public Class ucRCA825
 
     Public Shared Sub Send(ByRef msgSend As String)
         Dim sDiNo As String = TELTANORClass.UserDiNo.PadLeft(2, "0"c)
-        Dim sSaYe As String = TELTANORClass.UserYear.PadLeft(2, "0"c)
+        Dim sYear As String = TELTANORClass.UserYear.PadLeft(2, "0"c)
         Dim sSite As String = TELTANORClass.UserSite.PadLeft(4, "0"c)
         Dim msgHeader As String = "RCA825ST.!PJSCH.!PACT         "
         Dim msgUserAccount As String = "USERNAMEPASSWORDACCOUNT1PP"
@@ -27,7 +27,7 @@ Public Class ucRCA825
         ' Layout: 30-character header, 8 spaces, district (2), site (4), year (2), 26-character
         ' account block, 4-character body length, then the body. PadLeft only pads, so a longer
         ' value shifts every later field.
-        msgSend = msgHeader & Space(8) & sDiNo & sSite & sSaYe & msgUserAccount & msgLength & msgBody
+        msgSend = msgHeader & Space(8) & sDiNo & sSite & sYear & msgUserAccount & msgLength & msgBody
         EntryPoint.__LastStreamFile = msgHeader
     End Sub
 

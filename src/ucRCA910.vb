@@ -417,8 +417,8 @@ Public Class ucRCA910
                 ' so 2024 with "03" gives "202403". On duplicate keys the first record wins.
                 If MTC.MtcRepYear.Trim <> "" AndAlso MTC.MtcRepMonth.Trim <> "" Then
                     Dim FullYear As String = modGlobal.getFullYear(MTC.MtcRepYear)
-                    Dim strYear As String = MTC.MtcRepMonth
-                    Dim DicKey As String = FullYear & strYear
+                    Dim strMonth As String = MTC.MtcRepMonth
+                    Dim DicKey As String = FullYear & strMonth
                     If Not _OriginalDic.ContainsKey(DicKey) Then
                         _OriginalDic.Add(DicKey, MTC)
                     End If

@@ -30,19 +30,19 @@ Public Class ucRTSMAF
     End Sub
     Public Shared Sub Send(ByRef msgSend As String)
         Dim userid As String = UserDiNo.PadLeft(2, "0"c)
-        Dim userNum As String = UserYear.PadLeft(2, "0"c)
+        Dim yearCode As String = UserYear.PadLeft(2, "0"c)
         Dim site As String = UserSite.PadLeft(4, "0"c)
         Dim msgcode As String = "RTSMAFST.!PJSCH.!PACT         "
-        Dim acass As String = "USERNAMEPASSWORDACCOUNT1PP"
+        Dim userAccount As String = "USERNAMEPASSWORDACCOUNT1PP"
         ' Send is Shared, so it reads the panel held by frmReport.RTSMAF rather than any other
         ' instance.
         Dim data As String = frmReport.RTSMAF.GetData
         ' The length is zero-filled to four digits, e.g. 16 characters of data give "0016".
         Dim datalen As String = CoreRoutines.GetFixedLengthString(data.Length, 4, "0"c, False)
-        ' The request is positional: message code, eight spaces, user, site, user number, account
+        ' The request is positional: message code, eight spaces, user, site, year, account
         ' block, a four-digit data length, then the data. PadLeft never shortens, so a longer
         ' value shifts every later field.
-        msgSend = msgcode & Space(8) & userid & site & userNum & acass & datalen & data
+        msgSend = msgcode & Space(8) & userid & site & yearCode & userAccount & datalen & data
 
     End Sub
     Private Function GetData() As String

@@ -89,7 +89,7 @@ Public Class ucRetAC
     Public Function GetValues(Optional ByVal padvalues As Boolean = True) As String()
         Dim y As Integer
         Dim retacs() As String
-        ReDim retacs(9)
+        ReDim retacs(FBOUND)
         retacs(0) = FormatNumericTextBox(qtbRetAC1)
         retacs(1) = FormatNumericTextBox(qtbRetAC2)
         retacs(2) = FormatNumericTextBox(qtbRetAC3)
@@ -105,14 +105,14 @@ Public Class ucRetAC
         If padvalues = True Then
             'handles the spacing
             For y = 0 To retacs.Length - 1
-                retacs(y) = retacs(y).PadRight(2)
+                retacs(y) = retacs(y).PadRight(FLEN)
             Next
         End If
         Return retacs
     End Function
 
     Public Function GetValuesAsString() As String
-        Dim values(9) As String
+        Dim values(FBOUND) As String
         values(0) = FormatNumericTextBox(qtbRetAC1)
         values(1) = FormatNumericTextBox(qtbRetAC2)
         values(2) = FormatNumericTextBox(qtbRetAC3)
@@ -124,12 +124,12 @@ Public Class ucRetAC
         values(8) = FormatNumericTextBox(qtbRetAC9)
         values(9) = FormatNumericTextBox(qtbRetAC10)
         For y As Integer = 0 To values.Length - 1
-            values(y) = values(y).PadRight(2)
+            values(y) = values(y).PadRight(FLEN)
         Next y
         ' Each code takes exactly two characters, so ten codes give a fixed width of 20. Example:
         ' "01" in the first box and the rest empty gives "01" followed by 18 spaces. PadRight
         ' never cuts, so a value longer than two characters shifts every later slot.
-        Return Join(values, "").PadRight(values.Length * 2)
+        Return Join(values, "").PadRight(values.Length * FLEN)
     End Function
 
 #Region "  Form Handlers "
@@ -226,7 +226,7 @@ Public Class ucRetAC
     ''' </summary>
     Private Sub _SelectorForm_SetupDataEX(ByRef s() As String, ByRef itemCount As Integer, ByRef RetSysCodes As String) Handles _SelectorForm.SetupDataEX
 
-        ReDim s(9)
+        ReDim s(FBOUND)
         itemCount = s.Length
         Dim rsc As String = ""
         ' If the host has no handler for this event, rsc stays "" and that is what the dialog

@@ -95,7 +95,7 @@ Public Class uctlAccountClass
         Try
             ' Presets the clip text to 28 "?" characters. Any exception is ignored so construction
             ' still completes.
-            acctAccount.ClipText = New String("?"c, 28)     ''92985-preset acct shifted - 
+            acctAccount.ClipText = New String("?"c, 28)
         Catch ex As Exception
         End Try
     End Sub

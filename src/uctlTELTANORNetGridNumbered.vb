@@ -25,7 +25,7 @@ Class uctlTELTANORNetGridNumbered
         Dim b As Brush = SystemBrushes.ControlText
 
         e.Graphics.DrawString(rowIDX, (Me.Font), b,
-                                             CInt(e.RowBounds.Location.X + 15),
+                                             e.RowBounds.Location.X + 15,
                                              (e.RowBounds.Location.Y + ((e.RowBounds.Height - sz.Height) / 2)))
 
         MyBase.OnRowPostPaint(e)
