@@ -11,7 +11,7 @@ Friend Class CommentComparer
 				xD = CType(x.CommentDate, Integer)
 				If xD = 0 Then
 					' Zero means undated; 99999999 sorts it after all dated entries.
-					xD = CType(99999999, Integer)
+					xD = 99999999
 				End If
 			Catch ex As Exception
 
@@ -19,7 +19,7 @@ Friend Class CommentComparer
 			Try
 				yD = CType(y.CommentDate, Integer)
 				If yD = 0 Then
-					yD = CType(99999999, Integer)
+					yD = 99999999
 				End If
 			Catch ex As Exception
 

@@ -10,13 +10,11 @@ Public Class GlobalAPICalls
     Public Shared Function GetLogonDistrictAsInteger() As Integer
         ' Nothing converts to 0; non-numeric text throws FormatException and values outside Int32
         ' throw OverflowException.
-        Dim diNo As Integer = Convert.ToInt32(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo)
-        Return diNo
+        Return Convert.ToInt32(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo)
     End Function
 
     Public Shared Function GetDistrictAsInteger(diNo As String) As Integer
-        Dim intDino As Integer = Convert.ToInt32(diNo)
-        Return intDiNo
+        Return Convert.ToInt32(diNo)
     End Function
 
 

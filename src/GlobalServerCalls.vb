@@ -46,7 +46,7 @@ Partial Public NotInheritable Class GlobalServerCalls
     Public Shared _GetPayCodeResultErrorMsg As String
 #End Region
 
-#Region "US117741-Added a call to get RetirementStateInfo from server"
+#Region "RetirementStateInfo from server"
 
 
     Private Shared _getRetirementStateInfo As RetirementStateInfo
@@ -80,7 +80,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
     Public Shared _UpdateDSTRSIDXREFResultErrorMsg As String
 #End Region
-#Region "GetDSTRSIDXREFByXref US108790"
+#Region "GetDSTRSIDXREFByXref"
     Private Shared _GetDSTRSIDXREFResultByXref As DSTRSIDXREF
     Public Shared _GetDSTRSIDXREFResultByXrefErrorMsg As String
 
@@ -119,7 +119,7 @@ Partial Public NotInheritable Class GlobalServerCalls
     Public Shared _GetCommentTypeResultErrorMsg As String
 #End Region
 
-#Region "US105888 -Added calls to handle RetAC table records from server "
+#Region "RetAC table records from server"
     Private Shared _GetRetACResult As RetAC
     Private Shared _GetRetACResults() As RetAC
     Public Shared _GetRetACResultErrorMsg As String
@@ -152,7 +152,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
 #End Region
 
-#Region "US108857 - Added a call to get StatDedProfile record from server."
+#Region "StatDedProfile record from server"
 
 #Region "StatDedProfile Table"
     Private Shared _GetStatDedProfileResult As StatDedProfile

@@ -297,9 +297,9 @@ Friend Class frmAZASRS
 
                 Dim sUnitQue As String = ""
                 Try
-                    ' Column 16 is the hidden SeqNo column. If no current row can be read,
+                    ' CSeqNo is the hidden SeqNo column. If no current row can be read,
                     ' sUnitQue stays empty and only a row with an empty SeqNo could match.
-                    sUnitQue = grdMain.GetCellValue(16, grdMain.GetCurrentRow).ToString
+                    sUnitQue = grdMain.GetCellValue(CSeqNo, grdMain.GetCurrentRow).ToString
                 Catch ex As Exception
                 End Try
 
@@ -681,7 +681,7 @@ Friend Class frmAZASRS
             End If
 
             ' The cleared picker shows the framework's zero date and sends an empty filter.
-            If qdpPeriodEndDate.DateOnScreen = #12/31/1899# Then
+            If qdpPeriodEndDate.DateOnScreen = TELTANORDateTimePicker.ZERO_DATE Then
                 .PeriodEndDate = ""
             Else
                 .PeriodEndDate = getCCYYMMDDStringFromDate(qdpPeriodEndDate.DateOnScreen)

@@ -112,7 +112,7 @@ Public Class frmCARTMR87
         End Get
         Set(ByVal value As Employee.EMP_DATA)
             _CurrentEmployee = value
-            _MyID = CStr(value.SSN) & Mode.ToString
+            _MyID = value.SSN & Mode.ToString
             DisplayData()
         End Set
     End Property
@@ -147,7 +147,7 @@ Public Class frmCARTMR87
     Public Property ID As String
         Get
             Try
-                Return CStr(CurrentEmployee.SSN) & CStr(Mode.ToString)
+                Return CurrentEmployee.SSN & Mode.ToString
             Catch ex As Exception
                 Return Nothing
             End Try
@@ -1049,7 +1049,7 @@ Public Class frmCARTMR87
 
             ' ToString on a DBNull field gives an empty string, so the Is Nothing branches below
             ' never fire. Empty and blank values are caught by the Trim checks instead.
-            Dim strCell As String = CStr(drRec("TransCode").ToString)
+            Dim strCell As String = drRec("TransCode").ToString
 
             If strCell Is Nothing Then
                 MsgBox("Row " & intI & ": A valid Transaction Code must be entered.", MsgBoxStyle.OkOnly, "Validation Error")
@@ -1062,7 +1062,7 @@ Public Class frmCARTMR87
                 Return False
             End If
 
-            strCell = CStr(drRec("LastName").ToString)
+            strCell = drRec("LastName").ToString
             If strCell Is Nothing Then
                 MsgBox("Row " & intI & ": The Last Name must be entered.", MsgBoxStyle.OkOnly, "Validation Error")
                 Return False
@@ -1071,7 +1071,7 @@ Public Class frmCARTMR87
                 Return False
             End If
 
-            strCell = CStr(drRec("FirstName").ToString)
+            strCell = drRec("FirstName").ToString
             If strCell Is Nothing Then
                 MsgBox("Row " & intI & ": The First Name must be entered.", MsgBoxStyle.OkOnly, "Validation Error")
                 Return False
@@ -1080,7 +1080,7 @@ Public Class frmCARTMR87
                 Return False
             End If
 
-            strCell = CStr(drRec("Sex").ToString)
+            strCell = drRec("Sex").ToString
             If strCell Is Nothing Then
                 MsgBox("Row " & intI & ": The Gender must be entered.", MsgBoxStyle.OkOnly, "Validation Error")
                 Return False
@@ -1090,7 +1090,7 @@ Public Class frmCARTMR87
             End If
 
 
-            strCell = CStr(drRec("Birth").ToString)
+            strCell = drRec("Birth").ToString
             If strCell Is Nothing Then
                 MsgBox("Row " & intI & ": The Birth Date must be entered.", MsgBoxStyle.OkOnly, "Validation Error")
                 Return False
@@ -1103,7 +1103,7 @@ Public Class frmCARTMR87
             End If
 
 
-            strCell = CStr(drRec("EmpDate").ToString)
+            strCell = drRec("EmpDate").ToString
             If strCell Is Nothing Then
                 MsgBox("Row " & intI & ": The Employement Date must be entered.", MsgBoxStyle.OkOnly, "Validation Error")
                 Return False
@@ -1341,9 +1341,7 @@ Public Class frmCARTMR87
         sbName.Append(Space(1))
         sbName.Append(Trim(xref_ext(1)))
 
-        Dim StrEmpName As String = sbName.ToString
-
-        DisplayEmployeeName(StrEmpName)
+        DisplayEmployeeName(sbName.ToString)
         qtxtDistrict.Text = _CurrentEmployee.District
         qtxtEmpType.Text = _CurrentEmployee.EmpType
         SelectByListItemTag(qcboGender, GenderInfoToString(_CurrentEmployee.Gender))

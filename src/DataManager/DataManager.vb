@@ -46,7 +46,7 @@ Namespace DataManager
             _IsSearching = True
 
             Dim ti As New ServerTaskInfo("HRE", "HRPPMN", "GENERAL")
-            _MC.SearchSocket.SendCommand(ti, New ServerCommandInfo(ti, _MC.MessageCommand, _MC.MessageOption, "00", "N", CStr(_MC.RequestBuffer.ToString)))
+            _MC.SearchSocket.SendCommand(ti, New ServerCommandInfo(ti, _MC.MessageCommand, _MC.MessageOption, "00", "N", _MC.RequestBuffer.ToString))
             Do While _IsSearching
                 Application.DoEvents()
             Loop
