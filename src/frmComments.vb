@@ -726,7 +726,7 @@ tsmClose.Click
         ' extra line, so 3 lines give 50.
         For lngIndex = 0 To If(larrComments.Comment Is Nothing, -1, UBound(larrComments.Comment))
             'RowHeight=14 for every linecount for the current comment
-            grdComments.RowHeight = (CType(larrComments.CommentSize(lngIndex), Integer) - 1) * 14 + 22
+            grdComments.RowHeight = (larrComments.CommentSize(lngIndex) - 1) * 14 + 22
             grdComments.AddRow()
             ' The column indexes 0 for date, 1 for text and 2 for line count must match
             ' FormatCommentGrid and the Selected properties.
@@ -1562,7 +1562,7 @@ tsmClose.Click
         ' a D_RET_MASTER.
         For Each _comp As String In _RetMasterRecs
             aDrmRecord = New D_RET_MASTER("")
-            aDrmRecord = aDrmRecord.FromString(CStr(_comp), EntryPoint._MySocketProxy.ServerDataType)
+            aDrmRecord = aDrmRecord.FromString(_comp, EntryPoint._MySocketProxy.ServerDataType)
             _RetMasters(iLoop) = aDrmRecord
             iLoop += 1
         Next

@@ -634,7 +634,7 @@ Public Class frmCommentsEdit
             sDName.Append(Trim(emp.MName))
         End If
 
-        Return CStr(sDName.ToString)
+        Return sDName.ToString
 
     End Function
 

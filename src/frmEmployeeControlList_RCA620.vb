@@ -72,8 +72,7 @@ Public Class frmEmployeeControlList_RCA620
 
     Friend Property ReportSelection As String
         Get
-            Dim rpt As String = _ReportSelection.ToUpper()
-            Return rpt
+            Return _ReportSelection.ToUpper()
         End Get
         Set(value As String)
             ' Selections are stored upper-case so the "RCA620" cases match however callers spell

@@ -916,7 +916,7 @@ Public Class frmMFSCMap
                             Try
                                 dr = dt.NewRow
                                 dr("Key") = r("Type").ToString
-                                dr("Description") = CStr(r("Type").ToString + " - " + r("Description").ToString)
+                                dr("Description") = r("Type").ToString + " - " + r("Description").ToString
                                 dt.Rows.Add(dr)
                             Catch ex As Exception
 
@@ -956,7 +956,7 @@ Public Class frmMFSCMap
                             ' Pay type keys are right-padded to 4 characters, so "R" becomes "R
                             ' ". Stored PayType values must carry the same padding to match a Key.
                             dr("Key") = Type.ToString.PadRight(4, CChar(" "))
-                            dr("Description") = CStr(Type.ToString.PadRight(4, CChar(" ")) + " - " + CType(ob.Value, TELTANORSystem.Databases.PERPAY.M_PAY_TYPE).Name)
+                            dr("Description") = Type.ToString.PadRight(4, CChar(" ")) + " - " + CType(ob.Value, TELTANORSystem.Databases.PERPAY.M_PAY_TYPE).Name
                             dtPayType.Rows.Add(dr)
                         Catch ex As Exception
 
@@ -1050,7 +1050,7 @@ Public Class frmMFSCMap
                                 ' becomes "AB    ". Stored BonusCode values must carry the same
                                 ' padding to match a Key in the combo column.
                                 dr("Key") = Code.ToString.PadRight(6, CChar(" "))
-                                dr("Description") = CStr(Code.ToString.PadRight(6, CChar(" ")) + " - " + CType(ob.Value, TELTANORSystem.Databases.PERPAY.M_PC_BONUS_CODE).MpbName)
+                                dr("Description") = Code.ToString.PadRight(6, CChar(" ")) + " - " + CType(ob.Value, TELTANORSystem.Databases.PERPAY.M_PC_BONUS_CODE).MpbName
                                 .Rows.Add(dr)
                             End If
                         Catch ex As Exception

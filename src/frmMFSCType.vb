@@ -834,8 +834,8 @@ Public Class frmMFSCType
             .RowHeadersWidthSizeMode = DataGridViewRowHeadersWidthSizeMode.DisableResizing
 
             .Columns.Add(_TypeCol)
-            .Columns(0).Name = "Type"
-            .Columns(0).HeaderText = "Type"
+            .Columns(CTypeCol).Name = "Type"
+            .Columns(CTypeCol).HeaderText = "Type"
             .Columns("Type").Width = 50
             .Columns("Type").ReadOnly = False
             .Columns("Type").Visible = True
@@ -845,8 +845,8 @@ Public Class frmMFSCType
             .Columns("Type").DataPropertyName = "Type"
 
             .Columns.Add(_DescriptionCol)
-            .Columns(1).Name = "Description"
-            .Columns(1).HeaderText = "Description"
+            .Columns(CDescription).Name = "Description"
+            .Columns(CDescription).HeaderText = "Description"
             .Columns("Description").Width = 300
             .Columns("Description").ReadOnly = False
             .Columns("Description").Visible = True
@@ -856,8 +856,8 @@ Public Class frmMFSCType
             .Columns("Description").DataPropertyName = "Description"
 
             .Columns.Add(_AbbrevCol)
-            .Columns(2).Name = "Abbrev"
-            .Columns(2).HeaderText = "Abbreviation"
+            .Columns(CAbbrev).Name = "Abbrev"
+            .Columns(CAbbrev).HeaderText = "Abbreviation"
             .Columns("Abbrev").Width = 130
             .Columns("Abbrev").ReadOnly = False
             .Columns("Abbrev").Visible = True
@@ -867,8 +867,8 @@ Public Class frmMFSCType
             .Columns("Abbrev").DataPropertyName = "Abbrev"
 
             .Columns.Add(_CategoryCol)
-            .Columns(3).Name = "Category"
-            .Columns(3).HeaderText = "Cat"
+            .Columns(CCategory).Name = "Category"
+            .Columns(CCategory).HeaderText = "Cat"
             .Columns("Category").Width = 60
             .Columns("Category").ReadOnly = False
             .Columns("Category").Visible = True
@@ -878,8 +878,8 @@ Public Class frmMFSCType
             .Columns("Category").DataPropertyName = "Category"
 
             .Columns.Add(_TypeActualCol)
-            .Columns(4).Name = "TypeActual"
-            .Columns(4).HeaderText = "Type Actual"
+            .Columns(CTypeActual).Name = "TypeActual"
+            .Columns(CTypeActual).HeaderText = "Type Actual"
             .Columns("TypeActual").Width = 55
             .Columns("TypeActual").ReadOnly = False
             .Columns("TypeActual").Visible = True
@@ -889,8 +889,8 @@ Public Class frmMFSCType
             .Columns("TypeActual").DataPropertyName = "TypeActual"
 
             .Columns.Add(_UseFlagCol)
-            .Columns(5).Name = "UseFlag"
-            .Columns(5).HeaderText = "Use Flag"
+            .Columns(CUseFlag).Name = "UseFlag"
+            .Columns(CUseFlag).HeaderText = "Use Flag"
             .Columns("UseFlag").Width = 115
             .Columns("UseFlag").ReadOnly = False
             .Columns("UseFlag").Visible = True
@@ -900,8 +900,8 @@ Public Class frmMFSCType
             .Columns("UseFlag").DataPropertyName = "UseFlag"
 
             .Columns.Add(_AuditIDCol)
-            .Columns(6).Name = "AuditID"
-            .Columns(6).HeaderText = "Audit ID"
+            .Columns(CAuditID).Name = "AuditID"
+            .Columns(CAuditID).HeaderText = "Audit ID"
             .Columns("AuditID").Width = 50
             .Columns("AuditID").ReadOnly = True
             .Columns("AuditID").Visible = True
@@ -911,8 +911,8 @@ Public Class frmMFSCType
             .Columns("AuditID").DataPropertyName = "AuditID"
 
             .Columns.Add(_AuditDateCol)
-            .Columns(7).Name = "AuditDate"
-            .Columns(7).HeaderText = "Audit Date"
+            .Columns(CAuditDate).Name = "AuditDate"
+            .Columns(CAuditDate).HeaderText = "Audit Date"
             .Columns("AuditDate").Width = 90
             .Columns("AuditDate").ReadOnly = True
             .Columns("AuditDate").Visible = True
@@ -922,8 +922,8 @@ Public Class frmMFSCType
             .Columns("AuditDate").DataPropertyName = "AuditDate"
 
             .Columns.Add(_AuditTimeCol)
-            .Columns(8).Name = "AuditTime"
-            .Columns(8).HeaderText = "Audit Time"
+            .Columns(CAuditTime).Name = "AuditTime"
+            .Columns(CAuditTime).HeaderText = "Audit Time"
             .Columns("AuditTime").Width = 90
             .Columns("AuditTime").ReadOnly = True
             .Columns("AuditTime").Visible = True
@@ -933,8 +933,8 @@ Public Class frmMFSCType
             .Columns("AuditTime").DataPropertyName = "AuditTime"
 
             .Columns.Add(_SeqNoCol)
-            .Columns(9).Name = "SeqNo"
-            .Columns(9).HeaderText = "SeqNo"
+            .Columns(CSeqNo).Name = "SeqNo"
+            .Columns(CSeqNo).HeaderText = "SeqNo"
             .Columns("SeqNo").Width = 90
             .Columns("SeqNo").ReadOnly = True
             .Columns("SeqNo").Visible = False

@@ -437,7 +437,7 @@ Public Class frmMFUseType
             Dim col As Integer = grdMain.GetCurrentColumn
             Select Case col
 
-                Case 1  ' combo
+                Case CTypeCol  ' combo
 
 
                     Dim oCboBox As DataGridViewComboBoxEditingControl = TryCast(e.Control, DataGridViewComboBoxEditingControl)
@@ -476,7 +476,7 @@ Public Class frmMFUseType
                     RemoveHandler oCboBox.SelectionChangeCommitted, AddressOf ComboSelectionChangeCommitted
                     AddHandler oCboBox.SelectionChangeCommitted, AddressOf ComboSelectionChangeCommitted
 
-                Case 2  ' combo
+                Case CAccessFlag  ' combo
 
 
                     Dim oCboBox As DataGridViewComboBoxEditingControl = TryCast(e.Control, DataGridViewComboBoxEditingControl)
@@ -500,7 +500,7 @@ Public Class frmMFUseType
             If _InitialLoad Then Exit Sub
             Dim col As Integer = grdMain.CurrentCell.ColumnIndex
             Select Case col
-                Case 1
+                Case CTypeCol
                     Dim oCboBox As DataGridViewComboBoxEditingControl = CType(Sender, DataGridViewComboBoxEditingControl)
                     ' A disabled combo can still commit a selection. The value is put back to the
                     ' stored type, and the form is not marked dirty.
@@ -530,7 +530,7 @@ Public Class frmMFUseType
                         EnableDisableFields()
 
                     End If
-                Case 2
+                Case CAccessFlag
                     _IsDirty = True  'set form to dirty
                     EnableDisableFields()
 

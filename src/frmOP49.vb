@@ -227,8 +227,8 @@ Public Class frmOP49
 
         Try
             'Set up the form's employee and message panels
-            Dim NamePanel As ToolStripItem = _SSManager.MessagePanel
-            Dim MsgPanel As ToolStripItem = _SSManager.ProgressbarPanel
+            Dim MessagePanel As ToolStripItem = _SSManager.MessagePanel
+            Dim ProgressPanel As ToolStripItem = _SSManager.ProgressbarPanel
             Dim DataModePanel As ToolStripItem = _SSManager.DataAccessModePanel
             Dim EmpPanel As ToolStripItem = _SSManager.UpperStatusStrip.Items.Add("")
 
@@ -247,8 +247,8 @@ Public Class frmOP49
             ' The strip is rebuilt in a fixed order: employee, message, progress, then mode panel.
             _SSManager.UpperStatusStrip.Items.Clear()
             _SSManager.UpperStatusStrip.Items.Add(EmpPanel)
-            _SSManager.UpperStatusStrip.Items.Add(NamePanel)
-            _SSManager.UpperStatusStrip.Items.Add(MsgPanel)
+            _SSManager.UpperStatusStrip.Items.Add(MessagePanel)
+            _SSManager.UpperStatusStrip.Items.Add(ProgressPanel)
             _SSManager.UpperStatusStrip.Items.Add(DataModePanel)
         Catch ex As Exception
 

@@ -872,9 +872,9 @@ PostMove:
         For Each C In Me.Controls
             ' Only controls not already in the target state are touched. The loop covers the
             ' top-level controls (menu, toolbar, group box), and their children follow the parent.
-            If CType(C, Control).Enabled = onhold Then
+            If C.Enabled = onhold Then
                 Try
-                    CType(C, Control).Enabled = Not onhold
+                    C.Enabled = Not onhold
                 Catch
 
                 End Try

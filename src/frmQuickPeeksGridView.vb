@@ -99,7 +99,7 @@ Public Class frmQuickPeeksGridView
             For Each pCurrentColDescriptor In pColumnDescriptors
                 ' The hide flag is compared without regard to case. A Nothing flag compares as an
                 ' empty string, so that column stays visible.
-                If UCase(pCurrentColDescriptor.ColumnHideFlag) <> CStr("Y") Then
+                If UCase(pCurrentColDescriptor.ColumnHideFlag) <> "Y" Then
                     .Columns(pNewColIndex).HeaderText = Trim(pCurrentColDescriptor.ColumnHeader)
                     .Columns(pNewColIndex).ReadOnly = True
                     If pCurrentColDescriptor.SequenceFlag = "Y" Then
@@ -338,13 +338,13 @@ Public Class frmQuickPeeksGridView
                         If IsNumeric(pCurrentColumnWidthEntries(pDesiredColIndex)) Then
                             pReturnArray(pColumnCounter) = CInt(pCurrentColumnWidthEntries(pDesiredColIndex))
                         Else
-                            pReturnArray(pColumnCounter) = CInt(-1)
+                            pReturnArray(pColumnCounter) = -1
                         End If
                     Catch ex As Exception
-                        pReturnArray(pColumnCounter) = CInt(-1)
+                        pReturnArray(pColumnCounter) = -1
                     End Try
                 Else
-                    pReturnArray(pColumnCounter) = CInt(-1)
+                    pReturnArray(pColumnCounter) = -1
                 End If
                 pColumnCounter = pColumnCounter + 1
             End If
@@ -440,9 +440,9 @@ Public Class frmQuickPeeksGridView
         pCellAlignment = DataGridViewContentAlignment.TopLeft
         If theString Is Nothing Then Return pCellAlignment
         pAlignment = UCase(Trim(theString))
-        If pAlignment = CStr("R") Then
+        If pAlignment = "R" Then
             pCellAlignment = DataGridViewContentAlignment.TopRight
-        ElseIf pAlignment = CStr("C") Then
+        ElseIf pAlignment = "C" Then
             pCellAlignment = DataGridViewContentAlignment.TopCenter
         Else
             pCellAlignment = DataGridViewContentAlignment.TopLeft

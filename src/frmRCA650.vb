@@ -632,7 +632,6 @@ Public Class frmRCA650
 
 #Region "Form and Tool Bar Functions"
 
-    'TFS 468
     Public Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -642,7 +641,7 @@ Public Class frmRCA650
     End Sub
 
     Private Sub SetUpStatusStrips()
-        'TFS#253 passing false through setupstatusstrips to clear screen on retrieve
+        'passing false through setupstatusstrips to clear screen on retrieve
         _SSManager = New QSSStatusStripManager(Me)
         _SSManager.SetUpStatusStrips(True, True, True, False, False, True, True, True, True, CType(1, QSSSystem.ConstantsAndStructures.QSSEnumerations.QSSStatusStripMode), CType(0, QSSSystem.ConstantsAndStructures.QSSEnumerations.DATA_FORM_MODE))
     End Sub

@@ -506,8 +506,7 @@ Public Class frmRCA710
     End Sub
 
     Private Sub ClearScreenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearScreenToolStripMenuItem.Click
-        Dim x As String = ReportSelection
-        Select Case x
+        Select Case ReportSelection
             Case "RCA710"
                 RCA710.ClearField()
         End Select

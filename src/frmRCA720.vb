@@ -277,8 +277,7 @@ Public Class frmRCA720
 
     Private Function CheckRCA720() As Boolean
         CheckRCA720 = True
-        Dim parent As ucRCA720 = RCA720
-        With parent
+        With RCA720
 
         End With
     End Function
@@ -419,8 +418,7 @@ Public Class frmRCA720
     ''' </summary>
     Public Sub SaveRCA720()
         Dim data(100) As String
-        Dim parent As ucRCA720 = RCA720
-        With parent
+        With RCA720
             data(0) = CType(.qcbDistricts, ComboBox).Text
             ' GetRetSysValues must return at least 5 values, or Array.Copy throws.
             Array.Copy(.GetRetSysValues, 0, data, 1, 5)
@@ -446,8 +444,7 @@ Public Class frmRCA720
 
         ' No stored preset, or one with an empty first slot, leaves the screen untouched.
         If (data Is Nothing OrElse data.Length = 0 OrElse data(0) Is Nothing) Then Return
-        Dim parent As ucRCA720 = RCA720
-        With parent
+        With RCA720
             CType(.qcbDistricts, ComboBox).Text = data(0)
             Dim s(4) As String
             Array.Copy(data, 1, s, 0, 5)
@@ -535,13 +532,13 @@ Public Class frmRCA720
         Dim Idx As Long
 
         strLeftCaption = strTitle
-        strMiddleCaption = "TELTANOR/OASIS"
-        strRightCaption = "Year: " & TELTANORClass.UserYear & " Dist: " & TELTANORClass.UserDiNo & " - " & RTrim(TELTANORClass.UserDiName)
+        strRightCaption = "TELTANOR/OASIS"
+        strMiddleCaption = "Year: " & TELTANORClass.UserYear & " Dist: " & TELTANORClass.UserDiNo & " - " & RTrim(TELTANORClass.UserDiName)
 
         FormCaptionLength = 120
 
         ' Half of the width left over from 120 characters goes into each of the two gaps. For
-        ' example, with a 44-character title, a 14-character middle and a 30-character right part,
+        ' example, with a 44-character title, a 30-character middle and a 14-character right part,
         ' 32 remain and each gap is 16 spaces. If the parts exceed 120, Idx is negative, the loop
         ' runs zero times and no padding is added.
         Idx = ((FormCaptionLength - (Len(strLeftCaption) + Len(strMiddleCaption) + Len(strRightCaption))) \ 2)
@@ -552,8 +549,8 @@ Public Class frmRCA720
             strSpaces = strSpaces & " "
         Next iLoop
 
-        ' The parts are joined in the order left, right, middle.
-        Text = strLeftCaption & strSpaces & strRightCaption & strSpaces & strMiddleCaption
+        ' The parts are joined in the order left, middle, right.
+        Text = strLeftCaption & strSpaces & strMiddleCaption & strSpaces & strRightCaption
 
     End Sub
 

@@ -208,7 +208,7 @@ Public Class frmRCA810
 
     Private Sub Submit()
 
-        Dim sError As String = ""
+        Dim sRequest As String = ""
 
         ' Restarts the row count so the rows of this job are written from index 0 of
         ' holdJobScript.
@@ -227,7 +227,7 @@ Public Class frmRCA810
                 bOK = CheckRCA810()
                 If bOK Then
                     DisplayMsg("")
-                    ucRCA810.Send(sError)
+                    ucRCA810.Send(sRequest)
                 Else
                     Exit Sub
                 End If
@@ -262,7 +262,7 @@ Public Class frmRCA810
         AddHandler EntryPoint._SCBJobMenu.NotifyServerTimeout, AddressOf HandleTimeout
 
         DisplayMsg("Sending Request ...")
-        EntryPoint._SocketProxyJobMenu.SendCommand(New ServerCommandInfo(EntryPoint._SocketProxyJobMenu.TaskInfo, sMaj, sMin, "00", "Y", sError))
+        EntryPoint._SocketProxyJobMenu.SendCommand(New ServerCommandInfo(EntryPoint._SocketProxyJobMenu.TaskInfo, sMaj, sMin, "00", "Y", sRequest))
         st1 = Now()
         ts = Now - st1
         ' Keeps the UI pumping messages until the first server reply (ProcessReport) or
