@@ -183,8 +183,6 @@ Partial Friend Class FrmSTRSData
     ''' IDX must be a valid index into EmployeeLoader.EmployeePoolArray.
     ''' </summary>
     Private Function EDFromEmployeePoolArray(ByVal IDX As Integer) As Employee.EMP_DATA
-        Dim Emp As New Employee(EmployeeLoader.EmployeePoolArray(IDX).District, EmployeeLoader.EmployeePoolArray(IDX).SSN)
-
         EDFromEmployeePoolArray = Employee.ToStructure(EmployeeLoader.EmployeePoolArray(IDX))
 
     End Function

@@ -38,7 +38,7 @@ Partial Friend Class frmCARTACC
 
             ' FromString replaces the placeholder object, and each record is parsed using the
             ' server's data type.
-            objRetMaster = objRetMaster.FromString(CStr(strRetMastRec), _MySocketProxy.ServerDataType)
+            objRetMaster = objRetMaster.FromString(strRetMastRec, _MySocketProxy.ServerDataType)
             _RetMasters(i) = objRetMaster
             i = i + 1
 
@@ -165,7 +165,7 @@ Partial Friend Class frmCARTACC
             Dim cnt As Integer = 0
             For Each AccountUnit In modGlobal._RetirementSystemDictionary.Values
                 ReDim Preserve AccountUnit_Arr(cnt)
-                AccountUnit_Arr(cnt) = CType(AccountUnit, TELTANORSystem.Databases.PERPAY.M_RET_SYSTEM)
+                AccountUnit_Arr(cnt) = AccountUnit
                 cnt = cnt + 1
             Next
             'Now fill in the dropdowns
@@ -178,9 +178,9 @@ Partial Friend Class frmCARTACC
                     ' Codes are zero-padded to two digits so the string sort on "No" matches
                     ' numeric order, for example "07" before "12". Codes of three or more digits
                     ' are left unpadded.
-                    _WorkRow.Item("No") = CType(AccountUnit, TELTANORSystem.Databases.PERPAY.M_RET_SYSTEM).MrsCode.ToString.PadLeft(2, "0"c)
-                    _WorkRow.Item("Display") = CType(AccountUnit, TELTANORSystem.Databases.PERPAY.M_RET_SYSTEM).MrsCode.ToString.PadLeft(2, "0"c) _
-                        & " - " & CType(AccountUnit, TELTANORSystem.Databases.PERPAY.M_RET_SYSTEM).MrsName.Trim
+                    _WorkRow.Item("No") = AccountUnit.MrsCode.ToString.PadLeft(2, "0"c)
+                    _WorkRow.Item("Display") = AccountUnit.MrsCode.ToString.PadLeft(2, "0"c) _
+                        & " - " & AccountUnit.MrsName.Trim
                     _WarrantyLengthTable.Rows.Add(_WorkRow)
                 Next
             End If

@@ -66,17 +66,14 @@ Partial Friend Class frmCARTACC
         End Set
     End Property
 
-    Private Sub frmPostReceipts_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub frmCARTACC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         ' Reset the Status Info
         Me.DisplayStatus("")
 
     End Sub
 
-    ''' <summary>
-    ''' This is wired to MouseMove, so the status clears on every mouse movement over the form.
-    ''' </summary>
-    Private Sub frmPostReceipts_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub frmCARTACC_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
 
         ' Reset the Status Info
         Me.DisplayStatus("")
@@ -229,7 +226,7 @@ Partial Friend Class frmCARTACC
                 strItem = dtValueDecription.Rows(nLoop)("Description").ToString & "W"
 
                 ' Get Pixel size of string.
-                textSize = gfx.MeasureString(New String(strItem.ToCharArray), Me.Font)
+                textSize = gfx.MeasureString(strItem, Me.Font)
 
                 'Use the Pixel size of the string, "W" has the widest pixel size of all characters.
                 If textSize.Width > nLongestItem Then
@@ -703,8 +700,8 @@ Partial Friend Class frmCARTACC
 
             Select Case grdMain.GetCurrentColumn()
 
-                ' Column index 2 is the Units column. Only that column gets money-style editing.
-                Case 2 ' Units
+                ' CUnits is the Units column. Only that column gets money-style editing.
+                Case CUnits
                     movtc = TryCast(e.Control, TELTANORMoneyTextBoxEditingControl)
 
                     ' Set our numeric attributes
@@ -737,7 +734,7 @@ Partial Friend Class frmCARTACC
 
             Select Case e.ColumnIndex
 
-                Case 2 ' Units
+                Case CUnits
                     mtc = DirectCast(DirectCast(sender, TELTANORGridNET).EditingControl, TELTANORMoneyTextBoxEditingControl)
                     grdMain.SetCellValue(e.ColumnIndex, e.RowIndex, mtc.FormattedValue)
 

@@ -925,8 +925,6 @@ Partial Friend Class frmCARTACC
 
     Private Function EDFromEmployeePoolArray(IDX As Integer) As Employee.EMP_DATA
 
-        Dim T As Employee = New Employee(EmployeeLoader.EmployeePoolArray(IDX).District, EmployeeLoader.EmployeePoolArray(IDX).SSN)
-
         Return Employee.ToStructure(EmployeeLoader.EmployeePoolArray(IDX))
 
     End Function

@@ -178,16 +178,16 @@ Partial Public Class frmCARTAI
             If Not IsNumeric(E_YY) Then E_YY = Space(2)
             If Not IsNumeric(B_MM) Then B_MM = Space(2)
             If Not IsNumeric(E_MM) Then E_MM = Space(2)
-            qgDetails.SetCellValue(0, rowindex, .RpaMiscFlag(1))          'Inactive
-            qgDetails.SetCellValue(1, rowindex, B_MM & "/" & B_YY & " - " & E_MM & "/" & E_YY)          'Effective Period
-            qgDetails.SetCellValue(2, rowindex, FormatTELTANORDateString(.RpaApptEffDate, False))          'Appointment Date
-            qgDetails.SetCellValue(3, rowindex, FormatTELTANORDateString(.RpaLastDateOfService, False))          'Last Date Of Service
+            qgDetails.SetCellValue(Cols.Inactive, rowindex, .RpaMiscFlag(1))
+            qgDetails.SetCellValue(Cols.EffPeriod, rowindex, B_MM & "/" & B_YY & " - " & E_MM & "/" & E_YY)
+            qgDetails.SetCellValue(Cols.EffDate, rowindex, FormatTELTANORDateString(.RpaApptEffDate, False))
+            qgDetails.SetCellValue(Cols.LastDate, rowindex, FormatTELTANORDateString(.RpaLastDateOfService, False))
             ' The ID is cut to 10 characters and the coverage code to 5 before trimming, so longer
             ' stored values show truncated.
-            qgDetails.SetCellValue(4, rowindex, Mid(.RpaApptId, 1, 10).Trim)          'Appointment ID
-            qgDetails.SetCellValue(5, rowindex, Mid(.RpaCoverageCode, 1, 5).Trim)          'Coverage Code
-            qgDetails.SetCellValue(6, rowindex, GetFormattedNumericValue(.RpaRetBase.ToString, 2, 13))          'Rate
-            qgDetails.SetCellValue(7, rowindex, .RpaMiscFlag(0))         'Rate Type
+            qgDetails.SetCellValue(Cols.ApptID, rowindex, Mid(.RpaApptId, 1, 10).Trim)
+            qgDetails.SetCellValue(Cols.CovCode, rowindex, Mid(.RpaCoverageCode, 1, 5).Trim)
+            qgDetails.SetCellValue(Cols.Rate, rowindex, GetFormattedNumericValue(.RpaRetBase.ToString, 2, 13))
+            qgDetails.SetCellValue(Cols.RateType, rowindex, .RpaMiscFlag(0))
         End With
     End Sub
     Private Function GetItemData() As DPERSAPPT

@@ -193,8 +193,6 @@ Partial Public Class frmCARTAI
   ''' from it.
   ''' </summary>
   Private Function EDFromEmployeePoolArray(IDX As Integer) As Employee.EMP_DATA
-    Dim EMP As New Employee(EmployeeLoader.EmployeePoolArray(IDX).District, EmployeeLoader.EmployeePoolArray(IDX).SSN)
-
     Return Employee.ToStructure(EmployeeLoader.EmployeePoolArray(IDX))
   End Function
 

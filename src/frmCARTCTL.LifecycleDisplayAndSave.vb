@@ -95,7 +95,7 @@ Partial Friend Class frmCARTCTL
         End Get
         Set(ByVal value As Employee.EMP_DATA)
             _CurrentEmployee = value
-            _MyID = CStr(value.SSN & Mode.ToString)
+            _MyID = value.SSN & Mode.ToString
             If _CurrentEmployee.SSN IsNot Nothing AndAlso IsNumeric(_CurrentEmployee.SSN) Then
                 Try
                     _CurrentEmployeePERPAY = Employee.GetEmployee(_MySocketProxy, _CurrentEmployee.District & "0" & _CurrentEmployee.SSN)

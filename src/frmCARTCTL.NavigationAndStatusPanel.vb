@@ -198,8 +198,6 @@ Partial Friend Class frmCARTCTL
     ''' </summary>
     Private Function EDFromEmployeePoolArray(ByVal IDX As Integer) As Employee.EMP_DATA
 
-        Dim emp As Employee = New Employee(EmployeeLoader.EmployeePoolArray(IDX).District, EmployeeLoader.EmployeePoolArray(IDX).SSN)
-
         Return Employee.ToStructure(EmployeeLoader.EmployeePoolArray(IDX))
     End Function
 

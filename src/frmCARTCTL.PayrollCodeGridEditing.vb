@@ -366,8 +366,8 @@ Partial Friend Class frmCARTCTL
 			End Try
 
 			' Rows with a blank pseudocode are neither checked nor reported.
-			If oRow.Cells(0).Value IsNot Nothing AndAlso oRow.Cells(0).Value IsNot DBNull.Value AndAlso oRow.Cells(0).Value.ToString.Trim <> "" Then
-				Dim sPseudo As String = oRow.Cells(0).Value.ToString
+			If oRow.Cells(_C_COLPSEUDOINDEX).Value IsNot Nothing AndAlso oRow.Cells(_C_COLPSEUDOINDEX).Value IsNot DBNull.Value AndAlso oRow.Cells(_C_COLPSEUDOINDEX).Value.ToString.Trim <> "" Then
+				Dim sPseudo As String = oRow.Cells(_C_COLPSEUDOINDEX).Value.ToString
 				Dim cpe = GetPseudoCodeByName(sPseudo)
 				If cpe Is Nothing Then
 					sMissing &= sPseudo & ", "
@@ -382,7 +382,7 @@ Partial Friend Class frmCARTCTL
 						oRow.Cells(_C_COLPAYTYPE1INDEX).Value = cpe.PcPayType1
 						oRow.Cells(_C_COLPAYTYPE2INDEX).Value = cpe.PcPayType2
 						oRow.Cells(_C_COLPAYTYPE3INDEX).Value = cpe.PcPayType3
-						oRow.Cells(16).Value = cpe.PcPayType4
+						oRow.Cells(_C_COLPAYTYPE4INDEX).Value = cpe.PcPayType4
 						oRow.Cells(_C_COLPAYTYPE5INDEX).Value = cpe.PcPayType5
 						oRow.Cells(_C_COLPAYTYPE6INDEX).Value = cpe.PcPayType6
 						oRow.Cells(_C_COLPAYTYPE7INDEX).Value = cpe.PcPayType7
@@ -520,7 +520,7 @@ Partial Friend Class frmCARTCTL
 		Dim g As TELTANORGridNET = qgPayrollCodes
 
 		Try
-			If e.Cell Is Nothing OrElse e.Cell.ColumnIndex <> 0 OrElse _ControlRec Is Nothing Then Return
+			If e.Cell Is Nothing OrElse e.Cell.ColumnIndex <> _C_COLPSEUDOINDEX OrElse _ControlRec Is Nothing Then Return
 
 		Catch ex As Exception
 
@@ -538,15 +538,15 @@ Partial Friend Class frmCARTCTL
 		DisplayStatus("")
 
 		Try
-			If e.ColumnIndex <> 0 OrElse _ControlRec Is Nothing Then
+			If e.ColumnIndex <> _C_COLPSEUDOINDEX OrElse _ControlRec Is Nothing Then
 				Return
 
 			Else ' only respond to selection of pseudocode
 				Dim prce As New RCAControlPRLCodeEntry
 				Dim pseudo As String = ""
 
-				If g.Rows(e.RowIndex).Cells(0).Value IsNot Nothing AndAlso g.Rows(e.RowIndex).Cells(0).Value IsNot DBNull.Value Then
-					pseudo = g.Rows(e.RowIndex).Cells(0).Value.ToString
+				If g.Rows(e.RowIndex).Cells(_C_COLPSEUDOINDEX).Value IsNot Nothing AndAlso g.Rows(e.RowIndex).Cells(_C_COLPSEUDOINDEX).Value IsNot DBNull.Value Then
+					pseudo = g.Rows(e.RowIndex).Cells(_C_COLPSEUDOINDEX).Value.ToString
 				End If
 
 				If pseudo = "" Then

@@ -113,12 +113,12 @@ Partial Friend Class frmCARTCTL
                     ' Blank rows are skipped and filled rows are packed to the front. If rows 0
                     ' and 2 are filled and row 1 is blank, they go to slots 0 and 1 with PtSeqNo 1
                     ' and 2.
-                    If qgPayrollCodes.GetCellValue(0, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(0, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(0, RowIndex).ToString()) <> "" Then
+                    If qgPayrollCodes.GetCellValue(_C_COLPSEUDOINDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLPSEUDOINDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLPSEUDOINDEX, RowIndex).ToString()) <> "" Then
                         Try
                             'grid is not empty for this row
                             _nonBlankPyPseudoIndex = _nonBlankPyPseudoIndex + 1
                             Dim CodeEntry As New RCAControlPRLCodeEntry
-                            Dim _pyPseudoCode As String = Trim(qgPayrollCodes.GetCellValue(0, RowIndex).ToString())
+                            Dim _pyPseudoCode As String = Trim(qgPayrollCodes.GetCellValue(_C_COLPSEUDOINDEX, RowIndex).ToString())
                             CodeEntry.PyPseudoCode = _pyPseudoCode
                             CodeEntry.PtSeqNo = _nonBlankPyPseudoIndex
                             ' If an audit column is missing or does not parse, the remaining audit
@@ -138,30 +138,30 @@ Partial Friend Class frmCARTCTL
                             End Try
 
 
-                            ' Columns 4 to 7 are copied only when they are non-blank; otherwise
-                            ' the profile keeps its default.
-                            If qgPayrollCodes.GetCellValue(4, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(4, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(4, RowIndex).ToString()) <> "" Then
-                                CodeEntry.PtStatDedProfile1 = qgPayrollCodes.GetCellValue(4, RowIndex).ToString()
+                            ' The four stat deduction columns are copied only when they are non-blank;
+                            ' otherwise the profile keeps its default.
+                            If qgPayrollCodes.GetCellValue(_C_COLSTATDED1INDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLSTATDED1INDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLSTATDED1INDEX, RowIndex).ToString()) <> "" Then
+                                CodeEntry.PtStatDedProfile1 = qgPayrollCodes.GetCellValue(_C_COLSTATDED1INDEX, RowIndex).ToString()
                             End If
-                            If qgPayrollCodes.GetCellValue(5, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(5, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(5, RowIndex).ToString()) <> "" Then
-                                CodeEntry.PtStatDedProfile2 = qgPayrollCodes.GetCellValue(5, RowIndex).ToString()
+                            If qgPayrollCodes.GetCellValue(_C_COLSTATDED2INDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLSTATDED2INDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLSTATDED2INDEX, RowIndex).ToString()) <> "" Then
+                                CodeEntry.PtStatDedProfile2 = qgPayrollCodes.GetCellValue(_C_COLSTATDED2INDEX, RowIndex).ToString()
                             End If
-                            If qgPayrollCodes.GetCellValue(6, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(6, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(6, RowIndex).ToString()) <> "" Then
-                                CodeEntry.PtStatDedProfile3 = qgPayrollCodes.GetCellValue(6, RowIndex).ToString()
+                            If qgPayrollCodes.GetCellValue(_C_COLSTATDED3INDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLSTATDED3INDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLSTATDED3INDEX, RowIndex).ToString()) <> "" Then
+                                CodeEntry.PtStatDedProfile3 = qgPayrollCodes.GetCellValue(_C_COLSTATDED3INDEX, RowIndex).ToString()
                             End If
-                            If qgPayrollCodes.GetCellValue(7, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(7, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(7, RowIndex).ToString()) <> "" Then
-                                CodeEntry.PtStatDedProfile4 = qgPayrollCodes.GetCellValue(7, RowIndex).ToString()
+                            If qgPayrollCodes.GetCellValue(_C_COLSTATDED4INDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLSTATDED4INDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLSTATDED4INDEX, RowIndex).ToString()) <> "" Then
+                                CodeEntry.PtStatDedProfile4 = qgPayrollCodes.GetCellValue(_C_COLSTATDED4INDEX, RowIndex).ToString()
                             End If
                             Dim dblMaxPayRate As Double = 0.0
                             Dim dblMaxEarnings As Double = 0.0
                             ' A blank or non-numeric maximum is stored as 0.
-                            If qgPayrollCodes.GetCellValue(8, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(8, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(8, RowIndex).ToString()) <> "" Then
-                                Double.TryParse(qgPayrollCodes.GetCellValue(8, RowIndex).ToString(), dblMaxPayRate)
+                            If qgPayrollCodes.GetCellValue(_C_COLRETBASEINDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLRETBASEINDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLRETBASEINDEX, RowIndex).ToString()) <> "" Then
+                                Double.TryParse(qgPayrollCodes.GetCellValue(_C_COLRETBASEINDEX, RowIndex).ToString(), dblMaxPayRate)
                             End If
                             CodeEntry.PtMaxPayRate = dblMaxPayRate
                             dblMaxPayRate = 0.0
-                            If qgPayrollCodes.GetCellValue(9, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(9, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(9, RowIndex).ToString()) <> "" Then
-                                Double.TryParse(qgPayrollCodes.GetCellValue(9, RowIndex).ToString(), dblMaxEarnings)
+                            If qgPayrollCodes.GetCellValue(_C_COLEARNINGSINDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLEARNINGSINDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLEARNINGSINDEX, RowIndex).ToString()) <> "" Then
+                                Double.TryParse(qgPayrollCodes.GetCellValue(_C_COLEARNINGSINDEX, RowIndex).ToString(), dblMaxEarnings)
                             End If
                             CodeEntry.PtMaxEarnings = dblMaxEarnings
                             If qgPayrollCodes.GetCellValue(_C_COLUSERNOTEINDEX, RowIndex) IsNot Nothing AndAlso qgPayrollCodes.GetCellValue(_C_COLUSERNOTEINDEX, RowIndex) IsNot DBNull.Value AndAlso Trim(qgPayrollCodes.GetCellValue(_C_COLUSERNOTEINDEX, RowIndex).ToString()) <> "" Then

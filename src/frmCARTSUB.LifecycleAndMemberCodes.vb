@@ -231,7 +231,7 @@ Partial Friend Class frmCARTSUB
                 ' The extra "W" adds about one wide character of margin so the longest description
                 ' is not clipped.
                 sz = dtValueDecription.Rows(i)("Description").ToString + "W"
-                s = g.MeasureString(New String(sz.ToCharArray), Me.Font)
+                s = g.MeasureString(sz, Me.Font)
                 If s.Width > longest Then
                     longest = s.Width
                 End If

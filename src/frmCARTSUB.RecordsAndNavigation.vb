@@ -871,7 +871,6 @@ Partial Friend Class frmCARTSUB
     End Sub
 
     Private Function EDFromEmployeePoolArray(IDX As Integer) As Employee.EMP_DATA
-        Dim M As New Employee(EmployeePoolArray(IDX).District, EmployeePoolArray(IDX).SSN)
         Return Employee.ToStructure(EmployeePoolArray(IDX))
     End Function
 

@@ -207,7 +207,7 @@ Partial Friend Class frmCARTSUB
             _CurrentEmployee = value
             ' The ID uses the mode name, so the same employee open in two modes gets two different
             ' IDs.
-            _MyID = CStr(value.SSN & Mode.ToString)
+            _MyID = value.SSN & Mode.ToString
             If _CurrentEmployee.SSN IsNot Nothing Then
                 ' Only a numeric SSN triggers the lookup.
                 If IsNumeric(_CurrentEmployee.SSN) Then
