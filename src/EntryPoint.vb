@@ -28,7 +28,6 @@ Partial Public Module EntryPoint
     Private _MasterRecords As String()
     Public _PERSData As New PERSTrans
     Public __Usersec_CAPDLXML As New USERSEC_CAPDLXML
-    Public __MIVIZA As Boolean
     Public _MTransCtl As MTransCtl
     Public _RCA610form As frmEmployeeCommentList_RCA610
     Public _RCA620form As frmEmployeeControlList_RCA620

@@ -39,10 +39,10 @@ Partial Public Class ucRCA002
             If qcbHold.Enabled Then
                 Dim sHoldMonth As String = ""
                 Dim sHoldYear As String = ""
-                ' The hold month and year come from fixed positions in RmpRfu. With __MIVIZA,
+                ' The hold month and year come from fixed positions in RmpRfu. With __MPE,
                 ' "2503" gives year "25" and month "03". Otherwise characters 3-4 are the year and
                 ' 5-6 the month.
-                If __MIVIZA Then
+                If __MPE Then
                     sHoldYear = Trim(Mid(.RmpRfu, 1, 2))
                     sHoldMonth = Trim(Mid(.RmpRfu, 3, 2))
                 Else
@@ -88,7 +88,7 @@ Partial Public Class ucRCA002
                 Return False
             End If
 
-            If __MIVIZA Then
+            If __MPE Then
                 ' AndAlso binds tighter than OrElse, so this is true when exactly one of year and
                 ' month is numeric. Here the year is characters 1-2 and the month 3-4, so "2503"
                 ' is read as year 25, month 03.
@@ -121,7 +121,7 @@ Partial Public Class ucRCA002
                 End If
             End If
 
-            If __MIVIZA Then
+            If __MPE Then
                 If Not IsNumeric(Mid(.RmpRetireeEffRp(1), 1, 2)) AndAlso IsNumeric(Mid(.RmpRetireeEffRp(1), 3, 2)) OrElse IsNumeric(Mid(.RmpRetireeEffRp(1), 1, 2)) AndAlso Not IsNumeric(Mid(.RmpRetireeEffRp(1), 3, 2)) Then
                     DisplayStatus("Retiree 2 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth2.Focus()
@@ -149,7 +149,7 @@ Partial Public Class ucRCA002
                 End If
             End If
 
-            If __MIVIZA Then
+            If __MPE Then
                 If Not IsNumeric(Mid(.RmpRetireeEffRp(2), 1, 2)) AndAlso IsNumeric(Mid(.RmpRetireeEffRp(2), 3, 2)) OrElse IsNumeric(Mid(.RmpRetireeEffRp(2), 1, 2)) AndAlso Not IsNumeric(Mid(.RmpRetireeEffRp(2), 3, 2)) Then
                     DisplayStatus("Retiree 3 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth3.Focus()
@@ -177,7 +177,7 @@ Partial Public Class ucRCA002
                 End If
             End If
 
-            If __MIVIZA Then
+            If __MPE Then
                 If Not IsNumeric(Mid(.RmpRetireeEffRp(3), 1, 2)) AndAlso IsNumeric(Mid(.RmpRetireeEffRp(3), 3, 2)) OrElse IsNumeric(Mid(.RmpRetireeEffRp(3), 1, 2)) AndAlso Not IsNumeric(Mid(.RmpRetireeEffRp(3), 3, 2)) Then
                     DisplayStatus("Retiree 4 Effective Month and Year must both be entered if either is entered")
                     qtbReportingMonth4.Focus()
