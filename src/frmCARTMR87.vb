@@ -1692,7 +1692,7 @@ Public Class frmCARTMR87
 
                     ' A row counts as unchanged only if every editable field matches the stored
                     ' record after trimming. Such a row is sent as loaded, with no process flag.
-                    If TC.DmrLastName.Trim = drRec("LastName").ToString.Trim AndAlso TC.DmrFirstName.Trim = drRec("FirstName").ToString.Trim AndAlso TC.DmrMidInit.Trim = drRec("MiddleInit").ToString.Trim.Trim AndAlso TC.DmrTransCode.Trim = drRec("TransCode").ToString.Trim AndAlso TC.DmrSex.Trim = drRec("Sex").ToString.Trim AndAlso TC.DmrAssignmentFlag.Trim = drRec("Assign").ToString.Trim AndAlso TC.DmrBirthDate = CDate(drRec("Birth")) AndAlso TC.DmrEmplDate = CDate(drRec("EmpDate")) Then
+                    If TC.DmrLastName.Trim = drRec("LastName").ToString.Trim AndAlso TC.DmrFirstName.Trim = drRec("FirstName").ToString.Trim AndAlso TC.DmrMidInit.Trim = drRec("MiddleInit").ToString.Trim AndAlso TC.DmrTransCode.Trim = drRec("TransCode").ToString.Trim AndAlso TC.DmrSex.Trim = drRec("Sex").ToString.Trim AndAlso TC.DmrAssignmentFlag.Trim = drRec("Assign").ToString.Trim AndAlso TC.DmrBirthDate = CDate(drRec("Birth")) AndAlso TC.DmrEmplDate = CDate(drRec("EmpDate")) Then
                         strParms = strParms & TC.AsString(EntryPoint._MySocketProxy.ServerDataType)
                         strParms = strParms & "  "
                     Else

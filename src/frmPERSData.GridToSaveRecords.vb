@@ -187,7 +187,7 @@ Partial Class frmPERSData
                             newDPT.DptScType = Space(4)
                             If (ROW.Cells("colScType").Value) IsNot Nothing Then newDPT.DptScType = ROW.Cells("colScType").Value.ToString.ToUpper.Trim
                             'If there is an original subcontrect type, it has to be in the subcontract type table. Otherwise you can erase it.
-                            If ROW.Cells("colOrgSCType").Value.ToString.ToUpper.Trim.Trim <> newDPT.DptScType.Trim Then
+                            If ROW.Cells("colOrgSCType").Value.ToString.ToUpper.Trim <> newDPT.DptScType.Trim Then
                                 Dim sTypes As String = $"TypeCode= '{newDPT.DptScType}' AND UnselectableValue ='Y'"
                                 If _PERSCTType.RecordData.Select(sTypes).Length > 0 Then
                                     MsgBox("SC Type " & newDPT.DptScType.Trim & " cannot be selected as a value.  It was in an original record but is not in the masterfile records.")

@@ -296,9 +296,8 @@ Partial Class frmPERSData_Developer
         If colname Is Nothing OrElse colname = "" Then
             Return 100
         End If
-        Dim col As String = colname
         Dim n As Integer = 100
-        Select Case col
+        Select Case colname
             Case "colSeqNo"
                 n = 35
             Case "colStatus"
