@@ -1197,10 +1197,10 @@ Public Class frmCARTMR87
     Private Function XRefExistsForOtherEmp(ByVal id As String) As Boolean
         If CurrentEmployee.SSN Is Nothing Then Return False
 
-        Dim Demo As GlobalServerCalls.DPERSIDXREF = GlobalServerCalls.GetDPERSIDXREF_BY_XREF(EntryPoint._MySocketProxy, id)
+        Dim xrefrec As GlobalServerCalls.DPERSIDXREF = GlobalServerCalls.GetDPERSIDXREF_BY_XREF(EntryPoint._MySocketProxy, id)
 
-        If Demo Is Nothing Then Return False
-        With Demo.Value
+        If xrefrec Is Nothing Then Return False
+        With xrefrec.Value
             If .PxrfPersId Is Nothing Then Return False
             If CurrentEmployee.SSN = .PxrfSsn Then Return False
         End With
