@@ -7,7 +7,7 @@ Imports TELTANORSystem.TELTANORNetBase
 Public Class FavoritesManager
 
 
-    Private Shared ReadOnly BFormatter As BinaryFormatter = New BinaryFormatter()
+    Private Shared ReadOnly BFormatter As BinaryFormatter = New BinaryFormatter() With {.Binder = New FavoritesBinder()}
     Private Shared SerializationFolder As String = $"{TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser}\Data\"
     Private Shared SaveName As String = "FavoritesManager"
     Private Shared SavePath As String = $"{SerializationFolder}{SaveName}.rve"
@@ -116,6 +116,23 @@ Public Class FavoritesManager
 
         Return FM
     End Function
+
+    ''' <summary>
+    ''' Lets the favorites file name only the types the favorites are saved with; any other type in it
+    ''' fails the read, as a damaged file does.
+    ''' </summary>
+    Private Class FavoritesBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Private Shared ReadOnly SavedTypes() As Type = {GetType(FavoritesManager), GetType(ArrayList), GetType(LinkNode), GetType(MacroNode), GetType(TreeNode)}
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each t As Type In SavedTypes
+                If t.FullName = typeName AndAlso t.Assembly.GetName().Name = New Reflection.AssemblyName(assemblyName).Name Then Return t
+            Next
+            Throw New System.Runtime.Serialization.SerializationException($"The favorites file holds the type {typeName}, which favorites are never saved with.")
+        End Function
+    End Class
 
     Public Shared Function IsLinkNodeAMacroNode(ByVal ln As LinkNode) As Boolean
         Dim Result As Boolean = False
