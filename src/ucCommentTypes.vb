@@ -279,10 +279,9 @@ Public Class ucCommentTypes
     End Sub
 
     Private Sub ucCommentType_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ' Load clears every box, so values passed to SetValues before the control is first shown
-        ' are wiped here.
+        ' The boxes are left as they are, so values passed to SetValues before the control is
+        ' first shown stay.
         btnCommentTypeSelections.Image = GetTELTANORIcon("icoPROPS16").ToBitmap()
         btnCommentTypeSelections.Text = ""
-        ClearField()
     End Sub
 End Class
