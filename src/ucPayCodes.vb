@@ -492,9 +492,8 @@ Public Class ucPayCodes
         ' The button shows only the icon, so its text is emptied.
         Me.btnPayCodeSelections.Image = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.GetTELTANORIcon("icoPROPS16").ToBitmap
         Me.btnPayCodeSelections.Text = ""
-        ' Load clears every box, so text placed by SetValues before the control first loads is
-        ' wiped. Fill the codes after Load has run.
-        Me.ClearField()
+        ' The boxes are left as they are, so codes placed by SetValues before the control first
+        ' loads stay.
 
     End Sub
 End Class
