@@ -165,4 +165,36 @@ Public Class CoreTests
         Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         m.Invoke(frm, {New KeyEventArgs(key)})
     End Sub
+
+    <Fact>
+    Public Sub AFavoritesFileHoldingAnotherTypeIsNotRead()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim folder As String = TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser
+                             EntryPoint._mainForm.Close()
+                             Application.DoEvents()
+                             Dim saved As New FavoritesManager()
+                             saved.FavoriteNodes.Add(New NotAFavorite())
+                             Using fs As FileStream = File.Create(Path.Combine(folder, "Data", "FavoritesManager.rve"))
+                                 Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, saved)
+                             End Using
+                             NotAFavorite.Made = False
+                             TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser = folder
+                             ProgramHost.StartProgram(folder)
+                             Assert.False(NotAFavorite.Made)
+                             Assert.Empty(EntryPoint._mainForm._Favorites.FavoriteNodes)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    ''' <summary>A type the favorites are never saved with; it notes when a read makes one.</summary>
+    <Serializable>
+    Private Class NotAFavorite
+        Implements Runtime.Serialization.IDeserializationCallback
+        Public Shared Made As Boolean
+
+        Public Sub OnDeserialization(ByVal sender As Object) Implements Runtime.Serialization.IDeserializationCallback.OnDeserialization
+            Made = True
+        End Sub
+    End Class
 End Class

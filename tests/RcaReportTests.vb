@@ -302,4 +302,22 @@ Public Class RcaReportTests
             Application.DoEvents()
         Loop
     End Sub
+
+    <Fact>
+    Public Sub CodesSetBeforeTheirBoxesAreFirstShownStay()
+        ProgramHost.OnUI(Sub()
+                             Dim comments As New ucCommentTypes()
+                             comments.SetValues({"A1", "B2"})
+                             Dim pay As New ucPayCodes()
+                             pay.SetValues({"07", "12"})
+                             Using host As New Form()
+                                 host.Controls.Add(comments)
+                                 host.Controls.Add(pay)
+                                 host.Show()
+                                 Application.DoEvents()
+                                 Assert.Equal("A1B2" & Space(16), comments.GetValuesAsString())
+                                 Assert.Equal("0712" & Space(16), pay.GetValuesAsString())
+                             End Using
+                         End Sub)
+    End Sub
 End Class
