@@ -804,9 +804,17 @@ Public NotInheritable Class ArizonaServerCalls
 
         _mySocket = EntryPoint._MySocketProxy
         _mySocket.TaskInfo = New ServerTaskInfo("HRE", "HRCART", "GENERAL")
+        ' A row UpdateData cannot convert ends the call as a failure, so the flag is cleared
+        ' and the handlers are removed below even though nothing was sent.
         With _mySocket
-            .CommandInfo = New ServerCommandInfo(_mySocket.TaskInfo, "15", "02", "00", "N", holdData.UpdateData)
-            .SendCommand(.TaskInfo, .CommandInfo)
+            Try
+                .CommandInfo = New ServerCommandInfo(_mySocket.TaskInfo, "15", "02", "00", "N", holdData.UpdateData)
+                .SendCommand(.TaskInfo, .CommandInfo)
+            Catch ex As Exception
+                _hadDBError = True
+                _holdDBError = ex.Message
+                _IsProcessing = False
+            End Try
         End With
 
         While _IsProcessing
