@@ -418,8 +418,8 @@ Public NotInheritable Class ArizonaServerCalls
             End If
             Dim splitRecsArray() As String = SplitRecords(RecArray, CInt(MH.strRec_Size))
 
-            ' A failure while parsing the reply is swallowed without setting the error flag, so
-            ' the caller still sees success.
+            ' A failure while parsing the reply is reported as an error, so the caller does not
+            ' take an unread record for a missing one.
             Try
                 Select Case MH.strStatus
                     Case "03"
@@ -443,7 +443,9 @@ Public NotInheritable Class ArizonaServerCalls
                         _hadDBError = True
                         _holdDBError = strInfo
                 End Select
-            Catch
+            Catch ex As Exception
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
 
             ' The flag is cleared on every path through this branch, so the waiting call always
@@ -773,7 +775,9 @@ Public NotInheritable Class ArizonaServerCalls
                         _hadDBError = True
                         _holdDBError = strInfo
                 End Select
-            Catch
+            Catch ex As Exception
+                _hadDBError = True
+                _holdDBError = ex.Message
             End Try
 
             _IsProcessing = False
