@@ -174,4 +174,22 @@ Public Class StateRetirementTests
                          End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ArizonaLineSaveThatCannotBeSentFailsAndLeavesTheCallsFree()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim data As New ArizonaServerCalls.RetDetailData With {.District = "001", .SSN = "123456789"}
+                             Assert.True(ArizonaServerCalls.GetRetDetailRecord(data))
+                             ' An added line without its pay period end cannot be put into the request.
+                             Dim row As System.Data.DataRow = data.RetDetailTable.NewRow()
+                             row("SeqNo") = data.GetNextSeqNum
+                             data.RetDetailTable.Rows.Add(row)
+                             Assert.False(ArizonaServerCalls.UpdateRetDetailRecord(data))
+                             Assert.NotEqual("", data.DBError)
+                             Assert.True(ArizonaServerCalls.GetRetDetailRecord(data))
+                             Assert.Equal(2, data.RetDetailTable.Rows.Count)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
 End Class
