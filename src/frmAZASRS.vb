@@ -447,6 +447,12 @@ Friend Class frmAZASRS
         Try
             Select Case grdMain.GetCurrentColumn()
 
+                Case 0
+                    _IsDirty = True
+
+                Case 1
+                    _IsDirty = True
+
                 Case 2
                     _IsDirty = True
 
@@ -805,7 +811,8 @@ Friend Class frmAZASRS
             End If
 
             'If not just go right to the (needs to be added - assume this to be added but if not the finding of it will do it for you) or changed detail record
-            If Not ArizonaServerCalls.UpdateRetDetailRecord(_holdRetDetailData) Then
+            ' Before a search there is no detail table, so only the master name is saved.
+            If _holdRetDetailData IsNot Nothing AndAlso Not ArizonaServerCalls.UpdateRetDetailRecord(_holdRetDetailData) Then
                 MsgBox(_holdRetDetailData.DBError, MsgBoxStyle.OkOnly, "")
                 Return False
             End If
@@ -839,10 +846,10 @@ Friend Class frmAZASRS
         ElseIf txtFirstName.Text.Trim = "" Then
             MsgBox("The First Name field cannot be space.", MsgBoxStyle.OkOnly, "")
             Return False
-        ElseIf Mode = DATA_FORM_MODE.APPEND_MODE Then
+        ElseIf Mode = DATA_FORM_MODE.APPEND_MODE OrElse _holdRetDetailData Is Nothing Then
 
-            ' Append mode saves only the master name and the grid is disabled, so the line checks
-            ' below never run for it.
+            ' Append mode saves only the master name and the grid is disabled, and before a search
+            ' there are no lines, so the line checks below never run for either.
             Return True
 
         End If
@@ -930,10 +937,10 @@ Friend Class frmAZASRS
                         Return False
                     End If
 
-                    ' This only tests for a non-blank value. A zero amount, such as the 0.00 that
-                    ' Add Line puts in, still counts as entered, so RTW must then be D, C or L.
+                    ' A blank or zero amount, such as the 0.00 that Add Line puts in, counts as not
+                    ' entered. Any other amount needs RTW D, C or L.
                     s = R.Item("ACRAmt").ToString
-                    If s.Trim <> "" Then
+                    If s.Trim <> "" AndAlso CDec(s) <> 0 Then
 
                         s = R.Item("RTW").ToString
                         If s.Trim <> "D" AndAlso s.Trim <> "C" AndAlso s.Trim <> "L" Then
