@@ -192,4 +192,56 @@ Public Class StateRetirementTests
                          End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ArizonaSavesTheChangedNameWithoutASearch()
+        ProgramHost.OnUI(Sub()
+                             Dim frm As frmAZASRS = CType(Open("AZASRS"), frmAZASRS)
+                             frm.txtLastName.Text = "GARCIA-LOPEZ"
+                             frm.tsbSave.PerformClick()
+                             Assert.Equal("001123456789GARCIA-LOPEZ    MARIA           L ", Rows("D_RET_AZ_MASTER").Single())
+                             frm.Close()
+                             frm = CType(ProgramHost.OpenNode("AZASRS"), frmAZASRS)
+                             frm.txtFirstName.Text = "MARIE"
+                             ProgramHost.AnswerDialogs(DialogResult.Yes)
+                             frm.Close()
+                             Assert.True(frm.IsDisposed)
+                             Assert.Equal("001123456789GARCIA-LOPEZ    MARIE           L ", Rows("D_RET_AZ_MASTER").Single())
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ArizonaAsksToSaveAChangedTypeOrPeriodEnd()
+        ProgramHost.OnUI(Sub()
+                             For Each cell In {"PayPeriodEnd|02/15/2026", "TransactionType|Service"}
+                                 Dim frm As frmAZASRS = CType(Open("AZASRS"), frmAZASRS)
+                                 frm.txtRepPayroll.Text = ""
+                                 frm.tsbSearch.PerformClick()
+                                 ProgramHost.TypeInCell(frm.grdMain, 0, cell.Split("|"c)(0), cell.Split("|"c)(1))
+                                 ProgramHost.AnswerDialogs(DialogResult.Cancel)
+                                 frm.Close()
+                                 Assert.False(frm.IsDisposed, cell)
+                                 ServiceCreditMasterFileTests.CloseUnsaved(frm)
+                                 ProgramHost.CloseProgram()
+                             Next
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ArizonaSavesAContributionLineWithNoAcrAndNoReturnToWork()
+        ProgramHost.OnUI(Sub()
+                             Dim frm As frmAZASRS = CType(Open("AZASRS"), frmAZASRS)
+                             frm.txtRepPayroll.Text = ""
+                             frm.tsbSearch.PerformClick()
+                             frm.tsbAddLine.PerformClick()
+                             For Each cell In {"RptPayroll|03", "RptYear|26", "PayrollGross|3600.00", "EmpeRetAmt|432.00", "EmprRetAmt|432.00", "PayType|01", "EmpType|10"}
+                                 ProgramHost.TypeInCell(frm.grdMain, 2, cell.Split("|"c)(0), cell.Split("|"c)(1))
+                             Next
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             frm.tsbSave.PerformClick()
+                             Assert.Contains(Rows("D_RET_AZ_DETAIL"), Function(r) r.StartsWith("0011234567892603"))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
 End Class
