@@ -263,6 +263,8 @@ Public Class PERSTrans
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessRecords
             ElseIf _IsUpdating Then
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf UpdateDone
+            ElseIf _IsAdding Then
+                RemoveHandler _SCB.NotifyReceiveComplete, AddressOf AddDone
             ElseIf _IsDeleting Then
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf DeleteDone
             Else
@@ -275,9 +277,9 @@ Public Class PERSTrans
             RemoveHandler _SCB.NotifyErrorInfo, AddressOf HandleError
         Catch ex As Exception
         End Try
-        ' Clearing these flags lets the wait loops in Update, GetPERSTransRecord and GetAllRecords
-        ' return after a timeout.
-        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsProcessing = False
+        ' Clearing these flags lets the wait loops in Add, Update, GetPERSTransRecord and
+        ' GetAllRecords return after a timeout.
+        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsAdding = False : _IsProcessing = False
         _mainForm.DisplayStatus("Server timed out")
     End Sub
 
@@ -287,6 +289,8 @@ Public Class PERSTrans
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessRecords
             ElseIf _IsUpdating Then
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf UpdateDone
+            ElseIf _IsAdding Then
+                RemoveHandler _SCB.NotifyReceiveComplete, AddressOf AddDone
             ElseIf _IsDeleting Then
                 RemoveHandler _SCB.NotifyReceiveComplete, AddressOf DeleteDone
             Else
@@ -301,7 +305,7 @@ Public Class PERSTrans
         End Try
         ' As in HandleTimeout, waiting callers are released and the error is shown in the status
         ' bar.
-        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsProcessing = False
+        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsAdding = False : _IsProcessing = False
         _mainForm.DisplayStatus("Error " & errnum.ToString & " returned from server: " & errdesc)
     End Sub
 
@@ -312,7 +316,7 @@ Public Class PERSTrans
         AddHandler _SCB.NotifyReceiveComplete, AddressOf AddDone
         AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         AddHandler _SCB.NotifyErrorInfo, AddressOf HandleError
-        _IsUpdating = True
+        _IsAdding = True
         _mainForm.DisplayStatus("Processing PERSTrans Add")
         Dim strAdd As String = Left(ptd.AsString(_MySocketProxy.ServerDataType) & Space(n%), n%)
         UpdateSocket.SendCommand( _
