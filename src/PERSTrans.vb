@@ -277,9 +277,9 @@ Public Class PERSTrans
             RemoveHandler _SCB.NotifyErrorInfo, AddressOf HandleError
         Catch ex As Exception
         End Try
-        ' Clearing these flags lets the wait loops in Add, Update, GetPERSTransRecord and
+        ' Clearing these flags lets the wait loops in Add, Update, Delete, GetPERSTransRecord and
         ' GetAllRecords return after a timeout.
-        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsAdding = False : _IsProcessing = False
+        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsAdding = False : _IsDeleting = False : _IsProcessing = False
         _mainForm.DisplayStatus("Server timed out")
     End Sub
 
@@ -305,7 +305,7 @@ Public Class PERSTrans
         End Try
         ' As in HandleTimeout, waiting callers are released and the error is shown in the status
         ' bar.
-        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsAdding = False : _IsProcessing = False
+        _IsSearching = False : _IsGettingAllRecords = False : _IsUpdating = False : _IsAdding = False : _IsDeleting = False : _IsProcessing = False
         _mainForm.DisplayStatus("Error " & errnum.ToString & " returned from server: " & errdesc)
     End Sub
 
