@@ -686,6 +686,11 @@ Public Class PERSTrans
                         Dim dr As DataRow
                         Try
                             dr = dt.NewRow
+                            dr("District") = Trim(rec.PERSTrans.DptDiNo)
+                            dr("PERSTransID") = rec.PERSTrans.DptSsn
+                            dr("AuditDate") = rec.PERSTrans.DptAuditDate
+                            dr("AuditTime") = rec.PERSTrans.DptAuditTime
+                            dr("AuditID") = rec.PERSTrans.DptAuditId
                             dt.Rows.Add(dr)
                         Catch
                             dr = Nothing
