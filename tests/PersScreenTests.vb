@@ -342,4 +342,75 @@ Public Class PersScreenTests
                              ProgramHost.DialogTexts.Clear()
                          End Sub)
     End Sub
+
+    ''' <summary>A copy of the first stored PERS transaction with another sequence number.</summary>
+    Private Shared Function NewPersTrans() As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS
+        Dim rec As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS = Nothing
+        rec = rec.FromString(EntryPoint._HRServer.Table("D_PERS_TRANS")(0))
+        rec.DptSeqNo = 9
+        Return rec
+    End Function
+
+    ''' <summary>A link to the server's PERS commands (HRCART) answering through the program's callback.</summary>
+    Private Shared Function PersTransSocket() As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy
+        Return New TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy(EntryPoint._SCB, EntryPoint._HRServer, New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo("HRE", "HRCART", "GENERAL"))
+    End Function
+
+    <Fact>
+    Public Sub PersTransAddReturnsOnceTheServerHasAnswered()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs()
+                             Dim added As Integer = 0
+                             Dim counter As PERSTrans.NotifyRecordAddedEventHandler = Sub() added += 1
+                             AddHandler EntryPoint._PERSData.NotifyRecordAdded, counter
+                             EntryPoint._PERSData.Add(PersTransSocket(), NewPersTrans())
+                             RemoveHandler EntryPoint._PERSData.NotifyRecordAdded, counter
+                             Assert.Equal(1, added)
+                             Assert.Equal(4, EntryPoint._HRServer.Table("D_PERS_TRANS").Count)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersTransAddAndDeleteReturnWhenTheServerTimesOut()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs()
+                             ' Should a request still wait after 5 seconds, the watchdog releases it and the test fails.
+                             Dim stuck As Boolean = False
+                             Dim watchdog As New Timer With {.Interval = 5000}
+                             AddHandler watchdog.Tick, Sub()
+                                                           stuck = True
+                                                           For Each name As String In {"_IsAdding", "_IsDeleting"}
+                                                               GetType(PERSTrans).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(EntryPoint._PERSData, False)
+                                                           Next
+                                                       End Sub
+                             watchdog.Start()
+                             For Each send As Action In {Sub() EntryPoint._PERSData.Add(PersTransSocket(), NewPersTrans()),
+                                                         Sub() EntryPoint._PERSData.Delete(PersTransSocket(), "123456789")}
+                                 ' The timeout comes before the server's answer.
+                                 EntryPoint._mainForm.BeginInvoke(New Action(Sub() EntryPoint._SCB.DeliverTimeout(Nothing)))
+                                 send()
+                                 Assert.Equal("Server timed out", EntryPoint._mainForm.GetStatusMessage())
+                                 Assert.False(stuck)
+                             Next
+                             watchdog.Dispose()
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PersTransGetAllRecordsFillsTheRowsFromTheRecords()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             ProgramHost.AnswerDialogs()
+                             EntryPoint._PERSData.GetAllRecords(PersTransSocket())
+                             Dim rows As System.Data.DataRow() = EntryPoint._PERSData.AllRecords.Tables(0).Select()
+                             Assert.Equal(3, rows.Length)
+                             Assert.Equal({"01", "123456789", "HRUS"}, {CStr(rows(0)("District")), CStr(rows(0)("PERSTransID")), CStr(rows(0)("AuditID"))})
+                             Assert.Equal(#12/1/2026#, CDate(rows(0)("AuditDate")))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class
