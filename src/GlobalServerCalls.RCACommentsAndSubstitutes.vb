@@ -67,7 +67,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _UpdateRCAControlResultErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _UpdateRCAControlResult
     End Function
@@ -159,7 +161,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _GetRCACommentsResultErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _GetRCACommentsResult
     End Function
@@ -230,7 +234,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _UpdateErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _UpdateRCACommentsResult
     End Function
@@ -302,7 +308,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _GetRetirementSubstituesResultErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _GetRetirementSubstituesResult
     End Function
@@ -369,7 +377,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _UpdateRetirementSubstituesResultErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _UpdateRetirementSubstituesResult
     End Function
@@ -443,7 +453,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _GetM_RCA_PSEUDOCODEResultErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _GetM_RCA_PSEUDOCODEResults
     End Function
@@ -535,7 +547,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()
             End While
         Catch ex As Exception
-
+            _GetStatDedProfileResultErrorMsg = ex.Message
+            _IsSearching = False
+            _IsProcessing = False
         End Try
         Return _GetStatDedProfileResults
     End Function
