@@ -472,9 +472,9 @@ Partial Public NotInheritable Class GlobalServerCalls
 
             Dim theRecs() As String = _SCB.Records
 
-            ' With no first record the handler leaves the one-element array. Finally still clears
-            ' _IsProcessing.
-            If theRecs(0) Is Nothing Then Exit Sub
+            ' A data reply with no first record leaves the one-element array; a refusal ("04")
+            ' goes on to keep its message. Finally still clears _IsProcessing.
+            If theRecs(0) Is Nothing AndAlso MH.strStatus = STR_03 Then Exit Sub
 
             Select Case MH.strStatus
                 Case STR_03
