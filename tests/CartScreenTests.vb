@@ -286,4 +286,31 @@ Public Class CartScreenTests
                              Finish()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AControlSaveWhoseSendFailsSaysWhyAndTheNextSaveGoesThrough()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmCARTCTL = Open(Of frmCARTCTL)("CARTCTL")
+                             ' The connection drops while the save is sent, then comes back.
+                             Dim drop As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.CommandSendingEventHandler = Sub(s, t, c) Throw New IOException("The connection to the server was lost.")
+                             AddHandler EntryPoint._MySocketProxy.CommandSending, drop
+                             f.tsbSave.PerformClick()
+                             RemoveHandler EntryPoint._MySocketProxy.CommandSending, drop
+                             Assert.Equal("Save failed.  The connection to the server was lost.", Status(f))
+                             f.tsbSave.PerformClick()
+                             Assert.Equal("Save succeeded", Status(f))
+                             Finish()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APseudocodeSearchTheServerRefusesKeepsTheServersMessage()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             EntryPoint._HRServer.Table("M_RCA_PSEUDOCODE").Clear()
+                             GlobalServerCalls.GetM_RCA_PSEUDOCODEs(EntryPoint._MySocketProxy, New GlobalServerCalls.M_RCA_PSEUDOCODESearchParms)
+                             Assert.Equal("No data found", GlobalServerCalls._GetM_RCA_PSEUDOCODEResultErrorMsg)
+                             Finish()
+                         End Sub)
+    End Sub
 End Class
