@@ -125,13 +125,12 @@ Partial Public Class dlgEmployeeListEditor
 
                 'handle any unexpected error
             Finally
-                'make sure that the file is encrypted
+                'make sure that the file is encrypted; it is closed first, as Encrypt needs it not in use
                 Try
+                    If SerializationFile IsNot Nothing Then SerializationFile.Close()
                     IO.File.Encrypt(SerializationFilePath)
                 Catch ex As Exception
 
-                Finally
-                    If SerializationFile IsNot Nothing Then SerializationFile.Close()
                 End Try
             End Try
 
