@@ -498,76 +498,79 @@ Partial Public Class dlgEmployeeListEditor
 
     Public Shared Function AddUpdateDeleteEmployeeList(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As dlgEmployeeListEditor.EmployeeListUpdateRequestParms) As dlgEmployeeListEditor.EmployeeListUpdateResult
         Static BusyProcessing As Boolean = False
-        Do While BusyProcessing = True
-            Application.DoEvents()
-        Loop
+        ' A call that arrives through Application.DoEvents while another waits below cannot wait for
+        ' it: the first resumes only after this one returns. It is refused instead.
+        If BusyProcessing Then Return New dlgEmployeeListEditor.EmployeeListUpdateResult(False, "Another employee list update is in progress")
         BusyProcessing = True
+        Try
 
-        'get the string representation of the parms
-        Dim strParms As String = parms.ToString()
-        Dim SSNarray() As String = parms.DiSSNNumbers
-        Dim nTotalNumEmployees As Integer = 0
-        If SSNarray IsNot Nothing Then nTotalNumEmployees = SSNarray.Length
-        _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
-        _SCB.ResetRecords()
-        _SCB.SuppressStatus = False
+            'get the string representation of the parms
+            Dim strParms As String = parms.ToString()
+            Dim SSNarray() As String = parms.DiSSNNumbers
+            Dim nTotalNumEmployees As Integer = 0
+            If SSNarray IsNot Nothing Then nTotalNumEmployees = SSNarray.Length
+            _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
+            _SCB.ResetRecords()
+            _SCB.SuppressStatus = False
 
 
-        SearchSocket.TaskInfo = New ServerTaskInfo("HRE", "HRELSX", "GENERAL")
-        Dim CommandInfo As New TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "03", "07", "00", "N", strParms)
+            SearchSocket.TaskInfo = New ServerTaskInfo("HRE", "HRELSX", "GENERAL")
+            Dim CommandInfo As New TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "03", "07", "00", "N", strParms)
 
-        _empListUpdateResult = New dlgEmployeeListEditor.EmployeeListUpdateResult(False, String.Empty)
+            _empListUpdateResult = New dlgEmployeeListEditor.EmployeeListUpdateResult(False, String.Empty)
 
-        Dim i As Integer = 1
-        Dim j As Integer = 0
-        Dim k As Integer = i
-        Dim tmpSSNarray() As String = Nothing
-        Dim tmpIndex As Integer = 0
-        Dim tmpParms As dlgEmployeeListEditor.EmployeeListUpdateRequestParms = CType(parms.Clone(), dlgEmployeeListEditor.EmployeeListUpdateRequestParms)
-        Dim nItems As Integer = 1
+            Dim i As Integer = 1
+            Dim j As Integer = 0
+            Dim k As Integer = i
+            Dim tmpSSNarray() As String = Nothing
+            Dim tmpIndex As Integer = 0
+            Dim tmpParms As dlgEmployeeListEditor.EmployeeListUpdateRequestParms = CType(parms.Clone(), dlgEmployeeListEditor.EmployeeListUpdateRequestParms)
+            Dim nItems As Integer = 1
 
-        Do While j <= nTotalNumEmployees
+            Do While j <= nTotalNumEmployees
 
-            'Checks the range in the case of exact multiples of 500
-            Dim endRange As Integer = k + 499
-            tmpIndex = 0
-            For i = k To endRange
-                If i > nTotalNumEmployees Then Exit For
-                ReDim Preserve tmpSSNarray(tmpIndex)
-                tmpSSNarray(tmpIndex) = SSNarray(i - 1)
-                tmpIndex = tmpIndex + 1
-            Next
+                'Checks the range in the case of exact multiples of 500
+                Dim endRange As Integer = k + 499
+                tmpIndex = 0
+                For i = k To endRange
+                    If i > nTotalNumEmployees Then Exit For
+                    ReDim Preserve tmpSSNarray(tmpIndex)
+                    tmpSSNarray(tmpIndex) = SSNarray(i - 1)
+                    tmpIndex = tmpIndex + 1
+                Next
 
-            tmpParms.DiSSNNumbers = tmpSSNarray
-            strParms = tmpParms.ToString()
+                tmpParms.DiSSNNumbers = tmpSSNarray
+                strParms = tmpParms.ToString()
 
-            'check if parms exist
-            _IsProcessing = True
-            If tmpSSNarray Is Nothing Then
-                nItems = nItems + 1
-            Else
-                nItems = nItems + 1
-            End If
+                'check if parms exist
+                _IsProcessing = True
+                If tmpSSNarray Is Nothing Then
+                    nItems = nItems + 1
+                Else
+                    nItems = nItems + 1
+                End If
 
-            CommandInfo = New TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "03", "07", "00", "N", strParms)
-            ' Each reply removes these handlers, so every message of 500 IDs adds them again.
-            AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddUpdateDeleteEmployeeList
-            AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
-            With SearchSocket
-                .CommandInfo = CommandInfo
-                .SendCommand(.TaskInfo, .CommandInfo)
-            End With
-            Do While _IsProcessing
-                Application.DoEvents()
+                CommandInfo = New TELTANORDataStructures.ServerCommandInfo(SearchSocket.TaskInfo, "03", "07", "00", "N", strParms)
+                ' Each reply removes these handlers, so every message of 500 IDs adds them again.
+                AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessAddUpdateDeleteEmployeeList
+                AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+                With SearchSocket
+                    .CommandInfo = CommandInfo
+                    .SendCommand(.TaskInfo, .CommandInfo)
+                End With
+                Do While _IsProcessing
+                    Application.DoEvents()
+                Loop
+                If i <= nTotalNumEmployees Then
+                    k = endRange + 1
+                Else
+                    Exit Do
+                End If
             Loop
-            If i <= nTotalNumEmployees Then
-                k = endRange + 1
-            Else
-                Exit Do
-            End If
-        Loop
-        BusyProcessing = False
-        Return _empListUpdateResult
+            Return _empListUpdateResult
+        Finally
+            BusyProcessing = False
+        End Try
     End Function
 
     Private Shared Sub ProcessAddUpdateDeleteEmployeeList(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
