@@ -312,4 +312,33 @@ Public Class EmployeeListEditorTests
                              ProgramHost.CloseProgram()
                          End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AListUpdateArrivingWhileAnotherWaitsIsRefusedNotHung()
+        ProgramHost.OnUI(Sub()
+                             ProgramHost.StartProgram()
+                             Dim update = Function(name As String) dlgEmployeeListEditor.AddUpdateDeleteEmployeeList(EntryPoint._MySocketProxy, New dlgEmployeeListEditor.EmployeeListUpdateRequestParms(dlgEmployeeListEditor.EmployeeListUpdateMode.A, "", name, {"001123456789"}))
+                             Dim second As dlgEmployeeListEditor.EmployeeListUpdateResult = Nothing
+                             ' The second update runs from the message pump while the first waits for its reply.
+                             EntryPoint._mainForm.BeginInvoke(New Action(Sub() second = update("SECOND")))
+                             ' Were it to wait for the first, this releases it so the test ends.
+                             Dim hung As Boolean = False
+                             Dim watchdog As New Windows.Forms.Timer With {.Interval = 5000}
+                             AddHandler watchdog.Tick, Sub()
+                                                           watchdog.Stop()
+                                                           hung = True
+                                                           GetType(dlgEmployeeListEditor).GetFields(BindingFlags.NonPublic Or BindingFlags.Static).First(Function(fi) fi.Name.EndsWith("$BusyProcessing")).SetValue(Nothing, False)
+                                                       End Sub
+                             watchdog.Start()
+                             Dim first = update("FIRST")
+                             watchdog.Stop()
+                             Assert.False(hung)
+                             Assert.False(second.Successful)
+                             Assert.True(first.Successful)
+                             Assert.Equal(1, EntryPoint._HRServer.CommandLog.Where(Function(c) c.Contains("03.07")).Count())
+                             ' The refusal leaves later updates free.
+                             Assert.True(update("THIRD").Successful)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
 End Class
