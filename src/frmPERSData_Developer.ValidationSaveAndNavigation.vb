@@ -221,7 +221,10 @@ Partial Friend Class frmPERSData_Developer
                     ret = EntryPoint._PERSData.Update(EntryPoint._MySocketProxy, dum, _tempPERSTransData)
                 End If
             Catch ex As Exception
-
+                ' An error after a batch that succeeded must not leave ret True. Batches sent
+                ' before the error are not undone.
+                ret = False
+                MessageBox.Show(ex.Message, "PERS Transactions Update", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             ' The navigation methods read _IsSaved after calling SaveData to decide whether to
