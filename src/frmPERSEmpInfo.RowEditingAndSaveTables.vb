@@ -322,8 +322,7 @@ Partial Public Class frmPERSEmpInfo
 #Region "Get ReTiSys Tables in preparation of Saving"
     ''' <summary>
     ''' Rebuilds _Details from every row of _RetMasterDataTable, growing the array by one per row.
-    ''' An empty table leaves _Details as Nothing. Any error is rethrown and then swallowed, so the
-    ''' caller gets no error, and the rows converted so far stay in _Details.
+    ''' An empty table leaves _Details as Nothing. Any error is passed on to the caller.
     ''' </summary>
     Private Sub LoadDetailsTable()
         Dim tblCount As Integer
@@ -404,12 +403,13 @@ Partial Public Class frmPERSEmpInfo
             End Try
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
     ''' <summary>
-    ''' Rebuilds _CurrentPAs from every appointment row. It has the same empty-table behaviour as
-    ''' LoadDetailsTable, but any error is passed on to the caller.
+    ''' Rebuilds _CurrentPAs from every appointment row. It has the same empty-table and error
+    ''' behaviour as LoadDetailsTable.
     ''' </summary>
     Private Sub LoadAppointmentTable()
         Dim tblCount As Integer

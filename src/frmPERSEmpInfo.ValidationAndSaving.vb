@@ -323,7 +323,12 @@ Partial Public Class frmPERSEmpInfo
         End If
 
         If RetirementMasterMyCalPERSDirty() Then
-            LoadDetailsTable()
+            Try
+                LoadDetailsTable()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                Return False
+            End Try
 
             If Not _Details Is Nothing Then
                 Dim detail As DMasterPERS
