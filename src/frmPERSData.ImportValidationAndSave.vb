@@ -549,7 +549,10 @@ CleanUpAndExit:
 
 
             Catch ex As Exception
-
+                ' An error after a batch that succeeded must not leave retVal True. Batches sent
+                ' before the error are not undone.
+                retVal = False
+                MessageBox.Show(ex.Message, "PERS Transactions Update", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             ' After a batched save this reflects only the last call made.
