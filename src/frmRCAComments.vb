@@ -709,7 +709,7 @@ Friend Class frmRCAComments
         If Success Then
             DisplayStatus("Save succeeded")
         Else
-            DisplayStatus("Save failed.  " & Trim(_UpdateRCAControlResultErrorMsg))
+            DisplayStatus("Save failed.  " & Trim(_UpdateErrorMsg))
         End If
 
         Return Success
