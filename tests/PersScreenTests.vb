@@ -415,38 +415,42 @@ Public Class PersScreenTests
     End Sub
 
     <Fact>
-    Public Sub PersDeveloperVariantReportsTheConnectionLostPartwayThroughABatchedSave()
-        ProgramHost.OnUI(Sub()
-                             ProgramHost.StartProgram()
-                             ' 101 transactions in the period are saved in two batches, 100 and 1.
-                             Dim t As List(Of String) = EntryPoint._HRServer.Table("D_PERS_TRANS")
-                             Dim second As String = t.First(Function(r) Mid(r, 14, 8) = "26110002")
-                             For seq As Integer = 3 To 101
-                                 t.Add(Left(second, 17) & seq.ToString("0000") & Mid(second, 22))
-                             Next
-                             ProgramHost.SelectEmployee("123456789")
-                             ProgramHost.AnswerDialogs()
-                             Dim frm As frmPERSData_Developer = CType(ProgramHost.OpenNode("PERSDEV"), frmPERSData_Developer)
-                             For r As Integer = 0 To 100
-                                 ProgramHost.TypeInCell(frm.qgRetTrans, r, "colUnits", "2.00")
-                             Next
-                             ' The connection drops as the second batch is sent.
-                             Dim batches As Integer = 0
-                             Dim drop As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.CommandSendingEventHandler =
-                                 Sub(p, task, c)
-                                     If c.CMD = "04" AndAlso c.OPT = "03" AndAlso c.TaskInfo IsNot Nothing AndAlso c.TaskInfo.Task_Module = "HRCART" Then
-                                         batches += 1
-                                         If batches = 2 Then Throw New IO.IOException("Connection reset by peer")
-                                     End If
-                                 End Sub
-                             AddHandler EntryPoint._MySocketProxy.CommandSending, drop
-                             frm.tsbSave.PerformClick()
-                             Application.DoEvents()
-                             RemoveHandler EntryPoint._MySocketProxy.CommandSending, drop
-                             Assert.Equal(2, batches)
-                             Assert.Contains("Connection reset by peer", ProgramHost.DialogTexts)
-                             Assert.DoesNotContain("Update Succeeded", ProgramHost.DialogTexts)
-                             ProgramHost.CloseProgram()
-                         End Sub)
+    Public Sub PersScreensReportTheConnectionLostPartwayThroughABatchedSave()
+        ' 101 transactions in the period are saved in batches: 35, 35 and 31 on the PERS screen,
+        ' 100 and 1 on its developer variant.
+        For Each node As String In {"PERSDATA", "PERSDEV"}
+            ProgramHost.OnUI(Sub()
+                                 ProgramHost.StartProgram()
+                                 Dim t As List(Of String) = EntryPoint._HRServer.Table("D_PERS_TRANS")
+                                 Dim second As String = t.First(Function(r) Mid(r, 14, 8) = "26110002")
+                                 For seq As Integer = 3 To 101
+                                     t.Add(Left(second, 17) & seq.ToString("0000") & Mid(second, 22))
+                                 Next
+                                 ProgramHost.SelectEmployee("123456789")
+                                 ProgramHost.AnswerDialogs()
+                                 Dim frm As Form = ProgramHost.OpenNode(node)
+                                 If node = "PERSDATA" Then Member(Of ToolStripButton)(frm, "tsbSearch").PerformClick()
+                                 For r As Integer = 0 To 100
+                                     ProgramHost.TypeInCell(Member(Of DataGridView)(frm, "qgRetTrans"), r, "colUnits", "2.00")
+                                 Next
+                                 ' The connection drops as the second batch is sent.
+                                 Dim batches As Integer = 0
+                                 Dim drop As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.CommandSendingEventHandler =
+                                     Sub(p, task, c)
+                                         If c.CMD = "04" AndAlso c.OPT = "03" AndAlso c.TaskInfo IsNot Nothing AndAlso c.TaskInfo.Task_Module = "HRCART" Then
+                                             batches += 1
+                                             If batches = 2 Then Throw New IO.IOException("Connection reset by peer")
+                                         End If
+                                     End Sub
+                                 AddHandler EntryPoint._MySocketProxy.CommandSending, drop
+                                 Member(Of ToolStripButton)(frm, "tsbSave").PerformClick()
+                                 Application.DoEvents()
+                                 RemoveHandler EntryPoint._MySocketProxy.CommandSending, drop
+                                 Assert.Equal(2, batches)
+                                 Assert.Contains("Connection reset by peer", ProgramHost.DialogTexts)
+                                 Assert.DoesNotContain("Update Succeeded", ProgramHost.DialogTexts)
+                                 ProgramHost.CloseProgram()
+                             End Sub)
+        Next
     End Sub
 End Class

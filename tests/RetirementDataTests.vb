@@ -251,6 +251,19 @@ Public Class RetirementDataTests
     End Sub
 
     <Fact>
+    Public Sub RCACommentsSaveWhoseSendFailsSaysWhy()
+        ProgramHost.OnUI(Sub()
+                             Dim f As frmRCAComments = CType(Open("RCACOMM"), frmRCAComments)
+                             Dim drop As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.CommandSendingEventHandler = Sub(s, t, c) Throw New IOException("The connection to the server was lost.")
+                             AddHandler EntryPoint._MySocketProxy.CommandSending, drop
+                             f.tsbSave.PerformClick()
+                             RemoveHandler EntryPoint._MySocketProxy.CommandSending, drop
+                             Assert.Equal("Save failed.  The connection to the server was lost.", Status(f))
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RCACommentsGridOutputFromMenuAndToolbar()
         ProgramHost.OnUI(Sub()
                              Dim f As frmRCAComments = CType(Open("RCACOMM"), frmRCAComments)
