@@ -10,7 +10,7 @@ Imports TELTANORSystem.TELTANORNetBase
 Public Module ProgramHost
     Private _UIThread As Thread
     Private _Queue As New System.Collections.Concurrent.BlockingCollection(Of Action)
-    Private ReadOnly _ConfigUser As String = TELTANORClass.UserName
+    Friend ReadOnly _ConfigUser As String = TELTANORClass.UserName
 
     ''' <summary>Runs body on the UI thread and waits for it; its exception is thrown here.</summary>
     Public Sub OnUI(ByVal body As Action)

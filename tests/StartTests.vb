@@ -8,6 +8,8 @@ Public Class StartTests
         Dim root As String = Path.Combine(Path.GetTempPath(), "SolteZaTests", Guid.NewGuid().ToString("N"))
         EntryPoint._ServerDataFolder = Path.Combine(root, "ServerData")
         TELTANORSystem.TELTANORNetBase.TELTANORGlobal.TELTANORPathDataQCCUser = Path.Combine(root, "QCCUser")
+        ' A new process signs in as the configured user, whoever an earlier test signed in as.
+        TELTANORSystem.TELTANORNetBase.TELTANORClass.UserName = ProgramHost._ConfigUser
         Dim caption As String = "", district As String = "", nodes As Integer = 0
         Dim ended As New ManualResetEventSlim(False)
         Dim ui As New Thread(Sub()
