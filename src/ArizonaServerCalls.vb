@@ -267,7 +267,7 @@ Public NotInheritable Class ArizonaServerCalls
                         holdRec.AzrdWrNo = curRow("WrNo").ToString
                         holdRec.AzrdDiNo = Me.District
                         holdRec.AzrdSeqNo = CInt(curRow("SeqNo", DataRowVersion.Original))
-                        holdRec.AzrdContractNo = curRow("RptContract").ToString.PadRight(8, " "c)
+                        holdRec.AzrdContractNo = curRow("RptContract").ToString.PadLeft(8, " "c)
                         Try
                             holdRec.AzrdPayGross = CDbl(curRow("PayrollGross"))
                         Catch ex As Exception
@@ -539,6 +539,11 @@ Public NotInheritable Class ArizonaServerCalls
     ''' before the request is sent.
     ''' </summary>
     Friend Shared Function GetRetDetailRecord(ByRef holdData As RetDetailData) As Boolean
+        ' An earlier call's reply is waited for before the table is rebuilt, so its rows go into
+        ' the table that call returns.
+        While _IsProcessing
+            Application.DoEvents()
+        End While
         Try
             With holdData
                 .RetDetailTable = Nothing
@@ -638,9 +643,6 @@ Public NotInheritable Class ArizonaServerCalls
 
         ' The detail request is sent only after the table exists, so returned rows always have the
         ' columns they are written into.
-        While _IsProcessing
-            Application.DoEvents()
-        End While
         ' An earlier call may still be waiting further up the stack; its error state is kept
         ' and put back before this call returns.
         Dim prevDBError As String = _holdDBError
@@ -654,6 +656,9 @@ Public NotInheritable Class ArizonaServerCalls
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         EntryPoint._SCB.ResetRecords()
         EntryPoint._SCB.SuppressStatus = True
+        ' An earlier call waiting further up the stack still has this handler attached; it is
+        ' attached once, so each reply loads its rows once.
+        RemoveHandler EntryPoint._SCB.NotifyReceiveComplete, AddressOf ProcessGetRetDetailRecord
         AddHandler EntryPoint._SCB.NotifyReceiveComplete, AddressOf ProcessGetRetDetailRecord
         AddHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
