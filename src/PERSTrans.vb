@@ -362,7 +362,8 @@ Public Class PERSTrans
 
     ''' <summary>
     ''' Returns True only when UpdateDone sees status 02 or 03; a timeout, an error or any other
-    ''' status leaves it False.
+    ''' status leaves it False. A record that cannot be put into the request is not sent, and its
+    ''' error is thrown to the caller.
     ''' </summary>
     Protected Friend Function Update(ByRef UpdateSocket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy, ByVal parms As PERSTransUpdateParms, _
                                      ByVal DPT As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS()) As Boolean
@@ -384,7 +385,8 @@ Public Class PERSTrans
         Dim index% = 0
         Dim P As Integer
 
-        ' Any exception ends the loop, and the records already appended are still sent.
+        ' A record that cannot be put into the request ends the call before anything is sent,
+        ' and the error is passed on to the caller.
         Try
             For Each i As TELTANORSystem.Databases.RETSYS.D_PERS_TRANS In DPT
                 index% += 1
@@ -401,6 +403,11 @@ Public Class PERSTrans
                 strAllRecs &= strAdd
             Next
         Catch ex As Exception
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf UpdateDone
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            RemoveHandler _SCB.NotifyErrorInfo, AddressOf HandleError
+            _IsUpdating = False
+            Throw
         End Try
 
         Dim sti As New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo(UpdateSocket.TaskInfo.Task_App, "HRCART", UpdateSocket.TaskInfo.Task_Task)
