@@ -244,4 +244,38 @@ Public Class StateRetirementTests
                          End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ArizonaSendsAChangedShortContractAlignedAsAnAddedOne()
+        ProgramHost.OnUI(Sub()
+                             Dim frm As frmAZASRS = CType(Open("AZASRS"), frmAZASRS)
+                             Dim contract As Func(Of String) = Function() Rows("D_RET_AZ_DETAIL").Single(Function(r) r.StartsWith("0011234567892603")).Substring(34, 8)
+                             frm.txtRepPayroll.Text = ""
+                             frm.tsbSearch.PerformClick()
+                             frm.tsbAddLine.PerformClick()
+                             For Each cell In {"TransactionType|Service", "RptPayroll|03", "RptYear|26", "RptContract|1234", "EmpeRetAmt|100.00", "PayType|01", "EmpType|10"}
+                                 ProgramHost.TypeInCell(frm.grdMain, 2, cell.Split("|"c)(0), cell.Split("|"c)(1))
+                             Next
+                             ProgramHost.AnswerDialogs(DialogResult.OK)
+                             frm.tsbSave.PerformClick()
+                             Assert.Equal("    1234", contract())
+                             ProgramHost.TypeInCell(frm.grdMain, 2, "RptContract", "5678")
+                             frm.tsbSave.PerformClick()
+                             Assert.Equal("    5678", contract())
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ArizonaSearchClickedAgainWhileTheFirstWaitsShowsEachLineOnce()
+        ProgramHost.OnUI(Sub()
+                             Dim frm As frmAZASRS = CType(Open("AZASRS"), frmAZASRS)
+                             frm.txtRepPayroll.Text = ""
+                             frm.BeginInvoke(New Action(Sub() frm.tsbSearch.PerformClick()))
+                             frm.tsbSearch.PerformClick()
+                             Application.DoEvents()
+                             Assert.Equal(2, frm.grdMain.RowCount)
+                             ProgramHost.CloseProgram()
+                         End Sub)
+    End Sub
+
 End Class
