@@ -139,6 +139,8 @@ Public Module ProgramHost
     End Sub
 
     Public Sub CloseProgram()
+        ' A screen left with unsaved changes asks on closing, whichever test ran first.
+        AnswerDialogs()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
